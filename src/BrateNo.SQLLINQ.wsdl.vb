@@ -1,0 +1,4 @@
+Namespace BrateNo
+    Partial Public Class BrateNoSqlService
+    End Class
+End Namespace

@@ -1,0 +1,13 @@
+Namespace BrateNo
+Public Enum EventLogItemType
+    ''' <summary>
+    ''' Receipt and POA share the value 3, so the number alone cannot tell them apart.
+    ''' </summary>
+    Receipt = 3
+    POA = 3
+    Document = 2
+    Marriage = 5
+    Errors = 4
+    Torrens = 6
+End Enum
+End Namespace

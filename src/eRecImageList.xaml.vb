@@ -1,0 +1,8 @@
+Namespace BrateNo
+''' <summary>
+''' Declares no members, state or events of its own.
+''' </summary>
+Public Class eRecImageList
+
+End Class
+End Namespace

@@ -1,0 +1,148 @@
+Imports System.Data.OleDb
+
+Namespace BrateNo
+Partial Public Class frmFeeAndReceptionReport
+   Inherits System.Windows.Forms.Form
+
+   ''' <summary>
+   ''' Returns Nothing when no date is valid and no start number is given. A date range takes
+   ''' precedence over a number range.
+   ''' </summary>
+   Public Function GetReceiptListTest() As IQueryable(Of Receipt)
+      Dim ls As DateTime   'start of the date range
+      Dim lr As DateTime   'end of the date range
+      Dim lu As String     'first receipt number
+      Dim lt As String     'last receipt number
+
+      Dim oCmd As OleDbCommand
+      Dim colReceiptIDs As Collection
+      Dim oConn As OleDbConnection
+      Dim oDr As OleDbDataReader
+      Dim oItem As NameValuePair
+      Dim sSQL As String
+      Dim sAllowedDeptIDs As String
+      Dim sDeptID As String
+      Dim sCurrDeptID As String
+      Dim sDeptIDHack As String
+      Dim qDepts As IQueryable(Of Department)
+
+      Dim dc As New ServerDataDC   'datacontext
+      ' Defaults for a one-sided range: with only an end date, the range starts at 1/1/1700; with
+      ' only a start date, it runs to now.
+      ls = DateTime.Parse("1/1/1700")
+      lr = DateTime.Now
+
+      'Criteria:
+      Dim l2 = (From r In dc.Receipts Join ri In dc.ReceiptItems On r.ReceiptID Equals ri.ReceiptID
+               Select r, ri) 'basic base query
+
+      If IsDate(txtDateStart.Text) Or IsDate(txtDateEnd.Text) Then
+         If IsDate(txtDateStart.Text) Then
+            ls = DateTime.Parse(txtDateStart.Text)
+         End If
+         If IsDate(txtDateEnd.Text) Then
+            lr = DateTime.Parse(txtDateEnd.Text)
+         End If
+         l2 = From r In l2
+              Where r.r.ReceiptDateTime >= ls AndAlso r.r.ReceiptDateTime <= lr
+         ' The date and number branches overwrite sCriteria; the department, user and drawer
+         ' filters below append to it.
+         sCriteria = "By Date: " & ls.ToShortDateString & " - " & lr.ToShortDateString
+      Else
+         If txtDocStart.Text <> "" Then
+            lu = txtDocStart.Text
+            If txtDocEnd.Text <> "" Then
+               lt = txtDocEnd.Text
+            Else
+               ' A blank end number limits the search to the single receipt numbered in
+               ' txtDocStart.
+               lt = lu
+            End If
+            ' Receipt numbers are strings here, so the range follows text order rather than
+            ' numeric order.
+            l2 = From r In l2
+                 Where r.r.ReceiptNumber >= lu AndAlso r.r.ReceiptNumber <= lt
+            sCriteria = "By Number: " & lu & " - " & lt
+         Else
+            Return Nothing
+         End If
+      End If
+
+      If cboDepartments.Text <> "" Then
+         qDepts = From d In dc.Departments
+                  Where d.DeptName = cboDepartments.Text
+      Else
+         'Depts that the current user has access to
+         Dim lw = From d In dc.Departments Join u In dc.UserDepts On d.DeptID Equals u.DeptID
+                  Where u.UserID = CurrentUser.UserID
+                  Select d
+         ' With no department chosen, only receipt lines in the current user's departments are
+         ' kept.
+         l2 = From r In l2
+              Where lw.Any(Function(d) r.ri.DepartmentID = d.DeptID)
+      End If
+
+      oConn = New OleDbConnection
+      oCmd = New OleDbCommand
+      sSQL = ""
+      sDeptID = ""
+      sAllowedDeptIDs = ""
+      sCurrDeptID = ""
+      sDeptIDHack = ""
+      colReceiptIDs = New Collection
+
+      'Build a list of the depts that this user has access to
+      For Each sDeptID In colDeptUser
+         ' Joins the IDs into an SQL list, such as 3, 7 and 12 giving "3, 7, 12".
+         If sAllowedDeptIDs = "" Then
+            sAllowedDeptIDs = sDeptID
+         Else
+            sAllowedDeptIDs = sAllowedDeptIDs + ", " + sDeptID
+         End If
+      Next
+
+      If cboDepartments.Text <> "" Then
+         oItem = cboDepartments.SelectedItem
+         ' POA and ROA receipts pass whatever department is chosen.
+         sSQL = sSQL & " AND (ReceiptItems.DepartmentID = " & oItem.Value & " OR Receipts.type IN ('POA', 'ROA'))"
+         sCriteria = sCriteria & "; Dept: " & oItem.Name
+      Else
+         sSQL = sSQL & " AND (ReceiptItems.DepartmentID IN (" & sAllowedDeptIDs & ") OR Receipts.Type IN ('POA','ROA'))"
+      End If
+
+      If cboUsers.Text <> "" Then
+         oItem = cboUsers.SelectedItem
+         sSQL = sSQL & " AND Receipts.UserID = " & oItem.Value
+         sCriteria = sCriteria & "; User: " & oItem.Name
+      End If
+
+      If cboCashDrawers.Text <> "" Then
+         oItem = cboCashDrawers.SelectedItem
+         sSQL = sSQL & " AND Receipts.CashDrawerID = " & oItem.Value
+         sCriteria = sCriteria & "; Drawer: " & oItem.Name
+      End If
+
+      ' Suspended receipts are always excluded. The LEFT JOIN keeps receipts without items.
+      sCurrDeptID = "SELECT DISTINCT Receipts.ReceiptID, ReceiptItems.DepartmentID FROM Receipts " &
+                    "LEFT JOIN ReceiptItems ON Receipts.ReceiptID = ReceiptItems.ReceiptID WHERE " & sSQL & " AND Receipts.Type <> 'Suspended'"
+      Debug.WriteLine(SQLCompat(sCurrDeptID))
+      oConn.ConnectionString = DBConStr
+      oConn.Open()
+      oCmd.Connection = oConn
+      oCmd.CommandText = SQLCompat(sCurrDeptID)
+      oDr = oCmd.ExecuteReader()
+
+      Do While oDr.Read
+         ' A receipt ID is added once for each distinct department on its items, so IDs can
+         ' repeat.
+         colReceiptIDs.Add(oDr("ReceiptID"))
+      Loop
+      oDr.Close()
+      oCmd.Dispose()
+      oConn.Close()
+      oConn.Dispose()
+
+      Return DirectCast(CObj(colReceiptIDs), IQueryable(Of Receipt))
+   End Function
+End Class
+End Namespace

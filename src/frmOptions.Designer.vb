@@ -1,0 +1,73 @@
+Namespace BrateNo
+Partial Class frmOptions
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtCityHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtBlockHeader As System.Windows.Forms.TextBox
+    Friend WithEvents txtLotHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents gbLegal As System.Windows.Forms.GroupBox
+    Friend WithEvents lblPTCustom3 As System.Windows.Forms.Label
+    Friend WithEvents lblPTCustom2 As System.Windows.Forms.Label
+    Friend WithEvents lblPTCustom1 As System.Windows.Forms.Label
+    Friend WithEvents lblNotes As System.Windows.Forms.Label
+    Friend WithEvents lblLegal As System.Windows.Forms.Label
+    Friend WithEvents lblSec As System.Windows.Forms.Label
+    Friend WithEvents lblRge As System.Windows.Forms.Label
+    Friend WithEvents lblTwp As System.Windows.Forms.Label
+    Friend WithEvents lblSub As System.Windows.Forms.Label
+    Friend WithEvents lblCity As System.Windows.Forms.Label
+    Friend WithEvents lblBlock As System.Windows.Forms.Label
+    Friend WithEvents lblLot As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtLegalFormat As System.Windows.Forms.TextBox
+    Friend WithEvents txtSequence As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtBxAdditionalDesc As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cboScheduleBx As System.Windows.Forms.ComboBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents cboScheduleA As System.Windows.Forms.ComboBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents cboFullConsideration As System.Windows.Forms.ComboBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents cboExempt As System.Windows.Forms.ComboBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents gbBxHeadings As System.Windows.Forms.GroupBox
+    Friend WithEvents txtBxNotesHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents txtBxLegalHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents txtBxSecHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents txtBxRgeHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents txtBxTwpHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents txtBxSubHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents txtBxCityHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents txtBxBlockHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents txtBxLotHeader As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents gbBxLegal As System.Windows.Forms.GroupBox
+    Friend WithEvents lblBxCustom3 As System.Windows.Forms.Label
+    Friend WithEvents lblBxCustom2 As System.Windows.Forms.Label
+    Friend WithEvents lblBxCustom1 As System.Windows.Forms.Label
+    Friend WithEvents lblBxNotes As System.Windows.Forms.Label
+    Friend WithEvents lblBxLegal As System.Windows.Forms.Label
+    Friend WithEvents lblBxSec As System.Windows.Forms.Label
+    Friend WithEvents lblBxRge As System.Windows.Forms.Label
+    Friend WithEvents lblBxTwp As System.Windows.Forms.Label
+    Friend WithEvents lblBxSub As System.Windows.Forms.Label
+    Friend WithEvents lblBxCity As System.Windows.Forms.Label
+    Friend WithEvents lblBxBlock As System.Windows.Forms.Label
+    Friend WithEvents lblBxLot As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+End Class
+End Namespace
