@@ -1,5 +1,5 @@
-Imports Ciloci.Flee
-Imports Ciloci.Flee.CalcEngine
+Imports Flee.PublicTypes
+Imports Flee.CalcEngine.PublicTypes
 
 Namespace BrateNo
 

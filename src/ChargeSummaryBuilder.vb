@@ -11,10 +11,10 @@ Public Class ChargeSummaryBuilder
 
     Private _report As ActiveReport
 
-    Public Event ProcessComplete As EventHandler(Of RunWorkerCompletedEventArgs)
-    Public Event ProcessFailed As EventHandler(Of RunWorkerCompletedEventArgs)
-    Public Event ProcessProgressed As EventHandler(Of ProgressChangedEventArgs)
-    Public Event ProcessStarting As EventHandler(Of DoWorkEventArgs)
+    Public Event ProcessComplete As EventHandler(Of RunWorkerCompletedEventArgs) Implements IProgressable.ProcessComplete
+    Public Event ProcessFailed As EventHandler(Of RunWorkerCompletedEventArgs) Implements IProgressable.ProcessFailed
+    Public Event ProcessProgressed As EventHandler(Of ProgressChangedEventArgs) Implements IProgressable.ProcessProgressed
+    Public Event ProcessStarting As EventHandler(Of DoWorkEventArgs) Implements IProgressable.ProcessStarting
     Public Event StepFailed As EventHandler(Of RunWorkerCompletedEventArgs) Implements IProgressable.StepFailed
 
     Public Property Report() As ActiveReport
@@ -107,7 +107,7 @@ Public Class ChargeSummaryBuilder
 
     End Sub
 
-    Public ReadOnly Property Span() As Integer
+    Public ReadOnly Property Span() As Integer Implements IProgressable.Span
         Get
 
         End Get
@@ -117,7 +117,7 @@ Public Class ChargeSummaryBuilder
         GetChargeSummaries()
     End Sub
 
-    Public ReadOnly Property Title() As String
+    Public ReadOnly Property Title() As String Implements IProgressable.Title
         Get
             Return "Customer Charge Summary"
         End Get

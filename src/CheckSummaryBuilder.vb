@@ -182,13 +182,13 @@ Public Class CheckSummaryBuilder
         End If
     End Function
 
-    Public Event ProcessComplete As EventHandler(Of System.ComponentModel.RunWorkerCompletedEventArgs)
-    Public Event ProcessFailed As EventHandler(Of System.ComponentModel.RunWorkerCompletedEventArgs)
-    Public Event ProcessProgressed As EventHandler(Of System.ComponentModel.ProgressChangedEventArgs)
-    Public Event ProcessStarting As EventHandler(Of System.ComponentModel.DoWorkEventArgs)
+    Public Event ProcessComplete As EventHandler(Of System.ComponentModel.RunWorkerCompletedEventArgs) Implements IProgressable.ProcessComplete
+    Public Event ProcessFailed As EventHandler(Of System.ComponentModel.RunWorkerCompletedEventArgs) Implements IProgressable.ProcessFailed
+    Public Event ProcessProgressed As EventHandler(Of System.ComponentModel.ProgressChangedEventArgs) Implements IProgressable.ProcessProgressed
+    Public Event ProcessStarting As EventHandler(Of System.ComponentModel.DoWorkEventArgs) Implements IProgressable.ProcessStarting
     Public Event StepFailed As EventHandler(Of System.ComponentModel.RunWorkerCompletedEventArgs) Implements IProgressable.StepFailed
 
-    Public ReadOnly Property Span() As Integer
+    Public ReadOnly Property Span() As Integer Implements IProgressable.Span
         Get
 
         End Get
@@ -198,7 +198,7 @@ Public Class CheckSummaryBuilder
         GetCheckSummaries()
     End Sub
 
-    Public ReadOnly Property Title() As String
+    Public ReadOnly Property Title() As String Implements IProgressable.Title
         Get
             Return "Check Summary"
         End Get

@@ -76,12 +76,15 @@ Module SearchExtensions
     ''' <summary>
     ''' The term is not escaped, so a "*" inside it stays a wildcard; Nothing gives "**".
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Public Function ToSearchContains(ByVal source As String) As String
         Return "*" & source & "*"
     End Function
+    <System.Runtime.CompilerServices.Extension()>
     Public Function ToSearchBeginsWith(ByVal source As String) As String
         Return source & "*"
     End Function
+    <System.Runtime.CompilerServices.Extension()>
     Public Function ToSearchEndsWith(ByVal source As String) As String
         Return "*" & source
     End Function

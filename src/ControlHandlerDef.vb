@@ -308,7 +308,7 @@ Public Class ControlHandler
                             radioBtn.Enabled = False
                         End If
 
-                    Case ControlState.CheckedEnabled
+                    Case ControlState.Checked
                         If TypeOf cntrl Is CheckBox Then
                             chk = CType(cntrl, CheckBox)
                             chk.Enabled = True

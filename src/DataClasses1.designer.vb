@@ -139,6 +139,15 @@ Public Class WorkflowSchemaField
         End Set
     End Property
 
+    ''' <summary>
+    ''' A schema field is removed by deleting its row, so a loaded field is never deleted.
+    ''' </summary>
+    Public ReadOnly Property Deleted() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="WorkflowField_WorkflowSchemaField", Storage:="_WorkflowField", ThisKey:="FieldID", OtherKey:="FieldID", IsForeignKey:=true)> _
     Public Property WorkflowField() As WorkflowField
         Get

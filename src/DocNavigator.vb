@@ -22,34 +22,34 @@ Public Class DocNavigator
                             .Where(Function(doc) doc.DepartmentID = (branch.Single.DepartmentID))
 
             Select Case sort
-                Case DocNavigationSort.DocDate
+                Case DocNavigationSort.RecordDate
                     Select Case direction
-                        Case DocNavigationDirection.Up
-                            ' Up gives the earliest document and Bottom the latest; Down gives the
-                            ' one just before and Top the one just after.
+                        Case DocNavigationDirection.First
+                            ' First gives the earliest document and Last the latest; Previous gives
+                            ' the one just before and Next the one just after.
                             depedoc = depedoc.OrderBy(Function(d) d.RecordDateTime)
-                        Case DocNavigationDirection.Down
+                        Case DocNavigationDirection.Previous
                             depedoc = depedoc.Where(Function(d) d.RecordDateTime < branch.Single.RecordDateTime) _
                                         .OrderByDescending(Function(d) d.RecordDateTime)
-                        Case DocNavigationDirection.Top
+                        Case DocNavigationDirection.[Next]
                             depedoc = depedoc.Where(Function(d) d.RecordDateTime > branch.Single.RecordDateTime) _
                                         .OrderBy(Function(d) d.RecordDateTime)
-                        Case DocNavigationDirection.Bottom
+                        Case DocNavigationDirection.Last
                             depedoc = depedoc.OrderByDescending(Function(d) d.RecordDateTime)
                     End Select
                 Case DocNavigationSort.DocNumber
                     Select Case direction
-                        Case DocNavigationDirection.Up
+                        Case DocNavigationDirection.First
                             ' Zero-padding to 20 characters makes text order follow numeric order
                             ' for digit strings, so "7" sorts before "12".
                             depedoc = depedoc.OrderBy(Function(d) d.DocNumber.PadLeft(20, "0"c))
-                        Case DocNavigationDirection.Down
+                        Case DocNavigationDirection.Previous
                             depedoc = depedoc.Where(Function(d) d.DocNumber.PadLeft(20, "0"c) < branch.Single.DocNumber.PadLeft(20, "0"c)) _
                                        .OrderByDescending(Function(d) d.DocNumber.PadLeft(20, "0"c))
-                        Case DocNavigationDirection.Top
+                        Case DocNavigationDirection.[Next]
                             depedoc = depedoc.Where(Function(d) d.DocNumber.PadLeft(20, "0"c) > branch.Single.DocNumber.PadLeft(20, "0"c)) _
                                         .OrderBy(Function(d) d.DocNumber.PadLeft(20, "0"c))
-                        Case DocNavigationDirection.Bottom
+                        Case DocNavigationDirection.Last
                             depedoc = depedoc.OrderByDescending(Function(d) d.DocNumber.PadLeft(20, ("0"c)))
                     End Select
                 Case DocNavigationSort.BookPage

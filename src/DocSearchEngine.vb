@@ -150,7 +150,7 @@ Partial Public Class DocSearchEngine
                 _Grantors.Add(name)
             Case PartyType.Grantee
                 _Grantees.Add(name)
-            Case PartyType.Either
+            Case PartyType.Both
                 _Parties.Add(name)
         End Select
     End Sub

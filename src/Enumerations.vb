@@ -41,7 +41,7 @@ Public Enum SearchType
     Contains
     BeginsWith
     EndsWith
-    Smart
+    EachWordContained
 End Enum
 Namespace GridViews
     ''' <summary>

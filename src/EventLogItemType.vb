@@ -1,5 +1,6 @@
 Namespace BrateNo
 Public Enum EventLogItemType
+    None = 0
     ''' <summary>
     ''' Receipt and POA share the value 3, so the number alone cannot tell them apart.
     ''' </summary>

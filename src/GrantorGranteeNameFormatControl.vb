@@ -22,7 +22,7 @@ Public Class GrantorGranteeNameFormatControl
     End Property
 
     ''' <summary>
-    ''' This is an empty string for every format except ERecording and License, including the
+    ''' This is an empty string for every format except eRecorded and MarriageLicesne, including the
     ''' default Document.
     ''' </summary>
     ReadOnly Property FormatKey() As String
@@ -49,9 +49,9 @@ Public Class GrantorGranteeNameFormatControl
         Dim optionKey As String = String.Empty
 
         Select Case format
-            Case PartyFormatType.ERecording
+            Case PartyFormatType.eRecorded
                 optionKey = Utilities.Keys.Formatting.eRecordingNameFormat
-            Case PartyFormatType.License
+            Case PartyFormatType.MarriageLicesne
                 optionKey = Utilities.Keys.Formatting.LicenseNameFormat
             Case Else
                 optionKey = ""

@@ -9,5 +9,6 @@ End Interface
 
 Public Interface IReportable
     ReadOnly Property Fieldnames() As List(Of String)
+    ReadOnly Property ChildReports() As Dictionary(Of String, IReportable)
 End Interface
 End Namespace

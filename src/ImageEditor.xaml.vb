@@ -329,7 +329,7 @@ Partial Public Class ImageEditor
     ''' <summary>
     ''' Returns an image of placeholder text to be used as a stamp
     ''' </summary>
-    Public Function GetStamp(ByVal dpi As Integer) As Image
+    Public Function GetStamp(ByVal dpi As Integer) As System.Drawing.Image
         ' A 4 by 1 inch canvas, e.g. 1200 by 300 pixels at 300 dpi. The caller owns the returned
         ' bitmap.
         Dim stamp As New Bitmap(4 * dpi, 1 * dpi)
@@ -389,7 +389,7 @@ Partial Public Class ImageEditor
 
 #End Region
 
-    Public Sub AddStamp(ByVal img As Drawing.Image)
+    Public Sub AddStamp(ByVal img As System.Drawing.Image)
         Dim esi As New WpfEmbeddedImageAnnotation
         esi.Image = New AnnotationImage(img)
         ' Places the stamp 100 pixels below the top, with its right edge 100 pixels from the

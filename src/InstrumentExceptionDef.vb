@@ -63,7 +63,7 @@ Namespace BrateNo
             Dim loc As Integer
 
             If exceptions.Count > 0 Then
-                For Each instr In exceptions
+                For Each instr As InstrumentExceptionDef In exceptions
                     ' Matches on ID or on name. Only the first match is replaced, and stored
                     ' entries with no match are dropped.
                     loc = instrList.FindIndex(Function(x) x.ID = instr.ID Or x.Name = instr.Name)

@@ -184,7 +184,7 @@ Namespace BrateNo
             End If
 
             Select Case li.ItemType
-                Case LabelItem.LabelItemType.Text_Custom, LabelItem.LabelItemType.Text_DocumentFields
+                Case LabelItem.LabelItemType.Text
                     b = New SolidBrush(li.FontColor)
                     fnt = New Font(li.FontFace, li.FontSize, style, GraphicsUnit.Point)
                     ' Item positions are multiplied by the device DPI, so they are treated as

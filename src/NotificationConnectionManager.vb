@@ -58,9 +58,9 @@ Public Class NotificationConnectionManager
         Try
             Dim proxy As New NotificationServiceProxy.NotifierServiceClient(instance, BindingName, _serverAddress)
             AddHandler proxy.InnerChannel.Faulted, AddressOf BrateNoServerFaulted
-            AddHandler proxy.InnerChannel.Closing, Sub() NotificationLogManager.LogEvent(NotificationLogType.Closed)
+            AddHandler proxy.InnerChannel.Closing, Sub() NotificationLogController.LogEvent(NotificationLogType.Closed)
             proxy.RegisterClient(Environment.MachineName)
-            NotificationLogManager.LogEvent(NotificationLogType.Registered)
+            NotificationLogController.LogEvent(NotificationLogType.Registered)
 
             ' Success clears the fault flag and the attempt count, so a later fault starts the
             ' cycle again.
@@ -70,7 +70,7 @@ Public Class NotificationConnectionManager
             ' Failures are swallowed until more than three attempts have been counted in
             ' BrateNoServerFaulted. Until then the timer keeps retrying.
             If _reconnectAttempts > 3 Then
-                NotificationLogManager.LogEvent("Attempts to reconnect to BrateNo server have been stopped, use the manual connection process. Error: {0}", ex.Message)
+                NotificationLogController.LogEvent("Attempts to reconnect to BrateNo server have been stopped, use the manual connection process. Error: {0}", ex.Message)
                 stopReconnectionProcess()
             End If
         End Try
@@ -83,7 +83,7 @@ Public Class NotificationConnectionManager
         AddHandler _rconnectionAttemptTimer.Elapsed, Sub() RegisterClient()
 
         resolveServerName(serverNameOrAddress, portNumber)
-        NotificationLogManager.LogEvent("Attempting to connect to BrateNo Server at IP:{0}", _serverAddress)
+        NotificationLogController.LogEvent("Attempting to connect to BrateNo Server at IP:{0}", _serverAddress)
 
     End Sub
 
@@ -98,6 +98,8 @@ Public Class NotificationConnectionManager
                 Dim sock As New Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
                 sock.Connect(ipAddress, portNumber)
                 If sock.Connected Then
+                    ' The socket only probes the server, so it is closed again at once.
+                    sock.Close()
                     ' The address keeps the name as given, not the resolved IP. It stays empty if
                     ' DNS fails or no address accepts a connection.
                     _serverAddress = "net.tcp://" + serverNameOrAddress + ":" + portNumber.ToString()
@@ -106,7 +108,7 @@ Public Class NotificationConnectionManager
 
             Next
         Catch ex As Exception
-            NotificationLogManager.LogEvent("Errors occurred while connecting or with the server's location. Message:{0}", ex.Message)
+            NotificationLogController.LogEvent("Errors occurred while connecting or with the server's location. Message:{0}", ex.Message)
         End Try
 
     End Function
@@ -121,10 +123,10 @@ Public Class NotificationConnectionManager
         ' The first fault only logs Errored. Faults while a reconnect is already pending each
         ' count as one attempt.
         If _serviceIsFaulted Then
-            NotificationLogManager.LogEvent("Attempting to reconnect to BrateNo server @{0}...", New Object() {System.DateTime.Now.ToString("hh:mm:ss")})
+            NotificationLogController.LogEvent("Attempting to reconnect to BrateNo server @{0}...", New Object() {System.DateTime.Now.ToString("hh:mm:ss")})
             _reconnectAttempts += 1
         Else
-            NotificationLogManager.LogEvent(NotificationLogType.Errored)
+            NotificationLogController.LogEvent(NotificationLogType.Errored)
         End If
         startReconnectionProcess()
 

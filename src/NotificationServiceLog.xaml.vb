@@ -55,7 +55,7 @@ Namespace BrateNo.ViewModel
                 If _registerClient Is Nothing Then
                     ' Built on first access and reused. Each execution re-registers through
                     ' MainForm.
-                    _registerClient = New RelayCommand(Sub() MainForm.RegisterWithBrateNoServerNotification())
+                    _registerClient = New RelayCommand(Sub() CType(MainForm, frmMain).RegisterWithBrateNoServerNotification())
                 End If
                 Return _registerClient
             End Get

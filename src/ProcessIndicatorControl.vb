@@ -190,7 +190,7 @@ Partial Public Class ProcessIndicatorControl
         Dim stringBuffer As New StringBuilder()
 
         ' One message per line, in the order the errors were added.
-        For Each err In Errors
+        For Each err As Exception In Errors
             stringBuffer.AppendFormat("{0}{1}", err.Message, Environment.NewLine)
         Next
 

@@ -10,10 +10,10 @@ Public Class ReceiptBuilder
     Inherits ABuilder
     Implements IProgressable
 #Region "Events"
-    Public Event ProcessComplete As EventHandler(Of System.ComponentModel.RunWorkerCompletedEventArgs)
-    Public Event ProcessFailed As EventHandler(Of System.ComponentModel.RunWorkerCompletedEventArgs)
-    Public Event ProcessProgressed As EventHandler(Of System.ComponentModel.ProgressChangedEventArgs)
-    Public Event ProcessStarting As EventHandler(Of System.ComponentModel.DoWorkEventArgs)
+    Public Event ProcessComplete As EventHandler(Of System.ComponentModel.RunWorkerCompletedEventArgs) Implements IProgressable.ProcessComplete
+    Public Event ProcessFailed As EventHandler(Of System.ComponentModel.RunWorkerCompletedEventArgs) Implements IProgressable.ProcessFailed
+    Public Event ProcessProgressed As EventHandler(Of System.ComponentModel.ProgressChangedEventArgs) Implements IProgressable.ProcessProgressed
+    Public Event ProcessStarting As EventHandler(Of System.ComponentModel.DoWorkEventArgs) Implements IProgressable.ProcessStarting
 #End Region
 
 #Region "Variable"
@@ -34,13 +34,13 @@ Public Class ReceiptBuilder
 
 #Region "Properties"
 
-    Public ReadOnly Property Span As Integer
+    Public ReadOnly Property Span As Integer Implements IProgressable.Span
         Get
 
         End Get
     End Property
 
-    Public ReadOnly Property Title As String
+    Public ReadOnly Property Title As String Implements IProgressable.Title
         Get
             Return _title
         End Get

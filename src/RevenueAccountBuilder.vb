@@ -49,13 +49,13 @@ Namespace BrateNo
 
 #Region "IProgressable"
 
-        Public Event ProcessComplete As EventHandler(Of RunWorkerCompletedEventArgs)
+        Public Event ProcessComplete As EventHandler(Of RunWorkerCompletedEventArgs) Implements IProgressable.ProcessComplete
 
-        Public Event ProcessFailed As EventHandler(Of RunWorkerCompletedEventArgs)
+        Public Event ProcessFailed As EventHandler(Of RunWorkerCompletedEventArgs) Implements IProgressable.ProcessFailed
 
-        Public Event ProcessProgressed As EventHandler(Of ProgressChangedEventArgs)
+        Public Event ProcessProgressed As EventHandler(Of ProgressChangedEventArgs) Implements IProgressable.ProcessProgressed
 
-        Public Event ProcessStarting As EventHandler(Of DoWorkEventArgs)
+        Public Event ProcessStarting As EventHandler(Of DoWorkEventArgs) Implements IProgressable.ProcessStarting
 
         Public Event StepFailed As EventHandler(Of RunWorkerCompletedEventArgs) Implements IProgressable.StepFailed
 
@@ -220,7 +220,7 @@ Namespace BrateNo
 
 #Region "IBuilderProgress"
 
-        Public ReadOnly Property Span() As Integer
+        Public ReadOnly Property Span() As Integer Implements IProgressable.Span
             Get
                 Return 0
             End Get
@@ -233,7 +233,7 @@ Namespace BrateNo
             LoadRecords()
         End Sub
 
-        Public ReadOnly Property Title() As String
+        Public ReadOnly Property Title() As String Implements IProgressable.Title
             Get
                 Return "Revenue Account Breakdown"
             End Get

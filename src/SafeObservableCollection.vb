@@ -81,7 +81,7 @@ Public Class SafeObservableCollection(Of T)
             ' If we are not call this method again but this time on the UI Thread by using a dispatcher. This gets around
             ' the cross thread operation error that can occur, also if we wish we can use Begin invoke as it only has to
             ' appear to be thread safe, the call does not need to block on the UI thread
-            _dispatcher.BeginInvoke(New Action(Sub() doAdd(item)))
+            _dispatcher.BeginInvoke(DispatcherPriority.Normal, New Action(Sub() doAdd(item)))
         End If
 
     End Sub
@@ -95,7 +95,7 @@ Public Class SafeObservableCollection(Of T)
             ' If we are not call this method again but this time on the UI Thread by using a dispatcher. This gets around
             ' the cross thread operation error that can occur, also if we wish we can use Begin invoke as it only has to
             ' appear to be thread safe, the call does not need to block on the UI thread
-            _dispatcher.BeginInvoke(New Action(Sub() doClear()))
+            _dispatcher.BeginInvoke(DispatcherPriority.Normal, New Action(Sub() doClear()))
         End If
     End Sub
 
@@ -162,7 +162,7 @@ Public Class SafeObservableCollection(Of T)
             ' If we are not call this method again but this time on the UI Thread by using a dispatcher. This gets around
             ' the cross thread operation error that can occur, also if we wish we can use Begin invoke as it only has to
             ' appear to be thread safe, the call does not need to block on the UI thread
-            _dispatcher.BeginInvoke(New Func(Of T, Boolean)(AddressOf doRemove), item)
+            _dispatcher.BeginInvoke(DispatcherPriority.Normal, New Func(Of T, Boolean)(AddressOf doRemove), item)
         End If
     End Function
 
@@ -200,7 +200,7 @@ Public Class SafeObservableCollection(Of T)
             ' If we are not call this method again but this time on the UI Thread by using a dispatcher. This gets around
             ' the cross thread operation error that can occur, also if we wish we can use Begin invoke as it only has to
             ' appear to be thread safe, the call does not need to block on the UI thread
-            _dispatcher.BeginInvoke(New Action(Sub() doInsert(index, item)))
+            _dispatcher.BeginInvoke(DispatcherPriority.Normal, New Action(Sub() doInsert(index, item)))
         End If
     End Sub
 
@@ -247,7 +247,7 @@ Public Class SafeObservableCollection(Of T)
             ' If we are not call this method again but this time on the UI Thread by using a dispatcher. This gets around
             ' the cross thread operation error that can occur, also if we wish we can use Begin invoke as it only has to
             ' appear to be thread safe, the call does not need to block on the UI thread
-            _dispatcher.BeginInvoke(New Action(Sub() doRemoveAt(index)))
+            _dispatcher.BeginInvoke(DispatcherPriority.Normal, New Action(Sub() doRemoveAt(index)))
         End If
     End Sub
 

@@ -14,7 +14,7 @@ Public Class ServerDataDC
     Private Shared mappingSource As System.Data.Linq.Mapping.MappingSource = New AttributeMappingSource()
     
     Public Sub New()
-        MyBase.New(My.MySettings.Default.PrimaryConnectionString, mappingSource)
+        MyBase.New(New System.Data.SqlClient.SqlConnection(My.MySettings.Default.PrimaryConnectionString), mappingSource)
     End Sub
     
     Public Sub New(ByVal connection As String)

@@ -74,12 +74,25 @@ Public Class frmChangeDocDepartment
 
             db.SubmitChanges()
 
-            LogEvent("Department Changed", "Department was changed from " & txtCurrentDept.Text & " to " & cboNewDept.Text & ".", EventItemType.Document, _DocID)
+            LogEvent("Department Changed", "Department was changed from " & txtCurrentDept.Text & " to " & cboNewDept.Text & ".", EventLogItemType.Document, _DocID)
             Return True
         Catch ex As Exception
             Throw ex
         End Try
     End Function
+
+    Private Sub LoadDepts()
+        Dim db As New ServerDataDC
+        Dim doc = (From d In db.Documents Where d.DocID = _DocID).FirstOrDefault
+
+        For Each dept In From d In db.Departments Order By d.DeptName
+            If doc IsNot Nothing AndAlso dept.DeptID = doc.DepartmentID Then
+                txtCurrentDept.Text = dept.DeptName
+            Else
+                cboNewDept.Items.Add(dept.DeptName)
+            End If
+        Next
+    End Sub
 
     Private Function GetSelectedDeptID() As Integer
         Dim db As New ServerDataDC

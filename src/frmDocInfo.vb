@@ -42,7 +42,7 @@ Public Class frmDocInfo
                 Dim docProvider As DocumentProvider = New DocumentProvider
                 _itemNumber = docProvider.GetDocumentNumber(informationItemID)
                 lblDocNumber.Text = "Document Number: {0}"
-            Case EventLogItemType.MarriageLicense
+            Case EventLogItemType.Marriage
                 _itemNumber = MarriageLicenseModule.Data.MarriageDataFactory.GetLicenseNumber(_informationId)
                 lblDocNumber.Text = "Marriage License Number: {0}"
                 Me.Text = " Marriage License Info"

@@ -110,7 +110,7 @@ Partial Public Class frmDocument
                     Try
                         File.Delete(sImageName)
                     Catch ex As Exception
-                        LogEvent("Couldn't delete image", "Temporary image " & sImageName & " could not be deleted (modified temp).", EventItemType.Document, lDocID)
+                        LogEvent("Couldn't delete image", "Temporary image " & sImageName & " could not be deleted (modified temp).", EventLogItemType.Document, lDocID)
                     End Try
                 End If
                 ' The row is restored even when the temp file could not be deleted. Clearing the
@@ -132,7 +132,7 @@ Partial Public Class frmDocument
                     Try
                         File.Delete(sImageName)
                     Catch ex As Exception
-                        LogEvent("Couldn't delete image", "Temporary image " & sImageName & " could not be deleted (new temp).", EventItemType.Document, lDocID)
+                        LogEvent("Couldn't delete image", "Temporary image " & sImageName & " could not be deleted (new temp).", EventLogItemType.Document, lDocID)
                     End Try
                 End If
             End If

@@ -529,7 +529,7 @@ Partial Public Class frmDocument
                 ' A failure is logged and the loop moves on to the remaining files.
                 LogEvent("Couldn't delete image", "Temporary image " & _
                     sFilename & " could not be deleted.", _
-                    EventItemType.Document, lDocID)
+                    EventLogItemType.Document, lDocID)
             End Try
         Next
         ' The list is cleared even for files that failed to delete, so those files are logged once

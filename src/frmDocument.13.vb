@@ -450,23 +450,23 @@ Partial Public Class frmDocument
     End Sub
 
     Public Sub SetImageMode(ByVal pImageMode As ImageMode)
-        ' Resets cursor and annotation mode first, so cases that set nothing (flashlight, magnify,
-        ' anything unknown) end up in view mode with the default cursor.
+        ' Resets cursor and annotation mode first, so cases that set nothing (magnify, anything
+        ' unknown) end up in view mode with the default cursor.
         Me.Cursor = Cursors.Default
         imgMain.Annotations.InteractMode = AnnotateInteractMode.View
         Select Case pImageMode
-            Case ImageMode.imModePointer
+            Case ImageMode.SelectTool
                 imgMain.Annotations.InteractMode = AnnotateInteractMode.Author
                 imgMain.MouseTool = MouseToolType.None
                 SetCurrentImageTool(tsbSelect)
-            Case ImageMode.imModeHand
+            Case ImageMode.Drag
                 imgMain.Annotations.InteractMode = AnnotateInteractMode.None
                 imgMain.MouseTool = MouseToolType.Pan
                 SetCurrentImageTool(tsbHand)
-            Case ImageMode.imModeRedact
+            Case ImageMode.Zoom
                 imgMain.MouseTool = MouseToolType.ZoomArea
                 imgMain.AutoZoom = AutoZoomMode.None
-            Case ImageMode.imModeRedactBar
+            Case ImageMode.AnnRedact
                 Dim arNewRect As New Atalasoft.Annotate.UI.RectangleAnnotation
                 If showTransRedactions Then
                     arNewRect.Fill = redactionBrushTrans
@@ -481,7 +481,7 @@ Partial Public Class frmDocument
                 imgMain.Annotations.CreateAnnotation(arNewRect, CreateAnnotationMode.SingleClick)
                 bAnnCreateMode = True
                 SetCurrentImageTool(tsbRedact)
-            Case ImageMode.imModeText
+            Case ImageMode.AnnNote
                 Dim arNewText As New Atalasoft.Annotate.UI.TextAnnotation
 
                 ' set some reasonable values and set the default height to be reasonably large
@@ -509,15 +509,14 @@ Partial Public Class frmDocument
                 imgMain.Annotations.CreateAnnotation(arNewText, CreateAnnotationMode.SingleClick)
                 bAnnCreateMode = True
 
-            Case ImageMode.imModeFlashlight
-            Case ImageMode.imModeMagnify
-            Case ImageMode.imModeSelectText
+            Case ImageMode.Magnify
+            Case ImageMode.CopyTextTool
                 selRect.Active = True
                 selRect.Parent = imgMain
                 imgMain.Selection = selRect
                 imgMain.Annotations.InteractMode = AnnotateInteractMode.None
                 imgMain.MouseTool = MouseToolType.Selection
-            Case ImageMode.imModeSelectImage
+            Case ImageMode.CopyImageTool
                 selRect.Active = True
                 selRect.Parent = imgMain
                 imgMain.Selection = selRect

@@ -56,7 +56,7 @@ Partial Public Class frmDocument
 #Region "Watermarking"
 
     Public Function WatermarkImage(ByVal img As AtalaImage) As AtalaImage
-        Dim bmp As Image = New Bitmap(img.ToBitmap)
+        Dim bmp As System.Drawing.Image = New Bitmap(img.ToBitmap)
         Dim g As Graphics
         Dim width As Decimal
         Dim height As Decimal

@@ -293,7 +293,7 @@ Partial Public Class frmDocument
         DeleteSelectedCollateral()
 
     End Sub
-    Private Sub txtCollateralYear_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCollateralYear_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCollateralYear.KeyDown
 
         ' 13 is the Enter key code, so Enter in any collateral field submits the entry.
         If e.KeyCode = 13 Then

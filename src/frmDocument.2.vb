@@ -43,7 +43,6 @@ Partial Public Class frmDocument
     Public bRequiredFieldsMissing As Boolean = False
     Public bRekeyGrantorAddress As Boolean = False
     Public bRekeyGranteeAddress As Boolean = False
-    Public AutoScrollTimer As Timer = New Timer()
     Public eRecorded As Boolean = False
     Public ContainsPrivateImages As Boolean = False
     Public NonDocumentImages As Int32 = 0

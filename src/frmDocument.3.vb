@@ -9,7 +9,7 @@ Partial Public Class frmDocument
     Inherits System.Windows.Forms.Form
 
     Private WithEvents _BackgroundOCR As System.ComponentModel.BackgroundWorker
-    Private WithEvents AutoScrollTimer As Timer
+    Private WithEvents AutoScrollTimer As New Timer()
 
     Private Sub frmDocument_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sVal As String

@@ -75,7 +75,7 @@ Partial Public Class frmDocument
             Select Case Field
                 ' GrantorsToGrantees reads the previous document's grantors but appends them to
                 ' this document's grantees.
-                Case DocCopyUtil.DocFieldEnum.Grantors, DocCopyUtil.DocFieldEnum.GrantorsToGrantees
+                Case DocCopyUtil.DocFieldEnum.Grantors, DocCopyUtil.DocFieldEnum.GranteesFromGrantors
                     dt = D.GetParties(PrevID, DocCopyUtil.PartyTypeEnum.Grantors)
                     If Field = DocCopyUtil.DocFieldEnum.Grantors Then
                         DT2 = pleGrantors.DataSource
@@ -106,7 +106,7 @@ Partial Public Class frmDocument
                         DT2.Rows.Add(drNew)
                     Next
 
-                Case DocCopyUtil.DocFieldEnum.Grantees, DocCopyUtil.DocFieldEnum.GranteesToGrantors
+                Case DocCopyUtil.DocFieldEnum.Grantees, DocCopyUtil.DocFieldEnum.GrantorsFromGrantees
                     dt = D.GetParties(PrevID, DocCopyUtil.PartyTypeEnum.Grantees)
 
                     If Field = DocCopyUtil.DocFieldEnum.Grantees Then
@@ -137,7 +137,7 @@ Partial Public Class frmDocument
                     ' 1500 displays as "$1,500.00" under en-US.
                     txtConsideration.Text = Format(CDbl(D.GetConsideration(PrevID)), "Currency")
 
-                Case DocCopyUtil.DocFieldEnum.Desc
+                Case DocCopyUtil.DocFieldEnum.UCCDescription
                     txtDescription.Text = D.GetUCCDesc(PrevID)
 
                 Case DocCopyUtil.DocFieldEnum.Notes
@@ -233,7 +233,7 @@ Partial Public Class frmDocument
                         lvwRelateTo.Items.Add(i)
                     Next
 
-                Case DocCopyUtil.DocFieldEnum.Instrument
+                Case DocCopyUtil.DocFieldEnum.InstrumentType
                     cboInstrument.Text = D.GetInstrument(PrevID)
 
                 Case DocCopyUtil.DocFieldEnum.Book

@@ -54,7 +54,7 @@ Partial Public Class frmDocument
             End If
 
             If bIsNewDoc And UseAutoDocNumber() Then
-                sDocNumber = SQLSafe(GetNextDocNumber(conDocs, tTrans, DeptID, Val(iiPrimary.InstrumentID & ""), Val(sPgs & ""), Nothing, True), False)
+                sDocNumber = SQLSafe(GetNextDocNumber(conDocs, tTrans, DeptID, Val(iiPrimary.InstrumentID & ""), Val(sPgs & ""), Nothing, True, 0), False)
             Else
                 sDocNumber = SQLSafe(txtDocID.Text, False)
             End If
@@ -157,7 +157,7 @@ Partial Public Class frmDocument
                     UpdateWorkflowGrid(lDocID)
                     bDocModified = True
                 Else
-                    LogEvent("Modified", "Return date set to " & sNewDate & ".", EventItemType.Document, lDocID, conDocs, tTrans)
+                    LogEvent("Modified", "Return date set to " & sNewDate & ".", EventLogItemType.Document, lDocID, conDocs, tTrans)
                 End If
                 bDocumentEventOK = False
             End If
@@ -170,13 +170,13 @@ Partial Public Class frmDocument
                     txtDateValidated.Text = sNewDate
                 End If
                 If Not OpenedFrom = DocOpenSource.ValidationQueue Then
-                    LogEvent("Modified", "Validated date set to " & sNewDate & ".", EventItemType.Document, lDocID, conDocs, tTrans)
+                    LogEvent("Modified", "Validated date set to " & sNewDate & ".", EventLogItemType.Document, lDocID, conDocs, tTrans)
                     bDocumentEventOK = False
                 End If
             End If
 
             If Not bIsNewDoc And sDocNumber <> DocNumber Then
-                LogEvent("Modified", "Document Number changed from " & DocNumber & " to " & sDocNumber & ".", EventItemType.Document, lDocID, conDocs, tTrans)
+                LogEvent("Modified", "Document Number changed from " & DocNumber & " to " & sDocNumber & ".", EventLogItemType.Document, lDocID, conDocs, tTrans)
                 bDocumentEventOK = False
             End If
 
@@ -269,13 +269,13 @@ Partial Public Class frmDocument
             Else
                 'Bypassing workflow, update workflow events, depending on changes made
                 If bIsNewDoc Then
-                    LogEvent("Created", "Document " & sDocNumber & " was created via Direct Indexing.", EventItemType.Document, lDocID, conDocs, tTrans)
+                    LogEvent("Created", "Document " & sDocNumber & " was created via Direct Indexing.", EventLogItemType.Document, lDocID, conDocs, tTrans)
                 End If
             End If
 
             If bDocumentEventOK Then
                 'Just make sure that the mod event has been logged by a workflow process before adding it explicitly
-                LogEvent("Modified", "Document " & sDocNumber & " was modified by user.", EventItemType.Document, lDocID, conDocs, tTrans)
+                LogEvent("Modified", "Document " & sDocNumber & " was modified by user.", EventLogItemType.Document, lDocID, conDocs, tTrans)
             End If
 
             If bIsNewDoc Then

@@ -111,7 +111,7 @@ Partial Public Class frmDocument
 
         If bEditMode Then
             If sMainInstrument <> iiPrimary.Instrument Then
-                modMain.LogEvent("Instrument Change", "Primary instrument changed from " & sMainInstrument & " to " & iiPrimary.Instrument & ".", modMain.EventItemType.Document, lDocID)
+                modMain.LogEvent("Instrument Change", "Primary instrument changed from " & sMainInstrument & " to " & iiPrimary.Instrument & ".", EventLogItemType.Document, lDocID)
             End If
         End If
 
@@ -197,7 +197,7 @@ Partial Public Class frmDocument
                     cmd.ExecuteNonQuery()
                     ' This log entry is written with the same connection and transaction as the
                     ' release update.
-                    modMain.LogEvent("Document Modified", "Document released by document #" & DocNumber & ".", modMain.EventItemType.Document, oRelated.DocID, con, tTrans)
+                    modMain.LogEvent("Document Modified", "Document released by document #" & DocNumber & ".", EventLogItemType.Document, oRelated.DocID, con, tTrans)
                 End If
             Else
                     sSQL = "INSERT INTO RelatedDocs ([DocID], [RelatedDocNumber], [RelatedBook], [RelatedPage], [PartialRelease], [FullRelease], [Released], [SortOrder]) VALUES (" & _

@@ -90,7 +90,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             'Total fees:
             cmdText = "SELECT Sum(Amount) FROM Transactions WHERE ReceiptID = " & dr("ReceiptID") & " " &
                 "AND PaymentType = 'Charge' " &
-                "AND Void = " & SQLFalse
+                "AND Void = " & SQL_FALSE
 
             cm.CommandText = modMain.SQLCompat(cmdText)
             ' ExecuteScalar returns DBNull when no transactions match. Appending "" turns it into
@@ -112,7 +112,7 @@ Partial Public Class frmFeeAndReceptionReport_II
                 "AND PaymentType <> 'On Account' " &
                 "AND TransactionType <> 'Change' " &
                 "AND TransactionType <> 'Refund' " &
-                "AND Void = " & SQLFalse
+                "AND Void = " & SQL_FALSE
 
             cm.CommandText = modMain.SQLCompat(cmdText)
             ta = cm.ExecuteScalar() & ""
@@ -128,7 +128,7 @@ Partial Public Class frmFeeAndReceptionReport_II
                 "AND PaymentType = 'On Account' " &
                 "AND TransactionType <> 'Change' " &
                 "AND TransactionType <> 'Refund' " &
-                "AND Void = " & SQLFalse
+                "AND Void = " & SQL_FALSE
 
             cm.CommandText = modMain.SQLCompat(cmdText)
             ta = cm.ExecuteScalar() & ""
@@ -158,11 +158,11 @@ Partial Public Class frmFeeAndReceptionReport_II
             "FROM ReceiptItems " &
             "INNER JOIN Receipts ON ReceiptItems.ReceiptID = Receipts.ReceiptID " &
             "LEFT JOIN ReceiptInputs ON ReceiptItems.ReceiptItemID = ReceiptInputs.ReceiptItemID AND ReceiptInputs.FeeInputID = 1 " &
-            "LEFT JOIN DocInstruments ON ReceiptItems.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = " & SQLTrue &
+            "LEFT JOIN DocInstruments ON ReceiptItems.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = " & SQL_TRUE &
             " LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " &
             "LEFT JOIN Documents ON ReceiptItems.DocID = Documents.DocID WHERE " &
             "ReceiptItems.ReceiptID IN (" & ReceiptSubquery & ") AND Receipts.Type <> 'Suspended' " &
-            " AND Receipts.Void = " & SQLFalse
+            " AND Receipts.Void = " & SQL_FALSE
         cm.Connection = cn
         cm.CommandText = modMain.SQLCompat(cmdText)
         System.Diagnostics.Debug.WriteLine("Receipt Items GROUP BY CHECK: " & modMain.SQLCompat(cmdText))
@@ -191,7 +191,7 @@ Partial Public Class frmFeeAndReceptionReport_II
                 "AND PaymentType <> 'On Account' " &
                 "AND TransactionType <> 'Change' " &
                 "AND TransactionType <> 'Refund' " &
-                "AND Void = " & SQLFalse
+                "AND Void = " & SQL_FALSE
 
             cm.CommandText = modMain.SQLCompat(cmdText)
             ta = cm.ExecuteScalar() & ""
@@ -207,7 +207,7 @@ Partial Public Class frmFeeAndReceptionReport_II
                 "AND PaymentType = 'On Account' " &
                 "AND TransactionType <> 'Change' " &
                 "AND TransactionType <> 'Refund' " &
-                "AND Void = " & SQLFalse
+                "AND Void = " & SQL_FALSE
 
             cm.CommandText = modMain.SQLCompat(cmdText)
             ta = cm.ExecuteScalar() & ""
@@ -265,7 +265,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             'Posted:
             cmdText = "SELECT SUM(Amount) AS Posted FROM Transactions WHERE Transactions.ReceiptID = " & dr("ReceiptID") & " " &
                 "AND TransactionType = 'POA' " &
-                "AND Void = " & SQLFalse
+                "AND Void = " & SQL_FALSE
 
             cm.CommandText = modMain.SQLCompat(cmdText)
             ta = cm.ExecuteScalar() & ""
@@ -281,7 +281,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             'Applied:
             cmdText = "SELECT SUM(Amount) AS Posted FROM Transactions WHERE Transactions.ReceiptID = " & dr("ReceiptID") & " " &
                 "AND (PaymentType = 'On Account') " &
-                "AND Void = " & SQLFalse
+                "AND Void = " & SQL_FALSE
 
             cm.CommandText = modMain.SQLCompat(cmdText)
             System.Diagnostics.Debug.WriteLine("Applied amount: " & modMain.SQLCompat(cmdText))
@@ -300,7 +300,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             'Refunded:
             cmdText = "SELECT SUM(Amount) AS Refunded FROM Transactions WHERE Transactions.ReceiptID = " & dr("ReceiptID") & " " &
                 "AND (TransactionType = 'ROA') " &
-                "AND Void = " & SQLFalse
+                "AND Void = " & SQL_FALSE
 
             cm.CommandText = modMain.SQLCompat(cmdText)
             System.Diagnostics.Debug.WriteLine("Refunded amount: " & modMain.SQLCompat(cmdText))
@@ -329,10 +329,10 @@ Partial Public Class frmFeeAndReceptionReport_II
         ' each line shows one summed amount.
         cmdText = "SELECT Transactions.ReceiptID, Transactions.ReceiptItemID, Transactions.TransactionType, SUM(Transactions.Amount) AS Amount, " &
             "Instruments.Name AS Instrument, Documents.DocNumber FROM Transactions " &
-            "LEFT JOIN DocInstruments ON Transactions.DocumentID = DocInstruments.DocID AND DocInstruments.IsPrimary = " & SQLTrue &
+            "LEFT JOIN DocInstruments ON Transactions.DocumentID = DocInstruments.DocID AND DocInstruments.IsPrimary = " & SQL_TRUE &
             " LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " &
             "LEFT JOIN Documents ON Transactions.DocumentID = Documents.DocID WHERE " &
-            "Transactions.ReceiptID IN (" & POAReceiptIDs & ") AND Transactions.PaymentType = 'On Account' AND Transactions.Void = " & SQLFalse &
+            "Transactions.ReceiptID IN (" & POAReceiptIDs & ") AND Transactions.PaymentType = 'On Account' AND Transactions.Void = " & SQL_FALSE &
             " GROUP BY Transactions.ReceiptID, Transactions.ReceiptItemID, Transactions.TransactionType, Instruments.Name, Documents.DocNumber"
 
         cm.CommandText = modMain.SQLCompat(cmdText)
@@ -363,20 +363,20 @@ Partial Public Class frmFeeAndReceptionReport_II
             "Transactions INNER JOIN Receipts ON Transactions.ReceiptID = Receipts.ReceiptID WHERE Transactions.ReceiptID IN (" &
             ReceiptSubquery & ") AND Transactions.PaymentType <> 'Charge' AND Transactions.PaymentType " &
             "<> 'On Account' AND Transactions.TransactionType <> 'Refund' AND Transactions.TransactionType " &
-            "<> 'ROA' AND Transactions.Void = " & SQLFalse &
+            "<> 'ROA' AND Transactions.Void = " & SQL_FALSE &
             " GROUP BY Transactions.ReceiptID, PaymentType, PaymentReference UNION SELECT Transactions.ReceiptID, SUM(Amount) " &
             "AS PaidAmount, SUM(0) AS DebitedAmount, SUM(Amount) AS Total, [PaymentType] + ' (Refund)' " &
             "AS PaymentType FROM Transactions WHERE Transactions.ReceiptID IN (" &
             ReceiptSubquery & ") AND Transactions.PaymentType <> 'Charge' AND Transactions.TransactionType = 'Refund' " &
-            "AND Transactions.Void = " & SQLFalse &
+            "AND Transactions.Void = " & SQL_FALSE &
             " GROUP BY  Transactions.ReceiptID, PaymentType UNION SELECT Transactions.ReceiptID, SUM(-Amount) AS PaidAmount, " &
             "SUM(0) AS DebitedAmount, SUM(-Amount) AS Total, [PaymentType] + ' (POA Refund)' AS PaymentType FROM " &
             "Transactions WHERE Transactions.ReceiptID IN (" &
-            ReceiptSubquery & ") AND Transactions.PaymentType <> 'Charge' AND Transactions.TransactionType = 'ROA' AND Transactions.Void = " & SQLFalse &
+            ReceiptSubquery & ") AND Transactions.PaymentType <> 'Charge' AND Transactions.TransactionType = 'ROA' AND Transactions.Void = " & SQL_FALSE &
             " GROUP BY Transactions.ReceiptID, PaymentType UNION SELECT Transactions.ReceiptID, SUM(0) AS PaidAmount, SUM(Amount) " &
             "AS DebitedAmount, SUM(Amount) AS Total, 'On Account' AS PaymentType FROM Transactions WHERE Transactions.ReceiptID IN (" &
             ReceiptSubquery & ") AND Transactions.PaymentType = 'On Account' AND Transactions.TransactionType <> 'Change' " &
-            "AND Transactions.TransactionType <> 'Refund' AND Transactions.Void = " & SQLFalse &
+            "AND Transactions.TransactionType <> 'Refund' AND Transactions.Void = " & SQL_FALSE &
             " GROUP BY Transactions.ReceiptID, PaymentType ORDER BY PaymentType"
 
         cm.CommandText = modMain.SQLCompat(cmdText)
@@ -401,7 +401,7 @@ Partial Public Class frmFeeAndReceptionReport_II
         dtRecordings = New DataTable
         cmdText = "SELECT Transactions.ReceiptID, Transactions.Amount, [PaymentType] + ' ' + [PaymentReference] AS PaymentType " &
             "FROM Transactions WHERE Transactions.TransactionType = 'POA' AND Transactions.ReceiptID IN(" & ReceiptSubquery & ") " &
-            "AND Transactions.Void = " & SQLFalse
+            "AND Transactions.Void = " & SQL_FALSE
 
         cm.CommandText = modMain.SQLCompat(cmdText)
         da.Fill(dtRecordings)
@@ -448,16 +448,16 @@ Partial Public Class frmFeeAndReceptionReport_II
             "FROM Transactions INNER JOIN Receipts ON Transactions.ReceiptID = Receipts.ReceiptID WHERE " &
             "Transactions.ReceiptID IN (" & ReceiptSubquery & ") AND Transactions.PaymentType <> 'Charge' " &
             "AND Transactions.PaymentType <> 'On Account' AND Transactions.TransactionType <> 'Refund' " &
-            "AND Transactions.TransactionType <> 'ROA' AND Transactions.Void = " & SQLFalse &
+            "AND Transactions.TransactionType <> 'ROA' AND Transactions.Void = " & SQL_FALSE &
             " AND ((PaymentType <> 'On Account' AND Type <> 'Suspended') OR (PaymentType = 'On Account' AND Type = 'Receipt')) GROUP BY PaymentType UNION SELECT SUM(Amount) " &
             "AS Total, [PaymentType] + ' (Refund)' AS PaymentType " &
             "FROM Transactions WHERE Transactions.ReceiptID IN (" & ReceiptSubquery & ") " &
             "AND Transactions.PaymentType <> 'Charge' AND Transactions.TransactionType = 'Refund' " &
-            "AND Transactions.Void = " & SQLFalse & " GROUP BY  PaymentType " &
+            "AND Transactions.Void = " & SQL_FALSE & " GROUP BY  PaymentType " &
             "UNION SELECT SUM(-Amount) AS Total, [PaymentType] + ' (POA Refund)' " &
             "AS PaymentType FROM " &
             "Transactions WHERE Transactions.ReceiptID IN (" & ReceiptSubquery & ") AND Transactions.PaymentType <> 'Charge' " &
-            "AND Transactions.TransactionType = 'ROA' AND Transactions.Void = " & SQLFalse &
+            "AND Transactions.TransactionType = 'ROA' AND Transactions.Void = " & SQL_FALSE &
             " GROUP BY PaymentType ORDER BY PaymentType"
 
         cm.CommandText = modMain.SQLCompat(cmdText)
@@ -487,7 +487,7 @@ Partial Public Class frmFeeAndReceptionReport_II
         cmdText = "SELECT SUM(Transactions.Amount) AS Total, Accounts.Name, Accounts.AccountNumber, Accounts.SortOrder, Accounts.AccountType " &
             "FROM Transactions LEFT JOIN Accounts ON Transactions.AccountID = Accounts.AccountID WHERE " &
             "Transactions.ReceiptID IN (" & ReceiptSubquery & ") AND Transactions.PaymentType = 'Charge' AND Transactions.TransactionType <> 'Change' " &
-            "AND Transactions.TransactionType <> 'Refund' AND Transactions.Void = " & SQLFalse & " AND Transactions.Amount <> 0 " &
+            "AND Transactions.TransactionType <> 'Refund' AND Transactions.Void = " & SQL_FALSE & " AND Transactions.Amount <> 0 " &
             "GROUP BY Accounts.Name, Accounts.AccountNumber, Accounts.SortOrder, Accounts.AccountType ORDER BY Accounts.SortOrder, Accounts.AccountNumber, Accounts.Name"
 
         cm.CommandText = modMain.SQLCompat(cmdText)
@@ -503,8 +503,8 @@ Partial Public Class frmFeeAndReceptionReport_II
         cmdText = "SELECT SUM(Transactions.Amount) AS Total, Transactions.PaymentType, PaymentTypes.AccountNumber " &
             "FROM Transactions INNER JOIN Receipts ON Transactions.ReceiptID = Receipts.ReceiptID INNER JOIN PaymentTypes ON Transactions.PaymentType = PaymentTypes.Name WHERE " &
             "Transactions.ReceiptID IN(" & ReceiptSubquery & ") AND Transactions.TransactionType <> 'Refund' " &
-            "AND Transactions.TransactionType <> 'ROA' AND Transactions.Void = " & SQLFalse &
-            " AND PaymentTypes.NegativeRevenue = " & SQLTrue &
+            "AND Transactions.TransactionType <> 'ROA' AND Transactions.Void = " & SQL_FALSE &
+            " AND PaymentTypes.NegativeRevenue = " & SQL_TRUE &
             " GROUP BY Transactions.PaymentType, PaymentTypes.AccountNumber"
 
         cm.CommandText = modMain.SQLCompat(cmdText)
@@ -551,11 +551,11 @@ Partial Public Class frmFeeAndReceptionReport_II
             "FROM ReceiptItems " &
             "INNER JOIN Receipts ON ReceiptItems.ReceiptID = Receipts.ReceiptID " &
             "LEFT JOIN ReceiptInputs ON ReceiptItems.ReceiptItemID = ReceiptInputs.ReceiptItemID AND ReceiptInputs.FeeInputID = 1 " &
-            "LEFT JOIN DocInstruments ON ReceiptItems.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = " & SQLTrue &
+            "LEFT JOIN DocInstruments ON ReceiptItems.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = " & SQL_TRUE &
             " LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " &
             "LEFT JOIN Documents ON ReceiptItems.DocID = Documents.DocID WHERE " &
             "ReceiptItems.ReceiptID IN (" & ReceiptSubquery & ") AND Receipts.Type <> 'Suspended' " &
-            "AND ReceiptItems.Description <> 'Document' AND Receipts.Void = " & SQLFalse &
+            "AND ReceiptItems.Description <> 'Document' AND Receipts.Void = " & SQL_FALSE &
             " GROUP BY ReceiptItems.Description"
 
 

@@ -51,7 +51,7 @@ Public Class frmFeeStructureDetail
 
         '###########################################################################
         'Get the fee items
-        Dim vFee As FeeItem
+        Dim vFee As modMain.FeeItem
 
         sCmd = "SELECT FeeItems.*, Accounts.Name AS AccountName FROM FeeItems INNER JOIN Accounts ON FeeItems.AccountID = Accounts.AccountID WHERE FeeStructureID = " & FeeStructureID
         dbcmd.CommandText = sCmd
@@ -127,7 +127,7 @@ Public Class frmFeeStructureDetail
         If Me.lvwFees.SelectedItems.Count = 1 Then
             Dim lvwItem As ListViewItem
             lvwItem = Me.lvwFees.SelectedItems(0)
-            Dim vFee As FeeItem = lvwItem.Tag
+            Dim vFee As modMain.FeeItem = lvwItem.Tag
             ' Inactive items cannot be edited by double-click either, matching the Edit button
             ' rule.
             If vFee.Active Then
@@ -140,7 +140,7 @@ Public Class frmFeeStructureDetail
         If Me.lvwFees.SelectedItems.Count = 1 Then
             Dim lvwItem As ListViewItem
             lvwItem = Me.lvwFees.SelectedItems(0)
-            Dim vFee As FeeItem = lvwItem.Tag
+            Dim vFee As modMain.FeeItem = lvwItem.Tag
 
             Dim feeItemForm As New frmFeeItem
             feeItemForm.MyFeeItem = vFee
@@ -161,7 +161,7 @@ Public Class frmFeeStructureDetail
         If Me.lvwFees.SelectedItems.Count = 1 Then
             Dim lvwItem As ListViewItem
             lvwItem = Me.lvwFees.SelectedItems(0)
-            Dim vFee As FeeItem = lvwItem.Tag
+            Dim vFee As modMain.FeeItem = lvwItem.Tag
 
             vFee.Active = Enabled
             lvwItem.Tag = vFee
@@ -232,7 +232,7 @@ Public Class frmFeeStructureDetail
             dbcmd.ExecuteNonQuery()
 
             For Each lvwItem As ListViewItem In Me.lvwFees.Items
-                Dim vFee As FeeItem = lvwItem.Tag
+                Dim vFee As modMain.FeeItem = lvwItem.Tag
                 ' Items loaded from the database have FeeItemID > 0 and are updated; items added
                 ' in this session have no ID yet and are inserted.
                 If vFee.FeeItemID > 0 Then
@@ -276,7 +276,7 @@ Public Class frmFeeStructureDetail
             Me.FeeStructureID = iFeeStructureID
 
             For Each lvwItem As ListViewItem In Me.lvwFees.Items
-                Dim vFee As FeeItem = lvwItem.Tag
+                Dim vFee As modMain.FeeItem = lvwItem.Tag
 
                 'Insert fee item
                 sCmd = "INSERT INTO FeeItems ([FeeStructureID], [AccountID], [Name], [Formula], [Active]) VALUES (" & _
@@ -306,7 +306,7 @@ Public Class frmFeeStructureDetail
         feeItemForm.FeeList = Me.FeeNameList()
         If feeItemForm.ShowDialog(Me) = DialogResult.OK Then
             Dim lvwItem As New ListViewItem
-            Dim vFee As New FeeItem
+            Dim vFee As New modMain.FeeItem
             vFee = feeItemForm.MyFeeItem
             vFee.Active = True
             lvwItem.Text = vFee.FeeName
@@ -335,7 +335,7 @@ Public Class frmFeeStructureDetail
             IsSelected = True
             Dim lvwItem As ListViewItem
             lvwItem = Me.lvwFees.SelectedItems(0)
-            Dim vFee As FeeItem = lvwItem.Tag
+            Dim vFee As modMain.FeeItem = lvwItem.Tag
 
             IsEnabled = vFee.Active
 
@@ -368,7 +368,7 @@ Public Class frmFeeStructureDetail
         If Me.lvwFees.SelectedItems.Count = 1 Then
             Dim lvwItem As ListViewItem
             lvwItem = Me.lvwFees.SelectedItems(0)
-            Dim vFee As FeeItem = lvwItem.Tag
+            Dim vFee As modMain.FeeItem = lvwItem.Tag
             If vFee.Active Then
                 SetSelectedEnabled(False)
             Else

@@ -790,7 +790,7 @@ Public Class frmInstTypeDetails
                 newReader = newCommand.ExecuteReader
                 While newReader.Read
 
-                    LogEvent("Instrument Change", "Primary instrument changed from " & SQLSafe(sOrigInstName, False) & " to " & SQLSafe(txtInstName.Text, False) & " via instrument type management.", EventItemType.Document, newReader("DocID"))
+                    LogEvent("Instrument Change", "Primary instrument changed from " & SQLSafe(sOrigInstName, False) & " to " & SQLSafe(txtInstName.Text, False) & " via instrument type management.", EventLogItemType.Document, newReader("DocID"))
 
                 End While
                 ' The reader has to be closed before the same command runs the DELETE below. The

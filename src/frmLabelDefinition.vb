@@ -353,8 +353,8 @@ Public Class frmLabelDefinition
 
         bmLabel = New Bitmap(iWidth, iHeight, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
 
-        Dim i As Image
-        i = Image.FromHbitmap(bmLabel.GetHbitmap)
+        Dim i As System.Drawing.Image
+        i = System.Drawing.Image.FromHbitmap(bmLabel.GetHbitmap)
 
         g = Graphics.FromImage(i)
 

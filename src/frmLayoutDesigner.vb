@@ -498,7 +498,7 @@ Public Class frmLayoutDesigner
         PrintLayout(False)
     End Sub
     Public Sub PrintLayout(ByVal Preview As Boolean)
-        Dim NewLayout As ReceiptLayout = CType(_Layout, ReceiptLayout)
+        Dim NewLayout As CustomLayouts.ReceiptLayout = CType(_Layout, CustomLayouts.ReceiptLayout)
         Dim ReceiptID As Integer
         ' InputBox returns "" on Cancel, and ReceiptID then stays 0, so nothing prints.
         Dim smexcute As String = InputBox("Enter a receipt number:", "Preview Receipt")
@@ -565,7 +565,7 @@ Public Class frmLayoutDesigner
 
         Select Case _designerMode
             Case DesignerModeEnum.ReceiptMode
-                CreatedLayout = New ReceiptLayout
+                CreatedLayout = New CustomLayouts.ReceiptLayout
             Case DesignerModeEnum.MarriageLicenseMode
                 CreatedLayout = New MarriageLayout
             Case DesignerModeEnum.Certificate

@@ -45,7 +45,6 @@ Public Class frmLogin
         End If
 
         ResizeDialog()
-        Dim f As New frmDocSearch
     End Sub
 
     Public Sub LoadDatabases()

@@ -9,6 +9,28 @@ Partial Public Class frmMain
 
 #Region "Public Members"
 
+    ''' <summary>
+    ''' Kept so that its reconnection timer lives on after a fault.
+    ''' </summary>
+    Private mNotificationConnection As NotificationConnectionManager
+    ''' <summary>
+    ''' The port the notification server listens on (net.tcp).
+    ''' </summary>
+    Private Const NotificationServerPort As Integer = 8733
+
+    ''' <summary>
+    ''' Registers this workstation with the notification server, the service on the database
+    ''' server's machine that tells the clients of received eRecording packages. Called by the
+    ''' notification log's register command; the outcome is written to that log.
+    ''' </summary>
+    Public Sub RegisterWithBrateNoServerNotification()
+        ' The data source may carry an instance or a port ("server\instance", "server,1433").
+        Dim sServer As String = conMain.DataSource.Split("\"c, ","c)(0)
+
+        mNotificationConnection = New NotificationConnectionManager(sServer, NotificationServerPort)
+        mNotificationConnection.RegisterClient()
+    End Sub
+
 #End Region
 
 #Region "Form Window Events"
@@ -91,7 +113,7 @@ Partial Public Class frmMain
         If System.Deployment.Application.ApplicationDeployment.IsNetworkDeployed Then
             ' Network deployments show only the major and minor parts of the deployed version,
             ' e.g. 3.7. Local installs show the full product version, such as 3.7.0.12.
-            Me.siMain.Caption = "Welcome to Document Pro " & My.Application.Deployment.CurrentVersion.Major & "." & My.Application.Deployment.CurrentVersion.Minor
+            Me.siMain.Caption = "Welcome to Document Pro " & System.Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.Major & "." & System.Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.Minor
         Else
             Me.siMain.Caption = "Welcome to Document Pro " & System.Windows.Forms.Application.ProductVersion
         End If
@@ -183,6 +205,30 @@ Partial Public Class frmMain
             End If
         Next
 
+    End Sub
+
+    ''' <summary>
+    ''' Refreshes everything that depends on who is logged in: after the login at start, after
+    ''' Security..., after Change User and when a receipt changes its user. The start page must be
+    ''' open.
+    ''' </summary>
+    Public Sub AfterLogin()
+        Me.Text = GetTitleBarText()
+
+        ' The menus are loaded first, because the status bar takes the drawer's name from its menu.
+        Call LoadCashDrawers()
+        Call LoadDepts()
+        Call UpdateStatusBar()
+
+        ' New Pay/Refund on Account follow the cash drawer of this session.
+        Call mnuFile_Popup(Me, EventArgs.Empty)
+
+        fStart.ShowUser()
+        If DoFilterLock(CurrentUser.UserID) Then
+            fStart.cboDocFilterDept.Enabled = False
+        Else
+            fStart.cboDocFilterDept.Enabled = True
+        End If
     End Sub
 
 
@@ -360,24 +406,6 @@ Partial Public Class frmMain
         GetToolStatus = False
     End Function
 
-    Enum ToolbarSection
-        Forms = 0
-        Annotations = 1
-        Toolbox = 2
-        Navigation = 3
-        Views = 4
-        Marriages = 5
-        TorrensCertificates = 6
-    End Enum
-
-    Enum ToolbarMode
-        NotSpecified = 0
-        IsNew = 1
-        Edit = 2
-        Locked = 3
-    End Enum
-
-
     ''' <summary>
     ''' Only the Marriages and Torrens sections change anything: each makes its menu always visible.
     ''' TBMode is accepted but has no effect in any section.
@@ -386,23 +414,13 @@ Partial Public Class frmMain
         ' ResumeLayout must stay paired with this call on every path through the Select.
         Me.SuspendLayout()
         Select Case TBSec
-            Case frmMain.ToolbarSection.Forms
-
-            Case frmMain.ToolbarSection.Toolbox
-
-            Case frmMain.ToolbarSection.Annotations
-
-            Case frmMain.ToolbarSection.Navigation
-
-            Case frmMain.ToolbarSection.Views
-
-            Case frmMain.ToolbarSection.Marriages
+            Case frmMain.ToolbarSection.MarriageLicensing
                 mnuMarriages.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
                 If TBMode = ToolbarMode.Edit Then
                 ElseIf TBMode = ToolbarMode.IsNew Then
                 ElseIf TBMode = ToolbarMode.Locked Then
                 End If
-            Case frmMain.ToolbarSection.TorrensCertificates
+            Case frmMain.ToolbarSection.AutoTorrens
                 mnuTorrensCertificates.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
                 If TBMode = ToolbarMode.Edit Then
                 ElseIf TBMode = ToolbarMode.IsNew Then
@@ -541,6 +559,11 @@ Partial Public Class frmMain
 
     Private Sub tbbRestoreGridView_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbRestoreGridView.ItemClick
         Call SendToolCode("RestoreGridView")
+    End Sub
+
+    Private Sub tbbSetDefaultZoom_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbSetDefaultZoom.ItemClick
+        ' Only the document form acts on this code: it stores its zoom for this workstation.
+        Call SendToolCode("SaveDefaultZoom")
     End Sub
 
     Public Sub SetStatus(ByVal Status As String)
@@ -712,6 +735,25 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub tbeQuickSearch_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbeQuickSearch.EditValueChanged
         DoQuickSearch()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the document whose number is in the quick-search box, in the user's current
+    ''' department. An empty box does nothing.
+    ''' </summary>
+    Public Sub DoQuickSearch()
+        Dim sDocNumber As String
+        Dim iDocID As Integer
+
+        sDocNumber = Trim(tbeQuickSearch.EditValue & "")
+        If sDocNumber = "" Then Exit Sub
+
+        iDocID = GetDocIDFromDocNumber(sDocNumber, CurrentUser.CurrentDeptID)
+        If iDocID > 0 Then
+            OpenDocument(iDocID, DocOpenSource.Search)
+        Else
+            ShowToast("Document " & sDocNumber & " not found.", 4000)
+        End If
     End Sub
 
 #End Region

@@ -26,6 +26,15 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Pay and Refund on Account go to the cash drawer chosen for this session, which the receipt
+    ''' login or the drawer menu can change at any time, so their state is set as the menus open.
+    ''' </summary>
+    Private Sub mnuFile_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFile.Popup, mnuFileNew.Popup
+        tbbNewPOA.Enabled = (fStart.iCashDrawerID > 0)
+        tbbNewROA.Enabled = (fStart.iCashDrawerID > 0)
+    End Sub
+
     Private Sub tbbIndexReport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbIndexReport.ItemClick
         Application.DoEvents()
         Dim frmIndexReport As New frmIndexReport
@@ -118,6 +127,58 @@ Partial Public Class frmMain
         Next
     End Sub
 
+    Private Sub siDept_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles siDept.ItemClick
+        ShowDeptMenu()
+    End Sub
+
+    Sub ShowDeptMenu()
+        cmDepts.Show(MousePosition.X, MousePosition.Y)
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds the department menu from the user's departments (UserDept). The default
+    ''' department is bold and the current one checked.
+    ''' </summary>
+    Sub LoadDepts()
+        Dim DbCon As New OleDbConnection
+        Dim DbCom As New OleDbCommand
+        Dim DbRead As OleDbDataReader
+        cmDepts.Items.Clear()
+
+        DbCon.ConnectionString = DBConStr
+        DbCon.Open()
+        DbCom.Connection = DbCon
+        DbCom.CommandText = "SELECT Departments.DeptID, Departments.DeptName, UserDept.[Default] FROM Departments " & _
+            "INNER JOIN UserDept ON Departments.DeptID = UserDept.DeptID WHERE UserDept.UserID = ? ORDER BY Departments.DeptName"
+        DbCom.Parameters.AddWithValue("?", CurrentUser.UserID)
+        DbRead = DbCom.ExecuteReader
+        Do While DbRead.Read
+            Dim tsbDept As New ToolStripButton
+            tsbDept.Text = DbRead("DeptName") & ""
+            tsbDept.Tag = DbRead("DeptID")
+            ' The bit column comes back as Boolean; Null gives "" and so not bold.
+            If DbRead("Default") & "" = "True" Then
+                tsbDept.Font = New Font(tsbDept.Font, FontStyle.Bold)
+            End If
+            If CLng(tsbDept.Tag) = CurrentUser.CurrentDeptID Then tsbDept.Checked = True
+            cmDepts.Items.Add(tsbDept)
+        Loop
+        DbRead.Close()
+        DbCom.Dispose()
+        DbCon.Close()
+        DbCon.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Makes the chosen department the current one; AfterLogin then moves the check mark and
+    ''' brings the title, status bar and start page up to date.
+    ''' </summary>
+    Private Sub cmDepts_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmDepts.ItemClicked
+        CurrentUser.CurrentDeptID = e.ClickedItem.Tag
+        CurrentUser.CurrentDept = e.ClickedItem.Text
+        AfterLogin()
+    End Sub
+
     Private Sub tbbReceiptDesigner_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbReceiptDesigner.ItemClick
         Dim frmLayoutDesigner As New frmLayoutDesigner
         frmLayoutDesigner.DesignerMode = frmLayoutDesigner.DesignerModeEnum.ReceiptMode
@@ -149,6 +210,18 @@ Partial Public Class frmMain
         Dim frmCashDrawers As New frmCashDrawers
         frmCashDrawers.ShowDialog(Me)
         Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub tbbManageBookTypes_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbManageBookTypes.ItemClick
+        Application.DoEvents()
+        Dim frmBookTypes As New frmBookTypes
+        frmBookTypes.ShowDialog(Me)
+    End Sub
+
+    Private Sub tbbManageFieldSets_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbManageFieldSets.ItemClick
+        Application.DoEvents()
+        Dim frmCustomFieldSets As New frmCustomFieldSets
+        frmCustomFieldSets.ShowDialog(Me)
     End Sub
 
     Private Sub tbbRefresh_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbRefresh.ItemClick
@@ -260,6 +333,13 @@ Partial Public Class frmMain
         frmCustomerBalancesReport.Show()
     End Sub
 
+    Private Sub tbbReportCustomer_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbReportCustomer.ItemClick
+        Application.DoEvents()
+        Dim frmCustomerStatement As New frmCustomerStatement
+        frmCustomerStatement.Owner = Me
+        frmCustomerStatement.Show()
+    End Sub
+
     Private Sub tbbLienSearch_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbLienSearch.ItemClick
         Application.DoEvents()
         Dim frmLienSearch As New frmLienSearch
@@ -342,6 +422,81 @@ Partial Public Class frmMain
         Application.DoEvents()
         Dim frmImport As New frmImport
         frmImport.ShowDialog(Me)
+    End Sub
+
+    Private Sub tbbExport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbExport.ItemClick
+        ' Exports the start page's document list.
+        fStart.DoExport()
+    End Sub
+
+    ''' <summary>
+    ''' Exports to a chosen folder, through the program's document exporter, the documents of the
+    ''' departments marked "Export to NDRIN" that were created or changed since the last NDRIN
+    ''' export (all of them the first time), then stores the time of this export in
+    ''' last_ndrin_export and flags the open documents it took as exported.
+    ''' </summary>
+    Private Sub tbbNDRINExport_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbNDRINExport.ItemClick
+        Dim dlgFolder As New FolderBrowserDialog
+        Dim DbCon As New OleDbConnection
+        Dim DbCom As New OleDbCommand
+        Dim DbRead As OleDbDataReader
+        Dim lstDocs As New List(Of Integer)
+        Dim exp As New BrateNo.Export.Exporter
+        ' Taken before the documents are read, so a change made during the export counts as new.
+        Dim dtExport As Date = Now
+        Dim sLastExport As String = GetOption("last_ndrin_export")
+
+        dlgFolder.Description = "Export to NDRIN"
+        If dlgFolder.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+
+        Application.DoEvents()
+        Me.Cursor = Cursors.WaitCursor
+        DbCon.ConnectionString = DBConStr
+        DbCon.Open()
+        Try
+            DbCom.Connection = DbCon
+            DbCom.CommandText = "SELECT Documents.DocID FROM Documents INNER JOIN Departments ON Documents.DepartmentID = Departments.DeptID " & _
+                "WHERE Departments.ExportToNDRIN = 1"
+            ' The test of the document form: a document is exported unless created or changed later.
+            If IsDate(sLastExport) Then
+                DbCom.CommandText &= " AND (Documents.CreateDateTime > ? OR Documents.LastModDateTime > ?)"
+                DbCom.Parameters.AddWithValue("?", Date.Parse(sLastExport))
+                DbCom.Parameters.AddWithValue("?", Date.Parse(sLastExport))
+            End If
+            DbRead = DbCom.ExecuteReader
+            Do While DbRead.Read
+                lstDocs.Add(CInt(DbRead("DocID")))
+            Loop
+            DbRead.Close()
+
+            exp.ExportData = True
+            exp.ExportImages = True
+            exp.IncludeParties = True
+            exp.IncludeLegals = True
+            exp.IncludeRelating = True
+            exp.IncludeExtended = True
+            For Each iDocID As Integer In lstDocs
+                exp.ExportDoc(iDocID, DbCon, dlgFolder.SelectedPath, Nothing)
+            Next
+
+            SetOption("last_ndrin_export", dtExport.ToString)
+            For Each frm As Form In MdiChildren
+                If TypeOf frm Is frmDocument Then
+                    If lstDocs.Contains(DirectCast(frm, frmDocument).lDocID) Then DirectCast(frm, frmDocument).ExportedToNDRIN = True
+                End If
+            Next
+            If TypeOf ActiveMdiChild Is frmDocument Then DirectCast(ActiveMdiChild, frmDocument).UpdateNDRINDisplay()
+
+            Me.Cursor = Cursors.Default
+            MessageBox.Show(lstDocs.Count & " document(s) exported to NDRIN.", "Export to NDRIN", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MessageBox.Show("The export stopped: " & ex.Message, "Export to NDRIN", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            DbCom.Dispose()
+            DbCon.Close()
+            DbCon.Dispose()
+        End Try
     End Sub
 
     Private Sub tbbWorkflow_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbWorkflow.ItemClick

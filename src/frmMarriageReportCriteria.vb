@@ -25,21 +25,21 @@ Public Class frmMarriageReportCriteria
         End If
         _report.IReport.DoShading = radShade.Checked
         _report.IReport.CriteriaSelected = getCriteria()
-        Dim parms As New List(Of Domain.MarriageSearchParameter)
+        Dim parms As New List(Of MarriageLicenseModule.Domain.MarriageSearchParameter)
         ' The date range wins whenever the start date has text, and this runs whatever option is
         ' chosen, so leftover range text is sent with a current-license report too.
         If txtDateStart.Text <> "" Then
-            parms.Add(New Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.ApplicationDateRangeStart, txtDateStart.Text))
-            parms.Add(New Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.ApplicationDateRangeEnd, txtDateEnd.Text))
+            parms.Add(New MarriageLicenseModule.Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.ApplicationDateRangeStart, txtDateStart.Text))
+            parms.Add(New MarriageLicenseModule.Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.ApplicationDateRangeEnd, txtDateEnd.Text))
         ElseIf txtAppStart.Text <> "" Then
-            parms.Add(New Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.MLicNumberStart, txtAppStart.Text))
-            parms.Add(New Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.MLicNumberEnd, txtAppEnd.Text))
+            parms.Add(New MarriageLicenseModule.Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.MLicNumberStart, txtAppStart.Text))
+            parms.Add(New MarriageLicenseModule.Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.MLicNumberEnd, txtAppEnd.Text))
         End If
         If radCurrent.Checked Then
             ' The single-license parameter is added only for a positive ID, so an ID of zero adds
             ' nothing here.
             If _licenseID > 0 Then
-                parms.Add(New Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.SingleMarriageLicense, CStr(_licenseID)))
+                parms.Add(New MarriageLicenseModule.Domain.MarriageSearchParameter(MarriageLicenseModule.Domain.TypeDefinition.ParameterType.SingleMarriageLicense, CStr(_licenseID)))
             End If
         End If
 
@@ -51,7 +51,7 @@ Public Class frmMarriageReportCriteria
             SortYN = String.Empty
         End If
 
-        Dim rpt As New Domain.MarriageReportCreator(_report, parms, SortYN)
+        Dim rpt As New MarriageLicenseModule.Domain.MarriageReportCreator(_report, parms, SortYN)
         If rpt.HasLicenses Then
             Dim prev As New frmPreview(Me)
             prev.MdiParent = MainForm

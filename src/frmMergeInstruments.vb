@@ -139,7 +139,7 @@ Public Class frmMergeInstruments
         Do While Reader.Read
             LogEvent("Instrument Change", "Primary instrument changed from " _
                     & SQLSafe(FromInstruments, False) & " to " & SQLSafe(ToInstrument, False) _
-                    & " via merge utility.", EventItemType.Document, CInt(Reader.Item("DocID")))
+                    & " via merge utility.", EventLogItemType.Document, CInt(Reader.Item("DocID")))
         Loop
         Reader.Close()
 

@@ -31,7 +31,7 @@ Partial Public Class frmPOA
     Private Sub frmPOA_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Ctrl+R prints the receipt held in iReceiptID.
         If e.Control = True And e.KeyCode = Keys.R Then
-            PrintPOA(iReceiptID)
+            PrintPOA()
         End If
     End Sub
 

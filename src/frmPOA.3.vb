@@ -281,7 +281,7 @@ Partial Public Class frmPOA
         iReceiptID = CType(cmdInsert.ExecuteScalar, Integer)
 
         'records id of generated row to log for easy retrieval
-        LogEvent("Created", "POA " & iReceiptNumber & " was created.", EventItemType.Receipt, iReceiptID, conData, trans)
+        LogEvent("Created", "POA " & iReceiptNumber & " was created.", EventLogItemType.Receipt, iReceiptID, conData, trans)
 
 
         'storee each payment type and amount in transactions table
@@ -488,7 +488,7 @@ Partial Public Class frmPOA
                 "Error details: " & ex.Message, "Print receipt", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' This is logged without the connection and transaction, which are already closed
                 ' here.
-                LogEvent("Error printing POA", ex.Message, EventItemType.Receipt, iReceiptID)
+                LogEvent("Error printing POA", ex.Message, EventLogItemType.Receipt, iReceiptID)
 
             End Try
 

@@ -213,7 +213,7 @@ Partial Public Class frmPOA
                 com.ExecuteNonQuery()
                 ' The log entry uses this form's POA number and iReceiptID, not the ReceiptID
                 ' argument.
-                LogEvent("POA Voided", "POA " & SQLSafe(txtPOANum.Text, False) & " was voided by user.", EventItemType.Receipt, iReceiptID)
+                LogEvent("POA Voided", "POA " & SQLSafe(txtPOANum.Text, False) & " was voided by user.", EventLogItemType.Receipt, iReceiptID)
             ElseIf Type = "Receipt" Then
                 sSQL = "UPDATE Transactions SET Void = <TRUE /> WHERE ReceiptID = " & ReceiptID & " AND POAReceiptID > 0"
                 com.CommandText = SQLCompat(sSQL)

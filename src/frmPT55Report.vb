@@ -297,7 +297,7 @@ Public Class frmPT55Report
                 "ON Documents.DocID = PT55.DocID " & _
                 "INNER JOIN Instruments " & _
                 "ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
-                "AND DocInstruments.IsPrimary = " & SQLTrue & " " & _
+                "AND DocInstruments.IsPrimary = " & SQL_TRUE & " " & _
                 "LEFT JOIN Parties AS Grantors " & _
                 "ON Documents.DocID = Grantors.DocID " & _
                 "AND Grantors.PartyType = 1 AND Grantors.SortOrder = 1 " & _

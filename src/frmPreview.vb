@@ -358,11 +358,11 @@ Public Class frmPreview
     Public Sub ExportTiff()
 
         Dim dlgSave As New SaveFileDialog
-        Dim report As Document.Document
+        Dim report As ActiveReports.Document.Document
 
         Dim tiffExport As New TiffExport
         Dim numPages As Integer = 0
-        report = New Document.Document
+        report = New ActiveReports.Document.Document
         report = arView.Document
 
         dlgSave.Filter = "Tif Files (*.tif)|*.tif"

@@ -530,7 +530,7 @@ Partial Public Class frmReceipt
                         PrintDocLabels()
                     Catch ex As Exception
                         MessageBox.Show("Unable to print document labels." & Environment.NewLine & Environment.NewLine & "Error details: " & ex.Message, "Print document labels", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        LogEvent("Error printing doc labels", ex.Message, EventItemType.Receipt, iReceiptID)
+                        LogEvent("Error printing doc labels", ex.Message, EventLogItemType.Receipt, iReceiptID)
                     End Try
 
                 End If
@@ -539,7 +539,7 @@ Partial Public Class frmReceipt
                         PrintReceipt()
                     Catch ex As Exception
                         MessageBox.Show("Unable to print receipt." & Environment.NewLine & Environment.NewLine & "Error details: " & ex.Message, "Print receipt", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        LogEvent("Error printing receipt", ex.Message, EventItemType.Receipt, iReceiptID)
+                        LogEvent("Error printing receipt", ex.Message, EventLogItemType.Receipt, iReceiptID)
                     End Try
 
                 End If

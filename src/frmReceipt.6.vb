@@ -156,14 +156,14 @@ Partial Public Class frmReceipt
         End If
 
         If bSuspending Then
-            LogEvent("Suspended", "Receipt was suspended.", EventItemType.Receipt, iReceiptID, objConnection, trTrans)
+            LogEvent("Suspended", "Receipt was suspended.", EventLogItemType.Receipt, iReceiptID, objConnection, trTrans)
         ElseIf bEditMode And Not bSuspended Then
-            LogEvent("Modified", "Receipt " & intReceiptNumber & " was modified.", EventItemType.Receipt, iReceiptID, objConnection, trTrans)
+            LogEvent("Modified", "Receipt " & intReceiptNumber & " was modified.", EventLogItemType.Receipt, iReceiptID, objConnection, trTrans)
             sSQL = "SELECT Top 1 EntryID FROM EventLog WHERE ItemID = " & iReceiptID & " ORDER BY EntryID DESC"
             objCommand.CommandText = sSQL
             intLogEntryID = Val(objCommand.ExecuteScalar & "")
         Else
-            LogEvent("Created", "Receipt " & intReceiptNumber & " was created via Receipting.", EventItemType.Receipt, iReceiptID, objConnection, trTrans)
+            LogEvent("Created", "Receipt " & intReceiptNumber & " was created via Receipting.", EventLogItemType.Receipt, iReceiptID, objConnection, trTrans)
         End If
 
         iReceiptOffset = Val(GetOption("receipting_time_offset") & "")
@@ -707,16 +707,16 @@ Partial Public Class frmReceipt
             'items added/removed
             For Each objDetails In colAddedItems
                 If objDetails.DocID > 0 Then
-                    LogEvent("Item Added", "Document " & objDetails.DocNumber & " " & objDetails.Description & " was added to the receipt.", EventItemType.Receipt, iReceiptID, objConnection, trTrans)
+                    LogEvent("Item Added", "Document " & objDetails.DocNumber & " " & objDetails.Description & " was added to the receipt.", EventLogItemType.Receipt, iReceiptID, objConnection, trTrans)
                 Else
-                    LogEvent("Item Added", objDetails.Description & " item added to receipt.", EventItemType.Receipt, iReceiptID, objConnection, trTrans)
+                    LogEvent("Item Added", objDetails.Description & " item added to receipt.", EventLogItemType.Receipt, iReceiptID, objConnection, trTrans)
                 End If
             Next
             For Each objDetails In colRemovedItems
                 If objDetails.DocID > 0 Then
-                    LogEvent("Item Removed", "Document " & objDetails.DocNumber & " " & objDetails.Description & " removed from receipt.", EventItemType.Receipt, iReceiptID, objConnection, trTrans)
+                    LogEvent("Item Removed", "Document " & objDetails.DocNumber & " " & objDetails.Description & " removed from receipt.", EventLogItemType.Receipt, iReceiptID, objConnection, trTrans)
                 Else
-                    LogEvent("Item Removed", objDetails.Description & " item removed from receipt.", EventItemType.Receipt, iReceiptID, objConnection, trTrans)
+                    LogEvent("Item Removed", objDetails.Description & " item removed from receipt.", EventLogItemType.Receipt, iReceiptID, objConnection, trTrans)
                 End If
             Next
 
@@ -731,11 +731,11 @@ Partial Public Class frmReceipt
             Dim sOldTitle As String
             For Each objEntry As NameValuePair In colDocsToDelete
                 If GetOption("change_instrument") <> "yes" Then
-                    LogEvent("Document Deleted", "Document " & objEntry.Name.Replace("[", "").Replace("]", "") & " was deleted via receipt.", EventItemType.Document, CInt(objEntry.Value), objConnection, trTrans)
+                    LogEvent("Document Deleted", "Document " & objEntry.Name.Replace("[", "").Replace("]", "") & " was deleted via receipt.", EventLogItemType.Document, CInt(objEntry.Value), objConnection, trTrans)
                 Else
                     sOldTitle = objEntry.Name.Replace("]", "")
-                    LogEvent("Instrument Changed", "Indexing information removed and primary instrument changed from " & Strings.Right(sOldTitle, sOldTitle.Length - (sOldTitle.LastIndexOf("[") + 1)) & " to " & GetInstrumentName(CInt(GetOption("doc_reclassify_instrument"))) & " via receipt.", EventItemType.Document, CInt(objEntry.Value), objConnection, trTrans)
-                    LogEvent("Item Removed", "Document " & sOldTitle.Substring(0, sOldTitle.LastIndexOf("[")) & " voided from receipt " & intReceiptNumber & ".", EventItemType.Document, objEntry.Value, objConnection, trTrans)
+                    LogEvent("Instrument Changed", "Indexing information removed and primary instrument changed from " & Strings.Right(sOldTitle, sOldTitle.Length - (sOldTitle.LastIndexOf("[") + 1)) & " to " & GetInstrumentName(CInt(GetOption("doc_reclassify_instrument"))) & " via receipt.", EventLogItemType.Document, CInt(objEntry.Value), objConnection, trTrans)
+                    LogEvent("Item Removed", "Document " & sOldTitle.Substring(0, sOldTitle.LastIndexOf("[")) & " voided from receipt " & intReceiptNumber & ".", EventLogItemType.Document, objEntry.Value, objConnection, trTrans)
                 End If
             Next
         End If

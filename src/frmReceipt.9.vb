@@ -347,7 +347,7 @@ Partial Public Class frmReceipt
                     ' DoVoid reclassifies or deletes the documents according to change_instrument.
                     ' The logging below chooses its messages by the same option.
                     DoVoid()
-                    LogEvent("Receipt Voided", "Receipt " & SQLSafe(txtReceiptNumber.Text, False) & " was voided by user.", EventItemType.Receipt, iReceiptID)
+                    LogEvent("Receipt Voided", "Receipt " & SQLSafe(txtReceiptNumber.Text, False) & " was voided by user.", EventLogItemType.Receipt, iReceiptID)
                 End If
             Else
                 MessageBox.Show("You did not complete the reason for voiding the receipt. Procedure canceled.", "Must indicate reason")
@@ -357,13 +357,13 @@ Partial Public Class frmReceipt
 
         For Each r As NameValuePair In colDocsToDelete
             If GetOption("change_instrument") <> "yes" Then
-                LogEvent("Document Deleted", "Document " & r.Name & " was deleted via receipt.", EventItemType.Document, CInt(r.Value))
+                LogEvent("Document Deleted", "Document " & r.Name & " was deleted via receipt.", EventLogItemType.Document, CInt(r.Value))
             Else
                 ' With "A17 [Deed]", s becomes "A17 [Deed". Right gives "Deed" for the old
                 ' instrument and the trimmed Left gives "A17".
                 Dim s As String = r.Name.Replace("]", "")
-                LogEvent("Instrument Changed", "Indexing information removed and primary instrument changed from " & Strings.Right(s, s.Length - s.LastIndexOf("[") - 1) & " to " & GetInstrumentName(CInt(GetOption("doc_reclassify_instrument"))) & " via receipt.", EventItemType.Document, CInt(r.Value))
-                LogEvent("Item Removed", "Document " & Trim(Strings.Left(s, s.LastIndexOf("["))) & " voided from receipt " & SQLSafe(txtReceiptNumber.Text, False) & ".", EventItemType.Document, CInt(r.Value))
+                LogEvent("Instrument Changed", "Indexing information removed and primary instrument changed from " & Strings.Right(s, s.Length - s.LastIndexOf("[") - 1) & " to " & GetInstrumentName(CInt(GetOption("doc_reclassify_instrument"))) & " via receipt.", EventLogItemType.Document, CInt(r.Value))
+                LogEvent("Item Removed", "Document " & Trim(Strings.Left(s, s.LastIndexOf("["))) & " voided from receipt " & SQLSafe(txtReceiptNumber.Text, False) & ".", EventLogItemType.Document, CInt(r.Value))
             End If
         Next
 

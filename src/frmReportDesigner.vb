@@ -14,13 +14,13 @@ Public Class frmReportDesigner
     ''' Set by LoadDefinition and replaced by New and Import. Most handlers dereference it, so
     ''' LoadDefinition must be called before the user works with the form.
     ''' </summary>
-    Private _Definition As ReportDefinition
+    Private _Definition As ReportDesigner.ReportDefinition
 
     ''' <summary>
     ''' The order matters: LoadDataSource assigns MyDesigner.Report, and LoadFields then adds fields
     ''' to whatever report the designer holds.
     ''' </summary>
-    Public Sub LoadDefinition(ByVal definition As ReportDefinition)
+    Public Sub LoadDefinition(ByVal definition As ReportDesigner.ReportDefinition)
 
         _Definition = definition
         LoadDataSource()
@@ -87,7 +87,7 @@ Public Class frmReportDesigner
         ' Add subreports for sections
         For Each SubReport As String In GetDSSections(_Definition.DataSource)
             ' Create subreport definition
-            Dim SubDefinition As ReportSubDefinition = GetBlankSubDefinition(SubReport)
+            Dim SubDefinition As ReportDesigner.ReportSubDefinition = GetBlankSubDefinition(SubReport)
             ' Add subreport defintion to our definition
             _Definition.SubReports.Add(SubDefinition)
             ' Add tabpage for section
@@ -102,9 +102,9 @@ Public Class frmReportDesigner
     ''' A blank subreport has a single Detail section, and its report name equals the section name,
     ''' which is the ReportName a dropped SubReport control uses.
     ''' </summary>
-    Private Function GetBlankSubDefinition(ByVal sectionName As String) As ReportSubDefinition
+    Private Function GetBlankSubDefinition(ByVal sectionName As String) As ReportDesigner.ReportSubDefinition
 
-        GetBlankSubDefinition = New ReportSubDefinition
+        GetBlankSubDefinition = New ReportDesigner.ReportSubDefinition
 
         GetBlankSubDefinition.Name = sectionName
         GetBlankSubDefinition.Report = New DataDynamics.ActiveReports.ActiveReport
@@ -323,7 +323,7 @@ Public Class frmReportDesigner
 
                 ' Load the report for the selected section
                 ' Look for the section in the current defintion
-                For Each SubDef As ReportSubDefinition In _Definition.SubReports
+                For Each SubDef As ReportDesigner.ReportSubDefinition In _Definition.SubReports
                     If SubDef.Name = SenderSection Then
                         ' Load Report
                         MyDesigner.Report = SubDef.Report
@@ -340,7 +340,7 @@ Public Class frmReportDesigner
 
                     ' A section with no sub definition yet gets a blank one the first time its tab
                     ' is opened.
-                    Dim SubReportDefinition As ReportSubDefinition = GetBlankSubDefinition(SenderSection)
+                    Dim SubReportDefinition As ReportDesigner.ReportSubDefinition = GetBlankSubDefinition(SenderSection)
                     _Definition.SubReports.Add(SubReportDefinition)
                     ' Load Report
                     MyDesigner.Report = SubReportDefinition.Report
@@ -456,7 +456,7 @@ Public Class frmReportDesigner
 
         ' The new definition keeps only the data source and report type; name, layout and
         ' subreports start empty.
-        Dim newDef As New ReportDefinition
+        Dim newDef As New ReportDesigner.ReportDefinition
         newDef.DataSource = _Definition.DataSource
         newDef.ReportType = _Definition.ReportType
         _Definition = newDef
@@ -545,7 +545,7 @@ Public Class frmReportDesigner
 
     Private Sub ResetFields()
         ResetTextFields(_Definition.Report)
-        For Each subdef As ReportSubDefinition In _Definition.SubReports
+        For Each subdef As ReportDesigner.ReportSubDefinition In _Definition.SubReports
             ResetTextFields(subdef.Report)
         Next
 
@@ -607,7 +607,7 @@ Public Class frmReportDesigner
         SectionReportNode.AppendChild(SectionNode)
 
         ' Save the subreports
-        For Each subdef As ReportSubDefinition In _Definition.SubReports
+        For Each subdef As ReportDesigner.ReportSubDefinition In _Definition.SubReports
             SectionNode = doc.CreateElement("section")
             xmlAttribute = doc.CreateAttribute("type")
             xmlAttribute.Value = "secondary"
@@ -630,7 +630,7 @@ Public Class frmReportDesigner
         Dim doc As New XmlDocument
         ' External DTDs and entities are not fetched while the file loads.
         doc.XmlResolver = Nothing
-        Dim getLayout As New ReportDefinition
+        Dim getLayout As New ReportDesigner.ReportDefinition
 
         ' Load our definition if the file exists
         If System.IO.File.Exists(filename) Then
@@ -653,7 +653,7 @@ Public Class frmReportDesigner
                     Else
                         ' Any section whose type is not "primary" is read as a subreport and must
                         ' carry a name attribute.
-                        Dim subdef As New ReportSubDefinition
+                        Dim subdef As New ReportDesigner.ReportSubDefinition
                         subdef.Name = SectionNode.Attributes("name").Value
                         subdef.LayoutData = SectionNode.InnerXml
                         subdef.Report = subdef.ToReport

@@ -581,6 +581,22 @@ Partial Public Class frmStartPage
         LoadERecordingQueue()
     End Sub
 
+    ''' <summary>
+    ''' Fills the eRecording grid with the received packages in the state chosen on the pane:
+    ''' pending, accepted or rejected.
+    ''' </summary>
+    Public Sub LoadERecordingQueue()
+        Dim iStatusID As Integer = ERecordingModule.PackageStorage.StatusReceived
+
+        If RadioButton2.Checked Then iStatusID = ERecordingModule.PackageStorage.StatusAccepted
+        If RadioButton3.Checked Then iStatusID = ERecordingModule.PackageStorage.StatusRejected
+
+        Me.Cursor = Cursors.WaitCursor
+        eRecordingGrid.DataSource = ERecordingModule.DataController.Packages.RetrievePackagesFromStorage(iStatusID)
+        eRecordingGridView.PopulateColumns()
+        Me.Cursor = Cursors.Default
+    End Sub
+
     Private Sub radInstGroup_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radInstGroup.CheckedChanged
         If radInstGroup.Checked Then LoadSearchInstGroups()
         ' The document type is cleared on every change, whether the option was checked or

@@ -11,12 +11,12 @@ Partial Public Class frmStartPage
 
     Public Event UserChanged As EventHandler
 
-    Private Sub frmStartPage_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmStartPage_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The panes shown in the navigation bar are saved per user when the form closes.
         SetOptionByUser("nav_items_visible", CurrentUser.UserID, navBar.ShowPanes)
     End Sub
 
-    Private Sub frmStartPage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmStartPage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Layout stays suspended while panels, labels and boxes change, and resumes once at the
         ' end.
@@ -183,6 +183,49 @@ Partial Public Class frmStartPage
         ' The help file is expected in the application's startup folder.
         hpMain.HelpNamespace = System.IO.Path.Combine(Application.StartupPath, "brateno.chm")
 
+    End Sub
+
+    ''' <summary>
+    ''' Shows the panel of the pane chosen on the navigation bar or through the View menu, and
+    ''' loads its list. The receipts pane first asks for the receipt password when the user needs a
+    ''' receipt login and the last one is more than 10 minutes old. Search results and a receipt
+    ''' list that is still valid are kept as they are.
+    ''' </summary>
+    Private Sub navBar_SelectedPaneChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles navBar.SelectedPaneChanged
+        pnlWelcome.Visible = False
+        pnlReceipts.Visible = False
+        pnlDocuments.Visible = False
+        pnlWorkflow.Visible = False
+        pnlMarriageLicenses.Visible = False
+        pnlAutoTorrens.Visible = False
+        pnlERecording.Visible = False
+
+        Select Case navBar.SelectedPane.Tag
+            Case "welcome"
+                pnlWelcome.Visible = True
+            Case "documents"
+                pnlDocuments.Visible = True
+                If Not optSearchResults.Checked Then LoadDocs()
+            Case "receipts"
+                pnlReceipts.Visible = True
+                If CurrentUser.RequireReceiptLogin And dtLastReceiptLogin.AddMinutes(10) < Now Then
+                    gcReceipts.Visible = False
+                    pnlReceiptLogin.Visible = True
+                    txtPassword.Text = ""
+                    LoadCashDrawers()
+                ElseIf Not bReceiptGridValid Then
+                    ShowReceiptPage()
+                End If
+            Case "workflow"
+                pnlWorkflow.Visible = True
+                LoadWorkflowTasks()
+            Case "marriagelicenses"
+                pnlMarriageLicenses.Visible = True
+            Case "autotorrens"
+                pnlAutoTorrens.Visible = True
+            Case "erecording"
+                pnlERecording.Visible = True
+        End Select
     End Sub
 
     Public Sub LoadNews()

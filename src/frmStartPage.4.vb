@@ -175,7 +175,7 @@ Partial Public Class frmStartPage
         gvMain.SetRowCellValue(gvMain.FocusedRowHandle, "Viewed", 1)
     End Sub
 
-    Private Sub frmStartPage_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmStartPage_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
     End Sub
 
@@ -191,7 +191,7 @@ Partial Public Class frmStartPage
     End Sub
 
     Public Sub OpenSelectedReceipt()
-        Dim gvCurrentDetail As GridView = CType(gcReceipts.FocusedView, GridView)
+        Dim gvCurrentDetail As DevExpress.XtraGrid.Views.Grid.GridView = CType(gcReceipts.FocusedView, DevExpress.XtraGrid.Views.Grid.GridView)
         Dim iID As Integer
         Dim sType As String
         If gvCurrentDetail.SelectedRowsCount = 1 Then
@@ -303,7 +303,8 @@ Partial Public Class frmStartPage
     Public Sub DoExport()
         Dim frmSearchExp As New frmExport
         Dim dtStart As Date, dtEnd As Date
-        If colSearchDocs.Count > 0 Then
+        ' The list is Nothing until the first search.
+        If colSearchDocs IsNot Nothing AndAlso colSearchDocs.Count > 0 Then
             frmSearchExp.Docs = colSearchDocs
             If optTodaysDocs.Checked Then
                 dtStart = Today
@@ -341,7 +342,7 @@ Partial Public Class frmStartPage
         frmSearchExp.Show(Me)
     End Sub
 
-    Private Sub frmStartPage_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmStartPage_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Dim curMDIForm As frmMain
         curMDIForm = CType(Me.MdiParent, frmMain)
         curMDIForm.SetToolbarMode(frmMain.ToolbarSection.StartPage, frmMain.ToolbarMode.NotSpecified)
@@ -357,7 +358,7 @@ Partial Public Class frmStartPage
         End If
     End Sub
 
-    Private Sub frmStartPage_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmStartPage_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 
     End Sub
 

@@ -26,14 +26,18 @@ Partial Public Class frmStartPage
 
 #Region "Event Handlers and Such"
 
-    Private Sub linkPOA_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub linkPOA_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkPOA.LinkClicked
         ' The POA is opened against the current cash drawer.
         NewPOA(iCashDrawerID)
     End Sub
 
+    Private Sub linkAddReceipt_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkAddReceipt.LinkClicked
+        NewReceipt(iCashDrawerID)
+    End Sub
+
 #Region "Document and Search View"
 
-    Private Sub optTodaysDocs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optTodaysDocs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optTodaysDocs.CheckedChanged
         ' CheckedChanged also fires when the option is cleared, so documents reload only for the
         ' option being checked while the documents pane is showing.
         If optTodaysDocs.Checked = True And navBar.SelectedPane.Tag = "documents" Then
@@ -212,7 +216,7 @@ Partial Public Class frmStartPage
                 Me.gcReceipts.DataSource = dsReceipts
                 Me.gcReceipts.DataMember = "Receipts"
                 ''relate gridviews
-                Dim gvTransactions As New GridView(Me.gcReceipts)
+                Dim gvTransactions As New DevExpress.XtraGrid.Views.Grid.GridView(Me.gcReceipts)
                 With gvTransactions.OptionsCustomization
                     .AllowColumnMoving = False
                     .AllowColumnResizing = True
@@ -300,7 +304,7 @@ Partial Public Class frmStartPage
 
     End Sub
 
-    Private Sub optThisWeeksDocs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optThisWeeksDocs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optThisWeeksDocs.CheckedChanged
         If optThisWeeksDocs.Checked = True And navBar.SelectedPane.Tag = "documents" Then
             LoadDocs()
             If DoFilterLock(CurrentUser.UserID) = True Then
@@ -311,7 +315,7 @@ Partial Public Class frmStartPage
         End If
     End Sub
 
-    Private Sub optSearchResults_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optSearchResults_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optSearchResults.CheckedChanged
         If optSearchResults.Checked = True And navBar.SelectedPane.Tag = "documents" Then
             LoadDocs()
         End If
@@ -375,7 +379,7 @@ Partial Public Class frmStartPage
         End If
     End Function
 
-    Private Sub optThisMonthsDocs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optThisMonthsDocs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optThisMonthsDocs.CheckedChanged
         If optThisMonthsDocs.Checked = True And navBar.SelectedPane.Tag = "documents" Then
             LoadDocs()
             If DoFilterLock(CurrentUser.UserID) = True Then
@@ -406,7 +410,7 @@ Partial Public Class frmStartPage
         mdi.AfterLogin()
     End Sub
 
-    Private Sub linkChangeUser_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub linkChangeUser_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkChangeUser.LinkClicked
         ChangeUser()
         ' Raised only after ChangeUser returns, so handlers see the refreshed user.
         RaiseEvent UserChanged(sender, e)
@@ -419,13 +423,13 @@ Partial Public Class frmStartPage
 
 #End Region
 
-    Private Sub optTodaysReceipts_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optTodaysReceipts_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optTodaysReceipts.CheckedChanged
         If navBar.SelectedPane.Tag = "receipts" And optTodaysReceipts.Checked = True Then
             LoadReceipts()
         End If
     End Sub
 
-    Private Sub optThisWeeksReceipts_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optThisWeeksReceipts_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optThisWeeksReceipts.CheckedChanged
         If optThisWeeksReceipts.Checked Then
             LoadReceipts()
         End If

@@ -476,7 +476,7 @@ Partial Public Class frmStartPage
             gvMain.Columns("Viewed").OptionsColumn.ShowInCustomizationForm = False
 
             ' Format party tab
-            Dim gvp As GridView = New GridView(gridDocs)
+            Dim gvp As DevExpress.XtraGrid.Views.Grid.GridView = New DevExpress.XtraGrid.Views.Grid.GridView(gridDocs)
             gvp.Columns.AddField("PartyName").VisibleIndex = 0
             gvp.Columns.AddField("Type").VisibleIndex = 1
             gvp.OptionsDetail.ShowDetailTabs = True
@@ -498,7 +498,7 @@ Partial Public Class frmStartPage
             gridDocs.LevelTree.Nodes.Add("DocParties", gvp)
 
             ' Format legal tab
-            Dim gvl As GridView = New GridView(gridDocs)
+            Dim gvl As DevExpress.XtraGrid.Views.Grid.GridView = New DevExpress.XtraGrid.Views.Grid.GridView(gridDocs)
 
             With gvl.OptionsCustomization
                 .AllowColumnMoving = False
@@ -519,7 +519,7 @@ Partial Public Class frmStartPage
             gridDocs.LevelTree.Nodes.Add("DocLegals", gvl)
 
             ' Format parcel tab
-            Dim gvpa As GridView = New GridView(gridDocs)
+            Dim gvpa As DevExpress.XtraGrid.Views.Grid.GridView = New DevExpress.XtraGrid.Views.Grid.GridView(gridDocs)
 
             With gvpa.OptionsCustomization
                 .AllowColumnMoving = False

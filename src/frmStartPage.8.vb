@@ -750,13 +750,13 @@ Partial Public Class frmStartPage
 
 #End Region
 
-    Private Sub linkFindDocs_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub linkFindDocs_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkFindDocs.LinkClicked
         Dim doc As New frmDocSearch
         doc.MdiParent = Me.MdiParent
         doc.Show()
     End Sub
 
-    Private Sub linkExpandAllParties_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub linkExpandAllParties_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkExpandAllParties.LinkClicked
         Dim i As Integer
 
         Me.Cursor = Cursors.WaitCursor
@@ -791,13 +791,13 @@ Partial Public Class frmStartPage
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub linkCollapseAll_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub linkCollapseAll_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkCollapseAll.LinkClicked
         gvMain.BeginUpdate()
         gvMain.CollapseAllDetails()
         gvMain.EndUpdate()
     End Sub
 
-    Private Sub chkMyDocs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkMyDocs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMyDocs.CheckedChanged
         ' Documents are reloaded only while the documents pane is shown.
         If navBar.SelectedPane.Tag = "documents" Then
             LoadDocs()

@@ -95,7 +95,7 @@ Partial Public Class frmStartPage
         cnLogin.Dispose()
     End Function
 
-    Private Sub btnReceiptLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnReceiptLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReceiptLogin.Click
         If CheckReceiptLogin() Then
             If cboCashDrawer.Value > 0 Then
                 SetCashDrawer(cboCashDrawer.Value)
@@ -110,6 +110,205 @@ Partial Public Class frmStartPage
             txtPassword.Focus()
             txtPassword.SelectAll()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the receipts grid in place of the receipt login and fills it.
+    ''' </summary>
+    Public Sub ShowReceiptPage()
+        pnlReceiptLogin.Visible = False
+        gcReceipts.Visible = True
+        LoadReceipts()
+    End Sub
+
+    ''' <summary>
+    ''' Called when a receipt or POA was saved or voided elsewhere: the bar above the grid tells
+    ''' that the list may be out of date until it is clicked or the list is loaded again.
+    ''' </summary>
+    Public Sub InvalidateReceipts()
+        bReceiptGridValid = False
+        pnlReceiptInfoBar.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Fills the receipts grid with the receipts of the period chosen on the receipts pane (today,
+    ''' this week, this month or the date range), or runs the receipt number search in that mode.
+    ''' As in that search, a receipt is listed when one of its items is in the user's departments
+    ''' or in none, and every POA and refund is listed; each receipt lists its items below it.
+    ''' </summary>
+    Public Sub LoadReceipts()
+        Dim sSQL As String
+        Dim sColumns As String
+        Dim oCn As New OleDb.OleDbConnection
+        Dim oCm As New OleDb.OleDbCommand
+        Dim oDa As New OleDb.OleDbDataAdapter
+        Dim dtReceipts As New DataTable
+        Dim dtItems As New DataTable
+        Dim dsReceipts As New DataSet
+        Dim dtFrom, dtTo As Date
+
+        If radReceiptNumber.Checked Then
+            If txtReceiptNumber.Text <> "" Then DoReceiptQuickSearch()
+            Exit Sub
+        End If
+
+        Me.Cursor = Cursors.WaitCursor
+
+        ' Each range ends one second before the next day, as the document lists do.
+        If optThisWeeksReceipts.Checked Then
+            'assume the week starts on Sunday
+            dtFrom = Today.AddDays(0 - Today.DayOfWeek)
+            dtTo = Today.AddDays(7 - Today.DayOfWeek).AddSeconds(-1)
+            SetReceiptPaneHeader("This Week's Receipts [" & dtFrom.ToShortDateString & " - " & dtTo.ToShortDateString & "]")
+        ElseIf optThisMonthsReceipts.Checked Then
+            dtFrom = Today.AddDays(0 - (Today.Day - 1))
+            dtTo = dtFrom.AddMonths(1).AddSeconds(-1)
+            SetReceiptPaneHeader("This Month's Receipts [" & MonthName(Today.Month) & " " & Today.Year.ToString & "]")
+        ElseIf optSpecificDaysReceipts.Checked Then
+            dtFrom = dtReceiptFrom.Value.Date
+            dtTo = dtReceiptTo.Value.Date.AddDays(1).AddSeconds(-1)
+            SetReceiptPaneHeader("Receipts [" & dtFrom.ToShortDateString & " - " & dtTo.ToShortDateString & "]")
+        Else
+            dtFrom = Today
+            dtTo = Today.AddDays(1).AddSeconds(-1)
+            SetReceiptPaneHeader("Today's Receipts [" & Today.ToShortDateString & "]")
+        End If
+
+        sColumns = "SELECT DISTINCT Receipts.ReceiptID AS [Receipt ID]," _
+                         & " Receipts.ReceiptNumber AS [Receipt Number]," _
+                         & " Receipts.ReceiptDateTime AS [Date]," _
+                         & " Receipts.ReceiptDateTime AS [Time]," _
+                         & " Receipts.CustomerName AS [Customer]," _
+                         & " Receipts.Type, Receipts.Void, Receipts.eRecorded," _
+                         & " Receipts.Memo," _
+                         & " Users.UserName AS [User]," _
+                         & " CashDrawers.Name AS [Drawer]" _
+                  & " FROM (Receipts LEFT JOIN Users ON Receipts.UserID = Users.UserID)" _
+                  & " LEFT JOIN CashDrawers ON Receipts.CashDrawerID = CashDrawers.CashDrawerID"
+        sSQL = sColumns _
+                  & " INNER JOIN ReceiptItems ON ReceiptItems.ReceiptID = Receipts.ReceiptID" _
+                  & " WHERE Receipts.ReceiptDateTime >= ? AND Receipts.ReceiptDateTime <= ?" _
+                  & " AND (ReceiptItems.DepartmentID IN (SELECT DeptID FROM UserDept WHERE UserID = ?)" _
+                  & " OR ReceiptItems.DepartmentID IS NULL)" _
+                  & " UNION " & sColumns _
+                  & " WHERE Receipts.ReceiptDateTime >= ? AND Receipts.ReceiptDateTime <= ?" _
+                  & " AND (Receipts.Type = 'POA' OR Receipts.Type = 'ROA')" _
+                  & " ORDER BY [Receipt Number]"
+
+        oCn.ConnectionString = DBConStr
+        oCn.Open()
+        oCm.Connection = oCn
+        oCm.CommandText = sSQL
+        ' OLE DB binds ? placeholders by position.
+        oCm.Parameters.AddWithValue("?", dtFrom)
+        oCm.Parameters.AddWithValue("?", dtTo)
+        oCm.Parameters.AddWithValue("?", CurrentUser.UserID)
+        oCm.Parameters.AddWithValue("?", dtFrom)
+        oCm.Parameters.AddWithValue("?", dtTo)
+        oDa.SelectCommand = oCm
+        oDa.Fill(dtReceipts)
+        dtReceipts.TableName = "Receipts"
+
+        ' The items of the same receipts: documents with their primary instrument and first
+        ' parties, other charges by their description.
+        sSQL = "SELECT CASE WHEN ReceiptItems.Description <> 'Document' THEN 'n/a' ELSE Documents.DocNumber END AS [Document Number], " _
+            & "CASE WHEN ReceiptItems.Description <> 'Document' THEN ReceiptItems.Description ELSE Instruments.Name END AS [Instrument Type], " _
+            & "Grantors.PartyName AS Grantor, Grantees.PartyName AS Grantee, " _
+            & "DocInstruments.Book, DocInstruments.Page, ReceiptItems.ReceiptID, ReceiptItems.Description, Documents.DocID " _
+            & "FROM ((((ReceiptItems LEFT JOIN Documents ON ReceiptItems.DocID = Documents.DocID) " _
+            & "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = 1) " _
+            & "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID) " _
+            & "LEFT JOIN Parties AS Grantors ON Documents.DocID = Grantors.DocID AND Grantors.PartyType = 1 AND Grantors.SortOrder = 1) " _
+            & "LEFT JOIN Parties AS Grantees ON Documents.DocID = Grantees.DocID AND Grantees.PartyType = 2 AND Grantees.SortOrder = 1 " _
+            & "WHERE ReceiptItems.ReceiptID IN (SELECT ReceiptID FROM Receipts WHERE ReceiptDateTime >= ? AND ReceiptDateTime <= ?) "
+        ' Without view_res, documents whose primary instrument is restricted are left out.
+        If Not CurrentUser.HasRights("view_res") Then
+            sSQL &= "AND (Documents.DocID IS NULL OR Documents.DocID NOT IN " _
+                & "(SELECT Documents.DocID FROM Documents " _
+                & "INNER JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND IsPrimary = 1 " _
+                & "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " _
+                & "WHERE Restricted = 1)) "
+        End If
+        If Not CurrentUser.HasRights("view_nonvalidated") Then
+            sSQL &= "AND (Documents.DocID IS NULL OR Documents.ValidatedDate IS NOT NULL) "
+        End If
+        oCm.Parameters.Clear()
+        oCm.CommandText = sSQL
+        oCm.Parameters.AddWithValue("?", dtFrom)
+        oCm.Parameters.AddWithValue("?", dtTo)
+        oDa.Fill(dtItems)
+        dtItems.TableName = "Items"
+
+        dsReceipts.Tables.Add(dtReceipts)
+        dsReceipts.Tables.Add(dtItems)
+        ' The relation name must match the LevelTree key below and the one the expand link uses.
+        dsReceipts.Relations.Add("RecItems", dtReceipts.Columns("Receipt ID"), dtItems.Columns("ReceiptID"), False)
+        Me.gcReceipts.DataSource = dsReceipts
+        Me.gcReceipts.DataMember = "Receipts"
+
+        Dim gvTransactions As New DevExpress.XtraGrid.Views.Grid.GridView(Me.gcReceipts)
+        With gvTransactions.OptionsCustomization
+            .AllowColumnMoving = False
+            .AllowColumnResizing = True
+            .AllowFilter = False
+            .AllowGroup = False
+            .AllowRowSizing = False
+            .AllowSort = True
+        End With
+        gvTransactions.OptionsView.ColumnAutoWidth = True
+        gvTransactions.OptionsView.ShowGroupPanel = False
+        gvTransactions.OptionsBehavior.Editable = False
+        gvTransactions.ViewCaption = "Items"
+        gvTransactions.PopulateColumns(dtItems)
+        gvTransactions.Columns("ReceiptID").Visible = False
+        gvTransactions.Columns("Description").Visible = False
+        gvTransactions.Columns("DocID").Visible = False
+        Me.gcReceipts.LevelTree.Nodes.Clear()
+        Me.gcReceipts.LevelTree.Nodes.Add("RecItems", gvTransactions)
+
+        LoadReceiptGridView("")
+
+        If Me.GridView1.RowCount > 0 Then
+            Me.GridView1.Columns("Date").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+            Me.GridView1.Columns("Date").DisplayFormat.FormatString = "d"
+            Me.GridView1.Columns("Time").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+            If GetOption("use_long_time_format") = "yes" Then
+                Me.GridView1.Columns("Time").DisplayFormat.FormatString = "hh:mm:ss tt"
+            Else
+                Me.GridView1.Columns("Time").DisplayFormat.FormatString = "hh:mm tt"
+            End If
+            ' The eRecorded column shows only with the eRecording licence.
+            If Not IsLicensedFor("ER") Then
+                Me.GridView1.Columns("eRecorded").Visible = False
+                Me.GridView1.Columns("eRecorded").OptionsColumn.ShowInCustomizationForm = False
+            End If
+        End If
+
+        'VOIDED formatting
+        Dim cnVoided As New DevExpress.XtraGrid.StyleFormatCondition
+        Me.GridView1.FormatConditions.Clear()
+        Me.GridView1.FormatConditions.Add(cnVoided)
+        With cnVoided
+            .Column = Me.GridView1.Columns("Void")
+            .Condition = DevExpress.XtraGrid.FormatConditionEnum.Equal
+            .Value1 = True
+            .ApplyToRow = True
+            .Appearance.ForeColor = Color.Maroon
+            .Appearance.Font = New Font(.Appearance.Font, FontStyle.Strikeout)
+        End With
+
+        ' The date range controls work only while the specific-days option is selected.
+        dtReceiptFrom.Enabled = optSpecificDaysReceipts.Checked
+        dtReceiptTo.Enabled = optSpecificDaysReceipts.Checked
+        btnLoadReceiptRange.Enabled = optSpecificDaysReceipts.Checked
+        bReceiptGridValid = True
+        pnlReceiptInfoBar.Visible = False
+
+        Me.Cursor = Cursors.Default
+        oDa.Dispose()
+        oCm.Dispose()
+        oCn.Close()
+        oCn.Dispose()
     End Sub
 
     Public Sub SetCashDrawer(ByVal DrawerID As Integer)
@@ -290,7 +489,7 @@ Partial Public Class frmStartPage
         End If
     End Sub
 
-    Private Sub linkChangeDept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub linkChangeDept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles linkChangeDept.Click
         Dim MainForm As frmMain
         MainForm = CType(MdiParent, frmMain)
         MainForm.ShowDeptMenu()
@@ -422,7 +621,7 @@ Partial Public Class frmStartPage
         webWelcome.Navigate("about:blank")
     End Sub
 
-    Private Sub linkRefund_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub linkRefund_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkRefund.LinkClicked
         NewRefund(iCashDrawerID)
     End Sub
 
@@ -430,7 +629,7 @@ Partial Public Class frmStartPage
         LoadReceipts()
     End Sub
 
-    Private Sub navWelcome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub navWelcome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles navWelcome.Click
 
     End Sub
 

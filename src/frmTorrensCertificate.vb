@@ -4,6 +4,8 @@ Imports AutoTorrensModule.Domain
 Imports AutoTorrensModule.Domain.TypeDefinition
 Imports DevExpress.XtraBars.Utils
 Imports BrateNoSecUtil.EventInfo
+Imports BrateNo.Domain
+Imports BrateNo.Domain.TypeDefinition
 Namespace BrateNo
 Public Class frmTorrensCertificate
     Implements ILockable, IDocumentObserver
@@ -512,7 +514,7 @@ Public Class frmTorrensCertificate
                 ReportPrint(Print)
             Case Preview
                 ReportPrint(Preview)
-            Case "ViewDetails"
+            Case "ViewDetails", "ViewTorrensInfo"
                 Dim detailForm As New frmDocInfo(EventLogItemType.Torrens, Me.TorrensCertificateControl.TorrensCertificate.Id)
                 detailForm.StartPosition = FormStartPosition.CenterScreen
                 detailForm.Show(Me)

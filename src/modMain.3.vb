@@ -132,6 +132,15 @@ Partial Module modMain
 
   End Sub
 
+  Public Structure DocInfo
+    Dim DocID As Integer
+    Dim DocNumber As String
+    Dim Book As String
+    Dim Page As String
+    Dim InstrumentID As Integer
+    Dim InstrumentName As String
+  End Structure
+
   Public Function GetBookPageFromDocNumber(ByVal DocNumber As String) As DocInfo
     Dim cmdSub As New OleDb.OleDbCommand
     Dim dr As OleDb.OleDbDataReader
@@ -258,6 +267,18 @@ Partial Module modMain
     Next
     Return sb.ToString
   End Function
+
+  Public Structure InstrumentInfo
+    Dim InstrumentID As Integer
+    Dim Instrument As String
+    Dim Book As String
+    Dim BookID As String
+    Dim Page As String
+    Dim Primary As Boolean
+    Dim CanRelease As Boolean
+    Dim HasChanged As Boolean
+    Dim UseAuto As Boolean
+  End Structure
 
   Public Function GetInstrumentByCode(ByVal sCode As String) As InstrumentInfo
     Dim cmdSub As New OleDb.OleDbCommand
@@ -586,6 +607,11 @@ Partial Module modMain
       'DO NOT ALLOW SAVING FROM OUTSIDE
     End Set
   End Property
+
+  Public Structure CityState
+    Dim City As String
+    Dim State As String
+  End Structure
 
   Public Function GetCityStateFromZip(ByVal sZIP As String) As CityState
     Dim cmdSub As New OleDb.OleDbCommand

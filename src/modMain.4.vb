@@ -201,6 +201,16 @@ Partial Module modMain
         Return DocID
     End Function
 
+    Public Structure CustomerInfo
+        Dim CustomerID As Integer
+        Dim Name As String
+        Dim Address1 As String
+        Dim Address2 As String
+        Dim City As String
+        Dim State As String
+        Dim Zip As String
+    End Structure
+
     Public Function FormatAddress(ByVal Address As CustomerInfo) As String
         Dim sTemp As String
 

@@ -85,7 +85,7 @@ Partial Module modMain
                 Catch ex As Exception
                     ' A file that cannot be deleted is logged and skipped, so the database rows
                     ' are still removed.
-                    LogEvent("Failed to delete image while deleting document", ex.Message, EventItemType.Document, DocID)
+                    LogEvent("Failed to delete image while deleting document", ex.Message, EventLogItemType.Document, DocID)
                 End Try
             End If
         End While

@@ -464,6 +464,15 @@ Partial Module modMain
             End If
         End If
     End Sub
+    Public Structure PartyDetails
+        Dim PartyName As String
+        Dim Address1 As String
+        Dim Address2 As String
+        Dim City As String
+        Dim State As String
+        Dim Zip As String
+    End Structure
+
     Public Function GetPartyFromCode(ByVal code As String) As PartyDetails
         Dim DBCon As New OleDbConnection
         Dim cmd As New OleDbCommand

@@ -66,7 +66,7 @@ Partial Module modMain
           Details2 = Details
         End If
 
-        SQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [WorkflowTaskID], [EntryDateTime]) VALUES ('" & SQLSafe(Title) & "', " & UserID & ", " & EventDateTime & ", '" & SQLSafe(Details2) & "', " & EventItemType.Document & ", " & DocID & ", '" & Workstation & "', " & TaskID & ", '" & Now.ToString & "')"
+        SQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [WorkflowTaskID], [EntryDateTime]) VALUES ('" & SQLSafe(Title) & "', " & UserID & ", " & EventDateTime & ", '" & SQLSafe(Details2) & "', " & EventLogItemType.Document & ", " & DocID & ", '" & Workstation & "', " & TaskID & ", '" & Now.ToString & "')"
 
         cmd.CommandText = SQL
         cmd.ExecuteNonQuery()
@@ -106,7 +106,7 @@ Partial Module modMain
         ' Only the placeholder row queued by the previous step has a NULL EventDateTime, so a step
         ' is stamped once; a repeated call matches no row, sets success to False and queues
         ' nothing further.
-        SQL = "UPDATE EventLog SET Title = '" & SQLSafe(Title) & "', UserID = " & UserID & ", EventDateTime = " & EventDateTime & ", Details = '" & SQLSafe(Details2) & "', Workstation = '" & SQLSafe(Workstation) & "' WHERE ItemID = " & DocID & " AND ItemType = " & EventItemType.Document & " AND WorkflowTaskID = " & TaskID & " AND EventDateTime IS NULL"
+        SQL = "UPDATE EventLog SET Title = '" & SQLSafe(Title) & "', UserID = " & UserID & ", EventDateTime = " & EventDateTime & ", Details = '" & SQLSafe(Details2) & "', Workstation = '" & SQLSafe(Workstation) & "' WHERE ItemID = " & DocID & " AND ItemType = " & EventLogItemType.Document & " AND WorkflowTaskID = " & TaskID & " AND EventDateTime IS NULL"
 
         cmd.CommandText = SQL
         If cmd.ExecuteNonQuery = 0 Then
@@ -174,7 +174,7 @@ Partial Module modMain
               Workstation = ""
           End Select
 
-          SQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [WorkflowTaskID], [EntryDateTime]) VALUES ('" & SQLSafe(Title) & "', " & UserID & ", " & EventDateTime & ", '" & SQLSafe(Details2) & "', " & EventItemType.Document & ", " & DocID & ", '" & Workstation & "', " & NextTaskID & ", '" & Now.ToString & "')"
+          SQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [WorkflowTaskID], [EntryDateTime]) VALUES ('" & SQLSafe(Title) & "', " & UserID & ", " & EventDateTime & ", '" & SQLSafe(Details2) & "', " & EventLogItemType.Document & ", " & DocID & ", '" & Workstation & "', " & NextTaskID & ", '" & Now.ToString & "')"
 
           cmd.CommandText = SQL
           cmd.ExecuteNonQuery()
@@ -191,9 +191,9 @@ Partial Module modMain
         Case 1
           'Document Entry Point
           If FromReceipt Then
-            LogEvent("Created", "Document " & DocNumber & " was created via Receipting.", EventItemType.Document, DocID, con, trans)
+            LogEvent("Created", "Document " & DocNumber & " was created via Receipting.", EventLogItemType.Document, DocID, con, trans)
           Else
-            LogEvent("Created", "Document " & DocNumber & " was created via Direct Indexing.", EventItemType.Document, DocID, con, trans)
+            LogEvent("Created", "Document " & DocNumber & " was created via Direct Indexing.", EventLogItemType.Document, DocID, con, trans)
           End If
 
         Case 2
@@ -202,18 +202,18 @@ Partial Module modMain
             'Normal Batched Scanning
             Details = "Images processed through batch scanning."
           End If
-          LogEvent("Modified", Details, EventItemType.Document, DocID)
+          LogEvent("Modified", Details, EventLogItemType.Document, DocID)
 
         Case 3
           'Indexing
 
         Case 4
           'Validation
-          LogEvent("Validated", Details, EventItemType.Document, DocID, con, trans)
+          LogEvent("Validated", Details, EventLogItemType.Document, DocID, con, trans)
 
         Case 5
           'Return
-          LogEvent("Returned", Details, EventItemType.Document, DocID, con, trans)
+          LogEvent("Returned", Details, EventLogItemType.Document, DocID, con, trans)
 
       End Select
 

@@ -1,6 +1,15 @@
 Namespace BrateNo
 Partial Module modMain
 
+    ' Task IDs of the WorkflowTasks rows (1 Created, 2 Scanned, 3 Indexed, 4 Validated, 5 Returned, 6 Exported)
+    Public Enum TaskType
+        ReceiptDocuments = 1
+        ManualIndexing = 2
+        AdvancedIndexing = 3
+        Verification = 4
+        Export = 6
+    End Enum
+
     ' Performs a workflow task completion and removes the item currently connected to the provided task from the user's queue
     Public Sub WorkflowTaskComplete(ByVal db As ServerDataDC, ByVal DocID As Integer, ByVal TaskID As Integer, Optional ByVal FromReceipt As Boolean = False, Optional ByVal Details As String = "")
 
@@ -149,19 +158,19 @@ Partial Module modMain
             Select Case intTaskID
                 Case modMain.TaskType.ReceiptDocuments
                     If Details <> "" Then
-                        LogEvent(db, "Created", Details, modMain.EventItemType.Document, intDocID)
+                        LogEvent(db, "Created", Details, EventLogItemType.Document, intDocID)
                     Else
                         If FromReceipt Then
-                            modMain.LogEvent(db, "Created", "Document " & strDocNum & " was created via Receipting.", modMain.EventItemType.Document, intDocID)
+                            modMain.LogEvent(db, "Created", "Document " & strDocNum & " was created via Receipting.", EventLogItemType.Document, intDocID)
                         Else
-                            modMain.LogEvent(db, "Created", "Document " & strDocNum & " was created via Direct Indexing.", modMain.EventItemType.Document, intDocID)
+                            modMain.LogEvent(db, "Created", "Document " & strDocNum & " was created via Direct Indexing.", EventLogItemType.Document, intDocID)
                         End If
                     End If
                 Case modMain.TaskType.ManualIndexing
                     If Details <> "" Then
-                        LogEvent(db, "Modified", Details, modMain.EventItemType.Document, intDocID)
+                        LogEvent(db, "Modified", Details, EventLogItemType.Document, intDocID)
                     Else
-                        LogEvent(db, "Modified", "Images processed through batch scanning.", modMain.EventItemType.Document, intDocID)
+                        LogEvent(db, "Modified", "Images processed through batch scanning.", EventLogItemType.Document, intDocID)
                     End If
                 Case modMain.TaskType.AdvancedIndexing
             End Select
@@ -232,6 +241,12 @@ Partial Module modMain
 
         Return isBlank
 
+    End Function
+
+    ' Tells whether a byte of stored annotation XMP text may stay in the XML: tab, line feed,
+    ' carriage return and everything from the space up; other control bytes are dropped
+    Public Function IsXmpDataByte(ByVal b As Byte) As Boolean
+        Return b >= 32 OrElse b = 9 OrElse b = 10 OrElse b = 13
     End Function
 
 

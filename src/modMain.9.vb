@@ -425,7 +425,7 @@ Partial Module modMain
 
                 ' The log entry is written in the same transaction, so it is committed together
                 ' with the delete.
-                If logEvent Then LogEvent("Document Deleted", "Document " & doci & " was deleted", EventItemType.Document, docID, c, trans)
+                If logEvent Then modMain.LogEvent("Document Deleted", "Document " & doci & " was deleted", EventLogItemType.Document, docID, c, trans)
 
                 ' A transaction or connection passed in by the caller is never committed or closed
                 ' here. That is left to the caller.

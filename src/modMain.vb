@@ -202,14 +202,14 @@ Partial Module modMain
 
 #Region "EventLog"
     Public Sub LogEvent(ByVal Title As String, ByVal Details As String)
-        LogEvent(Title, Details, EventItemType.None, 0)
+        LogEvent(Title, Details, EventLogItemType.None, 0)
     End Sub
 
     ''' <summary>
     ''' Uses its own connection and transaction and commits at once, so the entry is kept regardless
     ''' of any caller transaction.
     ''' </summary>
-    Public Sub LogEvent(ByVal Title As String, ByVal Details As String, ItemType As EventItemType, ItemID As Integer)
+    Public Sub LogEvent(ByVal Title As String, ByVal Details As String, ItemType As EventLogItemType, ItemID As Integer)
         Dim con As New OleDbConnection
         con.ConnectionString = DBConStr
         con.Open()
@@ -221,7 +221,7 @@ Partial Module modMain
         con.Dispose()
     End Sub
 
-    Public Sub LogEvent(ByVal Title As String, ByVal Details As String, ItemType As EventItemType, ItemID As Integer, con As System.Data.Common.DbConnection, trans As OleDbTransaction)
+    Public Sub LogEvent(ByVal Title As String, ByVal Details As String, ItemType As EventLogItemType, ItemID As Integer, con As System.Data.Common.DbConnection, trans As OleDbTransaction)
 
         Dim cmd As New OleDbCommand
         Dim s As String
@@ -250,7 +250,7 @@ Partial Module modMain
     ''' Only queues the row on the data context. Nothing is written until the caller submits changes
     ''' on db.
     ''' </summary>
-    Public Sub LogEvent(db As ServerDataDC, Title As String, Details As String, ItemType As EventItemType, ItemID As Integer)
+    Public Sub LogEvent(db As ServerDataDC, Title As String, Details As String, ItemType As EventLogItemType, ItemID As Integer)
         Dim el As New EventLog
         el.Title = Title
         el.UserID = CurrentUser.UserID
@@ -428,6 +428,47 @@ Partial Module modMain
         cmd.ExecuteNonQuery()
         cmd.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' True when the user's LockDeptFilter flag is set: the start page then keeps its department
+    ''' filter on "All Depts".
+    ''' </summary>
+    Public Function DoFilterLock(ByVal UserID As Long) As Boolean
+        Dim cmd As New OleDbCommand
+        Dim result As String
+
+        cmd.Connection = conMain
+        cmd.CommandText = "SELECT LockDeptFilter FROM Users WHERE UserID = ?"
+        cmd.Parameters.AddWithValue("?", UserID)
+        result = cmd.ExecuteScalar() & ""
+        cmd.Dispose()
+
+        ' The bit column comes back as Boolean; Null or a missing user gives "" and so False.
+        Return result = "True"
+    End Function
+
+    ''' <summary>
+    ''' The user's department IDs from UserDept, comma separated for an IN (...) list. A user with
+    ''' no department gives "0", which matches no department.
+    ''' </summary>
+    Public Function GetDeptListByUser(ByVal UserID As Long) As String
+        Dim cmd As New OleDbCommand
+        Dim r As OleDbDataReader
+        Dim ids As New List(Of String)
+
+        cmd.Connection = conMain
+        cmd.CommandText = "SELECT DeptID FROM UserDept WHERE UserID = ?"
+        cmd.Parameters.AddWithValue("?", UserID)
+        r = cmd.ExecuteReader()
+        While r.Read
+            ids.Add(CStr(Val(r("DeptID") & "")))
+        End While
+        r.Close()
+        cmd.Dispose()
+
+        If ids.Count = 0 Then Return "0"
+        Return String.Join(", ", ids)
+    End Function
 
 #End Region
 
@@ -618,6 +659,11 @@ Partial Module modMain
 
 #Region "SQL"
 
+    Public Enum DataServer
+        MSSQL
+        Jet
+    End Enum
+
     Public Function SQLSafe(ByVal sIn As String, Optional ByVal bEscapeWildcards As Boolean = False) As String
         Dim t As String
         t = sIn & ""
@@ -672,6 +718,55 @@ Partial Module modMain
         Dim AutoEnabled As Boolean
         Dim NextAvailPage As Integer
         Dim MaxPagesReached As Boolean
+    End Structure
+
+    Public Structure LegalInfo
+        Dim CityID As Integer
+        Dim City As String
+        Dim SubdivisionID As Integer
+        Dim Subdivision As String
+        Dim Lot As String
+        Dim Block As String
+        Dim Twp As String
+        Dim Rge As String
+        Dim Sec As String
+        Dim Abstract As String
+        Dim Survey As String
+        Dim Legal As String
+        Dim LegalCompare As Integer
+        Dim Custom1 As String
+        Dim Custom2 As String
+        Dim Custom3 As String
+        Dim Notes As String
+        Dim Page As Integer
+        Dim Sort As Integer
+    End Structure
+
+    Public Structure RelatedDocInfo
+        Dim DocID As Integer
+        Dim DocNumber As String
+        Dim Book As String
+        Dim Page As String
+        Dim InstrumentType As String
+        Dim Released As Boolean
+        Dim FullRelease As Boolean
+        Dim PartialRelease As Boolean
+        Dim Sort As Integer
+    End Structure
+
+    Public Structure ClassInfo
+        Dim ClassID As Long
+        Dim ClassName As String
+    End Structure
+
+    Public Structure FeeItem
+        Dim FeeItemID As Integer
+        Dim FeeName As String
+        Dim Formula As String
+        Dim AccountID As Integer
+        Dim AccountName As String
+        Dim LabelCode As String
+        Dim Active As Boolean
     End Structure
 
     Public Function GetAutoBook(ByVal InstrumentID As Integer, ByVal PageCount As Integer, ByVal con As OleDbConnection, ByVal trans As OleDbTransaction) As AutoBookInfo
@@ -763,15 +858,16 @@ Partial Module modMain
     End Function
 
     Public Enum DocOpenSource
-        Unspecified = 0
+        NotSpecified = 0
         IndexQueue = 1
         ReturnQueue = 2
         ScanQueue = 3
         ValidationQueue = 4
         OtherWorkflow = 5
         IndexStack = 6
-        SearchResults = 7
+        Search = 7
         ScanStack = 8
+        Grid = 9
     End Enum
 
     Function OpenDocument(iDocID As Integer, Source As DocOpenSource) As frmDocument

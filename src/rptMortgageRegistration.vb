@@ -51,6 +51,19 @@ Partial Public Class rptMortgageRegistration
     Friend WithEvents Shape1 As DataDynamics.ActiveReports.Shape
     Friend WithEvents Line49 As DataDynamics.ActiveReports.Line
 
+    ''' <summary>
+    ''' The certification date, printed as the date submitted.
+    ''' </summary>
+    Public sDate As String
+    Private dTotalIndebtedness As Decimal
+    Private dTotalMortgageRegFees As Decimal
+    Private dTotalHeritageFees As Decimal
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
 #Region "Other methods"
 
     Public Sub LoadData(ByVal StartDate As Date, ByVal EndDate As Date)

@@ -14,6 +14,10 @@ Partial Public Class rptScheduleBmh
     ''' Must be set before the report runs. The default of False hides both party labels and fields.
     ''' </summary>
     Public bShowParties As Boolean
+    ''' <summary>
+    ''' The record date of the document the report was opened over, when it was.
+    ''' </summary>
+    Public dtRecordDate As Date
 
     ''' <summary>
     ''' Opens its own connection for each detail record, and every query below reuses this one

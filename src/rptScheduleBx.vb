@@ -9,6 +9,10 @@ Partial Public Class rptScheduleBx
     Friend WithEvents txtAddAssessor As DataDynamics.ActiveReports.TextBox
 
     Public bShowParties As Boolean
+    ''' <summary>
+    ''' The record date of the document the report was opened over, when it was.
+    ''' </summary>
+    Public dtRecordDate As Date
 
     ''' <summary>
     ''' Fills one detail row for the document whose ID is in txtDocID. All queries share one

@@ -12,7 +12,7 @@ Namespace BrateNo.DocImaging
         Function NextPage() As Boolean
         Function PreviousPage() As Boolean
         Function GoToPage(page As Integer) As Boolean
-        Function GetImage(page As Integer) As Image
-        Function GetCurrentImage() As Image
+        Function GetImage(page As Integer) As System.Drawing.Image
+        Function GetCurrentImage() As System.Drawing.Image
     End Interface
 End Namespace

@@ -9,7 +9,7 @@ Namespace BrateNo.DocImaging
     Public Class ImageSource
         Implements IImageSource
 
-        Private _image As Image
+        Private _image As System.Drawing.Image
         Private Const _defaultMode As ImageSourceModes = ImageSourceModes.CacheToDisk
         Private _sourceType As ImageSourceTypeEnum
         Private _sourceMode As ImageSourceModes
@@ -43,11 +43,11 @@ Namespace BrateNo.DocImaging
 
             ' The decoded image is disposed below, after it has been saved to disk or copied into
             ' _image.
-            Dim img As Image = Image.FromStream(stream)
+            Dim img As System.Drawing.Image = System.Drawing.Image.FromStream(stream)
             Select Case mode
                 Case ImageSourceModes.CacheToDisk
                     CacheToDisk(img)
-                Case ImageSourceModes.CacheToMemory
+                Case ImageSourceModes.KeepInMemory
                     _image = New Bitmap(img)
                 Case ImageSourceModes.LinkToSourceFile
                     Throw New ArgumentException("Can't link to source file on stream", "mode")
@@ -65,7 +65,7 @@ Namespace BrateNo.DocImaging
                 Case ImageSourceModes.CacheToDisk
                     ' A copy is saved, so the caller keeps ownership of the bitmap it passed in.
                     CacheToDisk(New Bitmap(image))
-                Case ImageSourceModes.CacheToMemory
+                Case ImageSourceModes.KeepInMemory
                     _image = New Bitmap(image)
                 Case ImageSourceModes.LinkToSourceFile
                     Throw New ArgumentException("Can't link to source file on in-memory image", "mode")
@@ -76,7 +76,7 @@ Namespace BrateNo.DocImaging
         Public Function GetImage() As System.Drawing.Bitmap Implements IImageSource.GetImage
             Dim ret As Bitmap
             ' With no in-memory image the page was cached to disk, and each call loads a new
-            ' Bitmap from that file. CacheToMemory returns the same instance every time, so a
+            ' Bitmap from that file. KeepInMemory returns the same instance every time, so a
             ' caller disposing it breaks later calls.
             If _image Is Nothing Then
                 ret = System.Drawing.Image.FromFile(_filename)

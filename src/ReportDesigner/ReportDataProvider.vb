@@ -276,7 +276,7 @@ Namespace BrateNo.ReportDesigner
       End Get
     End Property
 
-    Protected ReadOnly Property ChildReports() As Dictionary(Of String, IReportable)
+    Protected ReadOnly Property ChildReports() As Dictionary(Of String, IReportable) Implements IReportable.ChildReports
       Get
         Dim childDict As New Dictionary(Of String, IReportable)
 
@@ -392,7 +392,7 @@ Namespace BrateNo.ReportDesigner
       End Get
     End Property
 
-    Public ReadOnly Property ChildReports() As System.Collections.Generic.Dictionary(Of String, IReportable)
+    Public ReadOnly Property ChildReports() As System.Collections.Generic.Dictionary(Of String, IReportable) Implements IReportable.ChildReports
       Get
         Return Nothing
       End Get

@@ -93,7 +93,7 @@ Public Class TorrensMemorialReport
         End Get
     End Property
 
-    Public ReadOnly Property ChildReports() As Dictionary(Of String, IReportable)
+    Public ReadOnly Property ChildReports() As Dictionary(Of String, IReportable) Implements IReportable.ChildReports
         Get
             Return Nothing
         End Get

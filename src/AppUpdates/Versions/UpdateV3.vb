@@ -31,7 +31,7 @@ Namespace BrateNo.AppUpdates.Versions
       ' Labels
       Dim labels As IEnumerable(Of LabelContract) = LabelController.GetUserDefinedLabelDefinitions()
       For Each label as LabelContract in labels
-        Dim path As String = label.FileName
+        Dim path As String = label.RelativeFilePath
         ' Drops "Labels\" and then every other backslash, so "Labels\Sub\a.lbl" becomes
         ' "Suba.lbl". Replace removes all matches in one pass.
         path = path.Replace("Labels\", String.Empty)
@@ -39,7 +39,7 @@ Namespace BrateNo.AppUpdates.Versions
           path = path.Replace("\", String.Empty)
         End While
 
-        label.FileName = path
+        label.RelativeFilePath = path
       Next
       ' Saved once, after all labels are changed.
       LabelController.SaveDefinitions(labels)

@@ -18,7 +18,7 @@ Namespace BrateNo.Automation.Documents
     Private _pageNumber As Integer = 0
     Private _recordDate As Date? = Nothing
     Private _departmentId As Integer = 0
-    Private _image As Drawing.Image = Nothing
+    Private _image As System.Drawing.Image = Nothing
 
 #End Region
 
@@ -78,11 +78,11 @@ Namespace BrateNo.Automation.Documents
       End Set
     End Property
 
-    Public Property Image As Drawing.Image
+    Public Property Image As System.Drawing.Image
       Get
         Return _image
       End Get
-      Set(value As Drawing.Image)
+      Set(value As System.Drawing.Image)
         _image = value
       End Set
     End Property

@@ -96,7 +96,7 @@ Namespace BrateNo.Automation.Receipts
 
             Dim query = From fi In dc.FeeInputs Order By fi.SortOrder
 
-            For Each input In query
+            For Each input As Global.BrateNo.FeeInput In query
                 allInputs.Add(New FeeInput With {.Code = input.Code, .FeeInputID = input.FeeInputID, .InternalType = input.InternalType, .MaxLength = input.MaxLength, .Name = input.Name, .SortOrder = input.SortOrder, .Type = input.Type})
             Next
 
@@ -130,7 +130,7 @@ Namespace BrateNo.Automation.Receipts
 
         End Function
 
-        Private Function CalculateFees() As Decimal
+        Friend Function CalculateFees() As Decimal
 
             Dim mcE As New ExpEval.mcCalc
 

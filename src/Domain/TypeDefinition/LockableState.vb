@@ -6,11 +6,11 @@ Namespace BrateNo.Domain.TypeDefinition
 		''' <summary>
 		''' Specifies a locked state.  Lock method will be called.
 		''' </summary>
-		Lock = 1
+		Locked = 1
 
 		''' <summary>
 		''' Specifies an unlock state.  Unlock method will be called.
 		''' </summary>
-		Unlock = 2
+		Unlocked = 2
 	End Enum
 End Namespace

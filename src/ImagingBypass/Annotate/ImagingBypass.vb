@@ -69,7 +69,7 @@ Namespace BrateNo.ImagingBypass.Imaging
 ''' <summary>
 ''' Holds no pixel data, and every operation returns at once.
 ''' </summary>
-Public Class AtalaImage
+Partial Public Class AtalaImage
     Implements IDisposable
 
     Friend Resolution As Dpi

@@ -4,13 +4,7 @@ Namespace BrateNo.ImagingBypass.Imaging
     ''' <summary>
     ''' Every member does nothing or returns a fixed value: no pixels, no annotations.
     ''' </summary>
-    Public Class AtalaImage
-        Public Sub Dispose()
-        End Sub
-
-        Public Sub [Dispose](disposing As Boolean)
-        End Sub
-
+    Partial Public Class AtalaImage
         ''' <summary>
         ''' Always False, so callers that check this first never reach BurnAnnotations.
         ''' </summary>

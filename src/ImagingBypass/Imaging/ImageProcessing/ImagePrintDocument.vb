@@ -1,4 +1,5 @@
 Imports System.Drawing.Printing
+Imports BrateNo.ImagingBypass.Imaging.WinControls
 
 Namespace BrateNo.ImagingBypass.Imaging.ImageProcessing
     ''' <summary>

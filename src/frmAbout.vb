@@ -1,0 +1,13 @@
+Namespace BrateNo
+''' <summary>
+''' About box of the Help menu: product, version and the database in use.
+''' </summary>
+Public Class frmAbout
+
+    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        lblVersion.Text = "Version " & Application.ProductVersion
+        lblServer.Text = conMain.DataSource
+        lblDatabase.Text = conMain.Database
+    End Sub
+End Class
+End Namespace

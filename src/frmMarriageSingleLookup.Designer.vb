@@ -1,0 +1,84 @@
+Namespace BrateNo
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMarriageSingleLookup
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.LookupValueControl = New MarriageLicenseModule.LookupValueControl()
+        Me.btnCancel = New System.Windows.Forms.Button()
+        Me.btnOkay = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'LookupValueControl
+        '
+        Me.LookupValueControl.Location = New System.Drawing.Point(3, 2)
+        Me.LookupValueControl.Name = "LookupValueControl"
+        Me.LookupValueControl.Size = New System.Drawing.Size(223, 60)
+        Me.LookupValueControl.TabIndex = 0
+        '
+        'btnCancel
+        '
+        Me.btnCancel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.Location = New System.Drawing.Point(147, 67)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(75, 23)
+        Me.btnCancel.TabIndex = 2
+        Me.btnCancel.Text = "Cancel"
+        Me.btnCancel.UseVisualStyleBackColor = True
+        '
+        'btnOkay
+        '
+        Me.btnOkay.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnOkay.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnOkay.Location = New System.Drawing.Point(66, 67)
+        Me.btnOkay.Name = "btnOkay"
+        Me.btnOkay.Size = New System.Drawing.Size(75, 23)
+        Me.btnOkay.TabIndex = 1
+        Me.btnOkay.Text = "OK"
+        Me.btnOkay.UseVisualStyleBackColor = True
+        '
+        'frmMarriageSingleLookup
+        '
+        Me.AcceptButton = Me.btnOkay
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.btnCancel
+        Me.ClientSize = New System.Drawing.Size(234, 102)
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.btnOkay)
+        Me.Controls.Add(Me.LookupValueControl)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmMarriageSingleLookup"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Edit Lookup Value"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents LookupValueControl As MarriageLicenseModule.LookupValueControl
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOkay As System.Windows.Forms.Button
+End Class
+End Namespace

@@ -1,0 +1,244 @@
+Imports System.Data.OleDb
+
+Namespace BrateNo
+''' <summary>
+''' Takes the payments of the receipt that owns it (frmReceipt): payment type, reference and
+''' amount per payment, the total paid against the receipt total, and the change due with the
+''' payment type it is given back in. The payments are edited on a copy of the receipt's dtPayments
+''' and written back on OK, with the change in dChange and sChangeType; Cancel leaves the receipt as
+''' it was. In EditMode (an existing receipt) a payment may be negative, a refund.
+''' </summary>
+Public Class frmReceiptPayment
+
+    Public ReceiptTotal As Decimal
+    Public dChange As Decimal
+    Public sChangeType As String
+    Public EditMode As Boolean
+    Public PrintLabels As Boolean
+
+    Private _overrideLabels As Boolean
+    Private _payments As DataTable
+    Private _paymentTypes As New DataTable
+
+    ''' <summary>
+    ''' True when the user changed the return-label choice offered.
+    ''' </summary>
+    Public ReadOnly Property OverrideLabels() As Boolean
+        Get
+            Return _overrideLabels
+        End Get
+    End Property
+
+    Private ReadOnly Property Receipt() As frmReceipt
+        Get
+            Return CType(Me.Owner, frmReceipt)
+        End Get
+    End Property
+
+    Private Sub frmReceiptPayment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        _payments = Receipt.dtPayments.Copy()
+
+        LoadPaymentTypes()
+        lblReceiptTotal.Text = Format(ReceiptTotal, "Currency")
+        chkPrintReturnLabels.Checked = PrintLabels
+
+        ShowPayments()
+        If sChangeType & "" <> "" And cboChangeType.Items.Count > 0 Then
+            SelectByName(cboChangeType, sChangeType)
+        End If
+        SuggestAmount()
+    End Sub
+
+    Private Sub LoadPaymentTypes()
+        Dim da As New OleDbDataAdapter("SELECT * FROM PaymentTypes ORDER BY [Name]", conMain)
+        da.Fill(_paymentTypes)
+        da.Dispose()
+
+        cboPaymentType.DataSource = _paymentTypes
+        cboPaymentType.DisplayMember = "Name"
+        cboPaymentType.ValueMember = "PaymentTypeID"
+
+        Dim refunds As DataTable = _paymentTypes.Clone()
+        For Each dr As DataRow In _paymentTypes.Rows
+            If Flag(dr, "Refund") Then refunds.ImportRow(dr)
+        Next
+        cboChangeType.DataSource = refunds
+        cboChangeType.DisplayMember = "Name"
+        cboChangeType.ValueMember = "PaymentTypeID"
+
+        ' A receipt for an account customer starts on the charge default type, any other on the
+        ' non-charge default; the default refund type takes the change.
+        Dim defaultColumn As String = If(Val(Receipt.ciCustomer.CustomerID & "") > 0, "ChargeDefault", "NonChargeDefault")
+        For Each dr As DataRow In _paymentTypes.Rows
+            If Flag(dr, defaultColumn) Then SelectByName(cboPaymentType, dr("Name") & "")
+            If Flag(dr, "DefaultRefund") And Flag(dr, "Refund") Then SelectByName(cboChangeType, dr("Name") & "")
+        Next
+    End Sub
+
+    Private Shared Function Flag(ByVal dr As DataRow, ByVal column As String) As Boolean
+        If Not dr.Table.Columns.Contains(column) Then Return False
+        If IsDBNull(dr(column)) Then Return False
+        Return CBool(dr(column))
+    End Function
+
+    Private Shared Sub SelectByName(ByVal cbo As ComboBox, ByVal name As String)
+        For i As Integer = 0 To cbo.Items.Count - 1
+            If String.Equals(cbo.GetItemText(cbo.Items(i)), name, StringComparison.OrdinalIgnoreCase) Then
+                cbo.SelectedIndex = i
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Function SelectedPaymentType() As DataRow
+        If cboPaymentType.SelectedIndex < 0 Then Return Nothing
+        Return CType(cboPaymentType.SelectedItem, DataRowView).Row
+    End Function
+
+    Private Sub cboPaymentType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPaymentType.SelectedIndexChanged
+        Dim dr As DataRow = SelectedPaymentType()
+        ' A blank reference caption falls back to "Reference:", as on the POA form.
+        If dr Is Nothing OrElse dr("Reference") & "" = "" Then
+            lblReference.Text = "Reference:"
+        Else
+            lblReference.Text = dr("Reference") & ":"
+        End If
+    End Sub
+
+    Private Function TotalPaid() As Decimal
+        Dim total As Decimal = 0
+        For Each dr As DataRow In _payments.Rows
+            total += CDec(Val(dr("Amount") & ""))
+        Next
+        Return total
+    End Function
+
+    Private Sub ShowPayments()
+        Dim itm As ListViewItem
+
+        lvwPayments.BeginUpdate()
+        lvwPayments.Items.Clear()
+        For Each dr As DataRow In _payments.Rows
+            itm = New ListViewItem(CStr(dr("PaymentType") & ""))
+            itm.SubItems.Add(Format(CDec(Val(dr("Amount") & "")), "Currency"))
+            itm.SubItems.Add(CStr(dr("Reference") & ""))
+            itm.Tag = dr
+            lvwPayments.Items.Add(itm)
+        Next
+        lvwPayments.EndUpdate()
+
+        Dim paid As Decimal = TotalPaid()
+        Dim change As Decimal = Math.Max(paid - ReceiptTotal, 0)
+
+        lblTotalPaid.Text = Format(paid, "Currency")
+        lblBalance.Text = Format(Math.Max(ReceiptTotal - paid, 0), "Currency")
+        lblChange.Text = Format(change, "Currency")
+        cboChangeType.Enabled = (change > 0)
+        btnDelete.Enabled = (lvwPayments.SelectedItems.Count = 1)
+    End Sub
+
+    ''' <summary>
+    ''' Offers the balance still due as the next amount.
+    ''' </summary>
+    Private Sub SuggestAmount()
+        Dim due As Decimal = ReceiptTotal - TotalPaid()
+        If due > 0 Then
+            txtAmount.Text = Format(due, "0.00")
+        Else
+            txtAmount.Text = ""
+        End If
+        txtAmount.SelectAll()
+    End Sub
+
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        AddPayment()
+    End Sub
+
+    Private Sub txtAmount_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAmount.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            AddPayment()
+        End If
+    End Sub
+
+    Public Sub AddPayment()
+        Dim payType As DataRow = SelectedPaymentType()
+
+        If payType Is Nothing Then
+            MessageBox.Show("Please select a payment type.", "Payment Type", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            cboPaymentType.Select()
+        ElseIf Not IsNumeric(txtAmount.Text) Then
+            MessageBox.Show("Please enter a numeric value.", "Payment Amount", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            txtAmount.Focus()
+        ElseIf CDec(txtAmount.Text) = 0 Or (CDec(txtAmount.Text) < 0 And Not EditMode) Then
+            MessageBox.Show("Please enter an amount greater than zero.", "Payment Amount", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            txtAmount.Focus()
+        ElseIf Flag(payType, "RefRequired") And txtReference.Text.Trim = "" Then
+            MessageBox.Show("Reference field is required.  Please enter the reference info.", "Payment Reference", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            txtReference.Focus()
+        Else
+            ' IDs stay unique, so the receipt's change log can match payments by ID.
+            Dim nextID As Integer = 1
+            For Each dr As DataRow In _payments.Rows
+                nextID = Math.Max(nextID, CInt(Val(dr("PaymentID") & "")) + 1)
+            Next
+
+            Dim drNew As DataRow = _payments.NewRow
+            drNew("PaymentID") = nextID
+            drNew("PaymentTypeID") = payType("PaymentTypeID")
+            drNew("PaymentType") = payType("Name") & ""
+            drNew("Amount") = CSng(CDec(txtAmount.Text))
+            drNew("Reference") = txtReference.Text
+            _payments.Rows.Add(drNew)
+
+            txtReference.Text = ""
+            ShowPayments()
+            SuggestAmount()
+            txtAmount.Focus()
+        End If
+    End Sub
+
+    Private Sub lvwPayments_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwPayments.SelectedIndexChanged
+        btnDelete.Enabled = (lvwPayments.SelectedItems.Count = 1)
+    End Sub
+
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        If lvwPayments.SelectedItems.Count = 1 Then
+            _payments.Rows.Remove(CType(lvwPayments.SelectedItems(0).Tag, DataRow))
+            ShowPayments()
+            SuggestAmount()
+        End If
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Dim change As Decimal = Math.Max(TotalPaid() - ReceiptTotal, 0)
+
+        If change > 0 And cboChangeType.SelectedIndex < 0 Then
+            MessageBox.Show("Please select the payment type the change is given in.", "Change", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            cboChangeType.Select()
+            Exit Sub
+        End If
+
+        dChange = change
+        If change > 0 Then
+            sChangeType = cboChangeType.Text
+        Else
+            sChangeType = ""
+        End If
+        _overrideLabels = (chkPrintReturnLabels.Checked <> PrintLabels)
+
+        ' The receipt's own table keeps its columns and binding; only its rows are replaced.
+        With Receipt
+            .dtPayments.Rows.Clear()
+            For Each dr As DataRow In _payments.Rows
+                .dtPayments.ImportRow(dr)
+            Next
+            .dChange = dChange
+            .sChangeType = sChangeType
+        End With
+
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+End Class
+End Namespace

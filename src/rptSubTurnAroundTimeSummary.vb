@@ -1,0 +1,47 @@
+Namespace BrateNo
+''' <summary>
+''' The number of documents not yet returned for each record date, by month, with month and range
+''' totals. It runs as a report of its own, and its pages follow those of rptTurnAroundTimeSummary.
+''' </summary>
+Public Class rptSubTurnAroundTimeSummary
+
+    Public CriteriaString As String
+    Public DoShading As Boolean
+
+    Private mRow As Integer
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub rptSubTurnAroundTimeSummary_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+        lblCountyName.Text = GetOption("county_name")
+        lblDate.Text = Format(Now, "Long Date") & " " & Format(Now, "Short Time")
+        lblCriteria.Text = CriteriaString
+        mRow = 0
+    End Sub
+
+    Private Sub GroupHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupHeader1.Format
+        mRow = 0
+    End Sub
+
+    Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
+        mRow += 1
+        If DoShading Then
+            If mRow Mod 2 = 0 Then
+                Detail.BackColor = Color.FromArgb(220, 220, 220)
+            Else
+                Detail.BackColor = Color.White
+            End If
+        Else
+            Line1.Visible = True
+        End If
+    End Sub
+
+    Private Sub PageFooter_BeforePrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageFooter.BeforePrint
+        txtPageOf.Text = "Page " & txtPage.Text & " of " & txtPageCount.Text
+    End Sub
+
+End Class
+End Namespace

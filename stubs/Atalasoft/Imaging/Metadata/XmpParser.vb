@@ -1,0 +1,20 @@
+' Stand-in for the imaging toolkit's metadata reader (Atalasoft.Imaging.Metadata): reads the XMP packet that a
+' TIFF file carries in tag 700, through BitMiracle.LibTiff.NET.
+Imports System.IO
+
+Namespace Atalasoft.Imaging.Metadata
+
+    Public Class XmpParser
+        ''' <summary>
+        ''' The XMP packet of the file's first page, or Nothing when the file is no TIFF or has none.
+        ''' </summary>
+        Public Function BytesFromImage(fileName As String) As Byte()
+            Using fs As New FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                Dim ms As MemoryStream = ImageFile.ReadAll(fs)
+                If Not ImageFile.IsTiff(ms) Then Return Nothing
+                Return Codec.TiffCodec.ReadXmp(ms)
+            End Using
+        End Function
+    End Class
+
+End Namespace

@@ -1,0 +1,162 @@
+' Stands in for: System.Data.OleDb (the SQLOLEDB provider the program opens with DBConStr). Mono's own
+' OleDbConnection throws NotImplementedException; these classes reach the local MariaDB of stubs/sqlserver through
+' the SqlServerStandIn classes (MySqlConnector). Parameters bind in order to the ? markers, as OLE DB binds them.
+Imports System.Data.Common
+Imports MySqlConnector
+Imports SqlServerStandIn
+
+Namespace System.Data.OleDb
+
+    Public NotInheritable Class OleDbConnection
+        Inherits StandInConnection
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(connectionString As String)
+            Me.ConnectionString = connectionString
+        End Sub
+
+        ''' <summary>Updates State; the stand-in's State always reads the connection as it is.</summary>
+        Public Sub ResetState()
+        End Sub
+
+        Public Shadows Function BeginTransaction() As OleDbTransaction
+            Return CType(BeginDbTransaction(IsolationLevel.Unspecified), OleDbTransaction)
+        End Function
+
+        Public Shadows Function CreateCommand() As OleDbCommand
+            Return New OleDbCommand("", Me)
+        End Function
+
+        Protected Overrides Function CreateDbCommand() As DbCommand
+            Return CreateCommand()
+        End Function
+
+        Friend Overrides Function NewTransaction(inner As MySqlTransaction) As StandInTransaction
+            Return New OleDbTransaction(Me, inner)
+        End Function
+    End Class
+
+    Public NotInheritable Class OleDbCommand
+        Inherits StandInCommand
+
+        Public Sub New()
+            MyBase.New(New OleDbParameterCollection)
+        End Sub
+
+        Public Sub New(cmdText As String)
+            Me.New()
+            CommandText = cmdText
+        End Sub
+
+        Public Sub New(cmdText As String, connection As OleDbConnection)
+            Me.New(cmdText)
+            Me.Connection = connection
+        End Sub
+
+        Public Shadows Property Connection As OleDbConnection
+            Get
+                Return CType(DbConnection, OleDbConnection)
+            End Get
+            Set(value As OleDbConnection)
+                DbConnection = value
+            End Set
+        End Property
+
+        Public Shadows Property Transaction As OleDbTransaction
+            Get
+                Return CType(DbTransaction, OleDbTransaction)
+            End Get
+            Set(value As OleDbTransaction)
+                DbTransaction = value
+            End Set
+        End Property
+
+        Public Shadows ReadOnly Property Parameters As OleDbParameterCollection
+            Get
+                Return CType(DbParameterCollection, OleDbParameterCollection)
+            End Get
+        End Property
+
+        Public Shadows Function ExecuteReader() As OleDbDataReader
+            Return CType(ExecuteDbDataReader(CommandBehavior.Default), OleDbDataReader)
+        End Function
+
+        Friend Overrides ReadOnly Property Positional As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
+        Friend Overrides Function NewReader(inner As MySqlDataReader) As StandInDataReader
+            Return New OleDbDataReader(inner)
+        End Function
+    End Class
+
+    Public NotInheritable Class OleDbParameter
+        Inherits StandInParameter
+    End Class
+
+    Public NotInheritable Class OleDbParameterCollection
+        Inherits StandInParameterCollection
+
+        Friend Sub New()
+        End Sub
+
+        Public Function AddWithValue(parameterName As String, value As Object) As OleDbParameter
+            Return CType(AddNew(parameterName, value), OleDbParameter)
+        End Function
+
+        Friend Overrides Function NewParameter() As StandInParameter
+            Return New OleDbParameter
+        End Function
+    End Class
+
+    Public NotInheritable Class OleDbDataReader
+        Inherits StandInDataReader
+
+        Friend Sub New(inner As MySqlDataReader)
+            MyBase.New(inner)
+        End Sub
+    End Class
+
+    Public NotInheritable Class OleDbTransaction
+        Inherits StandInTransaction
+
+        Friend Sub New(connection As OleDbConnection, inner As MySqlTransaction)
+            MyBase.New(connection, inner)
+        End Sub
+
+        Public Shadows ReadOnly Property Connection As OleDbConnection
+            Get
+                Return CType(DbConnection, OleDbConnection)
+            End Get
+        End Property
+    End Class
+
+    Public NotInheritable Class OleDbDataAdapter
+        Inherits DbDataAdapter
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(selectCommand As OleDbCommand)
+            Me.SelectCommand = selectCommand
+        End Sub
+
+        Public Sub New(selectCommandText As String, selectConnection As OleDbConnection)
+            Me.SelectCommand = New OleDbCommand(selectCommandText, selectConnection)
+        End Sub
+
+        Public Shadows Property SelectCommand As OleDbCommand
+            Get
+                Return CType(MyBase.SelectCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.SelectCommand = value
+            End Set
+        End Property
+    End Class
+
+End Namespace

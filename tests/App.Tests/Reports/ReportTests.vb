@@ -1,0 +1,257 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports BrateNo
+
+Namespace Reports
+    ''' <summary>
+    ''' The program's reports run from their criteria forms or builders on rows made in the database: the
+    ''' pages they give must carry those rows and their totals.
+    ''' </summary>
+    <Collection("Database")>
+    Public Class ReportTests
+
+        ''' <summary>
+        ''' The text on the pages of the preview window that a criteria form opened (the report's Document
+        ''' as exported), after which the window is closed.
+        ''' </summary>
+        Private Shared Function PreviewText(ByVal title As String) As String
+            Dim preview = Application.OpenForms.OfType(Of frmPreview)().LastOrDefault(Function(f) f.Text = title)
+            Assert.True(preview IsNot Nothing, "No preview window """ & title & """ was opened.")
+            Dim text = PageText(preview.arView.Document)
+            preview.Close()
+            Return text
+        End Function
+
+        Private Shared Function PageText(ByVal document As DataDynamics.ActiveReports.Document.Document) As String
+            Assert.True(document.Pages.Count > 0, "The report has no pages.")
+            Dim file = Path.GetTempFileName()
+            Try
+                Dim export As New DataDynamics.ActiveReports.Export.Rtf.RtfExport
+                export.Export(document, file)
+                Return IO.File.ReadAllText(file)
+            Finally
+                IO.File.Delete(file)
+            End Try
+        End Function
+
+        Private Shared Function NewID(ByVal db As TestDatabase, ByVal table As String, ByVal key As String) As Integer
+            Return CInt(db.Scalar("SELECT MAX(" & key & ") FROM " & table))
+        End Function
+
+        Private Shared Function AddDocument(ByVal db As TestDatabase, ByVal number As String, ByVal recorded As Date, ByVal instrumentID As Integer, ByVal grantor As String) As Integer
+            db.Execute("INSERT INTO Documents (DocNumber, DepartmentID, RecordDateTime, DocumentDate, Pages) VALUES (?, ?, ?, ?, ?)", number, 1, recorded, recorded.Date, 2)
+            Dim docID = NewID(db, "Documents", "DocID")
+            db.Execute("INSERT INTO DocInstruments (DocID, InstrumentID, IsPrimary) VALUES (?, ?, ?)", docID, instrumentID, True)
+            db.Execute("INSERT INTO Parties (DocID, PartyName, PartyType, SortOrder) VALUES (?, ?, ?, ?)", docID, grantor, 1, 1)
+            Return docID
+        End Function
+
+        Private Shared Function AddInstrument(ByVal db As TestDatabase, ByVal code As String, ByVal name As String, ByVal active As Boolean) As Integer
+            db.Execute("INSERT INTO Instruments (Code, Name, IsDocumentType, Active) VALUES (?, ?, ?, ?)", code, name, True, active)
+            Return NewID(db, "Instruments", "InstrumentID")
+        End Function
+
+        Private Shared Function AddReceipt(ByVal db As TestDatabase, ByVal number As String, ByVal type As String, ByVal dated As Date, ByVal customerID As Integer, ByVal drawerID As Integer) As Integer
+            db.Execute("INSERT INTO Receipts (CashDrawerID, UserID, ReceiptNumber, Type, ReceiptDateTime, CustomerID, CustomerName, Void, Memo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                       drawerID, modMain.CurrentUser.UserID, number, type, dated, customerID, "Acme Title", False, "")
+            Return NewID(db, "Receipts", "ReceiptID")
+        End Function
+
+        Private Shared Function AddItem(ByVal db As TestDatabase, ByVal receiptID As Integer, ByVal docID As Object, ByVal description As String, ByVal fee As Decimal) As Integer
+            db.Execute("INSERT INTO ReceiptItems (ReceiptID, DocID, Description, ChargeTotal, DepartmentID) VALUES (?, ?, ?, ?, ?)", receiptID, docID, description, fee, 1)
+            Return NewID(db, "ReceiptItems", "ReceiptItemID")
+        End Function
+
+        ''' <summary>A transaction as the receipt form writes it: charges negative, payments positive.</summary>
+        Private Shared Sub AddTransaction(ByVal db As TestDatabase, ByVal receiptID As Integer, ByVal itemID As Object, ByVal docID As Object, ByVal accountID As Object, ByVal amount As Decimal,
+                                          ByVal paymentType As String, ByVal transactionType As String, Optional ByVal reference As String = "", Optional ByVal poaReceiptID As Integer = 0)
+            db.Execute("INSERT INTO Transactions (ReceiptID, ReceiptItemID, DocumentID, AccountID, Amount, PaymentType, TransactionType, PaymentReference, POAReceiptID, Void) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                       receiptID, itemID, docID, accountID, amount, paymentType, transactionType, reference, poaReceiptID, False)
+        End Sub
+
+        <Fact>
+        Public Sub InstrumentListShowsTheActiveInstrumentsWithTheirBookType()
+            Using db = TestDatabase.Create("Reports_instrument_list")
+                Assert.True(db.LogIn())
+                db.Execute("INSERT INTO BookTypes (TypeName) VALUES (?)", "Official Records")
+                AddInstrument(db, "ZQD", "Zebra Quitclaim Deed", True)
+                db.Execute("UPDATE Instruments SET BookTypeID = ? WHERE Code = ?", NewID(db, "BookTypes", "BookTypeID"), "ZQD")
+                AddInstrument(db, "ZOL", "Zebra Old Lien", False)
+
+                Dim form As New frmInstrumentList
+                form.chkIncludeInactive.Checked = False
+                form.DoInstrumentReport(True)
+                Dim text = PreviewText("Instrument List Preview")
+
+                Assert.Contains("Zebra Quitclaim Deed", text)
+                Assert.Contains("Official Records", text)
+                Assert.DoesNotContain("Zebra Old Lien", text)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub ReceiptReportTotalsTheFeesByAccountAndThePaymentsByType()
+            Using db = TestDatabase.Create("Reports_receipt_totals")
+                Assert.True(db.LogIn())
+                db.Execute("INSERT INTO CashDrawers (Name, Active) VALUES (?, ?)", "Front Counter", True)
+                Dim drawer = NewID(db, "CashDrawers", "CashDrawerID")
+                db.Execute("INSERT INTO Accounts (AccountNumber, Name, Active, SortOrder, AccountType) VALUES (?, ?, ?, ?, ?)", "100-1", "Recording Fees", True, 1, 1)
+                Dim recording = NewID(db, "Accounts", "AccountID")
+                db.Execute("INSERT INTO Accounts (AccountNumber, Name, Active, SortOrder, AccountType) VALUES (?, ?, ?, ?, ?)", "200-1", "Technology Surcharge", True, 2, 1)
+                Dim surcharge = NewID(db, "Accounts", "AccountID")
+
+                Dim first = AddReceipt(db, "1001", "Receipt", #3/4/2024 10:00:00 AM#, 0, drawer)
+                Dim copies = AddItem(db, first, DBNull.Value, "Copies", 12D)
+                AddTransaction(db, first, copies, DBNull.Value, recording, -10D, "Charge", "Copies")
+                AddTransaction(db, first, copies, DBNull.Value, surcharge, -2D, "Charge", "Copies")
+                AddTransaction(db, first, copies, DBNull.Value, recording, 12D, "Check", "Payment", "555")
+                Dim second = AddReceipt(db, "1002", "Receipt", #3/4/2024 11:00:00 AM#, 0, drawer)
+                Dim search = AddItem(db, second, DBNull.Value, "Search", 20D)
+                AddTransaction(db, second, search, DBNull.Value, recording, -20D, "Charge", "Search")
+                AddTransaction(db, second, search, DBNull.Value, recording, 20D, "Cash", "Payment")
+
+                ' As frmReceiptReports.DoReceiptReport builds the accrual receipt report with item detail.
+                Dim rpt As New rptFNRReceipts
+                Dim dummy As New DataTable
+                dummy.Columns.Add("Row")
+                dummy.Rows.Add(1)
+                rpt.DataSource = dummy
+                rpt.ShowDetail = True
+                rpt.DoAccruals = True
+                rpt.CriteriaString = "By Date: 3/4/2024 - 3/4/2024"
+                Dim subQuery As New ReceiptSubQueryBuilder
+                subQuery.AddOperator("(Receipts.ReceiptDateTime >= '3/4/2024')")
+                subQuery.AddOperator("(Receipts.ReceiptDateTime < '3/5/2024')")
+                Dim builder As New ReceiptBuilder("Receipt Details")
+                builder.SortDate = True
+                builder.DetailsOption = "Receipt Item"
+                builder.ReceiptSubQuery = subQuery.BuildStatement()
+                builder.Report = rpt
+                builder.Start()
+                rpt.Run()
+                Dim text = PageText(rpt.Document)
+
+                ' The receipts with their items and totals.
+                Assert.Contains("1001", text)
+                Assert.Contains("1002", text)
+                Assert.Contains("Copies", text)
+                Assert.Contains("$32.00", text)
+                ' The fees by account and the payments by type.
+                Assert.Contains("Recording Fees", text)
+                Assert.Contains("$30.00", text)
+                Assert.Contains("Technology Surcharge", text)
+                Assert.Contains("$2.00", text)
+                Assert.Contains("Check", text)
+                Assert.Contains("$12.00", text)
+                Assert.Contains("Cash", text)
+                Assert.Contains("$20.00", text)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub FeeAndReceptionReportListsTheDocumentsWithTheirFeesAndLegals()
+            Using db = TestDatabase.Create("Reports_fee_and_reception")
+                Assert.True(db.LogIn())
+                Dim deed = AddInstrument(db, "WD", "Warranty Deed", True)
+                Dim first = AddDocument(db, "2024-000101", #3/4/2024 9:15:00 AM#, deed, "Smith John")
+                Dim second = AddDocument(db, "2024-000102", #3/4/2024 9:30:00 AM#, deed, "Jones Mary")
+                AddDocument(db, "2024-000200", #3/8/2024 9:30:00 AM#, deed, "Outside Range")
+                AddTransaction(db, 0, DBNull.Value, first, DBNull.Value, -15D, "Charge", "Document")
+                AddTransaction(db, 0, DBNull.Value, second, DBNull.Value, -30.5D, "Charge", "Document")
+                db.Execute("INSERT INTO Legals (DocID, Lot, Block, Legal, Sort) VALUES (?, ?, ?, ?, ?)", first, "7", "3", "North Half", 1)
+
+                Dim form As New frmFeeAndReceptionReport_II
+                form.Show()
+                form.txtDateStart.Text = "3/4/2024"
+                form.txtDateEnd.Text = "3/4/2024"
+                form.chkShowLegals.Checked = True
+                form.DoDocReport(True)
+                form.Close()
+                Dim text = PreviewText("Fee and Reception Preview")
+
+                Assert.Contains("2024-000101", text)
+                Assert.Contains("2024-000102", text)
+                Assert.DoesNotContain("2024-000200", text)
+                Assert.Contains("Smith John", text)
+                Assert.Contains("North Half", text)
+                Assert.Contains("$15.00", text)
+                ' The summary: two documents of two pages each, and their fees.
+                Assert.Contains("$45.50", text)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub CustomerStatementShowsWhatIsOwedAndThePaymentsOnAccount()
+            Using db = TestDatabase.Create("Reports_customer_statement")
+                Assert.True(db.LogIn())
+                db.Execute("INSERT INTO Customers (Name, Address1, City, State, Zip, Credit, Debit, Active) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+                           "Acme Title", "12 Main St", "Bismarck", "ND", "58501", True, False, True)
+                Dim customer = NewID(db, "Customers", "CustomerID")
+                Dim deed = AddInstrument(db, "WD", "Warranty Deed", True)
+                Dim doc = AddDocument(db, "2024-000301", #3/5/2024 9:00:00 AM#, deed, "Smith John")
+
+                ' A deed charged to the account and copies paid in cash.
+                Dim receipt = AddReceipt(db, "3001", "Receipt", #3/5/2024 9:00:00 AM#, customer, 0)
+                Dim recorded = AddItem(db, receipt, doc, "Document", 25D)
+                AddTransaction(db, receipt, recorded, doc, DBNull.Value, -25D, "Charge", "Document")
+                Dim copies = AddItem(db, receipt, DBNull.Value, "Copies", 10D)
+                AddTransaction(db, receipt, copies, DBNull.Value, DBNull.Value, -10D, "Charge", "Copies")
+                AddTransaction(db, receipt, copies, DBNull.Value, DBNull.Value, 10D, "Cash", "Payment")
+                ' A payment on account that nothing has been taken from yet.
+                Dim poa = AddReceipt(db, "3002", "POA", #3/6/2024 9:00:00 AM#, customer, 0)
+                AddTransaction(db, poa, DBNull.Value, DBNull.Value, DBNull.Value, 100D, "Check", "POA", "777", poa)
+
+                Dim form As New frmCustomerStatement
+                form.Show()
+                form.dtStart.DateTime = #3/1/2024#
+                form.dtEnd.DateTime = #3/31/2024#
+                form.chkShowParties.Checked = True
+                For Each item As ListViewItem In form.lvCustomers.Items
+                    item.Checked = (item.Text = "Acme Title")
+                Next
+                form.DoStatement()
+                form.Close()
+                Dim text = PreviewText("Customer Statement")
+
+                Assert.Contains("Acme Title", text)
+                Assert.Contains("2024-000301", text)
+                Assert.Contains("Smith John", text)
+                Assert.Contains("3002", text)
+                ' Fees of $35.00, of which the charged deed is still owed; the POA is unused.
+                Assert.Contains("$35.00", text)
+                Assert.Contains("$25.00", text)
+                Assert.Contains("$100.00", text)
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub TurnAroundTimeReportAveragesTheWorkingDaysToReturn()
+            Using db = TestDatabase.Create("Reports_turn_around")
+                Assert.True(db.LogIn())
+                Dim deed = AddInstrument(db, "WD", "Warranty Deed", True)
+                ' Monday to Wednesday: 2 working days. Friday to the Monday a week later: 6.
+                Dim first = AddDocument(db, "2024-000401", #3/4/2024 9:00:00 AM#, deed, "Smith John")
+                db.Execute("UPDATE Documents SET DateReturned = ? WHERE DocID = ?", #3/6/2024#, first)
+                Dim second = AddDocument(db, "2024-000402", #3/8/2024 9:00:00 AM#, deed, "Jones Mary")
+                db.Execute("UPDATE Documents SET DateReturned = ? WHERE DocID = ?", #3/18/2024#, second)
+                AddDocument(db, "2024-000403", #3/5/2024 9:00:00 AM#, deed, "Not Back")
+
+                Dim form As New frmTurnAroundTimeReport
+                form.Show()
+                form.txtDateStart.Text = "3/1/2024"
+                form.txtDateEnd.Text = "3/31/2024"
+                form.DoDetailReport(True)
+                form.Close()
+                Dim text = PreviewText("Turn Around Time Report Preview")
+
+                Assert.Contains("2024-000401", text)
+                Assert.Contains("2024-000402", text)
+                Assert.Contains("4.00", text)
+                ' The document not yet returned follows on pages of its own.
+                Assert.Contains("Documents Not Yet Returned", text)
+                Assert.Contains("2024-000403", text)
+            End Using
+        End Sub
+
+    End Class
+End Namespace
