@@ -187,7 +187,7 @@ Public Class ReceiptBuilder
         Dim decAccrualEMP As Decimal
         Dim lngAcctID As Integer
         Dim asNeg As OleDbDataReader
-        Dim sortsql As String
+        Dim sortsql As String = "ReceiptNumber"
         Dim receipts As String
         Dim where As String = ""
         Dim group As String = ""
@@ -202,6 +202,7 @@ Public Class ReceiptBuilder
         receipts = Me.ReceiptSubQuery
         where = "Receipts.ReceiptID IN (" & receipts & ") AND Receipts.Type = 'Receipt'"
         'Build Recipts table
+        ' The item summary chooses no sort, so its receipts keep the ReceiptNumber order given above.
         If Me.SortDate Then
             ' SortDate takes precedence over SortNumber.
             sortsql = "ReceiptDateTime"

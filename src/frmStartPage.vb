@@ -26,6 +26,21 @@ Partial Public Class frmStartPage
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
     ''' <summary>
     ''' Assigning another control to any WithEvents field unhooks its Handles-clause handlers from
     ''' the old control and hooks them to the new one.
@@ -195,10 +210,10 @@ Partial Public Class frmStartPage
     Dim colSearchDocs As Microsoft.VisualBasic.Collection
 
     ''' <summary>
-    ''' Nothing until created. Elapsed keeps adding up across Start and Stop pairs unless Reset or
-    ''' Restart is called.
+    ''' Times a search; a list shown without a search stops it unstarted. Elapsed keeps adding up
+    ''' across Start and Stop pairs unless Reset or Restart is called.
     ''' </summary>
-    Dim sw As Diagnostics.Stopwatch
+    Dim sw As New Diagnostics.Stopwatch
 
     ''' <summary>
     ''' The single As String applies to all three names.

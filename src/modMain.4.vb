@@ -251,10 +251,9 @@ Partial Module modMain
             sTemp = sTemp & "  " & Address.Zip
         End If
 
-        ' This drops the trailing line break left when City, State and Zip are all empty. It
-        ' removes two characters, which is the length of the Windows CRLF.
+        ' This drops the trailing line break left when City, State and Zip are all empty.
         If sTemp.EndsWith(System.Environment.NewLine) Then
-            sTemp = sTemp.Substring(0, sTemp.Length - 2)
+            sTemp = sTemp.Substring(0, sTemp.Length - System.Environment.NewLine.Length)
         End If
 
         Return sTemp

@@ -137,7 +137,7 @@ Partial Public Class rptDocument
         'PageHeader
         '
         Me.PageHeader.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.lblTitle, Me.lblCountyName, Me.lblDate, Me.Line})
-        Me.PageHeader.Height = 0.4375!
+        Me.PageHeader.Height = 0.5625!
         Me.PageHeader.Name = "PageHeader"
         '
         'Detail
@@ -185,8 +185,8 @@ Partial Public Class rptDocument
         Me.Line.Name = "Line"
         Me.Line.X1 = 0.0625!
         Me.Line.X2 = 7.4375!
-        Me.Line.Y1 = 0.3125!
-        Me.Line.Y2 = 0.3125!
+        Me.Line.Y1 = 0.4375!
+        Me.Line.Y2 = 0.4375!
         '
         'Label1
         '
@@ -218,6 +218,7 @@ Partial Public Class rptDocument
         Me.txtRecorded.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.txtRecorded.Location = New System.Drawing.PointF(4.9375!, 0.0625!)
         Me.txtRecorded.Name = "txtRecorded"
+        Me.txtRecorded.OutputFormat = "M/d/yyyy h:mm tt"
         Me.txtRecorded.Size = New System.Drawing.SizeF(2.5!, 0.1875!)
         '
         'Label3
@@ -250,6 +251,7 @@ Partial Public Class rptDocument
         Me.txtDocDate.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.txtDocDate.Location = New System.Drawing.PointF(4.9375!, 0.25!)
         Me.txtDocDate.Name = "txtDocDate"
+        Me.txtDocDate.OutputFormat = "M/d/yyyy"
         Me.txtDocDate.Size = New System.Drawing.SizeF(2.5!, 0.1875!)
         '
         'Label5
@@ -314,6 +316,7 @@ Partial Public Class rptDocument
         Me.txtConsideration.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.txtConsideration.Location = New System.Drawing.PointF(4.9375!, 0.625!)
         Me.txtConsideration.Name = "txtConsideration"
+        Me.txtConsideration.OutputFormat = "$#,##0.00"
         Me.txtConsideration.Size = New System.Drawing.SizeF(2.5!, 0.1875!)
         '
         'Label9

@@ -72,7 +72,7 @@ Partial Public Class rptPartyLookupList
         'PageHeader
         '
         Me.PageHeader.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.lblTitle, Me.lblCountyName, Me.lblDate, Me.Line, Me.Label1, Me.Label3, Me.Label4, Me.Label5, Me.Label6, Me.Label7, Me.Line2})
-        Me.PageHeader.Height = 0.65625!
+        Me.PageHeader.Height = 0.78125!
         Me.PageHeader.Name = "PageHeader"
         '
         'Detail
@@ -119,13 +119,13 @@ Partial Public Class rptPartyLookupList
         Me.Line.Name = "Line"
         Me.Line.X1 = 0.0625!
         Me.Line.X2 = 7.4375!
-        Me.Line.Y1 = 0.3125!
-        Me.Line.Y2 = 0.3125!
+        Me.Line.Y1 = 0.4375!
+        Me.Line.Y2 = 0.4375!
         '
         'Label1
         '
         Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label1.Location = New System.Drawing.PointF(0.0625!, 0.375!)
+        Me.Label1.Location = New System.Drawing.PointF(0.0625!, 0.5!)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.SizeF(0.625!, 0.1875!)
         Me.Label1.Text = "Code"
@@ -133,7 +133,7 @@ Partial Public Class rptPartyLookupList
         'Label3
         '
         Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label3.Location = New System.Drawing.PointF(0.75!, 0.375!)
+        Me.Label3.Location = New System.Drawing.PointF(0.75!, 0.5!)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.SizeF(2.25!, 0.1875!)
         Me.Label3.Text = "Name"
@@ -141,7 +141,7 @@ Partial Public Class rptPartyLookupList
         'Label4
         '
         Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label4.Location = New System.Drawing.PointF(3.0625!, 0.375!)
+        Me.Label4.Location = New System.Drawing.PointF(3.0625!, 0.5!)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.SizeF(2.25!, 0.1875!)
         Me.Label4.Text = "Address"
@@ -149,7 +149,7 @@ Partial Public Class rptPartyLookupList
         'Label5
         '
         Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label5.Location = New System.Drawing.PointF(5.375!, 0.375!)
+        Me.Label5.Location = New System.Drawing.PointF(5.375!, 0.5!)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.SizeF(1.125!, 0.1875!)
         Me.Label5.Text = "City"
@@ -157,7 +157,7 @@ Partial Public Class rptPartyLookupList
         'Label6
         '
         Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label6.Location = New System.Drawing.PointF(6.5625!, 0.375!)
+        Me.Label6.Location = New System.Drawing.PointF(6.5625!, 0.5!)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.SizeF(0.375!, 0.1875!)
         Me.Label6.Text = "State"
@@ -165,7 +165,7 @@ Partial Public Class rptPartyLookupList
         'Label7
         '
         Me.Label7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label7.Location = New System.Drawing.PointF(6.9375!, 0.375!)
+        Me.Label7.Location = New System.Drawing.PointF(6.9375!, 0.5!)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.SizeF(0.5!, 0.1875!)
         Me.Label7.Text = "Zip"
@@ -176,8 +176,8 @@ Partial Public Class rptPartyLookupList
         Me.Line2.Name = "Line2"
         Me.Line2.X1 = 0.0625!
         Me.Line2.X2 = 7.4375!
-        Me.Line2.Y1 = 0.59375!
-        Me.Line2.Y2 = 0.59375!
+        Me.Line2.Y1 = 0.71875!
+        Me.Line2.Y2 = 0.71875!
         '
         'txtCode
         '

@@ -213,7 +213,7 @@ Partial Public Class rptScheduleBmh
         Me.Label7.Location = New System.Drawing.PointF(0.8125!, 1.1875!)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.SizeF(1.125!, 0.1875!)
-        Me.Label7.Text = "Doc # / Book-Page"
+        Me.Label7.Text = "Doc # (Bk/Pg)"
         '
         'Label8
         '

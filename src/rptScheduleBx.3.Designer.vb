@@ -218,7 +218,7 @@ Partial Public Class rptScheduleBx
         Me.Label95.Location = New System.Drawing.PointF(0.8125!, 1.1875!)
         Me.Label95.Name = "Label95"
         Me.Label95.Size = New System.Drawing.SizeF(1.125!, 0.1875!)
-        Me.Label95.Text = "Doc # / Book-Page"
+        Me.Label95.Text = "Doc # (Bk/Pg)"
         '
         'Label96
         '

@@ -55,7 +55,7 @@ Partial Public Class rptTableDepartmentList
         'PageHeader
         '
         Me.PageHeader.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.lblTitle, Me.lblCountyName, Me.lblDate, Me.Line, Me.Label1, Me.Label3, Me.Line2})
-        Me.PageHeader.Height = 0.65625!
+        Me.PageHeader.Height = 0.78125!
         Me.PageHeader.Name = "PageHeader"
         '
         'GroupHeader1
@@ -115,13 +115,13 @@ Partial Public Class rptTableDepartmentList
         Me.Line.Name = "Line"
         Me.Line.X1 = 0.0625!
         Me.Line.X2 = 7.4375!
-        Me.Line.Y1 = 0.3125!
-        Me.Line.Y2 = 0.3125!
+        Me.Line.Y1 = 0.4375!
+        Me.Line.Y2 = 0.4375!
         '
         'Label1
         '
         Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label1.Location = New System.Drawing.PointF(0.3125!, 0.375!)
+        Me.Label1.Location = New System.Drawing.PointF(0.3125!, 0.5!)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.SizeF(0.75!, 0.1875!)
         Me.Label1.Text = "Code"
@@ -129,7 +129,7 @@ Partial Public Class rptTableDepartmentList
         'Label3
         '
         Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label3.Location = New System.Drawing.PointF(1.125!, 0.375!)
+        Me.Label3.Location = New System.Drawing.PointF(1.125!, 0.5!)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.SizeF(4.0!, 0.1875!)
         Me.Label3.Text = "Instrument"
@@ -140,8 +140,8 @@ Partial Public Class rptTableDepartmentList
         Me.Line2.Name = "Line2"
         Me.Line2.X1 = 0.0625!
         Me.Line2.X2 = 7.4375!
-        Me.Line2.Y1 = 0.59375!
-        Me.Line2.Y2 = 0.59375!
+        Me.Line2.Y1 = 0.71875!
+        Me.Line2.Y2 = 0.71875!
         '
         'txtDeptName
         '

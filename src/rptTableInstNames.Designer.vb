@@ -45,7 +45,7 @@ Partial Public Class rptTableInstNames
         'PageHeader
         '
         Me.PageHeader.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.lblTitle, Me.lblCountyName, Me.lblDate, Me.Line, Me.Label1, Me.Label3, Me.Line2})
-        Me.PageHeader.Height = 0.65625!
+        Me.PageHeader.Height = 0.78125!
         Me.PageHeader.Name = "PageHeader"
         '
         'Detail
@@ -94,13 +94,13 @@ Partial Public Class rptTableInstNames
         Me.Line.Name = "Line"
         Me.Line.X1 = 0.0625!
         Me.Line.X2 = 7.4375!
-        Me.Line.Y1 = 0.3125!
-        Me.Line.Y2 = 0.3125!
+        Me.Line.Y1 = 0.4375!
+        Me.Line.Y2 = 0.4375!
         '
         'Label1
         '
         Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label1.Location = New System.Drawing.PointF(0.0625!, 0.375!)
+        Me.Label1.Location = New System.Drawing.PointF(0.0625!, 0.5!)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.SizeF(3.5!, 0.1875!)
         Me.Label1.Text = "Instrument Name"
@@ -108,7 +108,7 @@ Partial Public Class rptTableInstNames
         'Label3
         '
         Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label3.Location = New System.Drawing.PointF(3.8125!, 0.375!)
+        Me.Label3.Location = New System.Drawing.PointF(3.8125!, 0.5!)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.SizeF(3.5!, 0.1875!)
         Me.Label3.Text = "Instrument Name"
@@ -119,8 +119,8 @@ Partial Public Class rptTableInstNames
         Me.Line2.Name = "Line2"
         Me.Line2.X1 = 0.0625!
         Me.Line2.X2 = 7.4375!
-        Me.Line2.Y1 = 0.59375!
-        Me.Line2.Y2 = 0.59375!
+        Me.Line2.Y1 = 0.71875!
+        Me.Line2.Y2 = 0.71875!
         '
         'txtName
         '

@@ -66,7 +66,7 @@ Partial Public Class rptTableInstrument
         'PageHeader
         '
         Me.PageHeader.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.lblTitle, Me.lblCountyName, Me.lblDate, Me.Line, Me.Label1, Me.Label3, Me.Label4, Me.Label5, Me.Label6, Me.Line2})
-        Me.PageHeader.Height = 0.65625!
+        Me.PageHeader.Height = 0.78125!
         Me.PageHeader.Name = "PageHeader"
         '
         'Detail
@@ -113,13 +113,13 @@ Partial Public Class rptTableInstrument
         Me.Line.Name = "Line"
         Me.Line.X1 = 0.0625!
         Me.Line.X2 = 7.4375!
-        Me.Line.Y1 = 0.3125!
-        Me.Line.Y2 = 0.3125!
+        Me.Line.Y1 = 0.4375!
+        Me.Line.Y2 = 0.4375!
         '
         'Label1
         '
         Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label1.Location = New System.Drawing.PointF(0.0625!, 0.375!)
+        Me.Label1.Location = New System.Drawing.PointF(0.0625!, 0.5!)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.SizeF(0.75!, 0.1875!)
         Me.Label1.Text = "Code"
@@ -127,7 +127,7 @@ Partial Public Class rptTableInstrument
         'Label3
         '
         Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label3.Location = New System.Drawing.PointF(0.875!, 0.375!)
+        Me.Label3.Location = New System.Drawing.PointF(0.875!, 0.5!)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.SizeF(2.5!, 0.1875!)
         Me.Label3.Text = "Instrument"
@@ -135,7 +135,7 @@ Partial Public Class rptTableInstrument
         'Label4
         '
         Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label4.Location = New System.Drawing.PointF(3.4375!, 0.375!)
+        Me.Label4.Location = New System.Drawing.PointF(3.4375!, 0.5!)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.SizeF(1.375!, 0.1875!)
         Me.Label4.Text = "Book Type"
@@ -143,7 +143,7 @@ Partial Public Class rptTableInstrument
         'Label5
         '
         Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label5.Location = New System.Drawing.PointF(4.875!, 0.375!)
+        Me.Label5.Location = New System.Drawing.PointF(4.875!, 0.5!)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.SizeF(1.625!, 0.1875!)
         Me.Label5.Text = "Fee Structure"
@@ -151,7 +151,7 @@ Partial Public Class rptTableInstrument
         'Label6
         '
         Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.Label6.Location = New System.Drawing.PointF(6.5625!, 0.375!)
+        Me.Label6.Location = New System.Drawing.PointF(6.5625!, 0.5!)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.SizeF(0.875!, 0.1875!)
         Me.Label6.Text = "Active"
@@ -162,8 +162,8 @@ Partial Public Class rptTableInstrument
         Me.Line2.Name = "Line2"
         Me.Line2.X1 = 0.0625!
         Me.Line2.X2 = 7.4375!
-        Me.Line2.Y1 = 0.59375!
-        Me.Line2.Y2 = 0.59375!
+        Me.Line2.Y1 = 0.71875!
+        Me.Line2.Y2 = 0.71875!
         '
         'txtCode
         '

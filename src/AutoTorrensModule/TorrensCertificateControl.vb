@@ -14,7 +14,6 @@ Namespace AutoTorrensModule
         Implements ITorrensCertificateControl, BrateNo.Domain.ILockable
 
         Private _certificate As TorrensCertificate = New TorrensCertificate
-        Private _numberWearing As TorrensTypeOfNumberWearing
         Private _customNumber As Boolean
         Private _numberAccess As Boolean
         Private _unlocked As Boolean = True
@@ -55,9 +54,13 @@ Namespace AutoTorrensModule
 
 #Region "Showing and reading the certificate"
 
+        ''' <summary>
+        ''' Shows the certificate. With BothWearNumber, the only way numbers are worn, the document
+        ''' recorded for the certificate takes the certificate's number (the certificate form does
+        ''' that), so nothing here depends on it.
+        ''' </summary>
         Public Sub LoadTorrensForm(ByVal certificate As ITorrensCertificate, ByVal numberWearing As TorrensTypeOfNumberWearing) Implements ITorrensCertificateControl.LoadTorrensForm
             _certificate = CType(certificate, TorrensCertificate)
-            _numberWearing = numberWearing
             _customNumber = DataController.Options.IsCustomNumber()
             grpNotes.Text = DataController.Options.NotesHeader()
             ComboLists.Fill(cboType, DataController.Torrens.GetCertificateTypes())

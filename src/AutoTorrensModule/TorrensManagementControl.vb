@@ -36,12 +36,12 @@ Namespace AutoTorrensModule
         End Sub
 
         ''' <summary>
-        ''' Stores the options; a next number that is not a whole number above 0 stops the save.
+        ''' Stores the options; a next number that is not a whole number stops the save.
         ''' </summary>
         Public Sub Save()
             Dim nextNumber As Integer
-            If Not Integer.TryParse(txtNextNumber.Text.Trim, nextNumber) OrElse nextNumber <= 0 Then
-                MessageBox.Show("The next number must be a whole number above 0; the options were not saved.", "Torrens Options",
+            If Not Integer.TryParse(txtNextNumber.Text.Trim, nextNumber) OrElse nextNumber < 0 Then
+                MessageBox.Show("The next number must be a whole number; the options were not saved.", "Torrens Options",
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
             End If

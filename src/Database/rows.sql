@@ -27,7 +27,7 @@ INSERT INTO [RoleKeys] ([KeyID], [RoleID]) SELECT [KeyID], 1 FROM [Keys];
 INSERT INTO [Departments] ([DeptID], [DeptName], [UseAutoNumber], [DocNumberPrefix], [DocNumberLength], [NextAvailNumber], [Active])
   VALUES (1, 'Recorder', 0, '', 0, 1, 1);
 INSERT INTO [Users] ([UserID], [UserName], [FullName], [Password], [CashDrawerID], [Active], [Internal])
-  VALUES (1, 'admin', 'Administrator', '', NULL, 1, 0);
+  VALUES (1, 'admin', 'Administrator', '', 0, 1, 0);
 INSERT INTO [UserDept] ([UserID], [DeptID], [Default]) VALUES (1, 1, 1);
 INSERT INTO [UserRoles] ([UserID], [RoleID]) VALUES (1, 1);
 

@@ -37,7 +37,7 @@ Namespace MarriageLicenseModule
         Public Sub Save()
             Dim criticals As New List(Of String)
             Dim number As Integer
-            If Not Integer.TryParse(txtNextNumber.Text.Trim, number) OrElse number <= 0 Then criticals.Add("The next license number must be a whole number above 0.")
+            If Not Integer.TryParse(txtNextNumber.Text.Trim, number) OrElse number < 0 Then criticals.Add("The next license number must be a whole number.")
             If Not Integer.TryParse(txtDaysUntilValid.Text.Trim, number) OrElse number < 0 Then criticals.Add("The days before a license is valid must be a whole number.")
             If Not Integer.TryParse(txtExpirationDays.Text.Trim, number) OrElse number < 0 Then criticals.Add("The days until a license expires must be a whole number.")
             If criticals.Count > 0 Then

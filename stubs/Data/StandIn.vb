@@ -70,6 +70,9 @@ Namespace SqlServerStandIn
             ' write literals the same way.
             target.NoBackslashEscapes = True
             target.Pooling = True
+            ' The program runs its own transactions (BeginTransaction); a pooled connection must not stay enlisted in
+            ' an ambient one.
+            target.AutoEnlist = False
             target.Keepalive = 60
             Return target.ConnectionString
         End Function
@@ -120,6 +123,8 @@ Namespace SqlServerStandIn
                 If State <> ConnectionState.Closed Then Throw New InvalidOperationException("The ConnectionString property cannot be changed while the connection is open.")
                 mConnectionString = If(value, "")
                 mTarget = MapConnectionString(mConnectionString, mDataSource, mDatabase, mTimeout)
+                ' The next Open reaches the server and database now named, not the ones of an earlier string.
+                If Inner IsNot Nothing Then Inner.Dispose() : Inner = Nothing
             End Set
         End Property
 

@@ -467,7 +467,7 @@ Namespace SqlServerStandIn
         End Function
 
         Private Shared ReadOnly UsDate As New Regex(
-            "^\s*(\d{1,2})/(\d{1,2})/(\d{4}|\d{2})(?:\s+(\d{1,2}):(\d{2})(?::(\d{2})(\.\d{1,7})?)?\s*([AaPp])\.?[Mm]\.?)?\s*$")
+            "^\s*(\d{1,2})/(\d{1,2})/(\d{4}|\d{2})(?:\s+(\d{1,2}):(\d{2})(?::(\d{2})(\.\d{1,7})?)?(?:\s*([AaPp])\.?[Mm]\.?)?)?\s*$")
 
         ''' <summary>Reads text in the US form SQL Server reads (M/d/yyyy [h:mm[:ss[.fff]] [AM|PM]]).</summary>
         Public Shared Function ReadUsDate(s As String, ByRef d As DateTime) As Boolean

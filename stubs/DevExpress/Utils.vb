@@ -195,7 +195,8 @@ Namespace DevExpress.Utils
 
         Public Property Font() As Font
             Get
-                Return mFont
+                ' Unset, the appearance has the default font, as in DevExpress.
+                Return If(mFont, Control.DefaultFont)
             End Get
             Set(ByVal value As Font)
                 mFont = value

@@ -1,6 +1,7 @@
 ' Stand-in for the notification server (see NotifierService.vb): starts and stops the service, and sends a
 ' notification to a running server as any sender would.
 Imports System.ServiceModel
+Imports System.ServiceModel.Channels
 
 Namespace NotificationServer
 
@@ -15,9 +16,16 @@ Namespace NotificationServer
         ''' </summary>
         Public Sub Start(ByVal address As String, ByVal port As Integer)
             _host = New ServiceHost(New NotifierService(), New Uri(BaseAddress(address, port)))
-            _host.AddServiceEndpoint(GetType(INotifierService), New NetTcpBinding(SecurityMode.None), "")
+            _host.AddServiceEndpoint(GetType(INotifierService), TcpBinding(), "")
             _host.Open()
         End Sub
+
+        ' net.tcp without transport security and without transaction flow, as the program's client binding is.
+        Private Shared Function TcpBinding() As Binding
+            Dim elements = New NetTcpBinding(SecurityMode.None).CreateBindingElements()
+            elements.RemoveAll(Of TransactionFlowBindingElement)()
+            Return New CustomBinding(elements)
+        End Function
 
         Public Sub [Stop]()
             If _host IsNot Nothing Then
@@ -34,7 +42,7 @@ Namespace NotificationServer
         ''' Sends one notification ("PackageReceived:42") to the server at address and port.
         ''' </summary>
         Public Shared Sub Send(ByVal address As String, ByVal port As Integer, ByVal notification As String)
-            Dim factory As New DuplexChannelFactory(Of INotifierService)(New InstanceContext(New SenderCallback()), New NetTcpBinding(SecurityMode.None), New EndpointAddress(BaseAddress(address, port)))
+            Dim factory As New DuplexChannelFactory(Of INotifierService)(New InstanceContext(New SenderCallback()), TcpBinding(), New EndpointAddress(BaseAddress(address, port)))
             Try
                 factory.CreateChannel().Notify(notification)
             Finally

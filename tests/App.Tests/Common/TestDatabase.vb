@@ -53,8 +53,25 @@ Public NotInheritable Class TestDatabase
 
     Public ReadOnly Property Name As String
 
+    ' A dialog that a test leaves open would wait for a user for ever: the watchdog, a timer of the test's own
+    ' thread (it ticks inside the dialog's loop), closes a modal form that stays open 30 seconds, and Dispose then
+    ' fails the test with its caption.
+    Private WithEvents Watchdog As New Windows.Forms.Timer With {.Interval = 1000}
+    Private ReadOnly DialogsSeen As New Dictionary(Of Windows.Forms.Form, Date)
+    Private ReadOnly DialogsLeftOpen As New List(Of String)
+
     Private Sub New(name As String)
         Me.Name = name
+    End Sub
+
+    Private Sub Watchdog_Tick(sender As Object, e As EventArgs) Handles Watchdog.Tick
+        For Each f In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(x) x.Modal).ToList
+            If Not DialogsSeen.ContainsKey(f) Then DialogsSeen(f) = Now
+            If Now - DialogsSeen(f) > TimeSpan.FromSeconds(30) Then
+                DialogsLeftOpen.Add(f.Text)
+                f.Close()
+            End If
+        Next
     End Sub
 
     Public Shared Function Create(testName As String) As TestDatabase
@@ -68,6 +85,7 @@ Public NotInheritable Class TestDatabase
         modMain.LoggedIn = False
         If Not modMain.SetDatabase(Server, db.Name) Then Throw New InvalidOperationException("SetDatabase could not open " & db.Name)
 
+        db.Watchdog.Start()
         db.Update()
         Return db
     End Function
@@ -120,7 +138,7 @@ Public NotInheritable Class TestDatabase
 
     Public Function AddUser(user As String, password As String, ParamArray keys As String()) As Integer
         Dim u As New User With {.UserName = user, .FullName = user, .Password = If(password = "", "", modMain.GetMD5Hash(password)),
-                                .Active = True, .Internal = False, .RequireReceiptLogin = False, .WorkflowEnabled = False}
+                                .Active = True, .Internal = False, .RequireReceiptLogin = False, .WorkflowEnabled = False, .CashDrawerID = 0}
         Using dc As New ServerDataDC
             dc.Users.InsertOnSubmit(u)
             dc.SubmitChanges()
@@ -158,9 +176,11 @@ Public NotInheritable Class TestDatabase
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Watchdog.Dispose()
         modMain.LoggedIn = False
         modMain.CurrentUser = New cUser
         If modMain.conMain IsNot Nothing Then modMain.conMain.Close()
+        If DialogsLeftOpen.Count > 0 Then Throw New InvalidOperationException("A dialog was left open: " & String.Join("; ", DialogsLeftOpen))
     End Sub
 End Class
 

@@ -165,6 +165,9 @@ Namespace Reports
                 form.txtDateStart.Text = "3/4/2024"
                 form.txtDateEnd.Text = "3/4/2024"
                 form.chkShowLegals.Checked = True
+                ' The range finds the two documents (checked first: with none, the form asks whether to
+                ' print a blank report and waits for an answer).
+                Assert.Equal(2, form.GetDocList().Count)
                 form.DoDocReport(True)
                 form.Close()
                 Dim text = PreviewText("Fee and Reception Preview")
@@ -205,6 +208,9 @@ Namespace Reports
                 form.Show()
                 form.dtStart.DateTime = #3/1/2024#
                 form.dtEnd.DateTime = #3/31/2024#
+                ' The summary statement of all items, with their parties.
+                form.radSummary.Checked = True
+                form.chkOutstanding.Checked = False
                 form.chkShowParties.Checked = True
                 For Each item As ListViewItem In form.lvCustomers.Items
                     item.Checked = (item.Text = "Acme Title")
@@ -216,6 +222,7 @@ Namespace Reports
                 Assert.Contains("Acme Title", text)
                 Assert.Contains("2024-000301", text)
                 Assert.Contains("Smith John", text)
+                Assert.Contains("Copies", text)
                 Assert.Contains("3002", text)
                 ' Fees of $35.00, of which the charged deed is still owed; the POA is unused.
                 Assert.Contains("$35.00", text)
@@ -240,6 +247,7 @@ Namespace Reports
                 form.Show()
                 form.txtDateStart.Text = "3/1/2024"
                 form.txtDateEnd.Text = "3/31/2024"
+                Assert.Equal(2, form.GetDocList().Count)
                 form.DoDetailReport(True)
                 form.Close()
                 Dim text = PreviewText("Turn Around Time Report Preview")

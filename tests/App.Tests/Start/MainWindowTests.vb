@@ -60,7 +60,8 @@ Namespace Start
 
                 Dim f = OpenMainWindow()
                 Try
-                    Assert.Equal("admin [Recorder] - ZENRATOR Document Pro", f.Text)
+                    ' A maximised child's caption may follow the title.
+                    Assert.StartsWith("admin [Recorder] - ZENRATOR Document Pro", f.Text)
                     Assert.Equal("Administrator", f.siUser.Caption)
                     Assert.Equal("Recorder", f.siDept.Caption)
                     Assert.Equal("Administrator", f.fStart.lblUserName.Text)
@@ -89,7 +90,12 @@ Namespace Start
                     Assert.Equal({"Recorder", "Treasurer"}, items.Select(Function(i) i.Text).ToArray)
                     Assert.True(CType(items(0), ToolStripButton).Checked)
 
-                    items(1).PerformClick()
+                    ' A click on a menu item ends in the menu's ItemClicked; Mono's PerformClick
+                    ' raises only the item's Click.
+                    f.siDept.PerformClick()
+                    Application.DoEvents()
+                    GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
+                        Invoke(f.cmDepts, New Object() {New ToolStripItemClickedEventArgs(items(1))})
                     Application.DoEvents()
 
                     Assert.Equal("Treasurer", modMain.CurrentUser.CurrentDept)
@@ -104,7 +110,7 @@ Namespace Start
         End Sub
 
         <Fact>
-        Public Sub ReceiptsPaneListsTodaysReceiptsOfTheUsersDepartmentsAndPayments()
+        Public Sub ReceiptLoginShowsTodaysReceiptsOfTheUsersDepartmentsAndPayments()
             Using db = TestDatabase.Create("Start_receipts")
                 db.Execute("INSERT INTO Departments (DeptName, Active) VALUES (?, ?)", "Not Mine", True)
                 Dim otherDept = db.Scalar("SELECT DeptID FROM Departments WHERE DeptName = ?", "Not Mine")
@@ -112,6 +118,7 @@ Namespace Start
                 AddReceipt(db, "R-2", "Receipt", Now, otherDept)
                 AddReceipt(db, "R-3", "POA", Now, Nothing)
                 AddReceipt(db, "R-4", "Receipt", Now.AddDays(-40), 1)
+                db.Execute("INSERT INTO CashDrawers (Name, Workstation) VALUES (?, ?)", "Front Counter", modMain.GetMachineName())
                 Assert.True(db.LogIn())
 
                 Dim f = OpenMainWindow()
@@ -119,7 +126,14 @@ Namespace Start
                     f.tbbViewReceipts.PerformClick()
                     Application.DoEvents()
 
+                    ' The admin needs a receipt login: its (empty) password and this workstation's drawer.
                     Assert.True(f.fStart.pnlReceipts.Visible)
+                    Assert.True(f.fStart.pnlReceiptLogin.Visible)
+                    f.fStart.btnReceiptLogin.PerformClick()
+                    Application.DoEvents()
+
+                    Assert.False(f.fStart.pnlReceiptLogin.Visible)
+                    Assert.Equal("Front Counter", f.siDrawer.Caption)
                     Dim view = f.fStart.GridView1
                     Dim numbers = Enumerable.Range(0, view.RowCount).Select(Function(r) view.GetRowCellDisplayText(r, "Receipt Number")).ToList
                     Assert.Equal({"R-1", "R-3"}, numbers.ToArray)
