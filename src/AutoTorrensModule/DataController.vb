@@ -10,7 +10,6 @@ Namespace AutoTorrensModule
     ''' </summary>
     Public NotInheritable Class DataController
 
-        Private Shared _connectionString As String = String.Empty
         Private Shared ReadOnly _options As New OptionData
         Private Shared ReadOnly _torrens As New TorrensData
         Private Shared ReadOnly _documents As New DocumentData
@@ -19,16 +18,13 @@ Namespace AutoTorrensModule
         End Sub
 
         ''' <summary>
-        ''' The connection string the program handed to the module; until it does, the program's
-        ''' PrimaryConnectionString is used.
+        ''' The program's own database: My.Settings.PrimaryConnectionString, which
+        ''' modMain.SetDatabase sets at each connect.
         ''' </summary>
-        Public Shared Property ConnectionString As String
+        Public Shared ReadOnly Property ConnectionString As String
             Get
-                Return _connectionString
+                Return My.Settings.PrimaryConnectionString
             End Get
-            Set(ByVal value As String)
-                _connectionString = If(value, String.Empty)
-            End Set
         End Property
 
         Public Shared ReadOnly Property Options As OptionData
@@ -50,7 +46,7 @@ Namespace AutoTorrensModule
         End Property
 
         Friend Shared Function OpenSession(Optional ByVal useTransaction As Boolean = False) As DataSession
-            Return New DataSession(_connectionString, useTransaction)
+            Return New DataSession(ConnectionString, useTransaction)
         End Function
 
         Public Shared Function Lookup(ByVal type As ValidationType) As LookupTable

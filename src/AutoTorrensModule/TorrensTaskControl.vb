@@ -29,16 +29,10 @@ Namespace AutoTorrensModule
         End Sub
 
         ''' <summary>
-        ''' The module's connection string.
+        ''' The connection string the program hands over, kept by this control; the module's data
+        ''' access uses DataController.ConnectionString, the program's own database.
         ''' </summary>
         Public Property ConnectionString As String
-            Get
-                Return DataController.ConnectionString
-            End Get
-            Set(ByVal value As String)
-                DataController.ConnectionString = value
-            End Set
-        End Property
 
         ''' <summary>
         ''' Shows the list again with the last filter chosen here.

@@ -40,16 +40,10 @@ Namespace MarriageLicenseModule
         End Sub
 
         ''' <summary>
-        ''' The module's connection string. The program may hand over its OLE DB string.
+        ''' The connection string the program hands over, kept by this control; the module's data
+        ''' access uses MarriageDataFactory.ConnectionString, the program's own database.
         ''' </summary>
         Public Property ConnectionString As String
-            Get
-                Return MarriageDataFactory.ConnectionString
-            End Get
-            Set(ByVal value As String)
-                MarriageDataFactory.ConnectionString = value
-            End Set
-        End Property
 
         Public Property CanExportLicenses As Boolean
             Get

@@ -20,8 +20,7 @@ Namespace BrateNo.NotificationServiceProxy
         ' transaction open on the thread that opens it; notifications need none.
         Private Shared Function TcpBinding(ByVal name As String) As Binding
             Dim elements = New NetTcpBinding(SecurityMode.None).CreateBindingElements()
-            elements.RemoveAll(Of TransactionFlowBindingElement)()
-            Return New CustomBinding(elements) With {.Name = name}
+            Return New CustomBinding(elements.Where(Function(b) Not TypeOf b Is TransactionFlowBindingElement)) With {.Name = name}
         End Function
 
         Public Sub RegisterClient(ByVal value As String) Implements INotifierService.RegisterClient

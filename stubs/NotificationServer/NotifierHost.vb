@@ -1,6 +1,7 @@
 ' Stand-in for the notification server (see NotifierService.vb): starts and stops the service, and sends a
 ' notification to a running server as any sender would.
 Imports System.ServiceModel
+Imports System.Linq
 Imports System.ServiceModel.Channels
 
 Namespace NotificationServer
@@ -23,8 +24,7 @@ Namespace NotificationServer
         ' net.tcp without transport security and without transaction flow, as the program's client binding is.
         Private Shared Function TcpBinding() As Binding
             Dim elements = New NetTcpBinding(SecurityMode.None).CreateBindingElements()
-            elements.RemoveAll(Of TransactionFlowBindingElement)()
-            Return New CustomBinding(elements)
+            Return New CustomBinding(elements.Where(Function(b) Not TypeOf b Is TransactionFlowBindingElement))
         End Function
 
         Public Sub [Stop]()

@@ -88,6 +88,7 @@ Namespace BrateNo.Automation.Documents
             doc.CreatorID = CInt(CreatorID)
             doc.LastModDateTime = Created
             doc.LastModID = CInt(CreatorID)
+            doc.eRecorded = False
 
             doc.DocInstruments.Add(New DocInstrument With {.InstrumentID = InstrumentID, .IsPrimary = True, .Book = autoBook.Book & "", .Page = autoBook.Page & ""})
             For Each grantor As Party In _grantors

@@ -1,4 +1,3 @@
-Imports System.Data.Common
 Imports System.Data.SqlClient
 
 Namespace MarriageLicenseModule.Data
@@ -15,22 +14,8 @@ Namespace MarriageLicenseModule.Data
         Private _transaction As SqlTransaction
         Private _committed As Boolean = False
 
-        ''' <summary>
-        ''' An OLE DB string (the program's DBConStr) names its provider, which SqlClient does not
-        ''' accept, so that one keyword is dropped. An empty string means the program's own
-        ''' PrimaryConnectionString.
-        ''' </summary>
-        Public Shared Function ToSqlConnectionString(ByVal connectionString As String) As String
-            If String.IsNullOrEmpty(connectionString) Then Return My.Settings.PrimaryConnectionString
-            If connectionString.IndexOf("Provider", StringComparison.OrdinalIgnoreCase) < 0 Then Return connectionString
-            Dim builder As New DbConnectionStringBuilder()
-            builder.ConnectionString = connectionString
-            builder.Remove("Provider")
-            Return builder.ConnectionString
-        End Function
-
         Public Sub New(ByVal connectionString As String, Optional ByVal useTransaction As Boolean = False)
-            _connection = New SqlConnection(ToSqlConnectionString(connectionString))
+            _connection = New SqlConnection(connectionString)
             _connection.Open()
             If useTransaction Then
                 _transaction = _connection.BeginTransaction()

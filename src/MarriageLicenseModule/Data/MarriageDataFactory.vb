@@ -8,7 +8,6 @@ Namespace MarriageLicenseModule.Data
     ''' </summary>
     Public NotInheritable Class MarriageDataFactory
 
-        Private Shared _connectionString As String = String.Empty
         Private Shared _lookupCache As New Dictionary(Of ValidationType, Dictionary(Of Integer, String))
 
         Private Const LicenseReportsKey As String = "license_reports"
@@ -21,20 +20,17 @@ Namespace MarriageLicenseModule.Data
         End Sub
 
         ''' <summary>
-        ''' The connection string the program handed to the module; until it does, the program's
-        ''' PrimaryConnectionString is used.
+        ''' The program's own database: My.Settings.PrimaryConnectionString, which
+        ''' modMain.SetDatabase sets at each connect.
         ''' </summary>
-        Public Shared Property ConnectionString As String
+        Public Shared ReadOnly Property ConnectionString As String
             Get
-                Return _connectionString
+                Return My.Settings.PrimaryConnectionString
             End Get
-            Set(ByVal value As String)
-                _connectionString = If(value, String.Empty)
-            End Set
         End Property
 
         Friend Shared Function OpenSession(Optional ByVal useTransaction As Boolean = False) As DataSession
-            Return New DataSession(_connectionString, useTransaction)
+            Return New DataSession(ConnectionString, useTransaction)
         End Function
 
 #Region "Options"
