@@ -182,8 +182,9 @@ Public Class ctlLegalGrid
             Dim c1 As Color = If(_cells(i), _activeColor1, _color1)
             Dim c2 As Color = If(_cells(i), _activeColor2, _color2)
             If Not Enabled Then
-                c1 = SystemColors.Control
-                c2 = SystemColors.ControlDark
+                ' Greyed, but a selected cell still shows as selected.
+                c1 = If(_cells(i), SystemColors.ControlDark, SystemColors.Control)
+                c2 = If(_cells(i), SystemColors.ControlDarkDark, SystemColors.ControlLight)
             End If
             Using br As New LinearGradientBrush(r, c1, c2, LinearGradientMode.ForwardDiagonal)
                 g.FillRectangle(br, r)

@@ -41,7 +41,7 @@ Partial Class frmAbout
         Me.lblProduct.Name = "lblProduct"
         Me.lblProduct.Size = New System.Drawing.Size(200, 26)
         Me.lblProduct.TabIndex = 0
-        Me.lblProduct.Text = "Document Pro"
+        Me.lblProduct.Text = ""
         '
         'lblVersion
         '
@@ -119,7 +119,7 @@ Partial Class frmAbout
         Me.Name = "frmAbout"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "About Document Pro"
+        Me.Text = "About"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

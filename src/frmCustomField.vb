@@ -1,6 +1,6 @@
 Namespace BrateNo
 Public Class frmCustomField
-    Friend MyCustomField As CustomField
+    Friend MyCustomField As New CustomField
     Public FieldsList As DataTable
     Private bEdit As Boolean
     Private bNameChanged As Boolean

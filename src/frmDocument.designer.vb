@@ -500,6 +500,7 @@ Partial Class frmDocument
         '
         Me.cboNavType.Caption = "Navigate"
         Me.cboNavType.Edit = Me.RepositoryItemComboBox1
+        Me.cboNavType.EditValue = "All Dept Docs"
         Me.cboNavType.Id = 20
         Me.cboNavType.MergeOrder = 100
         Me.cboNavType.Name = "cboNavType"
@@ -2402,35 +2403,19 @@ Partial Class frmDocument
         '
         'barDockControlTop
         '
-        Me.barDockControlTop.CausesValidation = False
-        Me.barDockControlTop.Dock = System.Windows.Forms.DockStyle.Top
-        Me.barDockControlTop.Location = New System.Drawing.Point(0, 0)
         Me.barDockControlTop.Name = "barDockControlTop"
-        Me.barDockControlTop.Size = New System.Drawing.Size(1000, 51)
         '
         'barDockControlBottom
         '
-        Me.barDockControlBottom.CausesValidation = False
-        Me.barDockControlBottom.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.barDockControlBottom.Location = New System.Drawing.Point(0, 700)
         Me.barDockControlBottom.Name = "barDockControlBottom"
-        Me.barDockControlBottom.Size = New System.Drawing.Size(1000, 0)
         '
         'barDockControlLeft
         '
-        Me.barDockControlLeft.CausesValidation = False
-        Me.barDockControlLeft.Dock = System.Windows.Forms.DockStyle.Left
-        Me.barDockControlLeft.Location = New System.Drawing.Point(0, 51)
         Me.barDockControlLeft.Name = "barDockControlLeft"
-        Me.barDockControlLeft.Size = New System.Drawing.Size(0, 649)
         '
         'barDockControlRight
         '
-        Me.barDockControlRight.CausesValidation = False
-        Me.barDockControlRight.Dock = System.Windows.Forms.DockStyle.Right
-        Me.barDockControlRight.Location = New System.Drawing.Point(1000, 51)
         Me.barDockControlRight.Name = "barDockControlRight"
-        Me.barDockControlRight.Size = New System.Drawing.Size(0, 649)
         '
         'frmDocument
         '

@@ -484,7 +484,7 @@ Public Class frmFeeStructureDetail
         ' are not listed and are left alone.
         For Each lvwItem As ListViewItem In Me.lvwInstTypes.Items
             If lvwItem.Checked Then
-                sCmd = "UPDATE Instruments SET [FeeStructureID] = " & Me.FeeStructureID & "WHERE InstrumentID = " & lvwItem.Tag
+                sCmd = "UPDATE Instruments SET [FeeStructureID] = " & Me.FeeStructureID & " WHERE InstrumentID = " & lvwItem.Tag
             Else
                 ' Unassigned is stored as 0 rather than Null; LoadInstrumentTypes treats both as
                 ' free.
@@ -511,7 +511,7 @@ Public Class frmFeeStructureDetail
         Else
             sCmd = "SELECT Instruments.Name, FeeStructures.Name AS FeeName, Instruments.InstrumentID FROM Instruments" & _
             " INNER JOIN FeeStructures ON Instruments.FeeStructureID = FeeStructures.FeeStructureID WHERE Instruments.[FeeStructureID] <> " & FeeStructureID & "" & _
-            "ORDER BY Name"
+            " ORDER BY Name"
         End If
         dbcmd.Connection = conMain
         dbcmd.CommandText = sCmd

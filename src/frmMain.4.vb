@@ -691,6 +691,7 @@ Partial Public Class frmMain
     Public Sub TRSUpdated(ByVal township As String, ByVal range As String, ByVal section As String)
         If _govLotsForm IsNot Nothing Then
             If Not _govLotsForm.IsDisposed Then
+                _govLotsForm.LoadTRS(township, range, section)
             End If
         End If
     End Sub

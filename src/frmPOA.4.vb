@@ -432,6 +432,8 @@ Partial Public Class frmPOA
             End If
             txtNotes.Text = drPOA("Memo").ToString
             iUserID = CInt(Val(drPOA("UserID") & ""))
+            ' DoVoid weighs the credit this POA gave other receipts against this customer's credit balance.
+            SelectedCustomerID = CInt(Val(drPOA("CustomerID") & ""))
 
             ciTemp = New CustomerInfo
 

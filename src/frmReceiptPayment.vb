@@ -5,8 +5,9 @@ Namespace BrateNo
 ''' Takes the payments of the receipt that owns it (frmReceipt): payment type, reference and
 ''' amount per payment, the total paid against the receipt total, and the change due with the
 ''' payment type it is given back in. The payments are edited on a copy of the receipt's dtPayments
-''' and written back on OK, with the change in dChange and sChangeType; Cancel leaves the receipt as
-''' it was. In EditMode (an existing receipt) a payment may be negative, a refund.
+''' and written back on OK, with the change in dChange and sChangeType and as a negative payment of
+''' that type; Cancel leaves the receipt as it was. In EditMode (an existing receipt) a payment may be
+''' negative, a refund.
 ''' </summary>
 Public Class frmReceiptPayment
 
@@ -37,6 +38,12 @@ Public Class frmReceiptPayment
 
     Private Sub frmReceiptPayment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         _payments = Receipt.dtPayments.Copy()
+        ' A new receipt's only negative payment is the change given back on the last OK; it is worked out anew.
+        If Not EditMode Then
+            For Each dr As DataRow In _payments.Select("Amount < 0")
+                _payments.Rows.Remove(dr)
+            Next
+        End If
 
         LoadPaymentTypes()
         lblReceiptTotal.Text = Format(ReceiptTotal, "Currency")
@@ -233,6 +240,16 @@ Public Class frmReceiptPayment
             For Each dr As DataRow In _payments.Rows
                 .dtPayments.ImportRow(dr)
             Next
+            ' The change is a payment given back, so payments less change meet the receipt total (its proof),
+            ' as a saved receipt's payments are read back.
+            If change > 0 Then
+                Dim changeType As DataRow = CType(cboChangeType.SelectedItem, DataRowView).Row
+                Dim nextID As Integer = 1
+                For Each dr As DataRow In .dtPayments.Rows
+                    nextID = Math.Max(nextID, CInt(Val(dr("PaymentID") & "")) + 1)
+                Next
+                .dtPayments.Rows.Add(nextID, changeType("PaymentTypeID"), changeType("Name") & "", CSng(-change), "")
+            End If
             .dChange = dChange
             .sChangeType = sChangeType
         End With

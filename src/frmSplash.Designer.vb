@@ -38,7 +38,7 @@ Partial Class frmSplash
         Me.lblProduct.Name = "lblProduct"
         Me.lblProduct.Size = New System.Drawing.Size(300, 26)
         Me.lblProduct.TabIndex = 0
-        Me.lblProduct.Text = "Document Pro"
+        Me.lblProduct.Text = ""
         '
         'lblVersion
         '
@@ -75,7 +75,7 @@ Partial Class frmSplash
         Me.Name = "frmSplash"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Document Pro"
+        Me.Text = ""
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

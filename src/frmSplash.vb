@@ -12,6 +12,9 @@ Public Class frmSplash
     Private _shownAt As Date = Now
 
     Private Sub frmSplash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The product's name as the program itself reports it at run time.
+        Me.Text = Application.ProductName
+        lblProduct.Text = Application.ProductName
         lblVersion.Text = "Version " & Application.ProductVersion
         lblStatus.Text = "Connecting to database..."
         _shownAt = Now

@@ -91,7 +91,7 @@ Partial Module modMain
               "FROM RelatedDocs " & _
               "INNER JOIN DocInstruments ON RelatedDocs.DocID = DocInstruments.DocID " & _
               "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
-              "INNER JOIN Documents ON Documents.DocID = RelatedDocs.RelatedDocID " & _
+              "INNER JOIN Documents ON Documents.DocID = RelatedDocs.DocID " & _
               "WHERE Instruments.CanRelease = 1 " & _
               "AND DocInstruments.IsPrimary = 1 " & _
               "AND RelatedDocs.Released = 0 " & _

@@ -24,7 +24,7 @@ CREATE TABLE [Receipts] (
   [ReturnCity] VARCHAR(50) NULL,
   [ReturnState] VARCHAR(2) NULL,
   [ReturnZip] VARCHAR(10) NULL,
-  [Void] TINYINT(1) NULL,
+  [Void] TINYINT(1) NULL DEFAULT 0,
   [Printed] TINYINT(1) NULL,
   [Changed] TINYINT(1) NULL,
   PRIMARY KEY ([ReceiptID])
@@ -97,7 +97,7 @@ CREATE TABLE [Transactions] (
   [PaymentReference] VARCHAR(20) NULL,
   [PaymentType] VARCHAR(20) NULL,
   [TransactionType] VARCHAR(50) NULL,
-  [Void] TINYINT(1) NULL,
+  [Void] TINYINT(1) NULL DEFAULT 0,
   PRIMARY KEY ([TransactionID])
 );
 CREATE TABLE [DocInstruments] (

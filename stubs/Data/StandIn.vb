@@ -188,6 +188,25 @@ Namespace SqlServerStandIn
 
         Friend MustOverride Function NewTransaction(inner As MySqlTransaction) As StandInTransaction
 
+        ''' <summary>The reader last opened on this connection.</summary>
+        Friend OpenReader As MySqlDataReader
+
+        ''' <summary>
+        ''' SQLOLEDB runs a command given while a reader of the connection is still open (outside a transaction) on
+        ''' a connection of its own, to the same database; True when this command must have one.
+        ''' </summary>
+        Friend Function NeedsImplicitConnection(transaction As MySqlTransaction) As Boolean
+            Return TypeOf Me Is System.Data.OleDb.OleDbConnection AndAlso transaction Is Nothing AndAlso
+                OpenReader IsNot Nothing AndAlso Not OpenReader.IsClosed
+        End Function
+
+        Friend Function OpenImplicitConnection() As MySqlConnection
+            Dim c As New MySqlConnection(mTarget)
+            c.Open()
+            If Inner.Database <> "" AndAlso c.Database <> Inner.Database Then c.ChangeDatabase(Inner.Database)
+            Return c
+        End Function
+
         Protected Overrides Sub Dispose(disposing As Boolean)
             If disposing AndAlso Inner IsNot Nothing Then
                 Inner.Dispose()
@@ -197,10 +216,10 @@ Namespace SqlServerStandIn
         End Sub
 
         ''' <summary>The columns of a table as the database has them now (for the rewrites that need them).</summary>
-        Friend Function ColumnsOf(table As String, transaction As MySqlTransaction) As List(Of ColumnInfo)
+        Friend Function ColumnsOf(table As String, transaction As MySqlTransaction, Optional via As MySqlConnection = Nothing) As List(Of ColumnInfo)
             Dim result As New List(Of ColumnInfo)
             Using cmd As New MySqlCommand("SELECT COLUMN_NAME, COLUMN_DEFAULT, EXTRA FROM information_schema.COLUMNS " &
-                                          "WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t ORDER BY ORDINAL_POSITION", Inner, transaction)
+                                          "WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t ORDER BY ORDINAL_POSITION", If(via, Inner), transaction)
                 cmd.Parameters.AddWithValue("@t", table)
                 Using r = cmd.ExecuteReader()
                     While r.Read()
@@ -304,10 +323,12 @@ Namespace SqlServerStandIn
         Private Function Inner() As MySqlCommand
             If mConnection Is Nothing Then Throw New InvalidOperationException("Connection property has not been initialized.")
             If mConnection.State <> ConnectionState.Open Then Throw New InvalidOperationException("Connection property has not been initialized or the connection is closed.")
-            Dim trans = If(mTransaction Is Nothing, Nothing, mTransaction.Inner)
+            ' A transaction already committed or rolled back is no longer the command's, as with SQL Server's providers.
+            Dim trans = If(mTransaction Is Nothing OrElse mTransaction.Completed, Nothing, mTransaction.Inner)
             Dim con = mConnection
-            Dim rewriter As New TSqlRewriter(con.Database, Function(table) con.ColumnsOf(table, trans))
-            Dim cmd As New MySqlCommand(rewriter.Rewrite(mText), con.Inner, trans)
+            Dim target = If(con.NeedsImplicitConnection(trans), con.OpenImplicitConnection(), con.Inner)
+            Dim rewriter As New TSqlRewriter(con.Database, Function(table) con.ColumnsOf(table, trans, target))
+            Dim cmd As New MySqlCommand(rewriter.Rewrite(mText), target, trans)
             cmd.CommandTimeout = mTimeout
             For Each p As DbParameter In mParameters
                 Dim name = If(Positional, "", p.ParameterName)
@@ -319,19 +340,31 @@ Namespace SqlServerStandIn
 
         Public Overrides Function ExecuteNonQuery() As Integer
             Using cmd = Inner()
-                Return cmd.ExecuteNonQuery()
+                Try
+                    Return cmd.ExecuteNonQuery()
+                Finally
+                    If cmd.Connection IsNot mConnection.Inner Then cmd.Connection.Dispose()
+                End Try
             End Using
         End Function
 
         Public Overrides Function ExecuteScalar() As Object
             Using cmd = Inner()
-                Return cmd.ExecuteScalar()
+                Try
+                    Return cmd.ExecuteScalar()
+                Finally
+                    If cmd.Connection IsNot mConnection.Inner Then cmd.Connection.Dispose()
+                End Try
             End Using
         End Function
 
         Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As DbDataReader
             Dim cmd = Inner()
-            Return NewReader(cmd.ExecuteReader(behavior))
+            ' A connection of the command's own closes with its reader.
+            If cmd.Connection IsNot mConnection.Inner Then Return NewReader(cmd.ExecuteReader(behavior Or CommandBehavior.CloseConnection))
+            Dim reader = cmd.ExecuteReader(behavior)
+            mConnection.OpenReader = reader
+            Return NewReader(reader)
         End Function
     End Class
 
@@ -459,6 +492,7 @@ Namespace SqlServerStandIn
         Inherits DbTransaction
 
         Friend Inner As MySqlTransaction
+        Friend Completed As Boolean
         Private ReadOnly mConnection As StandInConnection
 
         Friend Sub New(connection As StandInConnection, inner As MySqlTransaction)
@@ -480,14 +514,17 @@ Namespace SqlServerStandIn
 
         Public Overrides Sub Commit()
             Inner.Commit()
+            Completed = True
         End Sub
 
         Public Overrides Sub Rollback()
             Inner.Rollback()
+            Completed = True
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
             If disposing Then Inner.Dispose()
+            Completed = True
             MyBase.Dispose(disposing)
         End Sub
     End Class

@@ -768,7 +768,8 @@ Namespace DevExpress.XtraBars
             Dim v As String = If(mEditValue Is Nothing, "", mEditValue.ToString())
             If TypeOf host.Control Is ComboBox Then
                 Dim cb As ComboBox = CType(host.Control, ComboBox)
-                Dim i As Integer = cb.Items.IndexOf(mEditValue)
+                ' Mono's IndexOf throws on Nothing (an empty value selects no item).
+                Dim i As Integer = If(mEditValue Is Nothing, -1, cb.Items.IndexOf(mEditValue))
                 If i >= 0 Then cb.SelectedIndex = i Else cb.Text = v
             ElseIf TypeOf host.Control Is SpinEdit Then
                 CType(host.Control, SpinEdit).EditValue = mEditValue

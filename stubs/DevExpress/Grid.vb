@@ -894,15 +894,23 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Next
                 Return Nothing
             End If
-            If rowHandle < 0 OrElse rowHandle >= RowCount Then Return Nothing
+            If rowHandle < 0 OrElse rowHandle >= GridRows Then Return Nothing
             Return mGrid.Rows(rowHandle)
         End Function
 
-        ''' <summary>Rows shown, including a row being added.</summary>
+        ''' <summary>Rows shown, including a row being added; a new item row kept at the bottom counts as one, as the
+        ''' real grid counts it.</summary>
         Public ReadOnly Property RowCount() As Integer
             Get
-                If mGrid Is Nothing Then Return 0
-                Return mGrid.Rows.Count
+                If mOptionsView.NewItemRowPosition = NewItemRowPosition.Bottom Then Return DataRowCount + 1
+                Return GridRows
+            End Get
+        End Property
+
+        ''' <summary>Rows of the inner grid, a row being added included.</summary>
+        Private ReadOnly Property GridRows() As Integer
+            Get
+                Return If(mGrid Is Nothing, 0, mGrid.Rows.Count)
             End Get
         End Property
 
@@ -910,7 +918,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property DataRowCount() As Integer
             Get
                 Dim n As Integer = 0
-                For i As Integer = 0 To RowCount - 1
+                For i As Integer = 0 To GridRows - 1
                     If Not IsAdding(mGrid.Rows(i)) Then n += 1
                 Next
                 Return n
@@ -941,15 +949,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Public Function IsMasterRow(ByVal rowHandle As Integer) As Boolean
-            Return GridControl IsNot Nothing AndAlso GridControl.MainView Is Me AndAlso GridControl.LevelTree.Nodes.Count > 0 AndAlso rowHandle >= 0 AndAlso rowHandle < RowCount
+            Return GridControl IsNot Nothing AndAlso GridControl.MainView Is Me AndAlso GridControl.LevelTree.Nodes.Count > 0 AndAlso rowHandle >= 0 AndAlso rowHandle < GridRows
         End Function
 
         Public Function GetRowHandle(ByVal dataSourceIndex As Integer) As Integer
-            Return If(dataSourceIndex >= 0 AndAlso dataSourceIndex < RowCount, dataSourceIndex, GridControl.InvalidRowHandle)
+            Return If(dataSourceIndex >= 0 AndAlso dataSourceIndex < GridRows, dataSourceIndex, GridControl.InvalidRowHandle)
         End Function
 
         Public Function GetVisibleRowHandle(ByVal visibleIndex As Integer) As Integer
-            Return If(visibleIndex >= 0 AndAlso visibleIndex < RowCount, visibleIndex, GridControl.InvalidRowHandle)
+            Return If(visibleIndex >= 0 AndAlso visibleIndex < GridRows, visibleIndex, GridControl.InvalidRowHandle)
         End Function
 
         Public Function GetVisibleIndex(ByVal rowHandle As Integer) As Integer
@@ -957,11 +965,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim r As DataGridViewRow = RowOf(rowHandle)
                 Return If(r Is Nothing, -1, r.Index)
             End If
-            Return If(rowHandle >= 0 AndAlso rowHandle < RowCount, rowHandle, -1)
+            Return If(rowHandle >= 0 AndAlso rowHandle < GridRows, rowHandle, -1)
         End Function
 
         Public Function GetNextVisibleRow(ByVal rowVisibleIndex As Integer) As Integer
-            Return If(rowVisibleIndex + 1 < RowCount, rowVisibleIndex + 1, GridControl.InvalidRowHandle)
+            Return If(rowVisibleIndex + 1 < GridRows, rowVisibleIndex + 1, GridControl.InvalidRowHandle)
         End Function
 
         Public Function GetPrevVisibleRow(ByVal rowVisibleIndex As Integer) As Integer
@@ -969,7 +977,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Public Sub MoveFirst()
-            If RowCount > 0 Then FocusedRowHandle = 0
+            If GridRows > 0 Then FocusedRowHandle = 0
         End Sub
 
         ''' <summary>The DataRow shown in a row, or Nothing.</summary>

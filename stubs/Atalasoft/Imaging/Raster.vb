@@ -50,7 +50,7 @@ Namespace Atalasoft.Imaging
             Dim bmp As Bitmap = TryCast(img, Bitmap)
             If bmp IsNot Nothing AndAlso IsKept(bmp.PixelFormat) Then
                 Dim c As Bitmap = bmp.Clone(New Rectangle(0, 0, bmp.Width, bmp.Height), bmp.PixelFormat)
-                c.SetResolution(bmp.HorizontalResolution, bmp.VerticalResolution)
+                If bmp.HorizontalResolution > 0 Then c.SetResolution(bmp.HorizontalResolution, bmp.VerticalResolution)
                 Return c
             End If
             Return Redraw(img, GdiFormat.Format24bppRgb)
@@ -58,7 +58,8 @@ Namespace Atalasoft.Imaging
 
         Private Function Redraw(img As System.Drawing.Image, format As GdiFormat) As Bitmap
             Dim c As New Bitmap(img.Width, img.Height, format)
-            c.SetResolution(img.HorizontalResolution, img.VerticalResolution)
+            ' A bitmap made in memory under Mono has no resolution (0), which SetResolution refuses.
+            If img.HorizontalResolution > 0 Then c.SetResolution(img.HorizontalResolution, img.VerticalResolution)
             Using g As Graphics = Graphics.FromImage(c)
                 g.Clear(Color.White)
                 g.DrawImage(img, New Rectangle(0, 0, img.Width, img.Height))
@@ -182,7 +183,7 @@ Namespace Atalasoft.Imaging
                 Next
             Next
             WriteIndexBytes(bmp, bytes)
-            If resolutionOf IsNot Nothing Then bmp.SetResolution(resolutionOf.HorizontalResolution, resolutionOf.VerticalResolution)
+            If resolutionOf IsNot Nothing AndAlso resolutionOf.HorizontalResolution > 0 Then bmp.SetResolution(resolutionOf.HorizontalResolution, resolutionOf.VerticalResolution)
             Return bmp
         End Function
 

@@ -1,6 +1,7 @@
 ' Stand-in for the TWAIN scanning component (Atalasoft.Twain). There is no scanner here: the one device "scans"
-' the image files of the folder named by the environment variable TWAIN_STANDIN_FOLDER, one page per file in
-' name order, raising ImageAcquired for each page and AcquireFinished at the end, as a scanner would. Without
+' the image files of the folder named by the environment variable TWAIN_STANDIN_FOLDER in name order, one page
+' per file and each page of a multi-page TIFF, raising ImageAcquired for each page and AcquireFinished at the
+' end, as a scanner with a document feeder would. Without
 ' that folder there is no device. The device's scan settings are kept but change nothing in the pages.
 Imports System.ComponentModel
 Imports System.IO
@@ -135,20 +136,27 @@ Namespace Atalasoft.Twain
         Public Property Units As UnitType
 
         ''' <summary>
-        ''' Scans the folder: ImageAcquired for each image file (name order), then AcquireFinished.
+        ''' Scans the folder: ImageAcquired for each page of each image file (name order), then AcquireFinished.
         ''' </summary>
         Public Sub Acquire()
             Dim files As IEnumerable(Of String) = Directory.GetFiles(_folder).OrderBy(Function(f) f, StringComparer.OrdinalIgnoreCase)
             For Each file As String In files
-                Dim page As Bitmap
+                Dim pages As New List(Of Bitmap)
                 Try
-                    Using img As New Imaging.AtalaImage(file)
-                        page = img.ToBitmap()
+                    Using fs As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                        Dim ms As MemoryStream = Imaging.ImageFile.ReadAll(fs)
+                        Dim count As Integer = If(Imaging.ImageFile.IsTiff(ms), Imaging.Codec.TiffCodec.PageCount(ms), 1)
+                        For i As Integer = 0 To count - 1
+                            ms.Position = 0
+                            pages.Add(Imaging.ImageFile.Load(ms, i))
+                        Next
                     End Using
                 Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidDataException OrElse TypeOf ex Is OutOfMemoryException
                     Continue For    ' not an image file
                 End Try
-                _owner.RaiseImageAcquired(page)
+                For Each page As Bitmap In pages
+                    _owner.RaiseImageAcquired(page)
+                Next
             Next
             _owner.RaiseAcquireFinished()
         End Sub

@@ -180,6 +180,9 @@ Public NotInheritable Class TestDatabase
         modMain.LoggedIn = False
         modMain.CurrentUser = New cUser
         If modMain.conMain IsNot Nothing Then modMain.conMain.Close()
+        ' Each test's database has a pool of its own: its idle connections go with the test, or a long run uses up
+        ' the server's connections.
+        MySqlConnector.MySqlConnection.ClearAllPools()
         If DialogsLeftOpen.Count > 0 Then Throw New InvalidOperationException("A dialog was left open: " & String.Join("; ", DialogsLeftOpen))
     End Sub
 End Class

@@ -41,11 +41,14 @@ Namespace Forms
                 Application.DoEvents()
 
                 Assert.Equal(DialogResult.OK, pay.DialogResult)
-                Assert.Equal(1, receipt.dtPayments.Rows.Count)
+                Assert.Equal(2, receipt.dtPayments.Rows.Count)
                 Dim row As DataRow = receipt.dtPayments.Rows(0)
                 Assert.Equal("Check", CStr(row("PaymentType")))
                 Assert.Equal(50D, CDec(row("Amount")))
                 Assert.Equal("1001", CStr(row("Reference")))
+                ' The change given back, so that the payments meet the receipt total.
+                Assert.Equal("Cash", CStr(receipt.dtPayments.Rows(1)("PaymentType")))
+                Assert.Equal(-5D, CDec(receipt.dtPayments.Rows(1)("Amount")))
                 Assert.Equal(5D, receipt.dChange)
                 Assert.Equal("Cash", receipt.sChangeType)
                 Assert.True(pay.chkPrintReturnLabels.Checked)

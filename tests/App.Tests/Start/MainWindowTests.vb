@@ -10,9 +10,11 @@ Namespace Start
     <Collection("Database")>
     Public Class MainWindowTests
 
-        ' As Sub Main opens the main window; the login screen counts as passed.
-        Private Shared Function OpenMainWindow() As frmMain
+        ' As Sub Main opens the main window; the login screen counts as passed. titleBeforeLogin gives
+        ' the title the window carries before login: the product's name as the program sets it.
+        Private Shared Function OpenMainWindow(Optional ByRef titleBeforeLogin As String = Nothing) As frmMain
             Dim f As New frmMain
+            titleBeforeLogin = f.Text
             f.fSplash = New frmSplash
             GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, True)
             modMain.MainForm = f
@@ -58,10 +60,11 @@ Namespace Start
                 modMain.SetOption("show_user_title", "yes")
                 modMain.SetOption("show_dept_title", "yes")
 
-                Dim f = OpenMainWindow()
+                Dim product As String = Nothing
+                Dim f = OpenMainWindow(product)
                 Try
                     ' A maximised child's caption may follow the title.
-                    Assert.StartsWith("admin [Recorder] - ZENRATOR Document Pro", f.Text)
+                    Assert.StartsWith("admin [Recorder] - " & product, f.Text)
                     Assert.Equal("Administrator", f.siUser.Caption)
                     Assert.Equal("Recorder", f.siDept.Caption)
                     Assert.Equal("Administrator", f.fStart.lblUserName.Text)

@@ -1,0 +1,707 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports BrateNo
+
+Namespace Jobs
+    ''' <summary>
+    ''' Receipts, payments on account and refunds (jobs J050–J063), run the way the main window runs them after
+    ''' login: the receipt form opened by modMain.NewReceipt / OpenReceipt, the POA form by NewPOA / NewRefund /
+    ''' OpenPOA, their buttons clicked and their dialogs answered as a clerk would.
+    ''' Already covered elsewhere: J052 (Forms.ReceiptPaymentTests) and J063 (Logic.DatabaseLogicTests,
+    ''' ReceiptSavesItsChargeDocumentAndNumbers).
+    ''' </summary>
+    <Collection("Database")>
+    Public Class ReceiptTests
+
+#Region " The office "
+
+        ''' <summary>A drawer at this workstation, a deed (10 + 2 a page) recorded with an automatic number from 500,
+        ''' cash, check and on account; Acme Title, a debit customer whose receipts are paid from its POAs, and Baker
+        ''' Abstract, a charge customer; receipts numbered from 1000; nothing printed unless asked.</summary>
+        Private Class Office
+            Public Drawer, Deed, Acme, Baker As Integer
+            Public Main As frmMain
+
+            Public Sub New(db As TestDatabase)
+                Assert.True(db.LogIn())
+                db.Execute("INSERT INTO CashDrawers (Name, Workstation, Active) VALUES (?, ?, ?)", "Front Counter", modMain.GetMachineName(), True)
+                Drawer = CInt(db.Scalar("SELECT MAX(CashDrawerID) FROM CashDrawers"))
+                db.Execute("INSERT INTO Accounts (AccountNumber, Name, Active) VALUES (?, ?, ?)", "4100", "Recording fees", True)
+                Dim account = db.Scalar("SELECT MAX(AccountID) FROM Accounts")
+                db.Execute("INSERT INTO FeeStructures (Name, Active) VALUES (?, ?)", "Deed fees", True)
+                Dim fees = db.Scalar("SELECT MAX(FeeStructureID) FROM FeeStructures")
+                db.Execute("INSERT INTO FeeItems (FeeStructureID, AccountID, Name, Formula, Active) VALUES (?, ?, ?, ?, ?)", fees, account, "Recording", "10 + [pages] * 2", True)
+                db.Execute("INSERT INTO Instruments (Code, Name, IsDocumentType, FeeStructureID, Active) VALUES (?, ?, ?, ?, ?)", "WD", "Warranty Deed", True, fees, True)
+                Deed = CInt(db.Scalar("SELECT MAX(InstrumentID) FROM Instruments"))
+                db.Execute("INSERT INTO DeptInstruments (DeptID, InstrumentID) VALUES (?, ?)", 1, Deed)
+                db.Execute("UPDATE Departments SET UseAutoNumber = ?, NextAvailNumber = ?, DocNumberFormat = ? WHERE DeptID = ?", True, 500, "[inc]", 1)
+                For Each t In {"Cash", "Check", "On Account"}
+                    db.Execute("INSERT INTO PaymentTypes ([Name], [OnAccount], [Reference], [ChargeDefault], [NonChargeDefault], [RefRequired], [Refund], [DefaultRefund]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+                               t, t = "On Account", If(t = "Check", "Check #", ""), t = "On Account", t = "Cash", t = "Check", t = "Cash", t = "Cash")
+                Next
+                db.Execute("INSERT INTO Customers (Name, Address1, City, State, Zip, Credit, Debit, Limit, Active) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                           "Acme Title", "12 Main St", "Bismarck", "ND", "58501", True, True, 500, True)
+                Acme = CInt(db.Scalar("SELECT MAX(CustomerID) FROM Customers"))
+                db.Execute("INSERT INTO Customers (Name, Address1, City, State, Zip, Credit, Debit, Limit, Active) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                           "Baker Abstract", "4 Elm St", "Mandan", "ND", "58554", True, False, 500, True)
+                Baker = CInt(db.Scalar("SELECT MAX(CustomerID) FROM Customers"))
+                For Each key In {"rec_void_own", "refund_add", "poa_void_own"}
+                    db.Execute("INSERT INTO RoleKeys (KeyID, RoleID) VALUES (?, ?)", key, 1)
+                Next
+                modMain.SetOption("next_receipt_number", "1000")
+                For Each key In {"print_receipt_onnew", "print_label_onnew", "print_receipt_onedit", "print_label_onedit"}
+                    modMain.SetOptionByWorkstation(key, "no")
+                Next
+
+                ' As Sub Main opens the main window once its login screen has returned OK.
+                Main = New frmMain
+                Main.fSplash = New frmSplash
+                GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Main, True)
+                modMain.MainForm = Main
+                Main.Show()
+                Application.DoEvents()
+            End Sub
+
+            Public Sub Close()
+                For Each f In Main.MdiChildren
+                    f.Dispose()
+                Next
+                Main.Dispose()
+                modMain.MainForm = Nothing
+            End Sub
+
+            ''' <summary>File ▸ New ▸ Receipt on the session drawer.</summary>
+            Public Function NewReceipt() As frmReceipt
+                modMain.NewReceipt(Drawer, Nothing)
+                Application.DoEvents()
+                Return Main.MdiChildren.OfType(Of frmReceipt).Last
+            End Function
+
+            Public Function Receipts() As frmReceipt()
+                Return Main.MdiChildren.OfType(Of frmReceipt).ToArray
+            End Function
+        End Class
+
+        ''' <summary>Adds the deed of the given pages through the charge dialog, as the instrument box and Add do.</summary>
+        Private Shared Sub AddDeed(receipt As frmReceipt, pages As Integer)
+            Using answers As New Dialogs
+                answers.Answer(Of frmReceiptDetail)(Sub(d)
+                                                        Dim input = Enumerable.Range(0, d.ugInputs.Rows.Count).Select(Function(i) d.ugInputs.Rows(i)).First(Function(r) r.Cells("Name").Text = "Pages")
+                                                        ' The pages typed in the inputs grid, then what its cell handlers do.
+                                                        input.Cells("Value").Value = pages
+                                                        d.DoCalculate()
+                                                        d.btnOK.PerformClick()
+                                                    End Sub)
+                receipt.cboInstrumentType.SelectedIndex = receipt.cboInstrumentType.FindStringExact("Warranty Deed")
+                receipt.btnAddInstrument.PerformClick()
+                answers.AllAnswered()
+            End Using
+        End Sub
+
+        ''' <summary>Takes one payment through the Payments dialog.</summary>
+        Private Shared Sub Pay(receipt As frmReceipt, type As String, amount As Decimal, Optional reference As String = "")
+            Using answers As New Dialogs
+                answers.Answer(Of frmReceiptPayment)(Sub(p)
+                                                         p.cboPaymentType.SelectedIndex = p.cboPaymentType.FindStringExact(type)
+                                                         p.txtReference.Text = reference
+                                                         p.txtAmount.Text = amount.ToString
+                                                         p.btnAdd.PerformClick()
+                                                         p.btnOK.PerformClick()
+                                                     End Sub)
+                receipt.btnPayments.PerformClick()
+                answers.AllAnswered()
+            End Using
+        End Sub
+
+        ''' <summary>A deed of 3 pages (16.00) for the customer, paid as given, saved with Save. The form has no control
+        ''' that picks the customer: it takes the one it holds.</summary>
+        Private Shared Function SavedReceipt(office As Office, customer As Integer, name As String, payment As String, Optional reference As String = "") As Integer
+            Dim receipt = office.NewReceipt()
+            AddDeed(receipt, 3)
+            Pay(receipt, payment, 16D, reference)
+            receipt.ciCustomer = New modMain.CustomerInfo With {.CustomerID = customer, .Name = name}
+            Using answers As New Dialogs
+                receipt.btnSave.PerformClick()
+                Application.DoEvents()
+                answers.AllAnswered()
+            End Using
+            Return receipt.iReceiptID
+        End Function
+
+#End Region
+
+        ' J050
+        <Fact>
+        Public Sub NewReceiptOpensOnTheDrawerWithTodayAndTheDepartmentsInstruments()
+            Using db = TestDatabase.Create("Jobs_receipt_new")
+                Dim office As New Office(db)
+                Try
+                    Dim receipt = office.NewReceipt()
+
+                    Assert.Equal(office.Drawer, CInt(receipt.cboCashDrawers.SelectedValue))
+                    Assert.Equal(Today, receipt.deReceiptDate.DateTime)
+                    Assert.True(IsDate(receipt.txtReceiptTime.Text))
+                    Assert.Equal(0, receipt.cboInstrumentType.FindStringExact("Warranty Deed"))
+                    Assert.Equal("Not Selected", receipt.lblCustomer.Text)
+                    Assert.Equal(0, receipt.dtCharges.Rows.Count)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J051
+        <Fact>
+        Public Sub ChargeIsAddedWithItsFormulaFeesAndCloned()
+            Using db = TestDatabase.Create("Jobs_receipt_charges")
+                Dim office As New Office(db)
+                Try
+                    Dim receipt = office.NewReceipt()
+                    AddDeed(receipt, 4)
+
+                    Assert.Equal(1, receipt.dtCharges.Rows.Count)
+                    Assert.Equal("Document", CStr(receipt.dtCharges.Rows(0)("EntryType")))
+                    Assert.Equal(18D, CDec(receipt.dtCharges.Rows(0)("Total")))
+                    Dim fee = receipt.dtFees.Rows(0)
+                    Assert.Equal("Recording", CStr(fee("Name")))
+                    Assert.Equal(18D, CDec(fee("Total")))
+                    Assert.Equal("4", CStr(receipt.dtInputs.Select("Name = 'Pages'")(0)("Value")))
+
+                    ' Clone the selected deed twice: three deeds, each with its fees and inputs.
+                    receipt.txtClone.Text = "2"
+                    receipt.btnClone.PerformClick()
+                    Assert.Equal(3, receipt.dtCharges.Rows.Count)
+                    Assert.Equal(3, receipt.dtFees.Rows.Count)
+                    Assert.Equal("Receipt Total: $54.00   ", receipt.lblReceiptTotal.Text)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J053
+        <Fact>
+        Public Sub SavedReceiptWritesItsItemsTransactionsAndNewDocument()
+            Using db = TestDatabase.Create("Jobs_receipt_save")
+                Dim office As New Office(db)
+                Try
+                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+
+                    Assert.True(receiptID > 0)
+                    Assert.Equal("1000", db.Scalar("SELECT ReceiptNumber FROM Receipts WHERE ReceiptID = ?", receiptID).ToString)
+                    Assert.Equal("Acme Title", db.Scalar("SELECT CustomerName FROM Receipts WHERE ReceiptID = ?", receiptID).ToString)
+                    Assert.Equal("1001", modMain.GetOption("next_receipt_number"))
+                    Dim docID = CInt(db.Scalar("SELECT DocID FROM ReceiptItems WHERE ReceiptID = ?", receiptID))
+                    Assert.Equal("500", db.Scalar("SELECT DocNumber FROM Documents WHERE DocID = ?", docID).ToString)
+                    Assert.Equal(receiptID, CInt(db.Scalar("SELECT ReceiptID FROM Documents WHERE DocID = ?", docID)))
+                    Assert.Equal(office.Deed, CInt(db.Scalar("SELECT InstrumentID FROM DocInstruments WHERE DocID = ?", docID)))
+                    Assert.Equal(-16D, CDec(db.Scalar("SELECT SUM(Amount) FROM Transactions WHERE ReceiptID = ? AND PaymentType = ?", receiptID, "Charge")))
+                    Assert.Equal(16D, CDec(db.Scalar("SELECT SUM(Amount) FROM Transactions WHERE ReceiptID = ? AND PaymentType = ? AND PaymentReference = ?", receiptID, "Check", "1001")))
+                    Assert.Equal("3", db.Scalar("SELECT Value FROM ReceiptInputs WHERE ReceiptItemID = (SELECT ReceiptItemID FROM ReceiptItems WHERE ReceiptID = ?)", receiptID).ToString)
+                    Assert.Equal(501, CInt(db.Scalar("SELECT NextAvailNumber FROM Departments WHERE DeptID = ?", 1)))
+                    Assert.Empty(office.Receipts())
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J053: money over the charges comes back as change in the type chosen for it.
+        <Fact>
+        Public Sub OverpaymentIsRecordedWithItsChange()
+            Using db = TestDatabase.Create("Jobs_receipt_change_due")
+                Dim office As New Office(db)
+                Try
+                    Dim receipt = office.NewReceipt()
+                    AddDeed(receipt, 3)
+                    Pay(receipt, "Check", 20D, "1001")
+                    Assert.Equal(4D, receipt.dChange)
+                    receipt.ciCustomer = New modMain.CustomerInfo With {.Name = "Walk-in"}
+                    Using answers As New Dialogs
+                        receipt.btnSave.PerformClick()
+                        Application.DoEvents()
+                        answers.AllAnswered()
+                    End Using
+
+                    Dim id = CInt(db.Scalar("SELECT ReceiptID FROM Receipts WHERE ReceiptNumber = ?", "1000"))
+                    Assert.Equal(4D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND TransactionType = ? AND PaymentType = ?", id, "Change", "Check")))
+                    Assert.Equal(-4D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND TransactionType = ? AND PaymentType = ?", id, "Refund", "Cash")))
+                    Assert.Equal(0D, CDec(db.Scalar("SELECT SUM(Amount) FROM Transactions WHERE ReceiptID = ?", id)))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J053: a receipt whose payments don't cover its charges is refused, and stays open.
+        <Fact>
+        Public Sub ReceiptIsNotSavedUntilItsPaymentsMeetItsCharges()
+            Using db = TestDatabase.Create("Jobs_receipt_proof")
+                Dim office As New Office(db)
+                Try
+                    Dim receipt = office.NewReceipt()
+                    AddDeed(receipt, 3)
+                    Pay(receipt, "Check", 10D, "1001")
+                    receipt.ciCustomer = New modMain.CustomerInfo With {.Name = "Walk-in"}
+                    Dim warnings As String() = Nothing
+                    Using answers As New Dialogs
+                        answers.Answer(Of frmWarnList)(Sub(w)
+                                                           warnings = w.lvwIssues.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray
+                                                           Assert.False(w.btnContinue.Enabled)
+                                                           w.btnCancel.PerformClick()
+                                                       End Sub)
+                        receipt.btnSave.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+
+                    Assert.Equal({"Payments should equal charges.  Proof must be zero."}, warnings)
+                    Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Receipts")))
+                    Assert.Same(receipt, office.Receipts().Single)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J054
+        <Fact>
+        Public Sub SuspendedReceiptIsKeptWithoutNumberOrDocument()
+            Using db = TestDatabase.Create("Jobs_receipt_suspend")
+                Dim office As New Office(db)
+                Try
+                    Dim receipt = office.NewReceipt()
+                    AddDeed(receipt, 2)
+                    ' The Suspend button is hidden in the form's layout (Visible = False, never shown): its handler.
+                    receipt.SuspendReceipt()
+                    Application.DoEvents()
+
+                    Assert.Equal("Suspended", db.Scalar("SELECT Type FROM Receipts WHERE ReceiptID = ?", receipt.iReceiptID).ToString)
+                    Assert.Equal("0", db.Scalar("SELECT ReceiptNumber FROM Receipts WHERE ReceiptID = ?", receipt.iReceiptID).ToString)
+                    Assert.Equal(-14D, CDec(db.Scalar("SELECT SUM(Amount) FROM Transactions WHERE ReceiptID = ?", receipt.iReceiptID)))
+                    Assert.Equal("1000", modMain.GetOption("next_receipt_number"))
+                    Assert.Empty(office.Receipts())
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J055
+        <Fact>
+        Public Sub OpenedReceiptIsUnlockedChangedAndSavedWithItsChangeLog()
+            Using db = TestDatabase.Create("Jobs_receipt_change")
+                Dim office As New Office(db)
+                Try
+                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    modMain.OpenReceipt(receiptID)
+                    Dim receipt = office.Receipts().Single
+                    Assert.False(receipt.btnSave.Enabled)
+                    Assert.Equal("1000", receipt.txtReceiptNumber.Text)
+                    Assert.Equal(1, receipt.dtCharges.Rows.Count)
+
+                    receipt.tbbUnlock.PerformClick()
+                    Assert.True(receipt.btnSave.Enabled)
+                    receipt.txtMemo.Text = "Corrected"
+                    Dim later = CDate(receipt.txtReceiptTime.Text).AddHours(1)
+                    receipt.txtReceiptTime.Text = later.ToShortTimeString
+                    Using answers As New Dialogs
+                        receipt.tbbSave.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+
+                    Assert.Equal("Corrected", db.Scalar("SELECT Memo FROM Receipts WHERE ReceiptID = ?", receiptID).ToString)
+                    Assert.Equal(later.Hour, CDate(db.Scalar("SELECT ReceiptDateTime FROM Receipts WHERE ReceiptID = ?", receiptID)).Hour)
+                    Assert.True(CBool(db.Scalar("SELECT Changed FROM Receipts WHERE ReceiptID = ?", receiptID)))
+                    ' The old rows are voided and written anew; the document stays on the receipt.
+                    Assert.Equal(-16D, CDec(db.Scalar("SELECT SUM(Amount) FROM Transactions WHERE ReceiptID = ? AND PaymentType = ? AND Void = ?", receiptID, "Charge", False)))
+                    Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM Transactions WHERE ReceiptID = ? AND PaymentType = ?", receiptID, "Charge")))
+                    Assert.Equal(receiptID, CInt(db.Scalar("SELECT ReceiptID FROM Documents WHERE DocNumber = ?", "500")))
+                    Dim entry = db.Scalar("SELECT MAX(EntryID) FROM EventLog WHERE ItemID = ? AND Title = ?", receiptID, "Modified")
+                    Assert.Equal(2, CInt(db.Scalar("SELECT FieldID FROM EventLogReceiptDetails WHERE EntryID = ?", entry)))
+                    Assert.True(receipt.tbbUnlock.Enabled)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J056: there is no printer here, so no receipt printer is set up and the report goes to the print
+        ' dialog; its print job is the receipt report (rptMyReceipt), drawn onto a page image, and the dialog
+        ' is then cancelled.
+        <Fact>
+        Public Sub PrintedReceiptShowsItsChargesAndIsMarkedPrinted()
+            Using db = TestDatabase.Create("Jobs_receipt_print")
+                Dim office As New Office(db)
+                Try
+                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    modMain.SetOptionByWorkstation("receipt_size", "Continuous")
+                    modMain.OpenReceipt(receiptID)
+                    Dim receipt = office.Receipts().Single
+
+                    Dim report As rptMyReceipt = Nothing
+                    Dim page As Drawing.Printing.PrintPageEventArgs = Nothing
+                    Using answers As New Dialogs
+                        answers.Answer(Of Form)(Sub(f)
+                                                    Dim dialog = CType(f.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), PrintDialog)
+                                                    Dim job = dialog.Document
+                                                    report = CType(CType(GetType(Drawing.Printing.PrintDocument).GetField("PrintPage", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(job), [Delegate]).Target, rptMyReceipt)
+                                                    Using image As New Drawing.Bitmap(850, 1100), g = Drawing.Graphics.FromImage(image)
+                                                        page = New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(0, 0, 850, 1100), New Drawing.Rectangle(0, 0, 850, 1100), job.DefaultPageSettings)
+                                                        Dim raise = Function(name As String) GetType(Drawing.Printing.PrintDocument).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic)
+                                                        raise("OnBeginPrint").Invoke(job, New Object() {New Drawing.Printing.PrintEventArgs})
+                                                        raise("OnPrintPage").Invoke(job, New Object() {page})
+                                                    End Using
+                                                    f.CancelButton.PerformClick()
+                                                End Sub, "PrintDialog")
+                        receipt.tbbPrint.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+
+                    Assert.Equal("Receipt #1000", report.lblReceiptNumber.Text)
+                    Assert.Equal("Cust: Acme Title", report.lblCustomer.Text)
+                    Assert.False(report.lblReprint.Visible)
+                    Dim line = CType(report.DataSource, DataTable).Rows(0)
+                    Assert.Equal({"Doc# 500", "Warranty Deed", "3 pages", "$16.00"}, line.ItemArray.Select(Function(v) CStr(v)).ToArray)
+                    Assert.Equal("$16.00", report.lblAmountReceived.Text)
+                    Assert.False(page.HasMorePages)
+                    Assert.True(CBool(db.Scalar("SELECT Printed FROM Receipts WHERE ReceiptID = ?", receiptID)))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J057: the endorsement printer is the WLStarComm stand-in, which spools each job to a file.
+        <Fact>
+        Public Sub CheckIsEndorsedOnTheValidationPrinter()
+            Using db = TestDatabase.Create("Jobs_receipt_endorse")
+                Dim office As New Office(db)
+                Try
+                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    modMain.SetOptionByWorkstation("print_endorsement", "yes")
+                    modMain.SetOptionByWorkstation("endorse_printer", "Endorser " & db.Name & "||")
+                    modMain.OpenReceipt(receiptID)
+                    Dim receipt = office.Receipts().Single
+                    receipt.UpdateToolbar()
+                    Assert.True(receipt.tbbEndorseChecks.Enabled)
+
+                    Dim spool = IO.Path.Combine(IO.Path.GetTempPath(), "WLStarComm")
+                    Dim before = If(IO.Directory.Exists(spool), IO.Directory.GetFiles(spool, "Endorser " & db.Name & "-*"), {})
+                    Using answers As New Dialogs
+                        answers.Press("Endorse Check", "Yes")
+                        receipt.tbbEndorseChecks.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+
+                    Dim jobs = IO.Directory.GetFiles(spool, "Endorser " & db.Name & "-*").Except(before).ToArray
+                    Assert.Single(jobs)
+                    Assert.Contains("#1000 For Dep Only Co Recorder", Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(jobs(0))))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J058
+        <Fact>
+        Public Sub VoidedReceiptKeepsItsReasonAndDeletesItsDocument()
+            Using db = TestDatabase.Create("Jobs_receipt_void")
+                Dim office As New Office(db)
+                Try
+                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    Dim docID = CInt(db.Scalar("SELECT DocID FROM ReceiptItems WHERE ReceiptID = ?", receiptID))
+                    Dim resources = IO.Path.Combine(IO.Path.GetTempPath(), db.Name & "-resources")
+                    modMain.SetOption("resource_path", resources)
+                    modMain.OpenReceipt(receiptID)
+                    Dim receipt = office.Receipts().Single
+                    receipt.tbbUnlock.PerformClick()
+                    Assert.True(receipt.tbbVoidReceipt.Enabled)
+
+                    Using answers As New Dialogs
+                        answers.Press("Receipt Item Delete Alert", "OK")
+                        answers.Press("Void Receipt?", "Yes")
+                        answers.Answer(Of frmVoidReason)(Sub(v)
+                                                             v.txtReason.Text &= "it was entered twice"
+                                                             v.btnVoid.PerformClick()
+                                                         End Sub)
+                        receipt.tbbVoidReceipt.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+
+                    Assert.True(CBool(db.Scalar("SELECT Void FROM Receipts WHERE ReceiptID = ?", receiptID)))
+                    Assert.Equal("Receipt voided because it was entered twice", db.Scalar("SELECT Memo FROM Receipts WHERE ReceiptID = ?", receiptID).ToString)
+                    Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Transactions WHERE ReceiptID = ? AND Void = ?", receiptID, False)))
+                    Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Documents WHERE DocID = ?", docID)))
+                    Assert.Empty(office.Receipts())
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ''' <summary>A POA of Baker's that paid the 16.00 of its receipt's deed, as SavePOA writes one.</summary>
+        Private Shared Function PaidFromPOA(db As TestDatabase, office As Office, receiptID As Integer) As Integer
+            db.Execute("INSERT INTO Receipts (CashDrawerID, UserID, ReceiptNumber, Type, ReceiptDateTime, CustomerID, CustomerName, Void, Memo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                       office.Drawer, 1, 1001, "POA", Now, office.Baker, "Baker Abstract", False, "")
+            Dim poa = CInt(db.Scalar("SELECT MAX(ReceiptID) FROM Receipts"))
+            db.Execute("INSERT INTO Transactions (ReceiptID, Amount, TransactionType, PaymentType, PaymentReference, POAReceiptID, Void) VALUES (?, ?, ?, ?, ?, ?, ?)",
+                       poa, 50D, "POA", "Check", "2002", poa, False)
+            Dim item = db.Scalar("SELECT ReceiptItemID FROM ReceiptItems WHERE ReceiptID = ?", receiptID)
+            db.Execute("INSERT INTO Transactions (ReceiptID, ReceiptItemID, AccountID, Amount, DocumentID, TransactionType, PaymentType, RefTransID, POAReceiptID, Void) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                       poa, item, db.Scalar("SELECT MAX(AccountID) FROM Accounts"), 16D, db.Scalar("SELECT DocID FROM ReceiptItems WHERE ReceiptID = ?", receiptID), "Document", "On Account", 0, poa, False)
+            Return poa
+        End Function
+
+        ' J059
+        <Fact>
+        Public Sub ReceiptPaidByAPOAShowsWhichPOAPaidIt()
+            Using db = TestDatabase.Create("Jobs_receipt_applied")
+                Dim office As New Office(db)
+                Try
+                    Dim receiptID = SavedReceipt(office, office.Baker, "Baker Abstract", "On Account")
+                    PaidFromPOA(db, office, receiptID)
+                    modMain.OpenReceipt(receiptID)
+                    Dim receipt = office.Receipts().Single
+
+                    Assert.True(receipt.lblPOA.Visible)
+                    Assert.Equal("Paid in full on one POA.", receipt.lblPOA.Text.Trim)
+                    Assert.True(receipt.linkDetails.Visible)
+                    GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
+                        Invoke(receipt.linkDetails, New Object() {New LinkLabelLinkClickedEventArgs(receipt.linkDetails.Links(0))})
+                    Application.DoEvents()
+                    Dim applied = Application.OpenForms.OfType(Of frmPaymentsApplied).Single
+                    Assert.Equal({"1001"}, applied.lvwPOAs.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray)
+                    applied.Close()
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J060
+        <Fact>
+        Public Sub PaymentOnAccountIsSavedAndPaysTheOutstandingCharge()
+            Using db = TestDatabase.Create("Jobs_poa_new")
+                Dim office As New Office(db)
+                Try
+                    Dim receiptID = SavedReceipt(office, office.Baker, "Baker Abstract", "On Account")
+                    Dim item = CInt(db.Scalar("SELECT ReceiptItemID FROM ReceiptItems WHERE ReceiptID = ?", receiptID))
+                    modMain.NewPOA(office.Drawer)
+                    Application.DoEvents()
+                    Dim poa = office.Main.MdiChildren.OfType(Of frmPOA).Single
+
+                    poa.cboCustomer.Value = office.Baker
+                    Assert.Equal("4 Elm St", poa.txtAddress1.Text)
+                    Assert.Equal(1, poa.lvwCharges.Items.Count)
+                    poa.cboPaymentType.Text = "Check"
+                    poa.txtReference.Text = "2002"
+                    poa.txtAmount.Text = "50"
+                    poa.btnAdd.PerformClick()
+                    Assert.True(poa.lvwCharges.Items(0).Checked)
+                    Using answers As New Dialogs
+                        poa.btnSave.PerformClick()
+                        Application.DoEvents()
+                        answers.AllAnswered()
+                    End Using
+
+                    Dim poaID = CInt(db.Scalar("SELECT ReceiptID FROM Receipts WHERE Type = ?", "POA"))
+                    Assert.Equal("1001", db.Scalar("SELECT ReceiptNumber FROM Receipts WHERE ReceiptID = ?", poaID).ToString)
+                    Assert.Equal(office.Baker, CInt(db.Scalar("SELECT CustomerID FROM Receipts WHERE ReceiptID = ?", poaID)))
+                    Assert.Equal(50D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND TransactionType = ? AND PaymentReference = ?", poaID, "POA", "2002")))
+                    Assert.Equal(16D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND ReceiptItemID = ? AND PaymentType = ? AND POAReceiptID = ?", poaID, item, "On Account", poaID)))
+                    Assert.Equal("1002", modMain.GetOption("next_receipt_number"))
+                    Assert.Empty(office.Main.MdiChildren.OfType(Of frmPOA))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ''' <summary>A POA of Acme's: 100.00 in cash, nothing drawn yet.</summary>
+        Private Shared Function AcmePOA(db As TestDatabase, office As Office) As Integer
+            db.Execute("INSERT INTO Receipts (CashDrawerID, UserID, ReceiptNumber, Type, ReceiptDateTime, CustomerID, CustomerName, Void, Memo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                       office.Drawer, 1, 900, "POA", Now.AddDays(-1), office.Acme, "Acme Title", False, "")
+            Dim poa = CInt(db.Scalar("SELECT MAX(ReceiptID) FROM Receipts"))
+            db.Execute("INSERT INTO Transactions (ReceiptID, Amount, TransactionType, PaymentType, PaymentReference, POAReceiptID, Void) VALUES (?, ?, ?, ?, ?, ?, ?)",
+                       poa, 100D, "POA", "Cash", "", poa, False)
+            Return poa
+        End Function
+
+        ' J061
+        <Fact>
+        Public Sub RefundOnAccountIsDrawnFromTheOpenPOA()
+            Using db = TestDatabase.Create("Jobs_poa_refund")
+                Dim office As New Office(db)
+                Try
+                    Dim poaID = AcmePOA(db, office)
+                    modMain.NewRefund(office.Drawer)
+                    Application.DoEvents()
+                    Dim refund = office.Main.MdiChildren.OfType(Of frmPOA).Single
+                    Assert.Equal("Refund on Account", refund.Text)
+
+                    refund.cboCustomer.Value = office.Acme
+                    Assert.Equal("Account Balance:", refund.lblBalance.Text)
+                    refund.cboPaymentType.Text = "Cash"
+                    refund.txtAmount.Text = "30"
+                    refund.btnAdd.PerformClick()
+                    refund.txtNotes.Text = "Overpaid"
+                    Using answers As New Dialogs
+                        refund.btnSave.PerformClick()
+                        Application.DoEvents()
+                        answers.AllAnswered()
+                    End Using
+
+                    Dim refundID = CInt(db.Scalar("SELECT ReceiptID FROM Receipts WHERE Type = ?", "ROA"))
+                    Assert.Equal("Overpaid", db.Scalar("SELECT Memo FROM Receipts WHERE ReceiptID = ?", refundID).ToString)
+                    Assert.Equal(30D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND TransactionType = ? AND POAReceiptID = ?", refundID, "ROA", poaID)))
+                    Assert.Equal(70D, CDec(modMain.GetPOABalance(office.Acme)))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J062
+        <Fact>
+        Public Sub VoidedPOAVoidsTheReceiptPaymentsDrawnFromIt()
+            Using db = TestDatabase.Create("Jobs_poa_void")
+                Dim office As New Office(db)
+                Try
+                    Dim poaID = AcmePOA(db, office)
+                    ' Acme's receipt on account is paid from the POA as it is saved.
+                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "On Account")
+                    Assert.Equal(16D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND POAReceiptID = ?", receiptID, poaID)))
+
+                    modMain.OpenPOA(poaID, office.Drawer)
+                    Application.DoEvents()
+                    Dim poa = office.Main.MdiChildren.OfType(Of frmPOA).Single
+                    Assert.Equal("900", poa.txtPOANum.Text)
+                    Dim tree As String() = Nothing
+                    Using answers As New Dialogs
+                        answers.Answer(Of frmVoidPOA)(Sub(v)
+                                                          tree = v.tvPOAs.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray
+                                                          v.btnVoid.PerformClick()
+                                                      End Sub)
+                        answers.Answer(Of frmVoidReason)(Sub(v)
+                                                             v.txtReason.Text &= "the check bounced"
+                                                             v.btnVoid.PerformClick()
+                                                         End Sub)
+                        ' The form's own Void POA button is hidden (Visible = False); the toolbar's.
+                        Assert.True(poa.tbbVoidPOA.Enabled)
+                        poa.tbbVoidPOA.PerformClick()
+                        Application.DoEvents()
+                        answers.AllAnswered()
+                    End Using
+
+                    Assert.Equal({"Receipt #1000"}, tree)
+                    Assert.True(CBool(db.Scalar("SELECT Void FROM Receipts WHERE ReceiptID = ?", poaID)))
+                    Assert.Equal("POA voided because the check bounced", db.Scalar("SELECT Memo FROM Receipts WHERE ReceiptID = ?", poaID).ToString)
+                    Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Transactions WHERE ReceiptID = ? AND Void = ?", poaID, False)))
+                    Assert.True(CBool(db.Scalar("SELECT Void FROM Transactions WHERE ReceiptID = ? AND POAReceiptID = ?", receiptID, poaID)))
+                    Assert.False(CBool(db.Scalar("SELECT Void FROM Receipts WHERE ReceiptID = ?", receiptID)))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+#Region " Dialogs "
+
+        ''' <summary>
+        ''' Answers the dialogs a job opens, as a user would: each answer is used once, on the first modal form it
+        ''' accepts, from a timer of the test's thread (it ticks inside the dialog's own loop). A dialog that no answer
+        ''' accepts within five seconds is noted with what it says and closed.
+        ''' </summary>
+        Private NotInheritable Class Dialogs
+            Implements IDisposable
+
+            Private ReadOnly pending As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+            Private ReadOnly seen As New Dictionary(Of Form, Date)
+            Private ReadOnly unexpected As New List(Of String)
+            Private WithEvents ticker As New Timer With {.Interval = 100}
+
+            Public Sub New()
+                ticker.Start()
+            End Sub
+
+            ''' <summary>A form of type T (a common dialog: the form of the dialog of this type name): fill it and press
+            ''' its button.</summary>
+            Public Sub Answer(Of T As Form)(act As Action(Of T), Optional commonDialog As String = Nothing)
+                pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+                    Function(f) TypeOf f Is T AndAlso (commonDialog Is Nothing OrElse CommonDialogOf(f) = commonDialog),
+                    Sub(f) act(CType(f, T))))
+            End Sub
+
+            Private Shared Function CommonDialogOf(f As Form) As String
+                Dim owner = f.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)
+                If owner Is Nothing OrElse owner.GetValue(f) Is Nothing Then Return ""
+                Return owner.GetValue(f).GetType.Name
+            End Function
+
+            ''' <summary>A message box with this caption: press the button of this text.</summary>
+            Public Sub Press(caption As String, button As String)
+                pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+                    Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Text = caption,
+                    Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick()))
+            End Sub
+
+            Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
+                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.IsHandleCreated).ToList
+                    If seen.ContainsKey(f) Then
+                        If seen(f) <> Date.MaxValue AndAlso Now - seen(f) > TimeSpan.FromSeconds(5) Then
+                            seen(f) = Date.MaxValue
+                            unexpected.Add(Describe(f))
+                            f.Close()
+                        End If
+                        Continue For
+                    End If
+                    Dim i = pending.FindIndex(Function(a) a.Key(f))
+                    If i < 0 Then
+                        seen(f) = Now
+                    Else
+                        Dim act = pending(i).Value
+                        pending.RemoveAt(i)
+                        seen(f) = Date.MaxValue
+                        Dim target = f
+                        f.BeginInvoke(New MethodInvoker(Sub() act(target)))
+                    End If
+                Next
+            End Sub
+
+            ' The caption, the message box's text, and the labels and list items of a form.
+            Private Shared Function Describe(f As Form) As String
+                Dim parts As New List(Of String) From {f.GetType.Name & " """ & f.Text & """"}
+                Dim text = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                If text IsNot Nothing Then parts.Add(CStr(text.GetValue(f)))
+                Dim all As New List(Of Control)
+                Dim walk As Action(Of Control) = Sub(c)
+                                                     all.Add(c)
+                                                     For Each child As Control In c.Controls
+                                                         walk(child)
+                                                     Next
+                                                 End Sub
+                walk(f)
+                parts.AddRange(all.OfType(Of Label).Where(Function(l) l.Visible AndAlso l.Text <> "").Select(Function(l) l.Text))
+                For Each lv In all.OfType(Of ListView)()
+                    parts.AddRange(lv.Items.Cast(Of ListViewItem).Select(Function(it) it.Text))
+                Next
+                Return String.Join(" | ", parts)
+            End Function
+
+            ''' <summary>Every answer was used, and no other dialog came up.</summary>
+            Public Sub AllAnswered()
+                Application.DoEvents()
+                Assert.True(unexpected.Count = 0, "Unexpected dialog: " & String.Join(" / ", unexpected))
+                Assert.True(pending.Count = 0, pending.Count & " dialog(s) did not come up.")
+            End Sub
+
+            Public Sub Dispose() Implements IDisposable.Dispose
+                ticker.Stop()
+                ticker.Dispose()
+            End Sub
+        End Class
+
+#End Region
+
+    End Class
+End Namespace

@@ -1,0 +1,549 @@
+Imports System.Drawing
+Imports System.Drawing.Printing
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports BrateNo
+
+Namespace Jobs
+    ''' <summary>
+    ''' Jobs J001–J025: start-up, sign-in and session; the main window, its start page and lists. The main
+    ''' window opens behind the licence check, as MainWindowTests opens it: a seeded user logged in through
+    ''' cUser and frmMain loaded as it loads once its login screen returned OK. Covered elsewhere: J001
+    ''' (Start/StartTests), J002 (Forms/ConnectFormTests), J003 (Start/StartTests, Data/LinqTests), J004
+    ''' (Data/DatabaseUpdateTests, Core/DatabaseVersionTests), J006, J008, J013, J019 (Start/MainWindowTests),
+    ''' J010 (Forms/ChangePasswordTests).
+    ''' </summary>
+    <Collection("Database")>
+    Public Class SessionAndMainWindowTests
+
+#Region "Helpers"
+
+        Private Shared Function OpenMainWindow() As frmMain
+            Dim f As New frmMain
+            f.fSplash = New frmSplash
+            GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, True)
+            modMain.MainForm = f
+            f.Show()
+            Application.DoEvents()
+            Return f
+        End Function
+
+        Private Shared Sub CloseMainWindow(f As frmMain)
+            f.Dispose()
+            modMain.MainForm = Nothing
+        End Sub
+
+        ''' <summary>
+        ''' Runs action; each modal dialog it opens (a message box included) is handed to answer from a timer
+        ''' in the dialog's own loop, then closed with the result answer gives. Returns the dialogs' captions.
+        ''' </summary>
+        Private Shared Function WithDialogs(action As Action, answer As Func(Of Form, DialogResult)) As List(Of String)
+            Dim seen As New List(Of String)
+            Dim failure As Exception = Nothing
+            Dim timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       ' The innermost (last opened) dialog first: its loop is the one running.
+                                       For Each o As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray
+                                           If o.Modal AndAlso o.Visible Then
+                                               seen.Add(o.Text)
+                                               Try
+                                                   o.DialogResult = answer(o)
+                                               Catch ex As Exception
+                                                   failure = ex
+                                                   o.DialogResult = DialogResult.Cancel
+                                               End Try
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            Try
+                action()
+                Application.DoEvents()
+            Finally
+                timer.Stop()
+                timer.Dispose()
+            End Try
+            If failure IsNot Nothing Then Throw New InvalidOperationException("Answering a dialog failed", failure)
+            Return seen
+        End Function
+
+        Private Shared Function AddInstrument(db As TestDatabase) As Integer
+            db.Execute("INSERT INTO Instruments ([Code], [Name], [IsDocumentType], [Active], [Party1], [Party2], [CanRelease], [Restricted]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+                       "WD", "Warranty Deed", True, True, "Grantor", "Grantee", False, False)
+            Return CInt(db.Scalar("SELECT InstrumentID FROM Instruments WHERE [Code] = ?", "WD"))
+        End Function
+
+        ''' <summary>A recorded, validated document of department 1 with its primary instrument and a grantor.</summary>
+        Private Shared Function AddDocument(db As TestDatabase, number As String, recorded As Date, instrumentID As Integer, grantor As String) As Integer
+            db.Execute("INSERT INTO Documents (DocNumber, DepartmentID, RecordDateTime, DocumentDate, ValidatedDate, Pages, ReceiptID, CreatorID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+                       number, 1, recorded, recorded.Date, recorded, 1, 0, modMain.CurrentUser.UserID)
+            Dim docID = CInt(db.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ?", number))
+            db.Execute("INSERT INTO DocInstruments (DocID, InstrumentID, Book, Page, IsPrimary) VALUES (?, ?, ?, ?, ?)", docID, instrumentID, "7", "21", True)
+            db.Execute("INSERT INTO Parties (DocID, PartyName, PartyType, SortOrder) VALUES (?, ?, ?, ?)", docID, grantor, 1, 1)
+            Return docID
+        End Function
+
+        Private Shared Function GridColumn(view As DevExpress.XtraGrid.Views.Grid.GridView, column As String) As String()
+            Return Enumerable.Range(0, view.RowCount).Select(Function(r) view.GetRowCellDisplayText(r, column)).ToArray
+        End Function
+
+#End Region
+
+#Region "A. Start-up, sign-in and session"
+
+        ' J005: the login screen runs the pending application updates: version 1 turns the receipt layouts of
+        ' the resource folder into the new format, and each update's number is stored as it succeeds.
+        <Fact>
+        Public Sub PendingAppUpdatesConvertTheReceiptLayoutsAndStoreTheirVersion()
+            Using db = TestDatabase.Create("Jobs_app_updates")
+                Dim resources As String = Path.Combine(Path.GetTempPath(), "jobs_app_updates")
+                If Directory.Exists(resources) Then Directory.Delete(resources, True)
+                Directory.CreateDirectory(Path.Combine(resources, "Receipts"))
+                modMain.SetOption("resource_path", resources)
+                Dim old As New BrateNo.ReceiptLayout With {.DisplayName = "Counter", .Width = 400, .Height = 600}
+                old.ReceiptItems.Add(New ReceiptLayoutItem With {.Text = "[ReceiptNumber]", .Font = New Font("Tahoma", 10), .Location = New Point(10, 20), .Size = New Size(100, 16)})
+                Dim file As String = Path.Combine(resources, "Receipts", "Counter.dpr")
+                old.Save(file)
+                Try
+                    Dim updates As New AppUpdates.UpdateManager
+                    Assert.True(updates.UpdatesPending())
+                    Assert.True(updates.DoUpdates())
+
+                    Assert.Equal("2", modMain.GetOption("update_version"))
+                    Assert.False(New AppUpdates.UpdateManager().UpdatesPending())
+                    Dim converted As New CustomLayouts.ReceiptLayout
+                    Assert.True(converted.Open(file))
+                    Assert.Equal("Counter", converted.DisplayName)
+                    Assert.Equal("[ReceiptNumber]", converted.LayoutItems.Cast(Of CustomLayouts.CustomLayoutItem).Single().Text)
+                Finally
+                    LabelController.RemoveLabelContracts()
+                    Directory.Delete(resources, True)
+                End Try
+            End Using
+        End Sub
+
+        ' J007: Change User on the start page; the login dialog (which keeps the licence check) is answered
+        ' by logging the other user in through cUser, as its OK button does once the licence is found.
+        <Fact>
+        Public Sub ChangeUserShowsTheNewUserOnTheStartPageStatusBarAndTitle()
+            Using db = TestDatabase.Create("Jobs_change_user")
+                db.AddUser("clerk", "pass")
+                Assert.True(db.LogIn())
+                modMain.SetOption("show_user_title", "yes")
+
+                Dim f = OpenMainWindow()
+                Try
+                    Dim dialogs = WithDialogs(Sub() f.fStart.ChangeUser(),
+                                              Function(dialog)
+                                                  Dim login = CType(dialog, frmLogin)
+                                                  Assert.True(login.ChangingLogin)
+                                                  Assert.False(login.cboDatabases.Visible)
+                                                  Assert.True(modMain.CurrentUser.LoginValid("clerk", "pass", False))
+                                                  Return DialogResult.OK
+                                              End Function)
+
+                    Assert.Equal(1, dialogs.Count)
+                    Assert.Equal("clerk", modMain.CurrentUser.UserName)
+                    Assert.Equal("clerk", f.fStart.lblUserName.Text)
+                    Assert.Equal("clerk", f.siUser.Caption)
+                    Assert.StartsWith("clerk - ", f.Text)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J009: the drawer chosen from the cash-drawer menu becomes the session's drawer.
+        <Fact>
+        Public Sub CashDrawerMenuMovesTheSessionToTheChosenDrawer()
+            Using db = TestDatabase.Create("Jobs_cash_drawer")
+                db.Execute("INSERT INTO CashDrawers (Name, Workstation) VALUES (?, ?)", "Back Office", "")
+                db.Execute("INSERT INTO CashDrawers (Name, Workstation) VALUES (?, ?)", "Front Counter", modMain.GetMachineName())
+                Dim backOffice = CInt(db.Scalar("SELECT CashDrawerID FROM CashDrawers WHERE Name = ?", "Back Office"))
+                Assert.True(db.LogIn())
+
+                Dim f = OpenMainWindow()
+                Try
+                    Dim items = f.cmCashDrawers.Items.Cast(Of ToolStripItem).ToList
+                    Assert.Equal({"Back Office", "Front Counter"}, items.Select(Function(i) i.Text).ToArray)
+                    ' This workstation's drawer is bold.
+                    Assert.True(items(1).Font.Bold)
+
+                    ' Mono's PerformClick raises only the item's Click, so the menu's ItemClicked is raised as a click does.
+                    GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
+                        Invoke(f.cmCashDrawers, New Object() {New ToolStripItemClickedEventArgs(items(0))})
+                    Application.DoEvents()
+
+                    Assert.Equal(backOffice, f.fStart.iCashDrawerID)
+                    Assert.Equal("Back Office", f.siDrawer.Caption)
+                    Assert.True(CType(f.cmCashDrawers.Items(0), ToolStripButton).Checked)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J011: File > Exit closes the main window; the start page keeps the user's navigation panes.
+        <Fact>
+        Public Sub ExitClosesTheMainWindowAndSavesTheStartPagePanes()
+            Using db = TestDatabase.Create("Jobs_exit")
+                Assert.True(db.LogIn())
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.fStart.navBar.ShowPanes = 3
+                    f.tbbExit.PerformClick()
+                    Application.DoEvents()
+
+                    Assert.True(f.IsDisposed OrElse Not f.Visible)
+                    Assert.Equal("3", modMain.GetOptionByUser("nav_items_visible", modMain.CurrentUser.UserID))
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+#End Region
+
+#Region "B. Main window shell, start page and lists"
+
+        ' J012: the tab menu's Close All But This closes every window but the start page and the selected one;
+        ' Close closes the selected one.
+        <Fact>
+        Public Sub TabMenuClosesTheOtherWindowsButKeepsTheStartPage()
+            Using db = TestDatabase.Create("Jobs_windows")
+                Assert.True(db.LogIn())
+
+                Dim f = OpenMainWindow()
+                Try
+                    Dim first As New Form With {.Text = "First", .MdiParent = f}
+                    first.Show()
+                    Dim second As New Form With {.Text = "Second", .MdiParent = f}
+                    second.Show()
+                    Application.DoEvents()
+                    Assert.Equal(3, f.TabbedMdiManager.Pages.Count)
+
+                    Assert.Same(second, f.TabbedMdiManager.SelectedPage.MdiChild)
+                    f.tsbMDICloseAllButThis.PerformClick()
+                    Application.DoEvents()
+                    Assert.True(first.IsDisposed)
+                    Assert.Equal({"frmStartPage", "Second"}, f.TabbedMdiManager.Pages.Cast(Of DevExpress.XtraTabbedMdi.XtraMdiTabPage).
+                                 Select(Function(p) If(p.MdiChild Is f.fStart, p.MdiChild.Name, p.MdiChild.Text)).ToArray)
+
+                    f.tsbMDIClose.PerformClick()
+                    Application.DoEvents()
+                    Assert.True(second.IsDisposed)
+                    Assert.Same(f.fStart, f.TabbedMdiManager.Pages.Cast(Of DevExpress.XtraTabbedMdi.XtraMdiTabPage).Single().MdiChild)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J014 and J025: the welcome pane's "Find documents" link opens the search pane, whose scroller shows,
+        ' for each department that asks for it, the day through which every document is validated. (The news
+        ' of the welcome pane needs a browser engine, which Mono's WebBrowser lacks here.)
+        <Fact>
+        Public Sub FindDocumentsShowsTheValidatedThroughDate()
+            Using db = TestDatabase.Create("Jobs_welcome")
+                Assert.True(db.LogIn())
+                Dim instrumentID = AddInstrument(db)
+                AddDocument(db, "V-1", New Date(2024, 3, 4, 9, 0, 0), instrumentID, "SMITH JOHN")
+                db.Execute("UPDATE Departments SET ShowValidatedDate = ? WHERE DeptID = ?", True, 1)
+
+                Dim f = OpenMainWindow()
+                Try
+                    Assert.True(f.fStart.pnlWelcome.Visible)
+                    GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).
+                        Invoke(f.fStart.linkWelcomeFindDocs, New Object() {New LinkLabelLinkClickedEventArgs(f.fStart.linkWelcomeFindDocs.Links(0))})
+                    Application.DoEvents()
+
+                    Assert.True(f.fStart.pnlDocuments.Visible)
+                    Assert.True(f.fStart.optSearchResults.Checked)
+                    Assert.Equal("Documents validated through: Recorder: " & CStr(New Date(2024, 3, 4)), f.fStart.ValidatedScroller.Text)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J015: the documents pane lists today's documents (not older ones); a double-click opens one.
+        <Fact>
+        Public Sub DocumentsPaneListsTodaysDocumentsAndOpensOne()
+            Using db = TestDatabase.Create("Jobs_documents_list")
+                Assert.True(db.LogIn())
+                Dim instrumentID = AddInstrument(db)
+                Dim todays = AddDocument(db, "T-1", Now, instrumentID, "SMITH JOHN")
+                AddDocument(db, "T-2", Now.AddDays(-40), instrumentID, "JONES MARY")
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.tbbViewDocuments.PerformClick()
+                    Application.DoEvents()
+                    f.fStart.optTodaysDocs.Checked = True
+                    Application.DoEvents()
+
+                    Assert.Equal({"T-1"}, GridColumn(f.fStart.gvMain, "DocNumber"))
+                    Assert.Equal({"SMITH JOHN"}, GridColumn(f.fStart.gvMain, "Grantor"))
+
+                    f.fStart.gvMain.SelectRow(0)
+                    f.fStart.OpenSelectedDoc()
+                    Application.DoEvents()
+                    Dim opened = f.MdiChildren.OfType(Of frmDocument).Single()
+                    Assert.Equal("T-1", opened.txtDocID.Text)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J016: the search pane finds the documents of a grantor, whatever their date.
+        <Fact>
+        Public Sub SearchPaneFindsTheDocumentsOfAParty()
+            Using db = TestDatabase.Create("Jobs_search")
+                Assert.True(db.LogIn())
+                Dim instrumentID = AddInstrument(db)
+                AddDocument(db, "S-1", New Date(2023, 5, 2, 10, 0, 0), instrumentID, "SMITH JOHN")
+                AddDocument(db, "S-2", New Date(2024, 1, 9, 10, 0, 0), instrumentID, "SMITHSON ANN")
+                AddDocument(db, "S-3", New Date(2024, 1, 9, 11, 0, 0), instrumentID, "JONES MARY")
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.tbbDocSearch.Checked = True
+                    Application.DoEvents()
+                    Assert.True(f.fStart.pnlDocuments.Visible)
+                    Assert.True(f.fStart.optSearchResults.Checked)
+
+                    f.fStart.txtPartyName.Text = "SMITH"
+                    f.fStart.btnSearch.PerformClick()
+                    Application.DoEvents()
+
+                    Assert.Equal({"S-1", "S-2"}, GridColumn(f.fStart.gvMain, "DocNumber").OrderBy(Function(n) n).ToArray)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J017: a document number typed into the toolbar's quick search opens that document.
+        <Fact>
+        Public Sub QuickSearchOpensTheDocumentOfThatNumber()
+            Using db = TestDatabase.Create("Jobs_quick_search")
+                Assert.True(db.LogIn())
+                Dim instrumentID = AddInstrument(db)
+                AddDocument(db, "Q-7", New Date(2024, 2, 1, 9, 0, 0), instrumentID, "SMITH JOHN")
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.tbeQuickSearch.EditValue = "Q-7"
+                    Application.DoEvents()
+
+                    Dim opened = f.MdiChildren.OfType(Of frmDocument).Single()
+                    Assert.Equal("Q-7", opened.txtDocID.Text)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J018: the Report button of the search results opens the report form; its preview shows the
+        ' documents found.
+        <Fact>
+        Public Sub SearchResultsReportShowsTheDocumentsFound()
+            Using db = TestDatabase.Create("Jobs_search_report")
+                db.AddUser("searcher", "", "run_srch_rep")
+                Assert.True(db.LogIn("searcher", ""))
+                Dim instrumentID = AddInstrument(db)
+                AddDocument(db, "R-1", New Date(2023, 5, 2, 10, 0, 0), instrumentID, "SMITH JOHN")
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.tbbDocSearch.Checked = True
+                    Application.DoEvents()
+                    f.fStart.txtPartyName.Text = "SMITH"
+                    f.fStart.btnSearch.PerformClick()
+                    Application.DoEvents()
+                    Assert.True(f.fStart.btnReport.Enabled)
+
+                    f.fStart.btnReport.PerformClick()
+                    Application.DoEvents()
+                    Dim report = Application.OpenForms.OfType(Of frmSearchResultsReport)().Single()
+                    report.btnPreview.PerformClick()
+                    Application.DoEvents()
+
+                    Dim text = Reports.ReportTests.PreviewText("Search Results Report Preview")
+                    Assert.Contains("R-1", text)
+                    Assert.Contains("SMITH JOHN", text)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J020: a document waiting in the user's indexing queue is listed there and checked out to the user.
+        <Fact>
+        Public Sub WorkflowQueueListsTheTaskAndChecksTheDocumentOut()
+            Using db = TestDatabase.Create("Jobs_workflow")
+                Assert.True(db.LogIn())
+                Dim instrumentID = AddInstrument(db)
+                Dim docID = AddDocument(db, "W-1", New Date(2024, 2, 1, 9, 0, 0), instrumentID, "SMITH JOHN")
+                Dim indexTask = CInt(db.Scalar("SELECT TaskID FROM WorkflowTasks WHERE TaskName = ?", "Indexed"))
+                db.Execute("INSERT INTO UserWorkflowTasks (UserID, TaskID, DefaultView) VALUES (?, ?, ?)", 1, indexTask, False)
+                db.Execute("INSERT INTO EventLog (ItemID, WorkflowTaskID, Title, DueDateTime, UserID) VALUES (?, ?, ?, ?, ?)", docID, indexTask, "Indexed", Now.AddDays(1), 1)
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.tbbViewWorkflow.PerformClick()
+                    Application.DoEvents()
+                    f.fStart.tvwWorkflowTasks.SelectedNode = f.fStart.tvwWorkflowTasks.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Need to be Indexed")
+                    Application.DoEvents()
+                    Assert.Equal({"W-1"}, GridColumn(f.fStart.gvWorkflow, "DocNumber"))
+                    Assert.Equal("Need to be Indexed (1 tasks)", f.fStart.headWorkflow.Text)
+
+                    f.fStart.gvWorkflow.SelectRow(0)
+                    Dim dialogs = WithDialogs(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                                                  Invoke(f.fStart.linkCheckOut, New Object() {EventArgs.Empty}),
+                                              Function(d) DialogResult.OK)
+                    Assert.Equal({"Workflow Checkout"}, dialogs.ToArray)
+                    Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM DocumentCheckout WHERE DocID = ? AND UserID = ? AND CheckedIn = 0", docID, 1)))
+                    Assert.Equal("admin", GridColumn(f.fStart.gvWorkflow, "CheckedOut").Single())
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J021: View > Save Grid View stores the documents grid's layout as the user's default, which a new
+        ' start page then shows. (Restore Grid View brings back the layout the program ships, which here is
+        ' the plainest one the grid reads, so it changes nothing to check.)
+        <Fact>
+        Public Sub SavedGridViewBecomesTheUsersDefault()
+            Using db = TestDatabase.Create("Jobs_grid_view")
+                Assert.True(db.LogIn())
+                Dim instrumentID = AddInstrument(db)
+                AddDocument(db, "G-1", Now, instrumentID, "SMITH JOHN")
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.tbbViewDocuments.PerformClick()
+                    Application.DoEvents()
+                    Assert.True(f.fStart.gvMain.Columns("Grantor").Visible)
+                    f.fStart.gvMain.Columns("Grantor").Visible = False
+
+                    Assert.Single(WithDialogs(Sub() f.tbbSaveView.PerformClick(), Function(d) DialogResult.Yes))
+                    Assert.NotEqual("", modMain.GetOptionByUser("doc_grid_view_party", 1))
+                Finally
+                    CloseMainWindow(f)
+                End Try
+
+                f = OpenMainWindow()
+                Try
+                    f.tbbViewDocuments.PerformClick()
+                    Application.DoEvents()
+                    Assert.False(f.fStart.gvMain.Columns("Grantor").Visible)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J022: View > Refresh reloads the list of the pane shown.
+        <Fact>
+        Public Sub RefreshReloadsTheDocumentsList()
+            Using db = TestDatabase.Create("Jobs_refresh")
+                Assert.True(db.LogIn())
+                Dim instrumentID = AddInstrument(db)
+                AddDocument(db, "F-1", Now, instrumentID, "SMITH JOHN")
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.tbbViewDocuments.PerformClick()
+                    Application.DoEvents()
+                    Assert.Equal({"F-1"}, GridColumn(f.fStart.gvMain, "DocNumber"))
+
+                    AddDocument(db, "F-2", Now, instrumentID, "JONES MARY")
+                    f.tbbRefresh.PerformClick()
+                    Application.DoEvents()
+                    Assert.Equal({"F-1", "F-2"}, GridColumn(f.fStart.gvMain, "DocNumber").OrderBy(Function(n) n).ToArray)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J023: the eRecording pane's Refresh View lists the received packages.
+        <Fact>
+        Public Sub ERecordingPaneListsTheReceivedPackages()
+            Using db = TestDatabase.Create("Jobs_erecording_pane")
+                Assert.True(db.LogIn())
+                db.Execute(New eRecordingDatabaseUpdate().GetSQLInstallScripts())
+                db.Execute("INSERT INTO ePackage (eVendorID, StatusID, PackageNumber, SubmitterName, DateTimeReceived) VALUES (?, ?, ?, ?, ?)",
+                           1, ERecordingModule.PackageStorage.StatusReceived, "PKG-1", "Title Company", New Date(2024, 3, 7, 9, 30, 0))
+                db.Execute("INSERT INTO ePackage (eVendorID, StatusID, PackageNumber, SubmitterName, DateTimeReceived) VALUES (?, ?, ?, ?, ?)",
+                           1, ERecordingModule.PackageStorage.StatusAccepted, "PKG-2", "Title Company", New Date(2024, 3, 7, 9, 40, 0))
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.fStart.navBar.SelectedPane = f.fStart.navERecording
+                    Application.DoEvents()
+                    f.fStart.btnRefreshERecording.PerformClick()
+                    Application.DoEvents()
+
+                    Assert.Equal({"PKG-1"}, GridColumn(f.fStart.eRecordingGridView, "PackageNumber"))
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J024: the start page's Preview puts the documents grid into a print preview. There is no printer
+        ' here, so the preview's document is printed onto a page image.
+        <Fact>
+        Public Sub PreviewPrintsTheDocumentsGrid()
+            Using db = TestDatabase.Create("Jobs_grid_preview")
+                Assert.True(db.LogIn())
+                Dim instrumentID = AddInstrument(db)
+                AddDocument(db, "P-1", Now, instrumentID, "SMITH JOHN")
+
+                Dim f = OpenMainWindow()
+                Try
+                    f.tbbViewDocuments.PerformClick()
+                    Application.DoEvents()
+
+                    Dim printed As PrintPageEventArgs = Nothing
+                    Dim inked As Integer = 0
+                    Dim dialogs = WithDialogs(Sub() f.fStart.tbbPreview.PerformClick(),
+                                              Function(d)
+                                                  ' Mono's preview control reports the missing printer in a message box.
+                                                  If Not TypeOf d Is PrintPreviewDialog Then Return DialogResult.OK
+                                                  Dim document = CType(d, PrintPreviewDialog).Document
+                                                  Using page As New Bitmap(850, 1100), g = Graphics.FromImage(page)
+                                                      g.Clear(Color.White)
+                                                      printed = New PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing)
+                                                      Dim onPrint = Function(name As String) GetType(PrintDocument).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic)
+                                                      onPrint("OnBeginPrint").Invoke(document, New Object() {New PrintEventArgs})
+                                                      onPrint("OnPrintPage").Invoke(document, New Object() {printed})
+                                                      ' Below the title, the captions and their rule: the rows.
+                                                      For y = 150 To 999 Step 2
+                                                          For x = 100 To 749 Step 2
+                                                              If page.GetPixel(x, y).R < 128 Then inked += 1
+                                                          Next
+                                                      Next
+                                                  End Using
+                                                  Return DialogResult.Cancel
+                                              End Function)
+                    Assert.NotNull(printed)
+                    ' One page holds the grid's one row.
+                    Assert.False(printed.HasMorePages)
+                    Assert.True(inked > 0, "The grid's row was not printed.")
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+#End Region
+
+    End Class
+End Namespace
