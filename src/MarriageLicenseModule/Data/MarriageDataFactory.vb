@@ -518,7 +518,7 @@ Namespace MarriageLicenseModule.Data
         ''' Records that everything applied for until now has been sent to the state.
         ''' </summary>
         Public Shared Sub MarkLicensesExported()
-            SetOption("license_export_date", Now.ToString("s", Globalization.CultureInfo.InvariantCulture))
+            SetOption("license_export_date", Now.ToString("yyyy-MM-ddTHH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture))
         End Sub
 
 #End Region

@@ -397,6 +397,41 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J029: a number already given to another document of the department is refused, and nothing is saved.
+        <Fact>
+        Public Sub SaveIsRefusedForANumberTakenInTheDepartment()
+            Using db = TestDatabase.Create("Jobs_doc_taken")
+                Dim office As New Office(db, _root, "doc_add")
+                office.AddDocument(db, "D-1", New Date(2024, 3, 5, 10, 30, 0))
+                Try
+                    modMain.NewDoc()
+                    Dim f = office.Documents.Single
+                    f.txtDocID.Text = "D-1"
+                    f.cboInstrument.SelectedValue = office.Deed
+                    f.dtRecordDate.Text = Today.ToShortDateString
+                    f.txtRecordTime.Text = "10:30 AM"
+                    Dim warnings As String() = Nothing
+                    Dim canContinue As Boolean = True
+                    Using answers As New Dialogs
+                        answers.Answer(Of frmWarnList)(Sub(w)
+                                                           warnings = w.lvwIssues.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray
+                                                           canContinue = w.btnContinue.Enabled
+                                                           w.btnCancel.PerformClick()
+                                                       End Sub)
+                        f.tbbSave.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+
+                    Assert.Equal({"Document number is assigned to another document in this department."}, warnings)
+                    Assert.False(canContinue)
+                    Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Documents WHERE DocNumber = ?", "D-1")))
+                    Assert.True(f.bIsNewDoc)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' J027
         <Fact>
         Public Sub DirectIndexingKeysDocumentsOneAfterAnotherAndClosesOnSave()

@@ -86,9 +86,10 @@ Namespace Jobs
         End Function
 
         ''' <summary>
-        ''' Answers the next modal form of type T (a dialog or a message box) that opens while the
-        ''' program waits for it: a timer of this thread ticks inside the dialog's loop and hands it
-        ''' to answer once (or each time one opens, with repeat). Dispose stops the timer.
+        ''' Answers the next modal form (a dialog or a message box) that answer takes, while the
+        ''' program waits for it: a timer of this thread ticks inside the dialog's loop and hands the
+        ''' form to answer (each form that opens, with repeat). Titles: the forms answered. Dispose
+        ''' stops the timer.
         ''' </summary>
         Private NotInheritable Class DialogAnswer
             Implements IDisposable
@@ -122,16 +123,11 @@ Namespace Jobs
             End Sub
         End Class
 
-        ' Answers a message box that offers that result (a button giving it), as its button would: on the thread
-        ' that shows it (the program shows some from a thread of its own).
+        ' Answers a message box that offers that result (a button giving it), as its button would.
         Private Shared Function Choose(ByVal result As DialogResult) As Func(Of Form, Boolean)
             Return Function(f)
                        If Not f.Controls.OfType(Of Button).Any(Function(b) b.DialogResult = result OrElse b.Text.Replace("&", "") = result.ToString) Then Return False
-                       If f.InvokeRequired Then
-                           f.BeginInvoke(New MethodInvoker(Sub() f.DialogResult = result))
-                       Else
-                           f.DialogResult = result
-                       End If
+                       f.DialogResult = result
                        Return True
                    End Function
         End Function
@@ -302,14 +298,15 @@ Namespace Jobs
                     Dim pane = f.fStart.MarriageLicensingTaskControl
                     Using state As New StateExport.FtpReceiver(folder)
                         state.Start("127.0.0.1", port)
-                        ' "Export 2 license(s) to the state?" Yes; then the export thread's "Uploaded 2 license(s)".
+                        ' The start page runs the upload (UploadToFTP) on a thread of its own, whose message box Mono's
+                        ' WinForms cannot show beside this thread's windows: here the pane's licences go to UploadToFTP on
+                        ' this thread.
+                        Dim upload = GetType(frmStartPage).GetMethod("UploadToFTP", BindingFlags.Instance Or BindingFlags.NonPublic)
+                        GetType(MarriageLicenseModule.MarriageLicensingTaskControl).GetField("ExportLicensesEvent", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(pane,
+                            New EventHandler(Of MarriageEventArgs(Of List(Of MarriageLicense)))(Sub(sender, e) upload.Invoke(f.fStart, New Object() {e.Value})))
+                        ' "Export 2 license(s) to the state?" Yes; then "Uploaded 2 license(s) successfully".
                         Using answers As New DialogAnswer(Function(d) Choose(DialogResult.Yes)(d) OrElse Choose(DialogResult.OK)(d), True)
                             ClickLink(pane, "Export New Licenses")
-                            Dim deadline As Date = Now.AddSeconds(20)
-                            While answers.Titles.Count < 2 AndAlso Now < deadline
-                                Application.DoEvents()
-                                Threading.Thread.Sleep(50)
-                            End While
                             Assert.Equal({"Export Marriage Licenses", "Marriage License Export"}, answers.Titles.ToArray)
                         End Using
                         Assert.StartsWith("Last export", Find(Of Label)(pane, "lblStatus").Text)
