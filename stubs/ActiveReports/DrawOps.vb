@@ -21,18 +21,10 @@ Namespace DataDynamics.ActiveReports.Document
         Public MustOverride Sub Draw(ByVal canvas As ICanvas)
     End Class
 
-    ''' <summary>Lines of text laid out in a box: each line drawn LineHeight below the one before, clipped to the box.</summary>
-    Friend Class TextOp
+    ''' <summary>A drawing operation in a box (TextOp, RectOp, ImageOp).</summary>
+    Friend MustInherit Class BoxOp
         Inherits DrawOp
         Public X, Y, W, H As Single
-        Public Lines As String()
-        Public LineHeight As Single
-        Public FontFamily As String
-        Public FontSize As Single
-        Public FontStyle As FontStyle
-        Public Color As Color
-        Public Align As TextAlignment
-        Public TextOffset As Single
 
         Public Overrides ReadOnly Property Top As Single
             Get
@@ -47,10 +39,23 @@ Namespace DataDynamics.ActiveReports.Document
         End Property
 
         Public Overrides Function Moved(ByVal dx As Single, ByVal dy As Single) As DrawOp
-            Dim c As TextOp = CType(MemberwiseClone(), TextOp)
+            Dim c As BoxOp = CType(MemberwiseClone(), BoxOp)
             c.X += dx : c.Y += dy
             Return c
         End Function
+    End Class
+
+    ''' <summary>Lines of text laid out in a box: each line drawn LineHeight below the one before, clipped to the box.</summary>
+    Friend Class TextOp
+        Inherits BoxOp
+        Public Lines As String()
+        Public LineHeight As Single
+        Public FontFamily As String
+        Public FontSize As Single
+        Public FontStyle As FontStyle
+        Public Color As Color
+        Public Align As TextAlignment
+        Public TextOffset As Single
 
         Public Overrides Sub Draw(ByVal canvas As ICanvas)
             canvas.DrawText(Me)
@@ -89,30 +94,11 @@ Namespace DataDynamics.ActiveReports.Document
 
     ''' <summary>A rectangle (rounded when Radius &gt; 0), filled when Fill is not empty, outlined when Stroke is not empty.</summary>
     Friend Class RectOp
-        Inherits DrawOp
-        Public X, Y, W, H As Single
+        Inherits BoxOp
         Public Fill As Color = Color.Empty
         Public Stroke As Color = Color.Empty
         Public Width As Single
         Public Radius As Single
-
-        Public Overrides ReadOnly Property Top As Single
-            Get
-                Return Y
-            End Get
-        End Property
-
-        Public Overrides ReadOnly Property Bottom As Single
-            Get
-                Return Y + H
-            End Get
-        End Property
-
-        Public Overrides Function Moved(ByVal dx As Single, ByVal dy As Single) As DrawOp
-            Dim c As RectOp = CType(MemberwiseClone(), RectOp)
-            c.X += dx : c.Y += dy
-            Return c
-        End Function
 
         Public Overrides Sub Draw(ByVal canvas As ICanvas)
             canvas.DrawRect(Me)
@@ -120,28 +106,9 @@ Namespace DataDynamics.ActiveReports.Document
     End Class
 
     Friend Class ImageOp
-        Inherits DrawOp
-        Public X, Y, W, H As Single
+        Inherits BoxOp
         Public Image As Image
         Public SizeMode As SizeModes
-
-        Public Overrides ReadOnly Property Top As Single
-            Get
-                Return Y
-            End Get
-        End Property
-
-        Public Overrides ReadOnly Property Bottom As Single
-            Get
-                Return Y + H
-            End Get
-        End Property
-
-        Public Overrides Function Moved(ByVal dx As Single, ByVal dy As Single) As DrawOp
-            Dim c As ImageOp = CType(MemberwiseClone(), ImageOp)
-            c.X += dx : c.Y += dy
-            Return c
-        End Function
 
         Public Overrides Sub Draw(ByVal canvas As ICanvas)
             canvas.DrawImage(Me)

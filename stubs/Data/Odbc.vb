@@ -12,7 +12,7 @@ Imports SqlServerStandIn
 Namespace System.Data.Odbc
 
     Public NotInheritable Class OdbcConnection
-        Inherits StandInConnection
+        Inherits StandInConnection(Of OdbcCommand, OdbcTransaction)
 
         Private mScratch As String
 
@@ -130,40 +130,17 @@ Namespace System.Data.Odbc
             End Select
         End Function
 
-        Protected Overrides Function CreateDbCommand() As DbCommand
-            Return New OdbcCommand With {.Connection = Me}
-        End Function
-
         Friend Overrides Function NewTransaction(inner As MySqlTransaction) As StandInTransaction
             Return New OdbcTransaction(Me, inner)
         End Function
     End Class
 
     Public NotInheritable Class OdbcCommand
-        Inherits StandInCommand
+        Inherits StandInCommand(Of OdbcConnection, OdbcTransaction, OdbcParameterCollection, OdbcDataReader)
 
         Public Sub New()
-            MyBase.New(New OdbcParameterCollection)
+            MyBase.New(New OdbcParameterCollection, True)
         End Sub
-
-        Public Shadows Property Connection As OdbcConnection
-            Get
-                Return CType(DbConnection, OdbcConnection)
-            End Get
-            Set(value As OdbcConnection)
-                DbConnection = value
-            End Set
-        End Property
-
-        Public Shadows Function ExecuteReader() As OdbcDataReader
-            Return CType(ExecuteDbDataReader(CommandBehavior.Default), OdbcDataReader)
-        End Function
-
-        Friend Overrides ReadOnly Property Positional As Boolean
-            Get
-                Return True
-            End Get
-        End Property
 
         Friend Overrides Function NewReader(inner As MySqlDataReader) As StandInDataReader
             Return New OdbcDataReader(inner)

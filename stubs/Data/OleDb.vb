@@ -8,7 +8,7 @@ Imports SqlServerStandIn
 Namespace System.Data.OleDb
 
     Public NotInheritable Class OleDbConnection
-        Inherits StandInConnection
+        Inherits StandInConnection(Of OleDbCommand, OleDbTransaction)
 
         Public Sub New()
         End Sub
@@ -21,28 +21,16 @@ Namespace System.Data.OleDb
         Public Sub ResetState()
         End Sub
 
-        Public Shadows Function BeginTransaction() As OleDbTransaction
-            Return CType(BeginDbTransaction(IsolationLevel.Unspecified), OleDbTransaction)
-        End Function
-
-        Public Shadows Function CreateCommand() As OleDbCommand
-            Return New OleDbCommand("", Me)
-        End Function
-
-        Protected Overrides Function CreateDbCommand() As DbCommand
-            Return CreateCommand()
-        End Function
-
         Friend Overrides Function NewTransaction(inner As MySqlTransaction) As StandInTransaction
             Return New OleDbTransaction(Me, inner)
         End Function
     End Class
 
     Public NotInheritable Class OleDbCommand
-        Inherits StandInCommand
+        Inherits StandInCommand(Of OleDbConnection, OleDbTransaction, OleDbParameterCollection, OleDbDataReader)
 
         Public Sub New()
-            MyBase.New(New OleDbParameterCollection)
+            MyBase.New(New OleDbParameterCollection, True)
         End Sub
 
         Public Sub New(cmdText As String)
@@ -54,40 +42,6 @@ Namespace System.Data.OleDb
             Me.New(cmdText)
             Me.Connection = connection
         End Sub
-
-        Public Shadows Property Connection As OleDbConnection
-            Get
-                Return CType(DbConnection, OleDbConnection)
-            End Get
-            Set(value As OleDbConnection)
-                DbConnection = value
-            End Set
-        End Property
-
-        Public Shadows Property Transaction As OleDbTransaction
-            Get
-                Return CType(DbTransaction, OleDbTransaction)
-            End Get
-            Set(value As OleDbTransaction)
-                DbTransaction = value
-            End Set
-        End Property
-
-        Public Shadows ReadOnly Property Parameters As OleDbParameterCollection
-            Get
-                Return CType(DbParameterCollection, OleDbParameterCollection)
-            End Get
-        End Property
-
-        Public Shadows Function ExecuteReader() As OleDbDataReader
-            Return CType(ExecuteDbDataReader(CommandBehavior.Default), OleDbDataReader)
-        End Function
-
-        Friend Overrides ReadOnly Property Positional As Boolean
-            Get
-                Return True
-            End Get
-        End Property
 
         Friend Overrides Function NewReader(inner As MySqlDataReader) As StandInDataReader
             Return New OleDbDataReader(inner)
@@ -136,7 +90,7 @@ Namespace System.Data.OleDb
     End Class
 
     Public NotInheritable Class OleDbDataAdapter
-        Inherits DbDataAdapter
+        Inherits StandInDataAdapter(Of OleDbCommand)
 
         Public Sub New()
         End Sub
@@ -148,15 +102,6 @@ Namespace System.Data.OleDb
         Public Sub New(selectCommandText As String, selectConnection As OleDbConnection)
             Me.SelectCommand = New OleDbCommand(selectCommandText, selectConnection)
         End Sub
-
-        Public Shadows Property SelectCommand As OleDbCommand
-            Get
-                Return CType(MyBase.SelectCommand, OleDbCommand)
-            End Get
-            Set(value As OleDbCommand)
-                MyBase.SelectCommand = value
-            End Set
-        End Property
     End Class
 
 End Namespace

@@ -9,7 +9,7 @@ Imports SqlServerStandIn
 Namespace System.Data.SqlClient
 
     Public NotInheritable Class SqlConnection
-        Inherits StandInConnection
+        Inherits StandInConnection(Of SqlCommand, SqlTransaction)
 
         Public Sub New()
         End Sub
@@ -18,28 +18,16 @@ Namespace System.Data.SqlClient
             Me.ConnectionString = connectionString
         End Sub
 
-        Public Shadows Function BeginTransaction() As SqlTransaction
-            Return CType(BeginDbTransaction(IsolationLevel.Unspecified), SqlTransaction)
-        End Function
-
-        Public Shadows Function CreateCommand() As SqlCommand
-            Return New SqlCommand("", Me)
-        End Function
-
-        Protected Overrides Function CreateDbCommand() As DbCommand
-            Return CreateCommand()
-        End Function
-
         Friend Overrides Function NewTransaction(inner As MySqlTransaction) As StandInTransaction
             Return New SqlTransaction(Me, inner)
         End Function
     End Class
 
     Public NotInheritable Class SqlCommand
-        Inherits StandInCommand
+        Inherits StandInCommand(Of SqlConnection, SqlTransaction, SqlParameterCollection, SqlDataReader)
 
         Public Sub New()
-            MyBase.New(New SqlParameterCollection)
+            MyBase.New(New SqlParameterCollection, False)
         End Sub
 
         Public Sub New(cmdText As String)
@@ -51,40 +39,6 @@ Namespace System.Data.SqlClient
             Me.New(cmdText)
             Me.Connection = connection
         End Sub
-
-        Public Shadows Property Connection As SqlConnection
-            Get
-                Return CType(DbConnection, SqlConnection)
-            End Get
-            Set(value As SqlConnection)
-                DbConnection = value
-            End Set
-        End Property
-
-        Public Shadows Property Transaction As SqlTransaction
-            Get
-                Return CType(DbTransaction, SqlTransaction)
-            End Get
-            Set(value As SqlTransaction)
-                DbTransaction = value
-            End Set
-        End Property
-
-        Public Shadows ReadOnly Property Parameters As SqlParameterCollection
-            Get
-                Return CType(DbParameterCollection, SqlParameterCollection)
-            End Get
-        End Property
-
-        Public Shadows Function ExecuteReader() As SqlDataReader
-            Return CType(ExecuteDbDataReader(CommandBehavior.Default), SqlDataReader)
-        End Function
-
-        Friend Overrides ReadOnly Property Positional As Boolean
-            Get
-                Return False
-            End Get
-        End Property
 
         Friend Overrides Function NewReader(inner As MySqlDataReader) As StandInDataReader
             Return New SqlDataReader(inner)
@@ -136,19 +90,10 @@ Namespace System.Data.SqlClient
     End Class
 
     Public NotInheritable Class SqlDataAdapter
-        Inherits DbDataAdapter
+        Inherits StandInDataAdapter(Of SqlCommand)
 
         Public Sub New()
         End Sub
-
-        Public Shadows Property SelectCommand As SqlCommand
-            Get
-                Return CType(MyBase.SelectCommand, SqlCommand)
-            End Get
-            Set(value As SqlCommand)
-                MyBase.SelectCommand = value
-            End Set
-        End Property
     End Class
 
 End Namespace

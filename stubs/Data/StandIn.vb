@@ -236,6 +236,25 @@ Namespace SqlServerStandIn
         End Function
     End Class
 
+    ''' <summary>The members a family's connection gives in its own types (OleDbConnection, SqlConnection, OdbcConnection).</summary>
+    Public MustInherit Class StandInConnection(Of TCommand As {StandInCommand, New}, TTransaction As StandInTransaction)
+        Inherits StandInConnection
+
+        Public Shadows Function BeginTransaction() As TTransaction
+            Return CType(BeginDbTransaction(IsolationLevel.Unspecified), TTransaction)
+        End Function
+
+        Public Shadows Function CreateCommand() As TCommand
+            Dim cmd As New TCommand
+            cmd.Connection = Me
+            Return cmd
+        End Function
+
+        Protected Overrides Function CreateDbCommand() As DbCommand
+            Return CreateCommand()
+        End Function
+    End Class
+
     ''' <summary>A command on the stand-in server: OleDbCommand (positional ? parameters) and SqlCommand (@name).</summary>
     Public MustInherit Class StandInCommand
         Inherits DbCommand
@@ -246,13 +265,14 @@ Namespace SqlServerStandIn
         Private mTimeout As Integer = 30
         Private mType As CommandType = CommandType.Text
         Private mParameters As StandInParameterCollection
+        ''' <summary>True for OleDb: ? markers take the parameters in order, whatever their names.</summary>
+        Friend ReadOnly Positional As Boolean
 
-        Protected Sub New(parameters As StandInParameterCollection)
+        Protected Sub New(parameters As StandInParameterCollection, positional As Boolean)
             mParameters = parameters
+            Me.Positional = positional
         End Sub
 
-        ''' <summary>True for OleDb: ? markers take the parameters in order, whatever their names.</summary>
-        Friend MustOverride ReadOnly Property Positional As Boolean
         Friend MustOverride Function NewReader(inner As MySqlDataReader) As StandInDataReader
 
         Public Overrides Property CommandText As String
@@ -338,24 +358,23 @@ Namespace SqlServerStandIn
             Return cmd
         End Function
 
-        Public Overrides Function ExecuteNonQuery() As Integer
+        ' Runs the MySqlConnector command, then closes the connection of its own it may have had.
+        Private Function Execute(Of T)(run As Func(Of MySqlCommand, T)) As T
             Using cmd = Inner()
                 Try
-                    Return cmd.ExecuteNonQuery()
+                    Return run(cmd)
                 Finally
                     If cmd.Connection IsNot mConnection.Inner Then cmd.Connection.Dispose()
                 End Try
             End Using
         End Function
 
+        Public Overrides Function ExecuteNonQuery() As Integer
+            Return Execute(Function(cmd) cmd.ExecuteNonQuery())
+        End Function
+
         Public Overrides Function ExecuteScalar() As Object
-            Using cmd = Inner()
-                Try
-                    Return cmd.ExecuteScalar()
-                Finally
-                    If cmd.Connection IsNot mConnection.Inner Then cmd.Connection.Dispose()
-                End Try
-            End Using
+            Return Execute(Function(cmd) cmd.ExecuteScalar())
         End Function
 
         Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As DbDataReader
@@ -366,6 +385,58 @@ Namespace SqlServerStandIn
             mConnection.OpenReader = reader
             Return NewReader(reader)
         End Function
+    End Class
+
+    ''' <summary>The members a family's command gives in its own types (OleDbCommand, SqlCommand, OdbcCommand).</summary>
+    Public MustInherit Class StandInCommand(Of TConnection As StandInConnection, TTransaction As StandInTransaction,
+                                               TParameters As StandInParameterCollection, TReader As StandInDataReader)
+        Inherits StandInCommand
+
+        Protected Sub New(parameters As TParameters, positional As Boolean)
+            MyBase.New(parameters, positional)
+        End Sub
+
+        Public Shadows Property Connection As TConnection
+            Get
+                Return CType(DbConnection, TConnection)
+            End Get
+            Set(value As TConnection)
+                DbConnection = value
+            End Set
+        End Property
+
+        Public Shadows Property Transaction As TTransaction
+            Get
+                Return CType(DbTransaction, TTransaction)
+            End Get
+            Set(value As TTransaction)
+                DbTransaction = value
+            End Set
+        End Property
+
+        Public Shadows ReadOnly Property Parameters As TParameters
+            Get
+                Return CType(DbParameterCollection, TParameters)
+            End Get
+        End Property
+
+        Public Shadows Function ExecuteReader() As TReader
+            Return CType(ExecuteDbDataReader(CommandBehavior.Default), TReader)
+        End Function
+    End Class
+
+    ''' <summary>A family's data adapter, its SelectCommand in the family's type (OleDbDataAdapter, SqlDataAdapter).</summary>
+    Public MustInherit Class StandInDataAdapter(Of TCommand As StandInCommand)
+        Inherits DbDataAdapter
+
+        Public Shadows Property SelectCommand As TCommand
+            Get
+                Return CType(MyBase.SelectCommand, TCommand)
+            End Get
+            Set(value As TCommand)
+                MyBase.SelectCommand = value
+            End Set
+        End Property
     End Class
 
     ''' <summary>A parameter of a stand-in command (OleDbParameter, SqlParameter).</summary>

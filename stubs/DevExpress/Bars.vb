@@ -68,17 +68,11 @@ Namespace DevExpress.XtraBars
     End Enum
 
     Public Class BarShortcut
-        Private ReadOnly mKey As Keys
+        Inherits DevExpress.Utils.KeyShortcut
 
         Public Sub New(ByVal key As Keys)
-            mKey = key
+            MyBase.New(key)
         End Sub
-
-        Public ReadOnly Property Key() As Keys
-            Get
-                Return mKey
-            End Get
-        End Property
     End Class
 
 #Region "Event arguments"
@@ -187,13 +181,7 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class LinksInfo
-        Inherits System.Collections.ObjectModel.Collection(Of LinkPersistInfo)
-
-        Public Sub AddRange(ByVal links As LinkPersistInfo())
-            For Each l As LinkPersistInfo In links
-                Add(l)
-            Next
-        End Sub
+        Inherits DevExpress.Utils.AddRangeCollection(Of LinkPersistInfo)
     End Class
 
     ''' <summary>One place an item is shown: the item, its group line and paint style.</summary>
@@ -1000,18 +988,12 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarsCollection
-        Inherits System.Collections.ObjectModel.Collection(Of Bar)
+        Inherits DevExpress.Utils.AddRangeCollection(Of Bar)
 
         Private ReadOnly mManager As BarManager
 
         Friend Sub New(ByVal manager As BarManager)
             mManager = manager
-        End Sub
-
-        Public Sub AddRange(ByVal bars As Bar())
-            For Each b As Bar In bars
-                Add(b)
-            Next
         End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As Bar)
@@ -1021,18 +1003,12 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarItems
-        Inherits System.Collections.ObjectModel.Collection(Of BarItem)
+        Inherits DevExpress.Utils.AddRangeCollection(Of BarItem)
 
         Private ReadOnly mManager As BarManager
 
         Friend Sub New(ByVal manager As BarManager)
             mManager = manager
-        End Sub
-
-        Public Sub AddRange(ByVal items As BarItem())
-            For Each i As BarItem In items
-                Add(i)
-            Next
         End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As BarItem)

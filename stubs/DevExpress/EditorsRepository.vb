@@ -160,15 +160,9 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class EditorButtonCollection
-        Inherits System.Collections.ObjectModel.Collection(Of EditorButton)
+        Inherits DevExpress.Utils.AddRangeCollection(Of EditorButton)
 
         Friend Event Changed As EventHandler
-
-        Public Sub AddRange(ByVal buttons As EditorButton())
-            For Each b As EditorButton In buttons
-                Add(b)
-            Next
-        End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As EditorButton)
             MyBase.InsertItem(index, item)
@@ -609,13 +603,7 @@ Namespace DevExpress.XtraEditors.Repository
     End Class
 
     Public Class ComboBoxItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of Object)
-
-        Public Sub AddRange(ByVal items As Object())
-            For Each o As Object In items
-                Add(o)
-            Next
-        End Sub
+        Inherits DevExpress.Utils.AddRangeCollection(Of Object)
     End Class
 
     Public Class RepositoryItemComboBox
@@ -640,13 +628,7 @@ Namespace DevExpress.XtraEditors.Repository
 
     ''' <summary>The editors a grid or bar manager keeps, found by index or by name.</summary>
     Public Class RepositoryItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of RepositoryItem)
-
-        Public Sub AddRange(ByVal items As RepositoryItem())
-            For Each ri As RepositoryItem In items
-                Add(ri)
-            Next
-        End Sub
+        Inherits DevExpress.Utils.AddRangeCollection(Of RepositoryItem)
 
         Default Public Overloads ReadOnly Property Item(ByVal name As String) As RepositoryItem
             Get

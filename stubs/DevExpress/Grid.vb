@@ -90,7 +90,8 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Delegate Sub ValidateRowEventHandler(ByVal sender As Object, ByVal e As ValidateRowEventArgs)
 
-    Public Class ValidateRowEventArgs
+    ''' <summary>The row an event is about (ValidateRowEventArgs, InvalidRowExceptionEventArgs).</summary>
+    Public Class RowObjectEventArgs
         Inherits EventArgs
 
         Private ReadOnly mRowHandle As Integer
@@ -100,9 +101,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             mRowHandle = rowHandle
             mRow = row
         End Sub
-
-        Public Property Valid As Boolean = True
-        Public Property ErrorText As String = "Invalid row"
 
         Public ReadOnly Property RowHandle() As Integer
             Get
@@ -117,35 +115,30 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
     End Class
 
+    Public Class ValidateRowEventArgs
+        Inherits RowObjectEventArgs
+
+        Public Sub New(ByVal rowHandle As Integer, ByVal row As Object)
+            MyBase.New(rowHandle, row)
+        End Sub
+
+        Public Property Valid As Boolean = True
+        Public Property ErrorText As String = "Invalid row"
+    End Class
+
     Public Delegate Sub InvalidRowExceptionEventHandler(ByVal sender As Object, ByVal e As InvalidRowExceptionEventArgs)
 
     Public Class InvalidRowExceptionEventArgs
-        Inherits EventArgs
-
-        Private ReadOnly mRowHandle As Integer
-        Private ReadOnly mRow As Object
+        Inherits RowObjectEventArgs
 
         Public Sub New(ByVal rowHandle As Integer, ByVal row As Object, ByVal errorText As String)
-            mRowHandle = rowHandle
-            mRow = row
+            MyBase.New(rowHandle, row)
             Me.ErrorText = errorText
         End Sub
 
         Public Property ErrorText As String
         Public Property WindowCaption As String = "Error"
         Public Property ExceptionMode As ExceptionMode = ExceptionMode.DisplayError
-
-        Public ReadOnly Property RowHandle() As Integer
-            Get
-                Return mRowHandle
-            End Get
-        End Property
-
-        Public ReadOnly Property Row() As Object
-            Get
-                Return mRow
-            End Get
-        End Property
     End Class
 
     ''' <summary>A view of a grid control's data.</summary>
@@ -1671,13 +1664,7 @@ Namespace DevExpress.XtraGrid
     End Class
 
     Public Class ViewRepositoryCollection
-        Inherits System.Collections.ObjectModel.Collection(Of BaseView)
-
-        Public Sub AddRange(ByVal views As BaseView())
-            For Each v As BaseView In views
-                Add(v)
-            Next
-        End Sub
+        Inherits DevExpress.Utils.AddRangeCollection(Of BaseView)
     End Class
 
     ''' <summary>

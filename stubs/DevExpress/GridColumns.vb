@@ -303,18 +303,12 @@ Namespace DevExpress.XtraGrid.Columns
 
     ''' <summary>The columns of a view; the string indexer finds a column by its field name.</summary>
     Public Class GridColumnCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GridColumn)
+        Inherits DevExpress.Utils.AddRangeCollection(Of GridColumn)
 
         Private ReadOnly mView As ColumnView
 
         Friend Sub New(ByVal view As ColumnView)
             mView = view
-        End Sub
-
-        Public Sub AddRange(ByVal columns As GridColumn())
-            For Each c As GridColumn In columns
-                Add(c)
-            Next
         End Sub
 
         ''' <summary>Adds a hidden column for the field; set VisibleIndex to show it.</summary>

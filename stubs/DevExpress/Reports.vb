@@ -195,13 +195,7 @@ Namespace DevExpress.XtraReports.UI
     End Class
 
     Public Class XRControlCollection
-        Inherits System.Collections.ObjectModel.Collection(Of XRControl)
-
-        Public Sub AddRange(ByVal controls As XRControl())
-            For Each c As XRControl In controls
-                Add(c)
-            Next
-        End Sub
+        Inherits DevExpress.Utils.AddRangeCollection(Of XRControl)
     End Class
 
     Public Class Band
@@ -251,13 +245,7 @@ Namespace DevExpress.XtraReports.UI
     End Class
 
     Public Class BandCollection
-        Inherits System.Collections.ObjectModel.Collection(Of Band)
-
-        Public Sub AddRange(ByVal bands As Band())
-            For Each b As Band In bands
-                Add(b)
-            Next
-        End Sub
+        Inherits DevExpress.Utils.AddRangeCollection(Of Band)
 
         Friend Function OfKind(Of T As Band)() As T
             For Each b As Band In Me

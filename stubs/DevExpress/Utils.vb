@@ -25,7 +25,18 @@ Namespace DevExpress.Utils
         Far
     End Enum
 
-    ''' <summary>A key combination attached to an editor button.</summary>
+    ''' <summary>A collection that designer code fills with AddRange (the stand-ins' collections of items).</summary>
+    Public Class AddRangeCollection(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
+
+        Public Sub AddRange(ByVal items As T())
+            For Each i As T In items
+                Add(i)
+            Next
+        End Sub
+    End Class
+
+    ''' <summary>A key combination attached to an editor button (and, as BarShortcut, to a bar item).</summary>
     Public Class KeyShortcut
         Private ReadOnly mKey As Keys
 
