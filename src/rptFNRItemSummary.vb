@@ -28,15 +28,7 @@ Public Class rptFNRItemSummary
 
     Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
         mRow += 1
-        If DoShading Then
-            If mRow Mod 2 = 0 Then
-                Detail.BackColor = Color.FromArgb(220, 220, 220)
-            Else
-                Detail.BackColor = Color.White
-            End If
-        Else
-            Line1.Visible = True
-        End If
+        ShadeRow(Detail, Line1, DoShading, mRow)
     End Sub
 
     Private Sub PageFooter_BeforePrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageFooter.BeforePrint

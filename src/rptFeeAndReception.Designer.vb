@@ -9,59 +9,59 @@ Partial Public Class rptFeeAndReception
     Private WithEvents GroupFooter1 As DataDynamics.ActiveReports.GroupFooter
     Private WithEvents PageFooter As DataDynamics.ActiveReports.PageFooter
     Private lblNoResults As DataDynamics.ActiveReports.Label
-    Private lblTitle As DataDynamics.ActiveReports.Label
-    Private lblCountyName As DataDynamics.ActiveReports.Label
-    Private lblDate As DataDynamics.ActiveReports.Label
-    Private lblCriteria As DataDynamics.ActiveReports.Label
-    Private Line As DataDynamics.ActiveReports.Line
-    Private Label1 As DataDynamics.ActiveReports.Label
-    Private Label3 As DataDynamics.ActiveReports.Label
-    Private Label4 As DataDynamics.ActiveReports.Label
-    Private Label5 As DataDynamics.ActiveReports.Label
-    Private Label6 As DataDynamics.ActiveReports.Label
-    Private Label7 As DataDynamics.ActiveReports.Label
-    Private Label8 As DataDynamics.ActiveReports.Label
-    Private Label9 As DataDynamics.ActiveReports.Label
-    Private Label10 As DataDynamics.ActiveReports.Label
-    Private Label11 As DataDynamics.ActiveReports.Label
-    Private Label12 As DataDynamics.ActiveReports.Label
-    Private Label13 As DataDynamics.ActiveReports.Label
-    Private Label14 As DataDynamics.ActiveReports.Label
-    Private Label15 As DataDynamics.ActiveReports.Label
-    Private Line2 As DataDynamics.ActiveReports.Line
-    Private Line1 As DataDynamics.ActiveReports.Line
-    Private txtDocNumber As DataDynamics.ActiveReports.TextBox
-    Private txtRecorded As DataDynamics.ActiveReports.TextBox
-    Private txtDocDate As DataDynamics.ActiveReports.TextBox
-    Private txtInstrument As DataDynamics.ActiveReports.TextBox
-    Private txtBook As DataDynamics.ActiveReports.TextBox
-    Private txtDocPage As DataDynamics.ActiveReports.TextBox
-    Private txtFileNumber As DataDynamics.ActiveReports.TextBox
-    Private txtPages As DataDynamics.ActiveReports.TextBox
-    Private txtConsideration As DataDynamics.ActiveReports.TextBox
-    Private txtFees As DataDynamics.ActiveReports.TextBox
-    Private txtGrantor As DataDynamics.ActiveReports.TextBox
-    Private subGrantorInfo As DataDynamics.ActiveReports.SubReport
-    Private subGrantors As DataDynamics.ActiveReports.SubReport
-    Private txtGrantee As DataDynamics.ActiveReports.TextBox
-    Private subGranteeInfo As DataDynamics.ActiveReports.SubReport
-    Private subGrantees As DataDynamics.ActiveReports.SubReport
-    Private txtReturnTo As DataDynamics.ActiveReports.TextBox
-    Private txtDescription As DataDynamics.ActiveReports.TextBox
-    Private subLegals As DataDynamics.ActiveReports.SubReport
-    Private subRelateTo As DataDynamics.ActiveReports.SubReport
-    Private subRelateFrom As DataDynamics.ActiveReports.SubReport
+    Protected lblTitle As DataDynamics.ActiveReports.Label
+    Protected lblCountyName As DataDynamics.ActiveReports.Label
+    Protected lblDate As DataDynamics.ActiveReports.Label
+    Protected lblCriteria As DataDynamics.ActiveReports.Label
+    Protected Line As DataDynamics.ActiveReports.Line
+    Protected Label1 As DataDynamics.ActiveReports.Label
+    Protected Label3 As DataDynamics.ActiveReports.Label
+    Protected Label4 As DataDynamics.ActiveReports.Label
+    Protected Label5 As DataDynamics.ActiveReports.Label
+    Protected Label6 As DataDynamics.ActiveReports.Label
+    Protected Label7 As DataDynamics.ActiveReports.Label
+    Protected Label8 As DataDynamics.ActiveReports.Label
+    Protected Label9 As DataDynamics.ActiveReports.Label
+    Protected Label10 As DataDynamics.ActiveReports.Label
+    Protected Label11 As DataDynamics.ActiveReports.Label
+    Protected Label12 As DataDynamics.ActiveReports.Label
+    Protected Label13 As DataDynamics.ActiveReports.Label
+    Protected Label14 As DataDynamics.ActiveReports.Label
+    Protected Label15 As DataDynamics.ActiveReports.Label
+    Protected Line2 As DataDynamics.ActiveReports.Line
+    Protected Line1 As DataDynamics.ActiveReports.Line
+    Protected txtDocNumber As DataDynamics.ActiveReports.TextBox
+    Protected txtRecorded As DataDynamics.ActiveReports.TextBox
+    Protected txtDocDate As DataDynamics.ActiveReports.TextBox
+    Protected txtInstrument As DataDynamics.ActiveReports.TextBox
+    Protected txtBook As DataDynamics.ActiveReports.TextBox
+    Protected txtDocPage As DataDynamics.ActiveReports.TextBox
+    Protected txtFileNumber As DataDynamics.ActiveReports.TextBox
+    Protected txtPages As DataDynamics.ActiveReports.TextBox
+    Protected txtConsideration As DataDynamics.ActiveReports.TextBox
+    Protected txtFees As DataDynamics.ActiveReports.TextBox
+    Protected txtGrantor As DataDynamics.ActiveReports.TextBox
+    Protected subGrantorInfo As DataDynamics.ActiveReports.SubReport
+    Protected subGrantors As DataDynamics.ActiveReports.SubReport
+    Protected txtGrantee As DataDynamics.ActiveReports.TextBox
+    Protected subGranteeInfo As DataDynamics.ActiveReports.SubReport
+    Protected subGrantees As DataDynamics.ActiveReports.SubReport
+    Protected txtReturnTo As DataDynamics.ActiveReports.TextBox
+    Protected txtDescription As DataDynamics.ActiveReports.TextBox
+    Protected subLegals As DataDynamics.ActiveReports.SubReport
+    Protected subRelateTo As DataDynamics.ActiveReports.SubReport
+    Protected subRelateFrom As DataDynamics.ActiveReports.SubReport
     Private lblNotes As DataDynamics.ActiveReports.Label
-    Private txtNotes As DataDynamics.ActiveReports.TextBox
+    Protected txtNotes As DataDynamics.ActiveReports.TextBox
     Private lblAssessor As DataDynamics.ActiveReports.Label
-    Private txtAssessor As DataDynamics.ActiveReports.TextBox
+    Protected txtAssessor As DataDynamics.ActiveReports.TextBox
     Private lblCollateral As DataDynamics.ActiveReports.Label
-    Private txtCollateral As DataDynamics.ActiveReports.TextBox
+    Protected txtCollateral As DataDynamics.ActiveReports.TextBox
     Private lblClasses As DataDynamics.ActiveReports.Label
-    Private txtClasses As DataDynamics.ActiveReports.TextBox
-    Private rtfExtended As DataDynamics.ActiveReports.RichTextBox
+    Protected txtClasses As DataDynamics.ActiveReports.TextBox
+    Protected rtfExtended As DataDynamics.ActiveReports.RichTextBox
     Private subAcctBreakdown As DataDynamics.ActiveReports.SubReport
-    Private Line3 As DataDynamics.ActiveReports.Line
+    Protected Line3 As DataDynamics.ActiveReports.Line
     Private Label16 As DataDynamics.ActiveReports.Label
     Private Label17 As DataDynamics.ActiveReports.Label
     Private txtTotalDocs As DataDynamics.ActiveReports.TextBox
@@ -69,10 +69,10 @@ Partial Public Class rptFeeAndReception
     Private txtTotalPages As DataDynamics.ActiveReports.TextBox
     Private Label19 As DataDynamics.ActiveReports.Label
     Private txtTotalFees As DataDynamics.ActiveReports.TextBox
-    Private txtDisclaimer As DataDynamics.ActiveReports.TextBox
+    Protected txtDisclaimer As DataDynamics.ActiveReports.TextBox
     Private txtPage As DataDynamics.ActiveReports.TextBox
     Private txtPageCount As DataDynamics.ActiveReports.TextBox
-    Private txtPageOf As DataDynamics.ActiveReports.TextBox
+    Protected txtPageOf As DataDynamics.ActiveReports.TextBox
 
     Private Sub InitializeComponent()
         Me.ReportHeader = New DataDynamics.ActiveReports.ReportHeader

@@ -65,11 +65,9 @@ Public Class rptFeeAndReception
         End If
 
         If ShowLegals Then
-            Dim oLegals As New rptSubFNRLegals
-            oLegals.SetCustom1Label(IIf(GetOption("legal_custom1_label") = "", "Custom1", GetOption("legal_custom1_label")))
-            oLegals.SetCustom2Label(IIf(GetOption("legal_custom2_label") = "", "Custom2", GetOption("legal_custom2_label")))
-            oLegals.SetCustom3Label(IIf(GetOption("legal_custom3_label") = "", "Custom3", GetOption("legal_custom3_label")))
-            subLegals.Report = oLegals
+            subLegals.Report = NewLegals(IIf(GetOption("legal_custom1_label") = "", "Custom1", GetOption("legal_custom1_label")),
+                                         IIf(GetOption("legal_custom2_label") = "", "Custom2", GetOption("legal_custom2_label")),
+                                         IIf(GetOption("legal_custom3_label") = "", "Custom3", GetOption("legal_custom3_label")))
         End If
         If ShowRelated Then
             Dim oRelTo As New rptSubFNRRelated
@@ -146,17 +144,20 @@ Public Class rptFeeAndReception
             mRow += 1
         End If
 
-        If DoShading Then
-            ' mRow has already been advanced, so the first row is white and the second gray.
-            If mRow Mod 2 = 0 Then
-                Detail.BackColor = Color.FromArgb(220, 220, 220)
-            Else
-                Detail.BackColor = Color.White
-            End If
-        Else
-            Line1.Visible = True
-        End If
+        ' mRow has already been advanced, so the first row is white and the second gray.
+        ShadeRow(Detail, Line1, DoShading, mRow)
     End Sub
+
+    ''' <summary>
+    ''' The sub-report of a document's legals, with the captions of its custom fields.
+    ''' </summary>
+    Protected Overridable Function NewLegals(ByVal Custom1 As String, ByVal Custom2 As String, ByVal Custom3 As String) As ActiveReport
+        Dim oLegals As New rptSubFNRLegals
+        oLegals.SetCustom1Label(Custom1)
+        oLegals.SetCustom2Label(Custom2)
+        oLegals.SetCustom3Label(Custom3)
+        Return oLegals
+    End Function
 
     ''' <summary>
     ''' Shows or hides the controls of one row, puts them at y, and returns where the next row starts.

@@ -2,192 +2,58 @@ Imports DataDynamics.ActiveReports
 
 Namespace BrateNo
 ''' <summary>
-''' The fee and reception report on legal paper: one entry per row of the "Documents" table of the
-''' DataSet the caller binds, with the parts the Show flags ask for taken from its child tables, and
-''' the document, page and fee totals. The flags must be set before Run.
+''' The fee and reception report on legal paper: rptFeeAndReception with its columns widened to the
+''' longer sheet, and the legals taken from rptSubFNRLegalsLglSize.
 ''' </summary>
 Public Class rptFeeAndReceptionLglSize
-
-    Public ShowAllParties As Boolean
-    Public ShowLegals As Boolean
-    Public ShowRelated As Boolean
-    Public ShowNotes As Boolean
-    Public ShowExtendedFields As Boolean
-    Public ShowAssessorInfo As Boolean
-    Public ShowCollateralInfo As Boolean
-    Public ShowAddresses As Boolean
-    Public ShowFullReturnTo As Boolean
-    Public ShowDisclaimer As Boolean
-    Public ShowClasses As Boolean
-    Public ShowAcctBreakdown As Boolean
-    Public DoShading As Boolean
-    ''' <summary>
-    ''' Set when the range found nothing: the report then says so instead of listing documents.
-    ''' </summary>
-    Public NoResults As Boolean
-    Public CriteriaString As String
-
-    Private mRow As Integer
-    Private iDocCount As Integer
-    Private iPageCount As Integer
-    Private dFeeTotal As Decimal
+    Inherits rptFeeAndReception
 
     Public Sub New()
         MyBase.New()
-        InitializeComponent()
+        ' Each column of the headings and of the document's first two lines.
+        Widen(0.08125!, 1.3!, Label1, txtDocNumber)
+        Widen(1.38125!, 1.625!, Label3, txtRecorded)
+        Widen(3.00625!, 0.975!, Label4, txtDocDate)
+        Widen(3.98125!, 2.275!, Label5, txtInstrument)
+        Widen(6.25625!, 0.8125!, Label6, txtBook)
+        Widen(7.06875!, 0.65!, Label7, txtDocPage)
+        Widen(7.71875!, 0.975!, Label8, txtFileNumber)
+        Widen(8.69375!, 0.65!, Label9, txtPages)
+        Widen(9.34375!, 1.625!, Label10, txtConsideration)
+        Widen(10.96875!, 1.95!, Label11, txtFees)
+        Widen(0.08125!, 3.16875!, Label12, txtGrantor, subGrantorInfo, subGrantors)
+        Widen(3.33125!, 3.16875!, Label13, txtGrantee, subGranteeInfo, subGrantees)
+        Widen(6.58125!, 3.25!, Label14, txtReturnTo)
+        Widen(9.9125!, 3.00625!, Label15, txtDescription)
+        Widen(6.5!, 6.25!, subRelateFrom)
+        lblTitle.Width = 6.5!
+        lblCountyName.Left = 10.0!
+        lblDate.Left = 10.0!
+        lblCriteria.Width = 9.875!
+        subLegals.Width = 12.5!
+        subRelateTo.Width = 6.25!
+        txtNotes.Width = 11.625!
+        txtAssessor.Width = 11.625!
+        txtCollateral.Width = 11.625!
+        txtClasses.Width = 11.625!
+        rtfExtended.Width = 12.6875!
+        txtDisclaimer.Width = 9.9375!
+        txtPageOf.Left = 11.25!
+        Line.X2 = 12.9375!
+        Line1.X2 = 12.9375!
+        Line2.X2 = 12.9375!
+        Line3.X2 = 12.9375!
+        PageSettings.PaperHeight = 14.0!
+        PrintWidth = 13.0!
     End Sub
 
-    Private Sub rptFeeAndReceptionLglSize_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
-        lblCountyName.Text = GetOption("county_name")
-        lblDate.Text = Format(Now, "Long Date") & " " & Format(Now, "Short Time")
-        lblCriteria.Text = CriteriaString
-        ReportHeader.Visible = NoResults
-        mRow = 0
-        iDocCount = 0
-        iPageCount = 0
-        dFeeTotal = 0
-
-        If ShowFullReturnTo Then txtReturnTo.DataField = "FullReturnTo"
-
-        ' With addresses, the PrimaryGrantor/PrimaryGrantee tables hold every party to list (all of
-        ' them when ShowAllParties is set as well). Without, the first party prints from the
-        ' document row and the Grantors/Grantees tables hold the others.
-        If ShowAddresses Then
-            subGrantorInfo.Report = New rptSubFNRPartyWithAddress
-            subGranteeInfo.Report = New rptSubFNRPartyWithAddress
-            subGrantorInfo.Visible = True
-            subGranteeInfo.Visible = True
-            txtGrantor.Visible = False
-            txtGrantee.Visible = False
-        ElseIf ShowAllParties Then
-            subGrantors.Report = New rptSubFNRParty
-            subGrantees.Report = New rptSubFNRParty
-        End If
-
-        If ShowLegals Then
-            Dim oLegals As New rptSubFNRLegalsLglSize
-            oLegals.SetCustom1Label(IIf(GetOption("legal_custom1_label") = "", "Custom1", GetOption("legal_custom1_label")))
-            oLegals.SetCustom2Label(IIf(GetOption("legal_custom2_label") = "", "Custom2", GetOption("legal_custom2_label")))
-            oLegals.SetCustom3Label(IIf(GetOption("legal_custom3_label") = "", "Custom3", GetOption("legal_custom3_label")))
-            subLegals.Report = oLegals
-        End If
-        If ShowRelated Then
-            Dim oRelTo As New rptSubFNRRelated
-            oRelTo.SetTitle("Relates To:")
-            subRelateTo.Report = oRelTo
-            Dim oRelFrom As New rptSubFNRRelated
-            oRelFrom.SetTitle("Relates From:")
-            subRelateFrom.Report = oRelFrom
-        End If
-        If ShowAcctBreakdown Then subAcctBreakdown.Report = New rptSubFNRDocAccountBreakdown
-
-        If GetOption("assessor_tab_label") <> "" Then lblAssessor.Text = GetOption("assessor_tab_label") & ":"
-
-        If ShowDisclaimer Then
-            txtDisclaimer.Text = GetOption("fnr_disclaimer")
-            txtDisclaimer.Visible = txtDisclaimer.Text <> ""
-        End If
-    End Sub
-
-    Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
-        Dim ds As DataSet = CType(DataSource, DataSet)
-        Dim rows() As DataRow
-        Dim rowsFrom() As DataRow
-        Dim y As Single = 0.40625!
-
-        If ds.Tables("Documents").Rows.Count > mRow Then
-            Dim row As DataRow = ds.Tables("Documents").Rows(mRow)
-            iDocCount += 1
-            iPageCount += Val(row("Pages") & "")
-            dFeeTotal += Val(row("Fees") & "")
-
-            If ShowAddresses Then
-                subGrantorInfo.Report.DataSource = ChildRows(row, "DocPrimaryGrantor")
-                subGranteeInfo.Report.DataSource = ChildRows(row, "DocPrimaryGrantee")
-            ElseIf ShowAllParties Then
-                rows = ChildRows(row, "DocGrantors")
-                subGrantors.Report.DataSource = rows
-                subGrantors.Visible = rows.Length > 0
-                rows = ChildRows(row, "DocGrantees")
-                subGrantees.Report.DataSource = rows
-                subGrantees.Visible = rows.Length > 0
-                If subGrantors.Visible Or subGrantees.Visible Then y = y + subGrantors.Height
-            End If
-
-            ' The optional parts are stacked one under the other, so that a part left out leaves no gap.
-            rows = ChildRows(row, "DocLegals")
-            If ShowLegals Then subLegals.Report.DataSource = rows
-            y = PlaceRow(ShowLegals AndAlso rows.Length > 0, y, subLegals)
-
-            rows = ChildRows(row, "DocRelateTo")
-            rowsFrom = ChildRows(row, "DocRelateFrom")
-            If ShowRelated Then
-                subRelateTo.Report.DataSource = rows
-                subRelateFrom.Report.DataSource = rowsFrom
-            End If
-            ' Relates To and Relates From share one row, side by side.
-            PlaceRow(ShowRelated AndAlso rows.Length > 0, y, subRelateTo)
-            PlaceRow(ShowRelated AndAlso rowsFrom.Length > 0, y, subRelateFrom)
-            If subRelateTo.Visible Or subRelateFrom.Visible Then y = y + subRelateTo.Height
-
-            y = PlaceRow(ShowNotes AndAlso (row("Notes") & "") <> "", y, lblNotes, txtNotes)
-            y = PlaceRow(ShowAssessorInfo AndAlso (row("AssessorNumbers") & "") <> "", y, lblAssessor, txtAssessor)
-            y = PlaceRow(ShowCollateralInfo AndAlso (row("Collateral") & "") <> "", y, lblCollateral, txtCollateral)
-            y = PlaceRow(ShowClasses AndAlso (row("Classes") & "") <> "", y, lblClasses, txtClasses)
-
-            ' RTF must be set before Text is read, because Text comes from the RTF content.
-            rtfExtended.RTF = row("Extended") & ""
-            y = PlaceRow(ShowExtendedFields AndAlso rtfExtended.Text.Trim <> "", y, rtfExtended)
-
-            rows = ChildRows(row, "RevAcctBreakdown")
-            If ShowAcctBreakdown Then subAcctBreakdown.Report.DataSource = rows
-            y = PlaceRow(ShowAcctBreakdown AndAlso rows.Length > 0, y, subAcctBreakdown)
-
-            mRow += 1
-        End If
-
-        If DoShading Then
-            ' mRow has already been advanced, so the first row is white and the second gray.
-            If mRow Mod 2 = 0 Then
-                Detail.BackColor = Color.FromArgb(220, 220, 220)
-            Else
-                Detail.BackColor = Color.White
-            End If
-        Else
-            Line1.Visible = True
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' Shows or hides the controls of one row, puts them at y, and returns where the next row starts.
-    ''' </summary>
-    Private Function PlaceRow(ByVal Show As Boolean, ByVal y As Single, ByVal ParamArray Controls() As ARControl) As Single
-        For Each c As ARControl In Controls
-            c.Visible = Show
-            c.Top = y
-        Next
-        If Show Then Return y + Controls(Controls.Length - 1).Height
-        Return y
+    Protected Overrides Function NewLegals(ByVal Custom1 As String, ByVal Custom2 As String, ByVal Custom3 As String) As ActiveReport
+        Dim oLegals As New rptSubFNRLegalsLglSize
+        oLegals.SetCustom1Label(Custom1)
+        oLegals.SetCustom2Label(Custom2)
+        oLegals.SetCustom3Label(Custom3)
+        Return oLegals
     End Function
-
-    ''' <summary>
-    ''' The child rows of a document through one of the DataSet's relations; none when the caller
-    ''' could not add that relation.
-    ''' </summary>
-    Private Function ChildRows(ByVal row As DataRow, ByVal Relation As String) As DataRow()
-        If row.Table.DataSet.Relations.Contains(Relation) Then Return row.GetChildRows(Relation)
-        Return New DataRow() {}
-    End Function
-
-    Private Sub GroupFooter1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupFooter1.Format
-        txtTotalDocs.Text = iDocCount
-        txtTotalPages.Text = iPageCount
-        txtTotalFees.Value = dFeeTotal
-    End Sub
-
-    Private Sub PageFooter_BeforePrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageFooter.BeforePrint
-        txtPageOf.Text = "Page " & txtPage.Text & " of " & txtPageCount.Text
-    End Sub
 
 End Class
 End Namespace

@@ -59,15 +59,7 @@ Public Class rptSubFNRReceiptPOAs
             mRow += 1
         End If
 
-        If bDoShading Then
-            If mRow Mod 2 = 0 Then
-                Detail.BackColor = Color.FromArgb(220, 220, 220)
-            Else
-                Detail.BackColor = Color.White
-            End If
-        Else
-            Line1.Visible = True
-        End If
+        ShadeRow(Detail, Line1, bDoShading, mRow)
     End Sub
 
 End Class

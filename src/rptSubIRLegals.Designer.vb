@@ -5,30 +5,30 @@ Partial Public Class rptSubIRLegals
     Private WithEvents GroupHeader1 As DataDynamics.ActiveReports.GroupHeader
     Private WithEvents Detail As DataDynamics.ActiveReports.Detail
     Private WithEvents GroupFooter1 As DataDynamics.ActiveReports.GroupFooter
-    Private Label As DataDynamics.ActiveReports.Label
-    Private Label1 As DataDynamics.ActiveReports.Label
-    Private Label2 As DataDynamics.ActiveReports.Label
-    Private Label3 As DataDynamics.ActiveReports.Label
-    Private Label4 As DataDynamics.ActiveReports.Label
-    Private Label5 As DataDynamics.ActiveReports.Label
-    Private Label6 As DataDynamics.ActiveReports.Label
-    Private Label7 As DataDynamics.ActiveReports.Label
-    Private txtLot As DataDynamics.ActiveReports.TextBox
-    Private txtBlock As DataDynamics.ActiveReports.TextBox
-    Private TextBox As DataDynamics.ActiveReports.TextBox
-    Private TextBox1 As DataDynamics.ActiveReports.TextBox
-    Private TextBox2 As DataDynamics.ActiveReports.TextBox
-    Private TextBox3 As DataDynamics.ActiveReports.TextBox
-    Private TextBox4 As DataDynamics.ActiveReports.TextBox
-    Private TextBox5 As DataDynamics.ActiveReports.TextBox
-    Private lblCust1 As DataDynamics.ActiveReports.Label
-    Private txtCust1 As DataDynamics.ActiveReports.TextBox
-    Private lblCust2 As DataDynamics.ActiveReports.Label
-    Private txtCust2 As DataDynamics.ActiveReports.TextBox
-    Private lblCust3 As DataDynamics.ActiveReports.Label
-    Private txtCust3 As DataDynamics.ActiveReports.TextBox
+    Protected Label As DataDynamics.ActiveReports.Label
+    Protected Label1 As DataDynamics.ActiveReports.Label
+    Protected Label2 As DataDynamics.ActiveReports.Label
+    Protected Label3 As DataDynamics.ActiveReports.Label
+    Protected Label4 As DataDynamics.ActiveReports.Label
+    Protected Label5 As DataDynamics.ActiveReports.Label
+    Protected Label6 As DataDynamics.ActiveReports.Label
+    Protected Label7 As DataDynamics.ActiveReports.Label
+    Protected txtLot As DataDynamics.ActiveReports.TextBox
+    Protected txtBlock As DataDynamics.ActiveReports.TextBox
+    Protected TextBox As DataDynamics.ActiveReports.TextBox
+    Protected TextBox1 As DataDynamics.ActiveReports.TextBox
+    Protected TextBox2 As DataDynamics.ActiveReports.TextBox
+    Protected TextBox3 As DataDynamics.ActiveReports.TextBox
+    Protected TextBox4 As DataDynamics.ActiveReports.TextBox
+    Protected TextBox5 As DataDynamics.ActiveReports.TextBox
+    Protected lblCust1 As DataDynamics.ActiveReports.Label
+    Protected txtCust1 As DataDynamics.ActiveReports.TextBox
+    Protected lblCust2 As DataDynamics.ActiveReports.Label
+    Protected txtCust2 As DataDynamics.ActiveReports.TextBox
+    Protected lblCust3 As DataDynamics.ActiveReports.Label
+    Protected txtCust3 As DataDynamics.ActiveReports.TextBox
     Private lblNotes As DataDynamics.ActiveReports.Label
-    Private txtNotes As DataDynamics.ActiveReports.TextBox
+    Protected txtNotes As DataDynamics.ActiveReports.TextBox
 
     Private Sub InitializeComponent()
         Me.GroupHeader1 = New DataDynamics.ActiveReports.GroupHeader

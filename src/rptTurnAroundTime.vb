@@ -30,15 +30,7 @@ Public Class rptTurnAroundTime
         mRow += 1
         iDocCount += 1
         iTotalDays += Val(txtDays.Text)
-        If DoShading Then
-            If mRow Mod 2 = 0 Then
-                Detail.BackColor = Color.FromArgb(220, 220, 220)
-            Else
-                Detail.BackColor = Color.White
-            End If
-        Else
-            Line1.Visible = True
-        End If
+        ShadeRow(Detail, Line1, DoShading, mRow)
     End Sub
 
     Private Sub GroupFooter1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupFooter1.Format
