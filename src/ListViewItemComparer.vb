@@ -4,102 +4,52 @@ Namespace BrateNo
 ''' without that column sorts as blank. The Desc classes give the reverse order and do not inherit
 ''' from their ascending twins, since the forms tell the direction apart with TypeOf.
 ''' </summary>
-Public Class ListViewItemComparer
+Public MustInherit Class ListViewColumnComparer
     Implements IComparer
 
     Private _column As Integer
+    Private _order As Comparison(Of String)
 
-    Public Sub New(ByVal column As Integer)
+    Protected Sub New(ByVal column As Integer, ByVal order As Comparison(Of String))
         _column = column
+        _order = order
     End Sub
 
-    ''' <summary>
-    ''' Plain text order of the column, ignoring case.
-    ''' </summary>
     Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        Return String.Compare(ColumnText(x, _column), ColumnText(y, _column), StringComparison.CurrentCultureIgnoreCase)
+        Return _order(ColumnText(x), ColumnText(y))
     End Function
 
-    Friend Shared Function ColumnText(ByVal item As Object, ByVal column As Integer) As String
+    Private Function ColumnText(ByVal item As Object) As String
         Dim li As ListViewItem = CType(item, ListViewItem)
-        If column < li.SubItems.Count Then
-            Return li.SubItems(column).Text & ""
+        If _column < li.SubItems.Count Then
+            Return li.SubItems(_column).Text & ""
         Else
             Return ""
         End If
     End Function
 
-End Class
-
-Public Class ListViewItemComparerDesc
-    Implements IComparer
-
-    Private _ascending As ListViewItemComparer
-
-    Public Sub New(ByVal column As Integer)
-        _ascending = New ListViewItemComparer(column)
-    End Sub
-
-    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        Return _ascending.Compare(y, x)
+    ''' <summary>
+    ''' Plain text order, ignoring case.
+    ''' </summary>
+    Protected Shared Function TextOrder(ByVal sX As String, ByVal sY As String) As Integer
+        Return String.Compare(sX, sY, StringComparison.CurrentCultureIgnoreCase)
     End Function
 
-End Class
-
-Public Class ListViewItemComparerInt
-    Implements IComparer
-
-    Private _column As Integer
-
-    Public Sub New(ByVal column As Integer)
-        _column = column
-    End Sub
-
     ''' <summary>
-    ''' Numeric order of the column as Val reads it, so "9" comes before "10" and blank or text
-    ''' counts as 0. Equal numbers ("10" and "10A") fall back to text order.
+    ''' Numeric order as Val reads it, so "9" comes before "10" and blank or text counts as 0.
+    ''' Equal numbers ("10" and "10A") fall back to text order.
     ''' </summary>
-    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        Dim sX As String = ListViewItemComparer.ColumnText(x, _column)
-        Dim sY As String = ListViewItemComparer.ColumnText(y, _column)
+    Protected Shared Function NumberOrder(ByVal sX As String, ByVal sY As String) As Integer
         Dim result As Integer = Val(sX).CompareTo(Val(sY))
-        If result = 0 Then result = String.Compare(sX, sY, StringComparison.CurrentCultureIgnoreCase)
+        If result = 0 Then result = TextOrder(sX, sY)
         Return result
     End Function
 
-End Class
-
-Public Class ListViewItemComparerIntDesc
-    Implements IComparer
-
-    Private _ascending As ListViewItemComparerInt
-
-    Public Sub New(ByVal column As Integer)
-        _ascending = New ListViewItemComparerInt(column)
-    End Sub
-
-    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        Return _ascending.Compare(y, x)
-    End Function
-
-End Class
-
-Public Class ListViewItemComparerDate
-    Implements IComparer
-
-    Private _column As Integer
-
-    Public Sub New(ByVal column As Integer)
-        _column = column
-    End Sub
-
     ''' <summary>
-    ''' Date order of the column. Text that is not a date (a blank cell) comes before every date;
-    ''' two such cells keep text order.
+    ''' Date order. Text that is not a date (a blank cell) comes before every date; two such cells
+    ''' keep text order.
     ''' </summary>
-    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        Dim sX As String = ListViewItemComparer.ColumnText(x, _column)
-        Dim sY As String = ListViewItemComparer.ColumnText(y, _column)
+    Protected Shared Function DateOrder(ByVal sX As String, ByVal sY As String) As Integer
         Dim bX As Boolean = IsDate(sX)
         Dim bY As Boolean = IsDate(sY)
 
@@ -110,24 +60,63 @@ Public Class ListViewItemComparerDate
         ElseIf bY Then
             Return -1
         Else
-            Return String.Compare(sX, sY, StringComparison.CurrentCultureIgnoreCase)
+            Return TextOrder(sX, sY)
         End If
     End Function
 
 End Class
 
-Public Class ListViewItemComparerDateDesc
-    Implements IComparer
-
-    Private _ascending As ListViewItemComparerDate
+Public Class ListViewItemComparer
+    Inherits ListViewColumnComparer
 
     Public Sub New(ByVal column As Integer)
-        _ascending = New ListViewItemComparerDate(column)
+        MyBase.New(column, AddressOf TextOrder)
     End Sub
 
-    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        Return _ascending.Compare(y, x)
-    End Function
+End Class
+
+Public Class ListViewItemComparerDesc
+    Inherits ListViewColumnComparer
+
+    Public Sub New(ByVal column As Integer)
+        MyBase.New(column, Function(sX, sY) TextOrder(sY, sX))
+    End Sub
+
+End Class
+
+Public Class ListViewItemComparerInt
+    Inherits ListViewColumnComparer
+
+    Public Sub New(ByVal column As Integer)
+        MyBase.New(column, AddressOf NumberOrder)
+    End Sub
+
+End Class
+
+Public Class ListViewItemComparerIntDesc
+    Inherits ListViewColumnComparer
+
+    Public Sub New(ByVal column As Integer)
+        MyBase.New(column, Function(sX, sY) NumberOrder(sY, sX))
+    End Sub
+
+End Class
+
+Public Class ListViewItemComparerDate
+    Inherits ListViewColumnComparer
+
+    Public Sub New(ByVal column As Integer)
+        MyBase.New(column, AddressOf DateOrder)
+    End Sub
+
+End Class
+
+Public Class ListViewItemComparerDateDesc
+    Inherits ListViewColumnComparer
+
+    Public Sub New(ByVal column As Integer)
+        MyBase.New(column, Function(sX, sY) DateOrder(sY, sX))
+    End Sub
 
 End Class
 End Namespace

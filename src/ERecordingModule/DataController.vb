@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports BrateNo.Export
 Imports ERecordingModule.Domain
 
 Namespace ERecordingModule
@@ -85,8 +86,7 @@ Public Class PackageStorage
     Private Shared Function ReadPackages(ByVal con As OleDbConnection, ByVal sql As String, ByVal value As Integer) As List(Of IRequestPackage)
         Dim packages As New List(Of IRequestPackage)
 
-        Using cmd As New OleDbCommand(sql, con)
-            cmd.Parameters.AddWithValue("?", value)
+        Using cmd As OleDbCommand = NewCommand(con, Nothing, sql, value)
             Using reader As OleDbDataReader = cmd.ExecuteReader()
                 Do While reader.Read()
                     Dim package As New RequestPackage
@@ -110,12 +110,11 @@ Public Class PackageStorage
     End Function
 
     Private Shared Sub ReadDocuments(ByVal con As OleDbConnection, ByVal package As RequestPackage)
-        Using cmd As New OleDbCommand("SELECT pd.DocID, pd.DocumentSequence, d.DocNumber, i.Name AS Instrument " &
+        Using cmd As OleDbCommand = NewCommand(con, Nothing, "SELECT pd.DocID, pd.DocumentSequence, d.DocNumber, i.Name AS Instrument " &
                                       "FROM ((ePackageDocuments pd LEFT JOIN Documents d ON d.DocID = pd.DocID) " &
                                       "LEFT JOIN DocInstruments di ON di.DocID = pd.DocID AND di.IsPrimary = 1) " &
                                       "LEFT JOIN Instruments i ON i.InstrumentID = di.InstrumentID " &
-                                      "WHERE pd.ePackageID = ? ORDER BY pd.DocumentSequence", con)
-            cmd.Parameters.AddWithValue("?", package.PackageID)
+                                      "WHERE pd.ePackageID = ? ORDER BY pd.DocumentSequence", package.PackageID)
             Using reader As OleDbDataReader = cmd.ExecuteReader()
                 Do While reader.Read()
                     Dim document As New ERecordDocument(CInt(reader("DocID")), CInt(reader("DocumentSequence")), reader("DocNumber") & "", reader("Instrument") & "")
@@ -128,10 +127,9 @@ Public Class PackageStorage
     End Sub
 
     Private Shared Sub ReadRejections(ByVal con As OleDbConnection, ByVal package As RequestPackage)
-        Using cmd As New OleDbCommand("SELECT r.DocumentSequence, r.eRejectionReasonID, r.eRejectionText, rr.Reason " &
+        Using cmd As OleDbCommand = NewCommand(con, Nothing, "SELECT r.DocumentSequence, r.eRejectionReasonID, r.eRejectionText, rr.Reason " &
                                       "FROM ePackageRejections r LEFT JOIN eRejectionReasons rr ON rr.eRejectionReasonID = r.eRejectionReasonID " &
-                                      "WHERE r.ePackageID = ? ORDER BY r.ID", con)
-            cmd.Parameters.AddWithValue("?", package.PackageID)
+                                      "WHERE r.ePackageID = ? ORDER BY r.ID", package.PackageID)
             Using reader As OleDbDataReader = cmd.ExecuteReader()
                 Do While reader.Read()
                     Dim rejection As New RecordingError
@@ -148,15 +146,6 @@ Public Class PackageStorage
                     Next
                 Loop
             End Using
-        End Using
-    End Sub
-
-    Private Shared Sub Execute(ByVal con As OleDbConnection, ByVal trans As OleDbTransaction, ByVal sql As String, ByVal ParamArray values() As Object)
-        Using cmd As New OleDbCommand(sql, con) With {.Transaction = trans}
-            For Each value As Object In values
-                cmd.Parameters.AddWithValue("?", If(value, DBNull.Value))
-            Next
-            cmd.ExecuteNonQuery()
         End Using
     End Sub
 

@@ -20,39 +20,44 @@ Namespace BrateNo.Export
 ''' IDs are left out and joined again by name (department, instrument, city, subdivision, class,
 ''' custom field, related document number), so a document can move to another database. A column
 ''' whose value is NULL has no element. Values are written in the invariant culture; dates as
-''' yyyy-MM-ddTHH:mm:ss.fff.
+''' yyyy-MM-ddTHH:mm:ss.fff. The eRecording storage runs its SQL through the same helpers.
 ''' </summary>
 Friend Module DocumentFileFormat
 
     Private Const DateFormat As String = "yyyy-MM-ddTHH:mm:ss.fff"
 
     ''' <summary>
-    ''' Runs a query on the connection and transaction; values bind in order to the ? markers.
+    ''' A command on the connection and transaction; values bind in order to the ? markers.
     ''' </summary>
+    Public Function NewCommand(ByVal con As OleDbConnection, ByVal trans As OleDbTransaction, ByVal sql As String, ByVal ParamArray values() As Object) As OleDbCommand
+        Dim cmd As New OleDbCommand(sql, con)
+        cmd.Transaction = trans
+        For Each value As Object In values
+            cmd.Parameters.AddWithValue("?", If(value, DBNull.Value))
+        Next
+        Return cmd
+    End Function
+
     Public Function Query(ByVal con As OleDbConnection, ByVal trans As OleDbTransaction, ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Dim table As New DataTable
-        Using cmd As New OleDbCommand(sql, con)
-            cmd.Transaction = trans
-            For Each value As Object In values
-                cmd.Parameters.AddWithValue("?", If(value, DBNull.Value))
-            Next
-            Using adapter As New OleDbDataAdapter(cmd)
-                adapter.Fill(table)
-            End Using
+        Using cmd As OleDbCommand = NewCommand(con, trans, sql, values), adapter As New OleDbDataAdapter(cmd)
+            adapter.Fill(table)
         End Using
         Return table
     End Function
 
     Public Function Scalar(ByVal con As OleDbConnection, ByVal trans As OleDbTransaction, ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Using cmd As New OleDbCommand(sql, con)
-            cmd.Transaction = trans
-            For Each value As Object In values
-                cmd.Parameters.AddWithValue("?", If(value, DBNull.Value))
-            Next
+        Using cmd As OleDbCommand = NewCommand(con, trans, sql, values)
             Dim result As Object = cmd.ExecuteScalar()
             Return If(IsDBNull(result), Nothing, result)
         End Using
     End Function
+
+    Public Sub Execute(ByVal con As OleDbConnection, ByVal trans As OleDbTransaction, ByVal sql As String, ByVal ParamArray values() As Object)
+        Using cmd As OleDbCommand = NewCommand(con, trans, sql, values)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
 
     ''' <summary>
     ''' The database-wide resource_path option of the connection's database.

@@ -180,16 +180,6 @@ Public Class Importer
         Return CInt(Val(Scalar(con, trans, "SELECT @@IDENTITY") & ""))
     End Function
 
-    Private Shared Sub Execute(ByVal con As OleDbConnection, ByVal trans As OleDbTransaction, ByVal sql As String, ByVal ParamArray values() As Object)
-        Using cmd As New OleDbCommand(sql, con)
-            cmd.Transaction = trans
-            For Each value As Object In values
-                cmd.Parameters.AddWithValue("?", If(value, DBNull.Value))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
 #End Region
 
 End Class
