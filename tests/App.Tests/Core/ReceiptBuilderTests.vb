@@ -16,70 +16,55 @@ Namespace Core
             Db = TestDatabase.Create("Core_receipt_builders")
             If Not Db.LogIn() Then Throw New InvalidOperationException("admin could not log in")
             Db.Execute("INSERT INTO CashDrawers (Name, Active) VALUES (?, ?)", "Front Counter", True)
-            Dim drawer = LastID("CashDrawers", "CashDrawerID")
+            Dim drawer = NewID(Db, "CashDrawers", "CashDrawerID")
             Db.Execute("INSERT INTO Accounts (AccountNumber, Name, Active, SortOrder, AccountType) VALUES (?, ?, ?, ?, ?)", "100-1", "Recording Fees", True, 1, 1)
-            Dim rec = LastID("Accounts", "AccountID")
+            Dim rec = NewID(Db, "Accounts", "AccountID")
             Db.Execute("INSERT INTO Accounts (AccountNumber, Name, Active, SortOrder, AccountType) VALUES (?, ?, ?, ?, ?)", "200-1", "Technology Surcharge", True, 2, 1)
-            Dim sur = LastID("Accounts", "AccountID")
+            Dim sur = NewID(Db, "Accounts", "AccountID")
             Db.Execute("INSERT INTO FeeStructures (Name, Active) VALUES (?, ?)", "Recording", True)
-            Dim fees = LastID("FeeStructures", "FeeStructureID")
+            Dim fees = NewID(Db, "FeeStructures", "FeeStructureID")
             Db.Execute("INSERT INTO FeeItems (FeeStructureID, AccountID, Name, Formula, Active) VALUES (?, ?, ?, ?, ?)", fees, rec, "Recording", "10", True)
-            Dim recFee = LastID("FeeItems", "FeeItemID")
+            Dim recFee = NewID(Db, "FeeItems", "FeeItemID")
             Db.Execute("INSERT INTO FeeItems (FeeStructureID, AccountID, Name, Formula, Active) VALUES (?, ?, ?, ?, ?)", fees, sur, "Surcharge", "2", True)
-            Dim surFee = LastID("FeeItems", "FeeItemID")
+            Dim surFee = NewID(Db, "FeeItems", "FeeItemID")
             Db.Execute("INSERT INTO Customers (Name, Credit, Debit, Active) VALUES (?, ?, ?, ?)", "Acme Title", True, False, True)
-            Dim acme = LastID("Customers", "CustomerID")
+            Dim acme = NewID(Db, "Customers", "CustomerID")
             Db.Execute("INSERT INTO Customers (Name, Credit, Debit, Active) VALUES (?, ?, ?, ?)", "Baker Abstract", False, False, True)
-            Dim baker = LastID("Customers", "CustomerID")
+            Dim baker = NewID(Db, "Customers", "CustomerID")
             Db.Execute("INSERT INTO Instruments (Code, Name, IsDocumentType, Active) VALUES (?, ?, ?, ?)", "WD", "Warranty Deed", True, True)
             Db.Execute("INSERT INTO Documents (DocNumber, DepartmentID, RecordDateTime, Pages) VALUES (?, ?, ?, ?)", "2024-000101", 1, #3/4/2024 2:00:00 PM#, 2)
-            Dim doc = LastID("Documents", "DocID")
-            Db.Execute("INSERT INTO DocInstruments (DocID, InstrumentID, IsPrimary) VALUES (?, ?, ?)", doc, LastID("Instruments", "InstrumentID"), True)
+            Dim doc = NewID(Db, "Documents", "DocID")
+            Db.Execute("INSERT INTO DocInstruments (DocID, InstrumentID, IsPrimary) VALUES (?, ?, ?)", doc, NewID(Db, "Instruments", "InstrumentID"), True)
 
             ' 1001: copies, paid by check 555 on both accounts.
-            Dim r = Receipt("1001", "Receipt", #3/4/2024 10:00:00 AM#, drawer, acme, "Acme Title")
-            Dim i = Item(r, DBNull.Value, "Copies", 12D)
+            Dim r = AddReceipt(Db, "1001", "Receipt", #3/4/2024 10:00:00 AM#, acme, drawer)
+            Dim i = AddItem(Db, r, DBNull.Value, "Copies", 12D)
             Money(r, i, DBNull.Value, rec, recFee, -10D, "Charge", "Copies")
             Money(r, i, DBNull.Value, sur, surFee, -2D, "Charge", "Copies")
             Money(r, i, DBNull.Value, rec, 0, 10D, "Check", "Copies", "555")
             Money(r, i, DBNull.Value, sur, 0, 2D, "Check", "Copies", "555")
             ' 1003: a payment on account by check 777, from which 1002's search is paid.
-            Dim poa = Receipt("1003", "POA", #3/4/2024 9:00:00 AM#, drawer, acme, "Acme Title")
+            Dim poa = AddReceipt(Db, "1003", "POA", #3/4/2024 9:00:00 AM#, acme, drawer)
             Money(poa, DBNull.Value, DBNull.Value, DBNull.Value, 0, 100D, "Check", "POA", "777", poa)
-            r = Receipt("1002", "Receipt", #3/4/2024 11:00:00 AM#, drawer, acme, "Acme Title")
-            i = Item(r, DBNull.Value, "Search", 20D)
+            r = AddReceipt(Db, "1002", "Receipt", #3/4/2024 11:00:00 AM#, acme, drawer)
+            i = AddItem(Db, r, DBNull.Value, "Search", 20D)
             Money(r, i, DBNull.Value, rec, recFee, -20D, "Charge", "Search")
             Money(r, i, DBNull.Value, rec, 0, 20D, "On Account", "Search", "", poa)
             ' 1006: Baker's deed, 5 of its 15 paid in cash.
-            r = Receipt("1006", "Receipt", #3/4/2024 2:00:00 PM#, drawer, baker, "Baker Abstract")
-            i = Item(r, doc, "Document", 15D)
+            r = AddReceipt(Db, "1006", "Receipt", #3/4/2024 2:00:00 PM#, baker, drawer, "Baker Abstract")
+            i = AddItem(Db, r, doc, "Document", 15D)
             Money(r, i, doc, rec, recFee, -15D, "Charge", "Document")
             Money(r, i, doc, rec, 0, 5D, "Cash", "Document")
             ' Left out of everything: 1004 is voided, 1005 is of another day.
-            r = Receipt("1004", "Receipt", #3/4/2024 12:00:00 PM#, drawer, acme, "Acme Title", True)
-            i = Item(r, DBNull.Value, "Copies", 50D)
+            r = AddReceipt(Db, "1004", "Receipt", #3/4/2024 12:00:00 PM#, acme, drawer, voided:=True)
+            i = AddItem(Db, r, DBNull.Value, "Copies", 50D)
             Money(r, i, DBNull.Value, rec, recFee, -50D, "Charge", "Copies", "", 0, True)
             Money(r, i, DBNull.Value, rec, 0, 50D, "Check", "Copies", "999", 0, True)
-            r = Receipt("1005", "Receipt", #3/9/2024 10:00:00 AM#, drawer, acme, "Acme Title")
-            i = Item(r, DBNull.Value, "Copies", 7D)
+            r = AddReceipt(Db, "1005", "Receipt", #3/9/2024 10:00:00 AM#, acme, drawer)
+            i = AddItem(Db, r, DBNull.Value, "Copies", 7D)
             Money(r, i, DBNull.Value, rec, recFee, -7D, "Charge", "Copies")
             Money(r, i, DBNull.Value, rec, 0, 7D, "Check", "Copies", "888")
         End Sub
-
-        Private Function LastID(ByVal table As String, ByVal key As String) As Integer
-            Return CInt(Db.Scalar("SELECT MAX(" & key & ") FROM " & table))
-        End Function
-
-        Private Function Receipt(ByVal number As String, ByVal type As String, ByVal dated As Date, ByVal drawer As Integer, ByVal customer As Integer, ByVal name As String, Optional ByVal voided As Boolean = False) As Integer
-            Db.Execute("INSERT INTO Receipts (CashDrawerID, UserID, ReceiptNumber, Type, ReceiptDateTime, CustomerID, CustomerName, Void, Memo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                       drawer, modMain.CurrentUser.UserID, number, type, dated, customer, name, voided, "")
-            Return LastID("Receipts", "ReceiptID")
-        End Function
-
-        Private Function Item(ByVal receipt As Integer, ByVal doc As Object, ByVal description As String, ByVal fee As Decimal) As Integer
-            Db.Execute("INSERT INTO ReceiptItems (ReceiptID, DocID, Description, ChargeTotal, DepartmentID) VALUES (?, ?, ?, ?, ?)", receipt, doc, description, fee, 1)
-            Return LastID("ReceiptItems", "ReceiptItemID")
-        End Function
 
         Private Sub Money(ByVal receipt As Integer, ByVal item As Object, ByVal doc As Object, ByVal account As Object, ByVal feeItem As Integer, ByVal amount As Decimal,
                           ByVal paymentType As String, ByVal transactionType As String, Optional ByVal reference As String = "", Optional ByVal poa As Integer = 0, Optional ByVal voided As Boolean = False)

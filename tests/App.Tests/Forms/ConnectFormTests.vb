@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Windows.Forms
 Imports BrateNo
 
@@ -9,23 +8,7 @@ Namespace Forms
     ''' </summary>
     <Collection("Database")>
     Public Class ConnectFormTests
-        Implements IDisposable
-
-        ' The path the program itself uses for the settings file.
-        Private ReadOnly _settingsFile As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\BrateNoSettings.dpx"
-        Private ReadOnly _kept As String = Nothing
-
-        Public Sub New()
-            If File.Exists(_settingsFile) Then
-                _kept = File.ReadAllText(_settingsFile)
-                File.Delete(_settingsFile)
-            End If
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            If File.Exists(_settingsFile) Then File.Delete(_settingsFile)
-            If _kept IsNot Nothing Then File.WriteAllText(_settingsFile, _kept)
-        End Sub
+        Inherits SettingsFileAside
 
         <Fact>
         Public Sub ConnectSavesTheDefaultConnectionThatDBConnectOpens()

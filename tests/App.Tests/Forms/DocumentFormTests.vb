@@ -13,9 +13,7 @@ Namespace Forms
         Public Sub SavedDocumentOpensWithItsPartiesAndLegals()
             Using db = TestDatabase.Create("Forms_document")
                 Assert.True(db.LogIn())
-                db.Execute("INSERT INTO Instruments ([Code], [Name], [IsDocumentType], [Active], [Party1], [Party2], [CanRelease], [Restricted]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-                           "WD", "Warranty Deed", True, True, "Grantor", "Grantee", False, False)
-                Dim instrumentID = CInt(db.Scalar("SELECT InstrumentID FROM Instruments WHERE [Code] = ?", "WD"))
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
                 db.Execute("INSERT INTO Documents (DocNumber, DepartmentID, RecordDateTime, Pages, ReceiptID) VALUES (?, ?, ?, ?, ?)",
                            "D-1001", 1, New Date(2024, 3, 5, 10, 30, 0), 2, 0)
                 Dim docID = CInt(db.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ?", "D-1001"))

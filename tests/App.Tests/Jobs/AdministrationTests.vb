@@ -16,39 +16,30 @@ Namespace Jobs
             Dim seen As New HashSet(Of Form)
             Dim used As Integer = 0
             Dim failure As Exception = Nothing
-            Dim ticker As New Timer With {.Interval = 100}
-            AddHandler ticker.Tick, Sub()
-                                        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal AndAlso o.Visible).ToList
-                                            If seen.Contains(f) Then Continue For
-                                            seen.Add(f)
-                                            If used >= answers.Length Then
-                                                If failure Is Nothing Then failure = New InvalidOperationException("Unexpected dialog: " & f.Text)
-                                                f.Close()
-                                                Continue For
-                                            End If
-                                            used += 1
-                                            Dim answer = answers(used - 1)
-                                            Dim dialog = f
-                                            ' Posted, so that this tick returns and the timer goes on ticking in the
-                                            ' loops of dialogs the answer opens in turn.
-                                            dialog.BeginInvoke(Sub()
-                                                                   Try
-                                                                       answer(dialog)
-                                                                   Catch ex As Exception
-                                                                       If failure Is Nothing Then failure = ex
-                                                                       If dialog.Visible Then dialog.Close()
-                                                                   End Try
-                                                               End Sub)
-                                        Next
-                                    End Sub
-            ticker.Start()
-            Try
-                open()
-                Application.DoEvents()
-            Finally
-                ticker.Stop()
-                ticker.Dispose()
-            End Try
+            WhileTicking(open, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal AndAlso o.Visible).ToList
+                                         If seen.Contains(f) Then Continue For
+                                         seen.Add(f)
+                                         If used >= answers.Length Then
+                                             If failure Is Nothing Then failure = New InvalidOperationException("Unexpected dialog: " & f.Text)
+                                             f.Close()
+                                             Continue For
+                                         End If
+                                         used += 1
+                                         Dim answer = answers(used - 1)
+                                         Dim dialog = f
+                                         ' Posted, so that this tick returns and the timer goes on ticking in the
+                                         ' loops of dialogs the answer opens in turn.
+                                         dialog.BeginInvoke(Sub()
+                                                                Try
+                                                                    answer(dialog)
+                                                                Catch ex As Exception
+                                                                    If failure Is Nothing Then failure = ex
+                                                                    If dialog.Visible Then dialog.Close()
+                                                                End Try
+                                                            End Sub)
+                                     Next
+                                 End Sub)
             If failure IsNot Nothing Then Throw New Exception("A dialog failed", failure)
             Assert.Equal(answers.Length, used)
         End Sub
@@ -126,7 +117,7 @@ Namespace Jobs
         Public Sub DepartmentIsAddedWithItsNumberingAndInstrumentTypes()
             Using db = TestDatabase.Create("Jobs_departments")
                 db.LogIn()
-                AddInstrument(db, "Deed", "D")
+                AddInstrument(db, "D", "Deed")
                 Using fDepts As New frmDepartments
                     fDepts.Show()
                     Drive(Sub() fDepts.btnAdd.PerformClick(),
@@ -182,8 +173,8 @@ Namespace Jobs
         Public Sub MergedInstrumentTypesMoveTheirDocumentsIntoTheOneKept()
             Using db = TestDatabase.Create("Jobs_instrument_merge")
                 db.LogIn()
-                Dim deed = AddInstrument(db, "Deed", "D")
-                Dim oldDeed = AddInstrument(db, "Deed (old)", "DO")
+                Dim deed = AddInstrument(db, "D", "Deed")
+                Dim oldDeed = AddInstrument(db, "DO", "Deed (old)")
                 db.Execute("INSERT INTO Documents (DocNumber, DepartmentID, RecordDateTime, Pages, ReceiptID) VALUES (?, ?, ?, ?, ?)", "D-1", 1, Now, 1, 0)
                 Dim docID = db.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ?", "D-1")
                 db.Execute("INSERT INTO DocInstruments (DocID, InstrumentID, IsPrimary) VALUES (?, ?, ?)", docID, oldDeed, True)
@@ -214,8 +205,8 @@ Namespace Jobs
         Public Sub InstrumentGroupIsAddedAndFiltersTheInstrumentTypes()
             Using db = TestDatabase.Create("Jobs_instrument_groups")
                 db.LogIn()
-                AddInstrument(db, "Deed", "D")
-                AddInstrument(db, "Mortgage", "M")
+                AddInstrument(db, "D", "Deed")
+                AddInstrument(db, "M", "Mortgage")
                 Using fInst As New frmInstruments
                     fInst.Show()
                     Drive(Sub() fInst.btnManageGroups.PerformClick(),
@@ -247,7 +238,7 @@ Namespace Jobs
         Public Sub FeeStructureIsAddedWithAFeeOnANewAccountForItsInstrumentType()
             Using db = TestDatabase.Create("Jobs_fee_structures")
                 db.LogIn()
-                Dim deed = AddInstrument(db, "Deed", "D")
+                Dim deed = AddInstrument(db, "D", "Deed")
                 Using fFees As New frmFeeStructures
                     fFees.Show()
                     Drive(Sub() fFees.btnAdd.PerformClick(),
@@ -293,7 +284,7 @@ Namespace Jobs
                 db.Execute("INSERT INTO FeeStructures (Name, Active) VALUES (?, ?)", "Other fees", True)
                 Dim otherID = CInt(db.Scalar("SELECT FeeStructureID FROM FeeStructures WHERE Name = ?", "Other fees"))
                 db.Execute("INSERT INTO FeeItems (FeeStructureID, AccountID, Name, Formula, Active) VALUES (?, ?, ?, ?, ?)", structureID, 1, "Recording", "[pages]*10", True)
-                Dim mortgage = AddInstrument(db, "Mortgage", "M")
+                Dim mortgage = AddInstrument(db, "M", "Mortgage")
                 db.Execute("UPDATE Instruments SET FeeStructureID = ? WHERE InstrumentID = ?", otherID, mortgage)
                 Using fFees As New frmFeeStructures
                     fFees.Show()
@@ -418,7 +409,7 @@ Namespace Jobs
         Public Sub BookTypeIsAddedAndNumbersItsInstrumentTypeAutomatically()
             Using db = TestDatabase.Create("Jobs_book_types")
                 db.LogIn()
-                Dim deed = AddInstrument(db, "Deed", "D")
+                Dim deed = AddInstrument(db, "D", "Deed")
                 Using fBooks As New frmBookTypes
                     fBooks.Show()
                     Drive(Sub() fBooks.btnAdd.PerformClick(),
@@ -576,7 +567,7 @@ Namespace Jobs
         Public Sub ExtendedFieldSetIsAddedWithItsFieldForItsInstrumentType()
             Using db = TestDatabase.Create("Jobs_field_sets")
                 db.LogIn()
-                Dim deed = AddInstrument(db, "Deed", "D")
+                Dim deed = AddInstrument(db, "D", "Deed")
                 Using fSets As New frmCustomFieldSets
                     fSets.Show()
                     Drive(Sub() fSets.btnAdd.PerformClick(),
@@ -611,7 +602,7 @@ Namespace Jobs
         Public Sub FileNumberGroupIsAddedWithAutoNumberingForItsInstrumentType()
             Using db = TestDatabase.Create("Jobs_file_number_groups")
                 db.LogIn()
-                Dim deed = AddInstrument(db, "Deed", "D")
+                Dim deed = AddInstrument(db, "D", "Deed")
                 Using fGroups As New frmFileNumberGroups
                     fGroups.Show()
                     Drive(Sub() fGroups.btnAdd.PerformClick(),
@@ -669,7 +660,7 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_workflow")
                 db.LogIn()
                 Dim indexer = db.AddUser("indexer", "")
-                Dim deed = AddInstrument(db, "Deed", "D")
+                Dim deed = AddInstrument(db, "D", "Deed")
                 Using fWF As New frmWorkflow
                     fWF.Show()
                     ' Adding a user opens its task settings next.
@@ -809,29 +800,14 @@ Namespace Jobs
 #End Region
 
 #Region "Set-up"
-        ' An instrument type as the details dialog writes one, in department 1.
-        Private Shared Function AddInstrument(db As TestDatabase, name As String, code As String) As Integer
-            db.Execute("INSERT INTO Instruments ([Code], [Name], [IsDocumentType], [Active], [Party1], [Party2], [CanRelease], [Restricted]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-                       code, name, True, True, "Grantor", "Grantee", False, False)
-            Dim id = CInt(db.Scalar("SELECT InstrumentID FROM Instruments WHERE [Code] = ?", code))
-            db.Execute("INSERT INTO DeptInstruments (DeptID, InstrumentID) VALUES (?, ?)", 1, id)
-            Return id
-        End Function
-
         ' Managers that refresh the open windows after a save look at the main window: it is opened as Sub Main
         ' opens it once its login screen has returned OK, with its start page.
         Private Shared Sub WithMainWindow(action As Action)
-            Dim main As New frmMain
-            main.fSplash = New frmSplash
-            GetType(frmMain).GetField("bLoggedIn", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(main, True)
-            modMain.MainForm = main
-            main.Show()
-            Application.DoEvents()
+            Dim main = OpenMainWindow()
             Try
                 action()
             Finally
-                main.Dispose()
-                modMain.MainForm = Nothing
+                CloseMainWindow(main)
             End Try
         End Sub
 #End Region

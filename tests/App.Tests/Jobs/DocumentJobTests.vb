@@ -38,28 +38,16 @@ Namespace Jobs
                 For Each key In keys
                     db.Execute("INSERT INTO RoleKeys (KeyID, RoleID) VALUES (?, ?)", key, 1)
                 Next
-                db.Execute("INSERT INTO Instruments ([Code], [Name], [IsDocumentType], [Active], [Party1], [Party2], [CanRelease], [Restricted]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-                           "WD", "Warranty Deed", True, True, "Grantor", "Grantee", False, False)
-                Deed = CInt(db.Scalar("SELECT InstrumentID FROM Instruments WHERE [Code] = ?", "WD"))
-                db.Execute("INSERT INTO DeptInstruments (DeptID, InstrumentID) VALUES (?, ?)", 1, Deed)
+                Deed = AddInstrument(db, "WD", "Warranty Deed")
                 Directory.CreateDirectory(Path.Combine(root, "Images", "Temp"))
                 modMain.SetOption("resource_path", root)
                 modMain.SetOption("warn_pages", "no")
 
-                Main = New frmMain
-                Main.fSplash = New frmSplash
-                GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Main, True)
-                modMain.MainForm = Main
-                Main.Show()
-                Application.DoEvents()
+                Main = OpenMainWindow()
             End Sub
 
             Public Sub Close()
-                For Each f In Main.MdiChildren
-                    f.Dispose()
-                Next
-                Main.Dispose()
-                modMain.MainForm = Nothing
+                CloseMainWindow(Main)
             End Sub
 
             Public Function Documents() As frmDocument()
@@ -107,10 +95,12 @@ Namespace Jobs
         End Function
 
         ''' <summary>
-        ''' Puts the pages, as one multi-page TIFF, into the folder of the scanner stand-in (TWAIN_STANDIN_FOLDER;
-        ''' there is no scanner here) and scans them in with the document toolbar's Scan.
+        ''' Opens the document and unlocks it, puts the pages, as one multi-page TIFF, into the folder of the scanner
+        ''' stand-in (TWAIN_STANDIN_FOLDER; there is no scanner here) and scans them in with the document toolbar's Scan.
         ''' </summary>
-        Private Sub ScanPages(f As frmDocument, count As Integer)
+        Private Function ScannedDocument(office As Office, docID As Integer, count As Integer) As frmDocument
+            Dim f = office.Open(docID)
+            f.tbbUnlock.PerformClick()
             Dim folder = Path.Combine(_root, "scanner")
             Directory.CreateDirectory(folder)
             Using fs As New FileStream(Path.Combine(folder, "stack.tif"), FileMode.Create)
@@ -128,7 +118,8 @@ Namespace Jobs
                 answers.AllAnswered()
             End Using
             Application.DoEvents()
-        End Sub
+            Return f
+        End Function
 
         ''' <summary>A mouse button pressed and released on the viewer (client points), as the user drags.</summary>
         Private Shared Sub Drag(viewer As Control, fromPoint As Point, toPoint As Point)
@@ -220,94 +211,6 @@ Namespace Jobs
 
             Public Sub Dispose() Implements IDisposable.Dispose
                 listener.Stop()
-            End Sub
-        End Class
-
-#End Region
-
-#Region " Dialogs "
-
-        ''' <summary>
-        ''' Answers the dialogs a job opens, as a user would: each answer is used once, on the first modal form it
-        ''' accepts, from a timer of the test's thread (it ticks inside the dialog's own loop). A dialog that no answer
-        ''' accepts within five seconds is noted with its caption and closed.
-        ''' </summary>
-        Private NotInheritable Class Dialogs
-            Implements IDisposable
-
-            Private ReadOnly pending As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
-            Private ReadOnly seen As New Dictionary(Of Form, Date)
-            Private ReadOnly unexpected As New List(Of String)
-            Private ReadOnly failed As New List(Of String)
-            Private WithEvents ticker As New Timer With {.Interval = 100}
-
-            Public Sub New()
-                ticker.Start()
-            End Sub
-
-            ''' <summary>A form of type T (with commonDialog, the form of that common dialog): fill it and press its button.</summary>
-            Public Sub Answer(Of T As Form)(act As Action(Of T), Optional commonDialog As String = Nothing)
-                pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
-                    Function(f) TypeOf f Is T AndAlso (commonDialog Is Nothing OrElse OwnerOf(f) IsNot Nothing AndAlso OwnerOf(f).GetType.Name = commonDialog),
-                    Sub(f) act(CType(f, T))))
-            End Sub
-
-            ''' <summary>The common dialog (PrintDialog, OpenFileDialog …) whose form this is, or Nothing.</summary>
-            Public Shared Function OwnerOf(f As Form) As Object
-                Dim owner = f.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)
-                Return If(owner Is Nothing, Nothing, owner.GetValue(f))
-            End Function
-
-            ''' <summary>A message box with this caption: press the button of this text.</summary>
-            Public Sub Press(caption As String, button As String)
-                pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
-                    Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Text = caption,
-                    Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick()))
-            End Sub
-
-            Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
-                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.IsHandleCreated).ToList
-                    If seen.ContainsKey(f) Then
-                        If seen(f) <> Date.MaxValue AndAlso Now - seen(f) > TimeSpan.FromSeconds(5) Then
-                            seen(f) = Date.MaxValue
-                            Dim text = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                            unexpected.Add(f.GetType.Name & " """ & f.Text & """" & If(text Is Nothing, "", ": " & CStr(text.GetValue(f))))
-                            f.Close()
-                        End If
-                        Continue For
-                    End If
-                    Dim i = pending.FindIndex(Function(a) a.Key(f))
-                    If i < 0 Then
-                        seen(f) = Now
-                    Else
-                        Dim act = pending(i).Value
-                        pending.RemoveAt(i)
-                        seen(f) = Date.MaxValue
-                        Dim target = f
-                        f.BeginInvoke(New MethodInvoker(Sub()
-                                                            Try
-                                                                act(target)
-                                                            Catch ex As Exception
-                                                                ' A failed answer closes its dialog, and the test fails with the reason.
-                                                                failed.Add(target.GetType.Name & ": " & ex.ToString)
-                                                                target.Close()
-                                                            End Try
-                                                        End Sub))
-                    End If
-                Next
-            End Sub
-
-            ''' <summary>Every answer was used, and no other dialog came up.</summary>
-            Public Sub AllAnswered()
-                Application.DoEvents()
-                Assert.True(failed.Count = 0, "Answering a dialog failed: " & String.Join(" / ", failed))
-                Assert.True(unexpected.Count = 0, "Unexpected dialog: " & String.Join(" / ", unexpected))
-                Assert.True(pending.Count = 0, pending.Count & " dialog(s) did not come up.")
-            End Sub
-
-            Public Sub Dispose() Implements IDisposable.Dispose
-                ticker.Stop()
-                ticker.Dispose()
             End Sub
         End Class
 
@@ -650,9 +553,7 @@ Namespace Jobs
                 Dim office As New Office(db, _root)
                 Dim docID = office.AddDocument(db, "D-5", New Date(2024, 3, 5, 10, 30, 0))
                 Try
-                    Dim f = office.Open(docID)
-                    f.tbbUnlock.PerformClick()
-                    ScanPages(f, 3)
+                    Dim f = ScannedDocument(office, docID, 3)
 
                     Assert.Equal(3, f.tvThumbs.Items.Count)
                     Assert.Equal("1 of 3", f.tstCurrentImage.Text)
@@ -685,9 +586,7 @@ Namespace Jobs
                 Dim office As New Office(db, _root, "doc_delete_images")
                 Dim docID = office.AddDocument(db, "D-6", New Date(2024, 3, 5, 10, 30, 0))
                 Try
-                    Dim f = office.Open(docID)
-                    f.tbbUnlock.PerformClick()
-                    ScanPages(f, 3)
+                    Dim f = ScannedDocument(office, docID, 3)
                     f.tbbSave.PerformClick()
                     Application.DoEvents()
                     Dim third = PageFile(db, docID, 3)
@@ -724,9 +623,7 @@ Namespace Jobs
                 Dim office As New Office(db, _root)
                 Dim docID = office.AddDocument(db, "D-7", New Date(2024, 3, 5, 10, 30, 0))
                 Try
-                    Dim f = office.Open(docID)
-                    f.tbbUnlock.PerformClick()
-                    ScanPages(f, 1)
+                    Dim f = ScannedDocument(office, docID, 1)
                     f.tsbTextAnn.PerformClick()
                     Drag(f.imgMain, New Point(40, 40), New Point(40, 40))
                     f.imgMain.Controls.OfType(Of TextBox).Single.Text = "RECORDED"
@@ -760,9 +657,7 @@ Namespace Jobs
                 Dim office As New Office(db, _root, "doc_copy_images", "doc_copy_text")
                 Dim docID = office.AddDocument(db, "D-8", New Date(2024, 3, 5, 10, 30, 0))
                 Try
-                    Dim f = office.Open(docID)
-                    f.tbbUnlock.PerformClick()
-                    ScanPages(f, 1)
+                    Dim f = ScannedDocument(office, docID, 1)
                     ' Inside the bar of page 1 (x 100–500, y 300–360). Mono's clipboard takes the image but does not give
                     ' images back, so only its presence is checked.
                     Clipboard.Clear()
@@ -790,9 +685,7 @@ Namespace Jobs
                 Dim office As New Office(db, _root, "print_images")
                 Dim docID = office.AddDocument(db, "D-10", New Date(2024, 3, 5, 10, 30, 0))
                 Try
-                    Dim f = office.Open(docID)
-                    f.tbbUnlock.PerformClick()
-                    ScanPages(f, 2)
+                    Dim f = ScannedDocument(office, docID, 2)
                     f.tbbSave.PerformClick()
                     f.tsbNextImage.PerformClick()
                     Application.DoEvents()
@@ -833,9 +726,7 @@ Namespace Jobs
                     modMain.SetOptionByUser("email_name", user, "County Recorder")
                     modMain.SetOptionByUser("email_address", user, "recorder@county.example")
                     Try
-                        Dim f = office.Open(docID)
-                        f.tbbUnlock.PerformClick()
-                        ScanPages(f, 2)
+                        Dim f = ScannedDocument(office, docID, 2)
                         ' A redaction over a blank part of page 2.
                         f.tsbNextImage.PerformClick()
                         f.tsbRedact.PerformClick()
@@ -959,9 +850,7 @@ Namespace Jobs
                 Dim vital = CInt(db.Scalar("SELECT DeptID FROM Departments WHERE DeptName = ?", "Vital Records"))
                 Dim docID = office.AddDocument(db, "D-18", New Date(2024, 3, 5, 10, 30, 0))
                 Try
-                    Dim f = office.Open(docID)
-                    f.tbbUnlock.PerformClick()
-                    ScanPages(f, 1)
+                    Dim f = ScannedDocument(office, docID, 1)
                     f.tbbSave.PerformClick()
                     Application.DoEvents()
                     Dim before = PageFile(db, docID, 1)
@@ -1078,7 +967,7 @@ Namespace Jobs
                 Try
                     Dim f = office.Open(docID)
                     f.ToolCode("DocumentReport")
-                    Dim text = Reports.ReportTests.PreviewText("Document Report Preview")
+                    Dim text = PreviewText("Document Report Preview")
 
                     Assert.Contains("D-17", text)
                     Assert.Contains("Warranty Deed", text)

@@ -18,26 +18,6 @@ Namespace Jobs
 
 #Region "Helpers"
 
-        ' As Sub Main opens the main window; the login screen counts as passed.
-        Private Shared Function OpenMainWindow() As frmMain
-            Dim f As New frmMain
-            f.fSplash = New frmSplash
-            GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, True)
-            modMain.MainForm = f
-            f.Show()
-            Application.DoEvents()
-            Return f
-        End Function
-
-        Private Shared Sub CloseMainWindow(ByVal f As frmMain)
-            f.Dispose()
-            modMain.MainForm = Nothing
-        End Sub
-
-        Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-            Return CType(parent.Controls.Find(name, True).Single, T)
-        End Function
-
         ' What frmStartPage_Load does once the licence ML is found (its pane stays enabled, the module is
         ' loaded), then View > Marriage Licenses.
         Private Shared Sub LoadMarriageModule(ByVal f As frmMain)
@@ -61,29 +41,6 @@ Namespace Jobs
             Find(Of Button)(pane, "btnFind").PerformClick()
             Application.DoEvents()
         End Sub
-
-        ' An instrument of department 1, as the instrument manager stores one.
-        Private Shared Function AddInstrument(ByVal db As TestDatabase, ByVal code As String, ByVal name As String) As Integer
-            db.Execute("INSERT INTO Instruments ([Code], [Name], [IsDocumentType], [Active], [Party1], [Party2], [CanRelease], [Restricted]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-                       code, name, True, True, "Grantor", "Grantee", False, False)
-            Dim id As Integer = CInt(db.Scalar("SELECT InstrumentID FROM Instruments WHERE [Code] = ?", code))
-            db.Execute("INSERT INTO DeptInstruments (DeptID, InstrumentID) VALUES (?, ?)", 1, id)
-            Return id
-        End Function
-
-        Private Shared Function FreePort() As Integer
-            Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-            listener.Start()
-            Dim port As Integer = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
-            listener.Stop()
-            Return port
-        End Function
-
-        ' The cells of one column of a module's list.
-        Private Shared Function GridColumn(ByVal list As Control, ByVal field As String) As String()
-            Dim view = CType(Find(Of DevExpress.XtraGrid.GridControl)(list, "gridMain").MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-            Return Enumerable.Range(0, view.RowCount).Select(Function(r) view.GetRowCellDisplayText(r, field)).ToArray
-        End Function
 
         ''' <summary>
         ''' Answers the next modal form (a dialog or a message box) that answer takes, while the
@@ -407,15 +364,6 @@ Namespace Jobs
 #Region "J. Torrens certificates"
 
         ''' <summary>
-        ''' Logs the user in and hands the user to the Torrens module, as the start page does.
-        ''' </summary>
-        Private Shared Sub SignInTorrens(ByVal db As TestDatabase, ByVal user As String)
-            Assert.True(db.LogIn(user))
-            Dim current As cUser = modMain.CurrentUser
-            AutoTorrensModule.Domain.EventManager.CurrentUser = New AutoTorrensModule.Domain.BrateNoUser(current.UserName, current.UserID, current.FullName, current.CurrentDept, current.CurrentDeptID, current.CashDrawerID)
-        End Sub
-
-        ''' <summary>
         ''' A certificate entered in the certificate window (opened as the task pane's "Add New
         ''' Certificate" opens it) and processed, its window left open.
         ''' </summary>
@@ -519,7 +467,7 @@ Namespace Jobs
                     Dim window = ProcessedCertificate(f, "Ann Owner")
                     window.btnPreview.PerformClick()
                     Application.DoEvents()
-                    Dim txt = Reports.ReportTests.PreviewText("Torrens Certificate 1")
+                    Dim txt = PreviewText("Torrens Certificate 1")
                     Assert.True(txt.Contains("Ann Owner"), txt)
                 Finally
                     CloseMainWindow(f)
@@ -651,7 +599,7 @@ Namespace Jobs
                         server.Start("127.0.0.1", 8733)
                         Dim log As New ViewModel.NotificationServiceLogViewModel
                         log.RegisterClient.Execute(Nothing)
-                        Assert.True(Libraries.NotificationTests.WaitFor(Function() Libraries.UiThread.LogMessages().Any(Function(m) m.StartsWith("Registered with BrateNo server"))),
+                        Assert.True(WaitFor(Function() Libraries.UiThread.LogMessages().Any(Function(m) m.StartsWith("Registered with BrateNo server"))),
                                     String.Join(" | ", Libraries.UiThread.LogMessages()))
                     End Using
                     Assert.Contains(Libraries.UiThread.LogMessages(), Function(m) m.Contains("net.tcp://localhost:8733"))

@@ -25,15 +25,8 @@ Namespace Jobs
             Public Sub New(db As TestDatabase)
                 Assert.True(db.LogIn())
                 db.Execute("INSERT INTO CashDrawers (Name, Workstation, Active) VALUES (?, ?, ?)", "Front Counter", modMain.GetMachineName(), True)
-                Drawer = CInt(db.Scalar("SELECT MAX(CashDrawerID) FROM CashDrawers"))
-                db.Execute("INSERT INTO Accounts (AccountNumber, Name, Active) VALUES (?, ?, ?)", "4100", "Recording fees", True)
-                Dim account = db.Scalar("SELECT MAX(AccountID) FROM Accounts")
-                db.Execute("INSERT INTO FeeStructures (Name, Active) VALUES (?, ?)", "Deed fees", True)
-                Dim fees = db.Scalar("SELECT MAX(FeeStructureID) FROM FeeStructures")
-                db.Execute("INSERT INTO FeeItems (FeeStructureID, AccountID, Name, Formula, Active) VALUES (?, ?, ?, ?, ?)", fees, account, "Recording", "10 + [pages] * 2", True)
-                db.Execute("INSERT INTO Instruments (Code, Name, IsDocumentType, FeeStructureID, Active) VALUES (?, ?, ?, ?, ?)", "WD", "Warranty Deed", True, fees, True)
-                Deed = CInt(db.Scalar("SELECT MAX(InstrumentID) FROM Instruments"))
-                db.Execute("INSERT INTO DeptInstruments (DeptID, InstrumentID) VALUES (?, ?)", 1, Deed)
+                Drawer = NewID(db, "CashDrawers", "CashDrawerID")
+                Deed = AddInstrument(db, "WD", "Warranty Deed", formula:="10 + [pages] * 2")
                 db.Execute("UPDATE Departments SET UseAutoNumber = ?, NextAvailNumber = ?, DocNumberFormat = ? WHERE DeptID = ?", True, 500, "[inc]", 1)
                 For Each t In {"Cash", "Check", "On Account"}
                     db.Execute("INSERT INTO PaymentTypes ([Name], [OnAccount], [Reference], [ChargeDefault], [NonChargeDefault], [RefRequired], [Refund], [DefaultRefund]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
@@ -41,10 +34,10 @@ Namespace Jobs
                 Next
                 db.Execute("INSERT INTO Customers (Name, Address1, City, State, Zip, Credit, Debit, Limit, Active) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
                            "Acme Title", "12 Main St", "Bismarck", "ND", "58501", True, True, 500, True)
-                Acme = CInt(db.Scalar("SELECT MAX(CustomerID) FROM Customers"))
+                Acme = NewID(db, "Customers", "CustomerID")
                 db.Execute("INSERT INTO Customers (Name, Address1, City, State, Zip, Credit, Debit, Limit, Active) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
                            "Baker Abstract", "4 Elm St", "Mandan", "ND", "58554", True, False, 500, True)
-                Baker = CInt(db.Scalar("SELECT MAX(CustomerID) FROM Customers"))
+                Baker = NewID(db, "Customers", "CustomerID")
                 For Each key In {"rec_void_own", "refund_add", "poa_void_own"}
                     db.Execute("INSERT INTO RoleKeys (KeyID, RoleID) VALUES (?, ?)", key, 1)
                 Next
@@ -53,21 +46,11 @@ Namespace Jobs
                     modMain.SetOptionByWorkstation(key, "no")
                 Next
 
-                ' As Sub Main opens the main window once its login screen has returned OK.
-                Main = New frmMain
-                Main.fSplash = New frmSplash
-                GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Main, True)
-                modMain.MainForm = Main
-                Main.Show()
-                Application.DoEvents()
+                Main = OpenMainWindow()
             End Sub
 
             Public Sub Close()
-                For Each f In Main.MdiChildren
-                    f.Dispose()
-                Next
-                Main.Dispose()
-                modMain.MainForm = Nothing
+                CloseMainWindow(Main)
             End Sub
 
             ''' <summary>File ▸ New ▸ Receipt on the session drawer.</summary>
@@ -113,18 +96,29 @@ Namespace Jobs
             End Using
         End Sub
 
-        ''' <summary>A deed of 3 pages (16.00) for the customer, paid as given, saved with Save. The form has no control
-        ''' that picks the customer: it takes the one it holds.</summary>
-        Private Shared Function SavedReceipt(office As Office, customer As Integer, name As String, payment As String, Optional reference As String = "") As Integer
+        ''' <summary>A deed of 3 pages (16.00) for the customer, paid as given. The form has no control that picks the
+        ''' customer: it takes the one it holds.</summary>
+        Private Shared Function PaidReceipt(office As Office, customer As Integer, name As String, payment As String, amount As Decimal, Optional reference As String = "") As frmReceipt
             Dim receipt = office.NewReceipt()
             AddDeed(receipt, 3)
-            Pay(receipt, payment, 16D, reference)
+            Pay(receipt, payment, amount, reference)
             receipt.ciCustomer = New modMain.CustomerInfo With {.CustomerID = customer, .Name = name}
+            Return receipt
+        End Function
+
+        ''' <summary>Save, with no dialog on the way.</summary>
+        Private Shared Sub Save(receipt As frmReceipt)
             Using answers As New Dialogs
                 receipt.btnSave.PerformClick()
                 Application.DoEvents()
                 answers.AllAnswered()
             End Using
+        End Sub
+
+        ''' <summary>A deed of 3 pages paid in full, saved with Save.</summary>
+        Private Shared Function SavedReceipt(office As Office, customer As Integer, name As String, payment As String, Optional reference As String = "") As Integer
+            Dim receipt = PaidReceipt(office, customer, name, payment, 16D, reference)
+            Save(receipt)
             Return receipt.iReceiptID
         End Function
 
@@ -212,16 +206,9 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_receipt_change_due")
                 Dim office As New Office(db)
                 Try
-                    Dim receipt = office.NewReceipt()
-                    AddDeed(receipt, 3)
-                    Pay(receipt, "Check", 20D, "1001")
+                    Dim receipt = PaidReceipt(office, 0, "Walk-in", "Check", 20D, "1001")
                     Assert.Equal(4D, receipt.dChange)
-                    receipt.ciCustomer = New modMain.CustomerInfo With {.Name = "Walk-in"}
-                    Using answers As New Dialogs
-                        receipt.btnSave.PerformClick()
-                        Application.DoEvents()
-                        answers.AllAnswered()
-                    End Using
+                    Save(receipt)
 
                     Dim id = CInt(db.Scalar("SELECT ReceiptID FROM Receipts WHERE ReceiptNumber = ?", "1000"))
                     Assert.Equal(4D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND TransactionType = ? AND PaymentType = ?", id, "Change", "Check")))
@@ -239,10 +226,7 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_receipt_proof")
                 Dim office As New Office(db)
                 Try
-                    Dim receipt = office.NewReceipt()
-                    AddDeed(receipt, 3)
-                    Pay(receipt, "Check", 10D, "1001")
-                    receipt.ciCustomer = New modMain.CustomerInfo With {.Name = "Walk-in"}
+                    Dim receipt = PaidReceipt(office, 0, "Walk-in", "Check", 10D, "1001")
                     Dim warnings As String() = Nothing
                     Using answers As New Dialogs
                         answers.Answer(Of frmWarnList)(Sub(w)
@@ -443,12 +427,12 @@ Namespace Jobs
         Private Shared Function PaidFromPOA(db As TestDatabase, office As Office, receiptID As Integer) As Integer
             db.Execute("INSERT INTO Receipts (CashDrawerID, UserID, ReceiptNumber, Type, ReceiptDateTime, CustomerID, CustomerName, Void, Memo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
                        office.Drawer, 1, 1001, "POA", Now, office.Baker, "Baker Abstract", False, "")
-            Dim poa = CInt(db.Scalar("SELECT MAX(ReceiptID) FROM Receipts"))
+            Dim poa = NewID(db, "Receipts", "ReceiptID")
             db.Execute("INSERT INTO Transactions (ReceiptID, Amount, TransactionType, PaymentType, PaymentReference, POAReceiptID, Void) VALUES (?, ?, ?, ?, ?, ?, ?)",
                        poa, 50D, "POA", "Check", "2002", poa, False)
             Dim item = db.Scalar("SELECT ReceiptItemID FROM ReceiptItems WHERE ReceiptID = ?", receiptID)
             db.Execute("INSERT INTO Transactions (ReceiptID, ReceiptItemID, AccountID, Amount, DocumentID, TransactionType, PaymentType, RefTransID, POAReceiptID, Void) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                       poa, item, db.Scalar("SELECT MAX(AccountID) FROM Accounts"), 16D, db.Scalar("SELECT DocID FROM ReceiptItems WHERE ReceiptID = ?", receiptID), "Document", "On Account", 0, poa, False)
+                       poa, item, NewID(db, "Accounts", "AccountID"), 16D, db.Scalar("SELECT DocID FROM ReceiptItems WHERE ReceiptID = ?", receiptID), "Document", "On Account", 0, poa, False)
             Return poa
         End Function
 
@@ -521,7 +505,7 @@ Namespace Jobs
         Private Shared Function AcmePOA(db As TestDatabase, office As Office) As Integer
             db.Execute("INSERT INTO Receipts (CashDrawerID, UserID, ReceiptNumber, Type, ReceiptDateTime, CustomerID, CustomerName, Void, Memo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
                        office.Drawer, 1, 900, "POA", Now.AddDays(-1), office.Acme, "Acme Title", False, "")
-            Dim poa = CInt(db.Scalar("SELECT MAX(ReceiptID) FROM Receipts"))
+            Dim poa = NewID(db, "Receipts", "ReceiptID")
             db.Execute("INSERT INTO Transactions (ReceiptID, Amount, TransactionType, PaymentType, PaymentReference, POAReceiptID, Void) VALUES (?, ?, ?, ?, ?, ?, ?)",
                        poa, 100D, "POA", "Cash", "", poa, False)
             Return poa
@@ -604,104 +588,6 @@ Namespace Jobs
                 End Try
             End Using
         End Sub
-
-#Region " Dialogs "
-
-        ''' <summary>
-        ''' Answers the dialogs a job opens, as a user would: each answer is used once, on the first modal form it
-        ''' accepts, from a timer of the test's thread (it ticks inside the dialog's own loop). A dialog that no answer
-        ''' accepts within five seconds is noted with what it says and closed.
-        ''' </summary>
-        Private NotInheritable Class Dialogs
-            Implements IDisposable
-
-            Private ReadOnly pending As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
-            Private ReadOnly seen As New Dictionary(Of Form, Date)
-            Private ReadOnly unexpected As New List(Of String)
-            Private WithEvents ticker As New Timer With {.Interval = 100}
-
-            Public Sub New()
-                ticker.Start()
-            End Sub
-
-            ''' <summary>A form of type T (a common dialog: the form of the dialog of this type name): fill it and press
-            ''' its button.</summary>
-            Public Sub Answer(Of T As Form)(act As Action(Of T), Optional commonDialog As String = Nothing)
-                pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
-                    Function(f) TypeOf f Is T AndAlso (commonDialog Is Nothing OrElse CommonDialogOf(f) = commonDialog),
-                    Sub(f) act(CType(f, T))))
-            End Sub
-
-            Private Shared Function CommonDialogOf(f As Form) As String
-                Dim owner = f.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)
-                If owner Is Nothing OrElse owner.GetValue(f) Is Nothing Then Return ""
-                Return owner.GetValue(f).GetType.Name
-            End Function
-
-            ''' <summary>A message box with this caption: press the button of this text.</summary>
-            Public Sub Press(caption As String, button As String)
-                pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
-                    Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Text = caption,
-                    Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick()))
-            End Sub
-
-            Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
-                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.IsHandleCreated).ToList
-                    If seen.ContainsKey(f) Then
-                        If seen(f) <> Date.MaxValue AndAlso Now - seen(f) > TimeSpan.FromSeconds(5) Then
-                            seen(f) = Date.MaxValue
-                            unexpected.Add(Describe(f))
-                            f.Close()
-                        End If
-                        Continue For
-                    End If
-                    Dim i = pending.FindIndex(Function(a) a.Key(f))
-                    If i < 0 Then
-                        seen(f) = Now
-                    Else
-                        Dim act = pending(i).Value
-                        pending.RemoveAt(i)
-                        seen(f) = Date.MaxValue
-                        Dim target = f
-                        f.BeginInvoke(New MethodInvoker(Sub() act(target)))
-                    End If
-                Next
-            End Sub
-
-            ' The caption, the message box's text, and the labels and list items of a form.
-            Private Shared Function Describe(f As Form) As String
-                Dim parts As New List(Of String) From {f.GetType.Name & " """ & f.Text & """"}
-                Dim text = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                If text IsNot Nothing Then parts.Add(CStr(text.GetValue(f)))
-                Dim all As New List(Of Control)
-                Dim walk As Action(Of Control) = Sub(c)
-                                                     all.Add(c)
-                                                     For Each child As Control In c.Controls
-                                                         walk(child)
-                                                     Next
-                                                 End Sub
-                walk(f)
-                parts.AddRange(all.OfType(Of Label).Where(Function(l) l.Visible AndAlso l.Text <> "").Select(Function(l) l.Text))
-                For Each lv In all.OfType(Of ListView)()
-                    parts.AddRange(lv.Items.Cast(Of ListViewItem).Select(Function(it) it.Text))
-                Next
-                Return String.Join(" | ", parts)
-            End Function
-
-            ''' <summary>Every answer was used, and no other dialog came up.</summary>
-            Public Sub AllAnswered()
-                Application.DoEvents()
-                Assert.True(unexpected.Count = 0, "Unexpected dialog: " & String.Join(" / ", unexpected))
-                Assert.True(pending.Count = 0, pending.Count & " dialog(s) did not come up.")
-            End Sub
-
-            Public Sub Dispose() Implements IDisposable.Dispose
-                ticker.Stop()
-                ticker.Dispose()
-            End Sub
-        End Class
-
-#End Region
 
     End Class
 End Namespace

@@ -1,36 +1,16 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports BrateNo
-Imports Reports.ReportTests
 
 Namespace Jobs
     ''' <summary>
     ''' The jobs of the Reports menu (J064–J085): each criteria form run as the menu opens it, on rows made in the
-    ''' database, and the preview it opens read through Reports.ReportTests' page text. Covered elsewhere: J065
+    ''' database, and the preview it opens read through its page text (Common/TestHelpers.vb). Covered elsewhere: J065
     ''' fee and reception, J068 turn-around time, J070 customer statement, J084 instrument list (Reports/
     ''' ReportTests.vb); J066 receipt reports (Reports/ReportTests.vb and Core/ReceiptBuilderTests.vb).
     ''' </summary>
     <Collection("Database")>
     Public Class ReportJobTests
-
-        ''' <summary>The main window as Sub Main opens it once its login screen has returned OK (as
-        ''' Start/MainWindowTests.vb opens it): the forms that look for the active document, and the menu
-        ''' handlers that open a preview inside it, need one.</summary>
-        Private Shared Function MainWindow() As frmMain
-            Dim f As New frmMain
-            f.fSplash = New frmSplash
-            GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, True)
-            modMain.MainForm = f
-            f.Show()
-            Application.DoEvents()
-            Return f
-        End Function
-
-        Private Shared Sub CloseMainWindow(ByVal f As frmMain)
-            f.Dispose()
-            modMain.MainForm = Nothing
-        End Sub
 
         ''' <summary>
         ''' Runs the action while a timer of the test's thread answers the dialogs it opens: a file dialog is given
@@ -38,8 +18,7 @@ Namespace Jobs
         ''' </summary>
         Private Shared Function AnsweringDialogs(ByVal path As String, ByVal action As Action) As List(Of Form)
             Dim closed As New List(Of Form)
-            Dim answer As New Timer With {.Interval = 200}
-            AddHandler answer.Tick,
+            WhileTicking(action,
                 Sub()
                     ' The innermost dialog first: a message box over the file dialog must close before it.
                     For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).Reverse.ToArray
@@ -54,24 +33,8 @@ Namespace Jobs
                             f.Close()
                         End If
                     Next
-                End Sub
-            answer.Start()
-            Try
-                action()
-            Finally
-                answer.Stop()
-                answer.Dispose()
-            End Try
+                End Sub, 200)
             Return closed
-        End Function
-
-        Private Shared Iterator Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
-            For Each c As Control In parent.Controls
-                Yield c
-                For Each child In AllControls(c)
-                    Yield child
-                Next
-            Next
         End Function
 
         Private Shared Sub ClickTool(ByVal preview As frmPreview, ByVal toolTip As String)
@@ -234,7 +197,7 @@ Namespace Jobs
                 AddDocument(db, "2024-000501", #3/4/2024 9:00:00 AM#, deed, "Smith John")
                 AddDocument(db, "2024-000502", #3/4/2024 9:10:00 AM#, deed, "Jones Mary")
                 AddDocument(db, "2024-000503", #3/4/2024 9:20:00 AM#, deed, "Outside Range")
-                Dim main = MainWindow()
+                Dim main = OpenMainWindow()
                 Try
                     Dim form As New frmDocumentReport
                     form.Show()
@@ -364,7 +327,7 @@ Namespace Jobs
                 ' A transfer of another month.
                 Dim other = AddDocument(db, "2024-001002", #4/4/2024 9:00:00 AM#, deed, "April Andy")
                 db.Execute("INSERT INTO PT55 (DocID, SeqNumber, ParcelNo, RN, ExemptionNo, Memo) VALUES (?, ?, ?, ?, ?, ?)", other, "18", "01-9999-000", "", "", "")
-                Dim main = MainWindow()
+                Dim main = OpenMainWindow()
                 Try
                     Dim form As New frmPT55ReportOptions
                     form.Show(main)
@@ -406,7 +369,7 @@ Namespace Jobs
                 db.Execute("INSERT INTO DocClasses (DocID, ClassID) VALUES (?, ?)", doc, bx)
                 ' A deed of the month in no Bx class.
                 AddDocument(db, "2024-001102", #3/5/2024 9:00:00 AM#, deed, "Unclassed Una")
-                Dim main = MainWindow()
+                Dim main = OpenMainWindow()
                 Try
                     Dim form As New frmBxReport
                     form.Show(main)
@@ -511,9 +474,7 @@ Namespace Jobs
         <Fact>
         Public Sub MarriageApplicationsReportListsTheApplicationsOfTheDates()
             Using db = TestDatabase.Create("Jobs_marriage_applications")
-                Assert.True(db.LogIn())
-                Dim user As cUser = modMain.CurrentUser
-                MarriageLicenseModule.Domain.EventManager.CurrentUser = New MarriageLicenseModule.BrateNoUser(user.UserName, user.UserID, user.FullName, user.CurrentDept, user.CurrentDeptID, user.CashDrawerID)
+                SignInMarriage(db)
                 For Each applicant In {New With {.Groom = "Larsen", .Bride = "Nygaard", .Applied = #3/4/2024#}, New With {.Groom = "Later", .Bride = "Later", .Applied = #5/4/2024#}}
                     Dim license = MarriageLicenseModule.Data.MarriageDataFactory.NewLicense()
                     license.ApplicationDate = applicant.Applied
@@ -523,7 +484,7 @@ Namespace Jobs
                     license.PartyToLicense(MarriageLicenseModule.Domain.TypeDefinition.MarriagePartyType.Bride).LastName = applicant.Bride
                     MarriageLicenseModule.Data.MarriageDataFactory.SaveLicense(license)
                 Next
-                Dim main = MainWindow()
+                Dim main = OpenMainWindow()
                 Try
                     Dim form As New frmMarriageReportCriteria
                     form.Show(main)
@@ -571,7 +532,7 @@ Namespace Jobs
                 Assert.True(db.LogIn())
                 db.Execute("INSERT INTO Cities (CityName) VALUES (?)", "Mandan")
                 db.Execute("INSERT INTO Subdivisions (CityID, SubdivisionName, SubCode) VALUES (?, ?, ?)", NewID(db, "Cities", "CityID"), "Prairie View Addition", "PVA")
-                Dim main = MainWindow()
+                Dim main = OpenMainWindow()
                 Try
                     main.tbbReportCitySubList.PerformClick()
                     Dim text = PreviewText("City/Subdivision List Preview")
@@ -594,7 +555,7 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_party_lookup_list")
                 Assert.True(db.LogIn())
                 db.Execute("INSERT INTO PartyLookup (PartyCode, PartyName, Address1, City, State, Zip) VALUES (?, ?, ?, ?, ?, ?)", "FNB", "First National Bank", "1 Bank Plaza", "Fargo", "ND", "58102")
-                Dim main = MainWindow()
+                Dim main = OpenMainWindow()
                 Try
                     main.tbbPartyLookupReport.PerformClick()
                     Dim text = PreviewText("Party Lookup Preview")

@@ -19,21 +19,6 @@ Namespace Jobs
 
 #Region "Helpers"
 
-        Private Shared Function OpenMainWindow() As frmMain
-            Dim f As New frmMain
-            f.fSplash = New frmSplash
-            GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, True)
-            modMain.MainForm = f
-            f.Show()
-            Application.DoEvents()
-            Return f
-        End Function
-
-        Private Shared Sub CloseMainWindow(f As frmMain)
-            f.Dispose()
-            modMain.MainForm = Nothing
-        End Sub
-
         ''' <summary>
         ''' Runs action; each modal dialog it opens (a message box included) is handed to answer from a timer
         ''' in the dialog's own loop, then closed with the result answer gives. Returns the dialogs' captions.
@@ -41,51 +26,30 @@ Namespace Jobs
         Private Shared Function WithDialogs(action As Action, answer As Func(Of Form, DialogResult)) As List(Of String)
             Dim seen As New List(Of String)
             Dim failure As Exception = Nothing
-            Dim timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       ' The innermost (last opened) dialog first: its loop is the one running.
-                                       For Each o As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray
-                                           If o.Modal AndAlso o.Visible Then
-                                               seen.Add(o.Text)
-                                               Try
-                                                   o.DialogResult = answer(o)
-                                               Catch ex As Exception
-                                                   failure = ex
-                                                   o.DialogResult = DialogResult.Cancel
-                                               End Try
-                                           End If
-                                       Next
-                                   End Sub
-            timer.Start()
-            Try
-                action()
-                Application.DoEvents()
-            Finally
-                timer.Stop()
-                timer.Dispose()
-            End Try
+            WhileTicking(action, Sub()
+                                     ' The innermost (last opened) dialog first: its loop is the one running.
+                                     For Each o As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray
+                                         If o.Modal AndAlso o.Visible Then
+                                             seen.Add(o.Text)
+                                             Try
+                                                 o.DialogResult = answer(o)
+                                             Catch ex As Exception
+                                                 failure = ex
+                                                 o.DialogResult = DialogResult.Cancel
+                                             End Try
+                                         End If
+                                     Next
+                                 End Sub)
             If failure IsNot Nothing Then Throw New InvalidOperationException("Answering a dialog failed", failure)
             Return seen
         End Function
 
-        Private Shared Function AddInstrument(db As TestDatabase) As Integer
-            db.Execute("INSERT INTO Instruments ([Code], [Name], [IsDocumentType], [Active], [Party1], [Party2], [CanRelease], [Restricted]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-                       "WD", "Warranty Deed", True, True, "Grantor", "Grantee", False, False)
-            Return CInt(db.Scalar("SELECT InstrumentID FROM Instruments WHERE [Code] = ?", "WD"))
-        End Function
-
-        ''' <summary>A recorded, validated document of department 1 with its primary instrument and a grantor.</summary>
-        Private Shared Function AddDocument(db As TestDatabase, number As String, recorded As Date, instrumentID As Integer, grantor As String) As Integer
-            db.Execute("INSERT INTO Documents (DocNumber, DepartmentID, RecordDateTime, DocumentDate, ValidatedDate, Pages, ReceiptID, CreatorID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-                       number, 1, recorded, recorded.Date, recorded, 1, 0, modMain.CurrentUser.UserID)
-            Dim docID = CInt(db.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ?", number))
-            db.Execute("INSERT INTO DocInstruments (DocID, InstrumentID, Book, Page, IsPrimary) VALUES (?, ?, ?, ?, ?)", docID, instrumentID, "7", "21", True)
-            db.Execute("INSERT INTO Parties (DocID, PartyName, PartyType, SortOrder) VALUES (?, ?, ?, ?)", docID, grantor, 1, 1)
-            Return docID
-        End Function
-
-        Private Shared Function GridColumn(view As DevExpress.XtraGrid.Views.Grid.GridView, column As String) As String()
-            Return Enumerable.Range(0, view.RowCount).Select(Function(r) view.GetRowCellDisplayText(r, column)).ToArray
+        ''' <summary>A main window showing its documents pane (View > Documents).</summary>
+        Private Shared Function OpenDocumentsPane() As frmMain
+            Dim f = OpenMainWindow()
+            f.tbbViewDocuments.PerformClick()
+            Application.DoEvents()
+            Return f
         End Function
 
 #End Region
@@ -248,8 +212,8 @@ Namespace Jobs
         Public Sub FindDocumentsShowsTheValidatedThroughDate()
             Using db = TestDatabase.Create("Jobs_welcome")
                 Assert.True(db.LogIn())
-                Dim instrumentID = AddInstrument(db)
-                AddDocument(db, "V-1", New Date(2024, 3, 4, 9, 0, 0), instrumentID, "SMITH JOHN")
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
+                AddDocument(db, "V-1", New Date(2024, 3, 4, 9, 0, 0), instrumentID, "SMITH JOHN", validated:=True)
                 db.Execute("UPDATE Departments SET ShowValidatedDate = ? WHERE DeptID = ?", True, 1)
 
                 Dim f = OpenMainWindow()
@@ -273,14 +237,12 @@ Namespace Jobs
         Public Sub DocumentsPaneListsTodaysDocumentsAndOpensOne()
             Using db = TestDatabase.Create("Jobs_documents_list")
                 Assert.True(db.LogIn())
-                Dim instrumentID = AddInstrument(db)
-                Dim todays = AddDocument(db, "T-1", Now, instrumentID, "SMITH JOHN")
-                AddDocument(db, "T-2", Now.AddDays(-40), instrumentID, "JONES MARY")
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
+                Dim todays = AddDocument(db, "T-1", Now, instrumentID, "SMITH JOHN", validated:=True)
+                AddDocument(db, "T-2", Now.AddDays(-40), instrumentID, "JONES MARY", validated:=True)
 
-                Dim f = OpenMainWindow()
+                Dim f = OpenDocumentsPane()
                 Try
-                    f.tbbViewDocuments.PerformClick()
-                    Application.DoEvents()
                     f.fStart.optTodaysDocs.Checked = True
                     Application.DoEvents()
 
@@ -303,10 +265,10 @@ Namespace Jobs
         Public Sub SearchPaneFindsTheDocumentsOfAParty()
             Using db = TestDatabase.Create("Jobs_search")
                 Assert.True(db.LogIn())
-                Dim instrumentID = AddInstrument(db)
-                AddDocument(db, "S-1", New Date(2023, 5, 2, 10, 0, 0), instrumentID, "SMITH JOHN")
-                AddDocument(db, "S-2", New Date(2024, 1, 9, 10, 0, 0), instrumentID, "SMITHSON ANN")
-                AddDocument(db, "S-3", New Date(2024, 1, 9, 11, 0, 0), instrumentID, "JONES MARY")
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
+                AddDocument(db, "S-1", New Date(2023, 5, 2, 10, 0, 0), instrumentID, "SMITH JOHN", validated:=True)
+                AddDocument(db, "S-2", New Date(2024, 1, 9, 10, 0, 0), instrumentID, "SMITHSON ANN", validated:=True)
+                AddDocument(db, "S-3", New Date(2024, 1, 9, 11, 0, 0), instrumentID, "JONES MARY", validated:=True)
 
                 Dim f = OpenMainWindow()
                 Try
@@ -331,8 +293,8 @@ Namespace Jobs
         Public Sub QuickSearchOpensTheDocumentOfThatNumber()
             Using db = TestDatabase.Create("Jobs_quick_search")
                 Assert.True(db.LogIn())
-                Dim instrumentID = AddInstrument(db)
-                AddDocument(db, "Q-7", New Date(2024, 2, 1, 9, 0, 0), instrumentID, "SMITH JOHN")
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
+                AddDocument(db, "Q-7", New Date(2024, 2, 1, 9, 0, 0), instrumentID, "SMITH JOHN", validated:=True)
 
                 Dim f = OpenMainWindow()
                 Try
@@ -354,8 +316,8 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_search_report")
                 db.AddUser("searcher", "", "run_srch_rep")
                 Assert.True(db.LogIn("searcher", ""))
-                Dim instrumentID = AddInstrument(db)
-                AddDocument(db, "R-1", New Date(2023, 5, 2, 10, 0, 0), instrumentID, "SMITH JOHN")
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
+                AddDocument(db, "R-1", New Date(2023, 5, 2, 10, 0, 0), instrumentID, "SMITH JOHN", validated:=True)
 
                 Dim f = OpenMainWindow()
                 Try
@@ -372,7 +334,7 @@ Namespace Jobs
                     report.btnPreview.PerformClick()
                     Application.DoEvents()
 
-                    Dim text = Reports.ReportTests.PreviewText("Search Results Report Preview")
+                    Dim text = PreviewText("Search Results Report Preview")
                     Assert.Contains("R-1", text)
                     Assert.Contains("SMITH JOHN", text)
                 Finally
@@ -386,8 +348,8 @@ Namespace Jobs
         Public Sub WorkflowQueueListsTheTaskAndChecksTheDocumentOut()
             Using db = TestDatabase.Create("Jobs_workflow")
                 Assert.True(db.LogIn())
-                Dim instrumentID = AddInstrument(db)
-                Dim docID = AddDocument(db, "W-1", New Date(2024, 2, 1, 9, 0, 0), instrumentID, "SMITH JOHN")
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
+                Dim docID = AddDocument(db, "W-1", New Date(2024, 2, 1, 9, 0, 0), instrumentID, "SMITH JOHN", validated:=True)
                 Dim indexTask = CInt(db.Scalar("SELECT TaskID FROM WorkflowTasks WHERE TaskName = ?", "Indexed"))
                 db.Execute("INSERT INTO UserWorkflowTasks (UserID, TaskID, DefaultView) VALUES (?, ?, ?)", 1, indexTask, False)
                 db.Execute("INSERT INTO EventLog (ItemID, WorkflowTaskID, Title, DueDateTime, UserID) VALUES (?, ?, ?, ?, ?)", docID, indexTask, "Indexed", Now.AddDays(1), 1)
@@ -421,13 +383,11 @@ Namespace Jobs
         Public Sub SavedGridViewBecomesTheUsersDefault()
             Using db = TestDatabase.Create("Jobs_grid_view")
                 Assert.True(db.LogIn())
-                Dim instrumentID = AddInstrument(db)
-                AddDocument(db, "G-1", Now, instrumentID, "SMITH JOHN")
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
+                AddDocument(db, "G-1", Now, instrumentID, "SMITH JOHN", validated:=True)
 
-                Dim f = OpenMainWindow()
+                Dim f = OpenDocumentsPane()
                 Try
-                    f.tbbViewDocuments.PerformClick()
-                    Application.DoEvents()
                     Assert.True(f.fStart.gvMain.Columns("Grantor").Visible)
                     f.fStart.gvMain.Columns("Grantor").Visible = False
 
@@ -437,10 +397,8 @@ Namespace Jobs
                     CloseMainWindow(f)
                 End Try
 
-                f = OpenMainWindow()
+                f = OpenDocumentsPane()
                 Try
-                    f.tbbViewDocuments.PerformClick()
-                    Application.DoEvents()
                     Assert.False(f.fStart.gvMain.Columns("Grantor").Visible)
                 Finally
                     CloseMainWindow(f)
@@ -453,16 +411,14 @@ Namespace Jobs
         Public Sub RefreshReloadsTheDocumentsList()
             Using db = TestDatabase.Create("Jobs_refresh")
                 Assert.True(db.LogIn())
-                Dim instrumentID = AddInstrument(db)
-                AddDocument(db, "F-1", Now, instrumentID, "SMITH JOHN")
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
+                AddDocument(db, "F-1", Now, instrumentID, "SMITH JOHN", validated:=True)
 
-                Dim f = OpenMainWindow()
+                Dim f = OpenDocumentsPane()
                 Try
-                    f.tbbViewDocuments.PerformClick()
-                    Application.DoEvents()
                     Assert.Equal({"F-1"}, GridColumn(f.fStart.gvMain, "DocNumber"))
 
-                    AddDocument(db, "F-2", Now, instrumentID, "JONES MARY")
+                    AddDocument(db, "F-2", Now, instrumentID, "JONES MARY", validated:=True)
                     f.tbbRefresh.PerformClick()
                     Application.DoEvents()
                     Assert.Equal({"F-1", "F-2"}, GridColumn(f.fStart.gvMain, "DocNumber").OrderBy(Function(n) n).ToArray)
@@ -503,13 +459,11 @@ Namespace Jobs
         Public Sub PreviewPrintsTheDocumentsGrid()
             Using db = TestDatabase.Create("Jobs_grid_preview")
                 Assert.True(db.LogIn())
-                Dim instrumentID = AddInstrument(db)
-                AddDocument(db, "P-1", Now, instrumentID, "SMITH JOHN")
+                Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
+                AddDocument(db, "P-1", Now, instrumentID, "SMITH JOHN", validated:=True)
 
-                Dim f = OpenMainWindow()
+                Dim f = OpenDocumentsPane()
                 Try
-                    f.tbbViewDocuments.PerformClick()
-                    Application.DoEvents()
 
                     Dim printed As PrintPageEventArgs = Nothing
                     Dim inked As Integer = 0

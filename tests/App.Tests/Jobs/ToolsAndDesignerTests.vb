@@ -36,26 +36,17 @@ Namespace Jobs
         ' would: a message box with Yes (or OK), any other dialog through answer.
         Private Shared Sub Answering(action As Action, Optional answer As Action(Of Form) = Nothing)
             Dim answered As New HashSet(Of Form)
-            Dim timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       For Each f In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal AndAlso o.Visible AndAlso Not answered.Contains(o)).ToList
-                                           answered.Add(f)
-                                           ' Answered from the message queue, so that a dialog the answer opens is answered in turn.
-                                           If f.GetType.Name = "MessageBoxForm" Then
-                                               f.BeginInvoke(Sub() f.DialogResult = If(f.Controls.OfType(Of Button).Any(Function(b) b.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK))
-                                           ElseIf answer IsNot Nothing Then
-                                               f.BeginInvoke(Sub() answer(f))
-                                           End If
-                                       Next
-                                   End Sub
-            timer.Start()
-            Try
-                action()
-                Application.DoEvents()
-            Finally
-                timer.Stop()
-                timer.Dispose()
-            End Try
+            WhileTicking(action, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal AndAlso o.Visible AndAlso Not answered.Contains(o)).ToList
+                                         answered.Add(f)
+                                         ' Answered from the message queue, so that a dialog the answer opens is answered in turn.
+                                         If f.GetType.Name = "MessageBoxForm" Then
+                                             f.BeginInvoke(Sub() f.DialogResult = If(f.Controls.OfType(Of Button).Any(Function(b) b.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK))
+                                         ElseIf answer IsNot Nothing Then
+                                             f.BeginInvoke(Sub() answer(f))
+                                         End If
+                                     Next
+                                 End Sub)
         End Sub
 
         ' Types the file name into an open or save dialog and presses its Open / Save button.
@@ -74,25 +65,8 @@ Namespace Jobs
             all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
         End Sub
 
-        Private Shared Function AllControls(parent As Control) As List(Of Control)
-            Dim list As New List(Of Control)
-            For Each c As Control In parent.Controls
-                list.Add(c)
-                list.AddRange(AllControls(c))
-            Next
-            Return list
-        End Function
-
         Private Shared Sub ClickLink(link As LinkLabel)
             GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
-        End Sub
-
-        Private Shared Sub WaitFor(condition As Func(Of Boolean))
-            Dim until As Date = Now.AddSeconds(15)
-            While Not condition() AndAlso Now < until
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            End While
         End Sub
 
         ' The main window's stand-in for the MDI children and owned windows the menus open.
@@ -214,17 +188,17 @@ Namespace Jobs
                 Dim main = MdiMain()
                 Dim f As New frmDatabaseInfo
                 f.Show(main)
-                WaitFor(Function() f.lblStatus.Text = "Normal")
+                WaitFor(Function() f.lblStatus.Text = "Normal", 15)
 
                 Assert.Equal(db.Name, f.lblDatabase.Text)
                 Assert.EndsWith(" MB", f.lblSize.Text)
                 Assert.Equal("Normal", f.lblStatus.Text)
 
                 ClickLink(f.linkSetOffline)
-                WaitFor(Function() f.lblStatus.Text = "Offline")
+                WaitFor(Function() f.lblStatus.Text = "Offline", 15)
                 Assert.Equal("Offline", f.lblStatus.Text)
                 ClickLink(f.linkSetOnline)
-                WaitFor(Function() f.lblStatus.Text = "Normal")
+                WaitFor(Function() f.lblStatus.Text = "Normal", 15)
                 Assert.Equal("Normal", f.lblStatus.Text)
                 f.Close()
                 main.Dispose()
@@ -237,10 +211,10 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_browse_servers")
                 Dim f As New frmBrowseForDBServer
                 f.Show()
-                WaitFor(Function() f.tvwServers.Nodes.Count > 0)
+                WaitFor(Function() f.tvwServers.Nodes.Count > 0, 15)
                 Dim server = f.tvwServers.Nodes(0)
                 server.Expand()
-                WaitFor(Function() f.tvwServers.Enabled AndAlso server.Nodes.Cast(Of TreeNode).Any(Function(n) n.Text = db.Name))
+                WaitFor(Function() f.tvwServers.Enabled AndAlso server.Nodes.Cast(Of TreeNode).Any(Function(n) n.Text = db.Name), 15)
 
                 f.tvwServers.SelectedNode = server.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = db.Name)
                 Assert.True(f.btnSelect.Enabled)

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Net
-Imports System.Net.Sockets
 Imports BrateNo
 Imports BrateNo.ViewModel
 
@@ -11,14 +10,6 @@ Namespace Libraries
     ''' </summary>
     <Collection("Database")>
     Public Class ERecordingAndExportTests
-
-        Private Shared Function FreePort() As Integer
-            Dim listener As New TcpListener(IPAddress.Loopback, 0)
-            listener.Start()
-            Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
-            listener.Stop()
-            Return port
-        End Function
 
         <Fact>
         Public Sub PackageNotificationPutsThePackageInTheQueue()
@@ -43,7 +34,7 @@ Namespace Libraries
                     manager.RegisterClient()
                     NotificationServer.NotifierHost.Send("127.0.0.1", port, "PackageReceived:" & packageID)
 
-                    Assert.True(NotificationTests.WaitFor(Function() UiThread.Invoke(Function() queueView.Any(Function(p) p IsNot Nothing AndAlso p.PackageNumber = "PKG-2024-17"))))
+                    Assert.True(WaitFor(Function() UiThread.Invoke(Function() queueView.Any(Function(p) p IsNot Nothing AndAlso p.PackageNumber = "PKG-2024-17"))))
                 End Using
 
                 Dim package = UiThread.Invoke(Function() queueView.First(Function(p) p IsNot Nothing AndAlso p.PackageNumber = "PKG-2024-17"))

@@ -39,10 +39,6 @@ Namespace Libraries
             Return docID
         End Function
 
-        Private Shared Function FindControl(Of T As System.Windows.Forms.Control)(form As Form, name As String) As T
-            Return CType(form.Controls.Find(name, True)(0), T)
-        End Function
-
         <Fact>
         Public Sub ExportedDocumentImportsIntoAnotherDatabase()
             Dim folder As String = Path.Combine(_root, "export") & "\"
@@ -68,7 +64,7 @@ Namespace Libraries
                 target.Execute("INSERT INTO Cities (CityName) VALUES (?)", "Springfield")
 
                 Dim import As New frmImport
-                FindControl(Of TextBox)(import, "txtFilePath").Text = folder
+                Find(Of TextBox)(import, "txtFilePath").Text = folder
                 import.DoImport()
 
                 Dim docID = CInt(target.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ? AND DepartmentID = ?", "2024-000123", 1))
@@ -102,16 +98,16 @@ Namespace Libraries
                 db.Execute("UPDATE Parties SET PartyName = ? WHERE DocID = ? AND PartyType = ?", "CHANGED", docID, 1)
 
                 Dim import As New frmImport
-                FindControl(Of TextBox)(import, "txtFilePath").Text = folder
+                Find(Of TextBox)(import, "txtFilePath").Text = folder
 
-                FindControl(Of RadioButton)(import, "radOverwrite").Checked = False
-                FindControl(Of RadioButton)(import, "radSkipExisting").Checked = True
+                Find(Of RadioButton)(import, "radOverwrite").Checked = False
+                Find(Of RadioButton)(import, "radSkipExisting").Checked = True
                 import.DoImport()
                 Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Documents WHERE DocNumber = ?", "2024-000123")))
                 Assert.Equal("CHANGED", db.Scalar("SELECT PartyName FROM Parties WHERE DocID = ? AND PartyType = ?", docID, 1))
 
-                FindControl(Of RadioButton)(import, "radSkipExisting").Checked = False
-                FindControl(Of RadioButton)(import, "radOverwrite").Checked = True
+                Find(Of RadioButton)(import, "radSkipExisting").Checked = False
+                Find(Of RadioButton)(import, "radOverwrite").Checked = True
                 import.DoImport()
                 Dim newID = CInt(db.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ?", "2024-000123"))
                 Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Documents WHERE DocNumber = ?", "2024-000123")))

@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Net.Sockets
 Imports System.Windows.Threading
 Imports BrateNo
 Imports BrateNo.ViewModel
@@ -43,26 +42,6 @@ Namespace Libraries
             Assert.True(WaitFor(Function() UiThread.LogMessages().Any(Function(m) m.StartsWith("Errors occurred while connecting"))))
             Assert.DoesNotContain(UiThread.LogMessages(), Function(m) m.Contains("net.tcp://127.0.0.1:" & port))
         End Sub
-
-        Private Shared Function FreePort() As Integer
-            Dim listener As New TcpListener(IPAddress.Loopback, 0)
-            listener.Start()
-            Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
-            listener.Stop()
-            Return port
-        End Function
-
-        ''' <summary>
-        ''' Waits until the condition holds, for ten seconds at most.
-        ''' </summary>
-        Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-            Dim deadline As Date = Now.AddSeconds(10)
-            Do
-                If condition() Then Return True
-                Threading.Thread.Sleep(50)
-            Loop While Now < deadline
-            Return False
-        End Function
 
     End Class
 

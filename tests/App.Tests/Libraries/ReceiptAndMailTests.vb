@@ -57,9 +57,5 @@ Namespace Libraries
             End Using
         End Sub
 
-        Private Shared Function Find(Of T As System.Windows.Forms.Control)(form As Form, name As String) As T
-            Return CType(form.Controls.Find(name, True)(0), T)
-        End Function
-
     End Class
 End Namespace

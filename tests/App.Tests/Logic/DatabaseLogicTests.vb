@@ -64,7 +64,7 @@ Namespace LogicTests
         Public Sub ReceiptSavesItsChargeDocumentAndNumbers()
             Using db = TestDatabase.Create("Logic_automation_receipt")
                 Assert.True(db.LogIn())
-                Dim instrument As Integer = AddInstrument(db, "10 + [pages] * 2")
+                Dim instrument As Integer = AddInstrument(db, "WD", "Warranty Deed", formula:="10 + [pages] * 2")
                 db.Execute("UPDATE Departments SET UseAutoNumber = ?, NextAvailNumber = ?, DocNumberFormat = ? WHERE DeptID = ?", True, 500, "[inc]", 1)
                 modMain.SetOption("next_receipt_number", "1000")
 
@@ -95,7 +95,7 @@ Namespace LogicTests
         Public Sub RecordedDocumentKeepsItsGrantorAndRelatedDocument()
             Using db = TestDatabase.Create("Logic_automation_document")
                 Assert.True(db.LogIn())
-                Dim instrument As Integer = AddInstrument(db, "5")
+                Dim instrument As Integer = AddInstrument(db, "WD", "Warranty Deed", formula:="5")
 
                 Dim deed As New Documents.Document(instrument, 1, #1/2/2020 10:30:00 AM#, 2, "Torrens Certificate Module")
                 deed.DocNumber = "D-1"
@@ -115,19 +115,6 @@ Namespace LogicTests
                 Assert.Equal("Document T-1 was created via Torrens Certificate Module.", db.Scalar("SELECT Details FROM EventLog WHERE ItemType = ? AND ItemID = ? AND Title = ?", 2, certificate.DocID, "Created").ToString)
             End Using
         End Sub
-
-        ' A document instrument of department 1 whose one fee, on an account of its own, is the formula.
-        Private Shared Function AddInstrument(ByVal db As TestDatabase, ByVal formula As String) As Integer
-            db.Execute("INSERT INTO Accounts (AccountNumber, Name, Active) VALUES (?, ?, ?)", "4100", "Recording fees", True)
-            Dim account As Integer = CInt(db.Scalar("SELECT AccountID FROM Accounts WHERE AccountNumber = ?", "4100"))
-            db.Execute("INSERT INTO FeeStructures (Name, Active) VALUES (?, ?)", "Deed fees", True)
-            Dim fees As Integer = CInt(db.Scalar("SELECT FeeStructureID FROM FeeStructures WHERE Name = ?", "Deed fees"))
-            db.Execute("INSERT INTO FeeItems (FeeStructureID, AccountID, Name, Formula, Active) VALUES (?, ?, ?, ?, ?)", fees, account, "Recording", formula, True)
-            db.Execute("INSERT INTO Instruments (Code, Name, IsDocumentType, FeeStructureID, Active) VALUES (?, ?, ?, ?, ?)", "WD", "Warranty Deed", True, fees, True)
-            Dim instrument As Integer = CInt(db.Scalar("SELECT InstrumentID FROM Instruments WHERE Code = ?", "WD"))
-            db.Execute("INSERT INTO DeptInstruments (DeptID, InstrumentID) VALUES (?, ?)", 1, instrument)
-            Return instrument
-        End Function
 
     End Class
 End Namespace

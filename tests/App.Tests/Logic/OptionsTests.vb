@@ -10,41 +10,7 @@ Namespace LogicTests
     ''' </summary>
     <Collection("Database")>
     Public Class OptionsTests
-        Implements IDisposable
-
-        ' The path the program itself uses for the file.
-        Private ReadOnly _settingsFile As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\BrateNoSettings.dpx"
-        Private ReadOnly _kept As String = Nothing
-
-        Public Sub New()
-            ' A settings file of the user running the tests is kept aside and put back afterwards.
-            If File.Exists(_settingsFile) Then
-                _kept = File.ReadAllText(_settingsFile)
-                File.Delete(_settingsFile)
-            End If
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            If File.Exists(_settingsFile) Then File.Delete(_settingsFile)
-            If _kept IsNot Nothing Then File.WriteAllText(_settingsFile, _kept)
-        End Sub
-
-        <Fact>
-        Public Sub SavedConnectionListComesBackWithItsDefault()
-            Dim saved As New DatabaseConnections
-            saved.Connections.Add(New DatabaseConnectionInfo With {.Name = "Test", .Server = "srv1", .Database = "brateno_test"})
-            saved.Connections.Add(New DatabaseConnectionInfo With {.Name = "County", .Server = "srv2", .Database = "brateno_county", .IsDefault = True})
-            saved.Save()
-
-            Dim loaded As New DatabaseConnections
-            Dim dci As DatabaseConnectionInfo = loaded.GetDefaultConnection()
-
-            Assert.Equal(2, loaded.Connections.Count)
-            Assert.Equal("County", dci.Name)
-            Assert.Equal("srv2", dci.Server)
-            Assert.Equal("brateno_county", dci.Database)
-            Assert.False(loaded.Connections(0).IsDefault)
-        End Sub
+        Inherits SettingsFileAside
 
         <Fact>
         Public Sub OlderOptionsAreReadAndMovedIntoTheConnectionList()

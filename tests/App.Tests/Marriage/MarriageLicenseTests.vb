@@ -13,15 +13,6 @@ Namespace MarriageTests
     Public Class MarriageLicenseTests
 
         ''' <summary>
-        ''' Logs the clerk in and hands the user to the module, as the start page does.
-        ''' </summary>
-        Private Shared Sub SignIn(ByVal db As TestDatabase)
-            Assert.True(db.LogIn())
-            Dim user As cUser = modMain.CurrentUser
-            EventManager.CurrentUser = New BrateNoUser(user.UserName, user.UserID, user.FullName, user.CurrentDept, user.CurrentDeptID, user.CashDrawerID)
-        End Sub
-
-        ''' <summary>
         ''' A complete application: both applicants with their parents, a witness and the officiant.
         ''' </summary>
         Private Shared Function Application(ByVal groomLast As String, ByVal brideLast As String) As MarriageLicense
@@ -57,7 +48,7 @@ Namespace MarriageTests
         <Fact>
         Public Sub LicenseIsSavedAndReadBackWithItsParties()
             Using db = TestDatabase.Create("Marriage_saved")
-                SignIn(db)
+                SignInMarriage(db)
                 db.Execute("UPDATE Options SET OptionValue = ? WHERE OptionKey = ?", "ML-[inc]", "license_format")
 
                 ' The editor shows the application and saves what it shows.
@@ -101,7 +92,7 @@ Namespace MarriageTests
         <Fact>
         Public Sub MissingRequiredFieldIsReportedAndNothingIsSaved()
             Using db = TestDatabase.Create("Marriage_required")
-                SignIn(db)
+                SignInMarriage(db)
                 Dim license As MarriageLicense = Application("Brown", "White")
                 license.PartyToLicense(MarriagePartyType.Groom).LastName = ""
 
@@ -120,7 +111,7 @@ Namespace MarriageTests
         <Fact>
         Public Sub UnderageApplicantIsAWarningAndTheLicenseIsSaved()
             Using db = TestDatabase.Create("Marriage_underage")
-                SignIn(db)
+                SignInMarriage(db)
                 Dim license As MarriageLicense = Application("Green", "Black")
                 license.PartyToLicense(MarriagePartyType.Bride).DOB = Today.AddYears(-17)
 
@@ -139,7 +130,7 @@ Namespace MarriageTests
         <Fact>
         Public Sub LicensesAreFoundByNumberAndByName()
             Using db = TestDatabase.Create("Marriage_search")
-                SignIn(db)
+                SignInMarriage(db)
                 Dim first As MarriageLicense = Application("Kowalski", "Nowak")
                 Dim second As MarriageLicense = Application("Miller", "Baker")
                 MarriageDataFactory.SaveLicense(first)
@@ -166,7 +157,7 @@ Namespace MarriageTests
         <Fact>
         Public Sub LookupValueIsAddedEditedAndDisabled()
             Using db = TestDatabase.Create("Marriage_lookup")
-                SignIn(db)
+                SignInMarriage(db)
                 Dim id As Integer = MarriageDataFactory.SaveLookupValue(ValidationType.Race, 0, "Test Race", "9")
                 Dim license As MarriageLicense = Application("Lee", "Park")
                 license.PartyToLicense(MarriagePartyType.Groom).RaceId = id

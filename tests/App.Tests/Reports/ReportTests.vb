@@ -10,65 +10,6 @@ Namespace Reports
     <Collection("Database")>
     Public Class ReportTests
 
-        ''' <summary>
-        ''' The text on the pages of the preview window that a criteria form opened (the report's Document
-        ''' as exported), after which the window is closed.
-        ''' </summary>
-        Friend Shared Function PreviewText(ByVal title As String) As String
-            Dim preview = Application.OpenForms.OfType(Of frmPreview)().LastOrDefault(Function(f) f.Text = title)
-            Assert.True(preview IsNot Nothing, "No preview window """ & title & """ was opened.")
-            Dim text = PageText(preview.arView.Document)
-            preview.Close()
-            Return text
-        End Function
-
-        Friend Shared Function PageText(ByVal document As DataDynamics.ActiveReports.Document.Document) As String
-            Assert.True(document.Pages.Count > 0, "The report has no pages.")
-            Dim file = Path.GetTempFileName()
-            Try
-                Dim export As New DataDynamics.ActiveReports.Export.Rtf.RtfExport
-                export.Export(document, file)
-                Return IO.File.ReadAllText(file)
-            Finally
-                IO.File.Delete(file)
-            End Try
-        End Function
-
-        Friend Shared Function NewID(ByVal db As TestDatabase, ByVal table As String, ByVal key As String) As Integer
-            Return CInt(db.Scalar("SELECT MAX(" & key & ") FROM " & table))
-        End Function
-
-        Friend Shared Function AddDocument(ByVal db As TestDatabase, ByVal number As String, ByVal recorded As Date, ByVal instrumentID As Integer, ByVal grantor As String) As Integer
-            db.Execute("INSERT INTO Documents (DocNumber, DepartmentID, RecordDateTime, DocumentDate, Pages) VALUES (?, ?, ?, ?, ?)", number, 1, recorded, recorded.Date, 2)
-            Dim docID = NewID(db, "Documents", "DocID")
-            db.Execute("INSERT INTO DocInstruments (DocID, InstrumentID, IsPrimary) VALUES (?, ?, ?)", docID, instrumentID, True)
-            db.Execute("INSERT INTO Parties (DocID, PartyName, PartyType, SortOrder) VALUES (?, ?, ?, ?)", docID, grantor, 1, 1)
-            Return docID
-        End Function
-
-        Friend Shared Function AddInstrument(ByVal db As TestDatabase, ByVal code As String, ByVal name As String, ByVal active As Boolean) As Integer
-            db.Execute("INSERT INTO Instruments (Code, Name, IsDocumentType, Active) VALUES (?, ?, ?, ?)", code, name, True, active)
-            Return NewID(db, "Instruments", "InstrumentID")
-        End Function
-
-        Friend Shared Function AddReceipt(ByVal db As TestDatabase, ByVal number As String, ByVal type As String, ByVal dated As Date, ByVal customerID As Integer, ByVal drawerID As Integer) As Integer
-            db.Execute("INSERT INTO Receipts (CashDrawerID, UserID, ReceiptNumber, Type, ReceiptDateTime, CustomerID, CustomerName, Void, Memo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                       drawerID, modMain.CurrentUser.UserID, number, type, dated, customerID, "Acme Title", False, "")
-            Return NewID(db, "Receipts", "ReceiptID")
-        End Function
-
-        Friend Shared Function AddItem(ByVal db As TestDatabase, ByVal receiptID As Integer, ByVal docID As Object, ByVal description As String, ByVal fee As Decimal) As Integer
-            db.Execute("INSERT INTO ReceiptItems (ReceiptID, DocID, Description, ChargeTotal, DepartmentID) VALUES (?, ?, ?, ?, ?)", receiptID, docID, description, fee, 1)
-            Return NewID(db, "ReceiptItems", "ReceiptItemID")
-        End Function
-
-        ''' <summary>A transaction as the receipt form writes it: charges negative, payments positive.</summary>
-        Friend Shared Sub AddTransaction(ByVal db As TestDatabase, ByVal receiptID As Integer, ByVal itemID As Object, ByVal docID As Object, ByVal accountID As Object, ByVal amount As Decimal,
-                                          ByVal paymentType As String, ByVal transactionType As String, Optional ByVal reference As String = "", Optional ByVal poaReceiptID As Integer = 0)
-            db.Execute("INSERT INTO Transactions (ReceiptID, ReceiptItemID, DocumentID, AccountID, Amount, PaymentType, TransactionType, PaymentReference, POAReceiptID, Void) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                       receiptID, itemID, docID, accountID, amount, paymentType, transactionType, reference, poaReceiptID, False)
-        End Sub
-
         <Fact>
         Public Sub InstrumentListShowsTheActiveInstrumentsWithTheirBookType()
             Using db = TestDatabase.Create("Reports_instrument_list")

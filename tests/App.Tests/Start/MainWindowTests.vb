@@ -10,42 +10,19 @@ Namespace Start
     <Collection("Database")>
     Public Class MainWindowTests
 
-        ' As Sub Main opens the main window; the login screen counts as passed. titleBeforeLogin gives
-        ' the title the window carries before login: the product's name as the program sets it.
-        Private Shared Function OpenMainWindow(Optional ByRef titleBeforeLogin As String = Nothing) As frmMain
-            Dim f As New frmMain
-            titleBeforeLogin = f.Text
-            f.fSplash = New frmSplash
-            GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, True)
-            modMain.MainForm = f
-            f.Show()
-            Application.DoEvents()
-            Return f
-        End Function
-
-        Private Shared Sub CloseMainWindow(f As frmMain)
-            f.Dispose()
-            modMain.MainForm = Nothing
-        End Sub
-
         ' Clicks the item and gives back the form of that type it opened. A dialog is closed from a
         ' timer in its own message loop, so that the click returns.
         Private Shared Function FormOpenedBy(item As DevExpress.XtraBars.BarItem, formType As Type) As Form
             Dim opened As Form = Nothing
-            Dim closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each o As Form In Application.OpenForms.Cast(Of Form).ToArray
-                                            If formType.IsInstanceOfType(o) AndAlso o.Modal Then
-                                                opened = o
-                                                o.Close()
-                                            End If
-                                        Next
-                                    End Sub
-            closer.Start()
-            item.PerformClick()
-            Application.DoEvents()
-            closer.Stop()
-            closer.Dispose()
+            WhileTicking(Sub() item.PerformClick(),
+                         Sub()
+                             For Each o As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                 If formType.IsInstanceOfType(o) AndAlso o.Modal Then
+                                     opened = o
+                                     o.Close()
+                                 End If
+                             Next
+                         End Sub, 200)
             If opened Is Nothing Then
                 opened = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) formType.IsInstanceOfType(o))
                 If opened IsNot Nothing Then opened.Close()

@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Windows.Forms
 Imports BrateNo
 
@@ -10,23 +9,7 @@ Namespace Start
     ''' </summary>
     <Collection("Database")>
     Public Class StartTests
-        Implements IDisposable
-
-        ' The path the program itself uses for the settings file.
-        Private ReadOnly _settingsFile As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\BrateNoSettings.dpx"
-        Private ReadOnly _kept As String = Nothing
-
-        Public Sub New()
-            If File.Exists(_settingsFile) Then
-                _kept = File.ReadAllText(_settingsFile)
-                File.Delete(_settingsFile)
-            End If
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            If File.Exists(_settingsFile) Then File.Delete(_settingsFile)
-            If _kept IsNot Nothing Then File.WriteAllText(_settingsFile, _kept)
-        End Sub
+        Inherits SettingsFileAside
 
         ' The default connection as the connect screen saves it.
         Private Shared Sub SaveDefaultConnection(server As String, database As String)

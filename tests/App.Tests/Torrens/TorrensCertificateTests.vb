@@ -13,15 +13,6 @@ Namespace TorrensTests
     Public Class TorrensCertificateTests
 
         ''' <summary>
-        ''' Logs the user in and hands the user to the module, as the start page does.
-        ''' </summary>
-        Private Shared Sub SignIn(ByVal db As TestDatabase, Optional ByVal user As String = "admin")
-            Assert.True(db.LogIn(user))
-            Dim current As cUser = modMain.CurrentUser
-            EventManager.CurrentUser = New BrateNoUser(current.UserName, current.UserID, current.FullName, current.CurrentDept, current.CurrentDeptID, current.CashDrawerID)
-        End Sub
-
-        ''' <summary>
         ''' Enters a certificate in a new editor and processes it.
         ''' </summary>
         Private Shared Function Processed(ByVal owner As String, ByVal ParamArray memorials() As TorrensMemorial) As ITorrensCertificate
@@ -38,7 +29,7 @@ Namespace TorrensTests
         <Fact>
         Public Sub CertificateIsSavedWithAMemorialAndReadBack()
             Using db = TestDatabase.Create("Torrens_saved")
-                SignIn(db)
+                SignInTorrens(db)
                 Dim certificate As ITorrensCertificate = Processed("Ann Owner", New TorrensMemorial With {.DocumentNumber = "D-100", .InstrumentType = "Mortgage",
                     .RecordDate = New Date(2024, 2, 3), .Consideration = 1500.5D, .RunningFavor = "First Bank", .SortOrder = 1})
 
@@ -63,7 +54,7 @@ Namespace TorrensTests
         <Fact>
         Public Sub TransferCancelsTheOldCertificateAndCreatesTheNewOne()
             Using db = TestDatabase.Create("Torrens_transfer")
-                SignIn(db)
+                SignInTorrens(db)
                 Dim old As ITorrensCertificate = Processed("Old Owner", New TorrensMemorial With {.DocumentNumber = "D-7", .InstrumentType = "Easement", .SortOrder = 1})
 
                 ' What the transfer window hands back: the source and the memorial chosen to carry over.
@@ -96,7 +87,7 @@ Namespace TorrensTests
         Public Sub LockedCertificateRefusesEditsUntilUnlocked()
             Using db = TestDatabase.Create("Torrens_locked")
                 db.AddUser("clerk", "", "at_edit_torrens")
-                SignIn(db, "clerk")
+                SignInTorrens(db, "clerk")
                 Dim stored As ITorrensCertificate = DataController.Torrens.GetById(Processed("Ann Owner").Id)
 
                 Using window As New frmTorrensCertificate
@@ -117,7 +108,7 @@ Namespace TorrensTests
         <Fact>
         Public Sub ProcessingWithoutAnOwnerIsRefused()
             Using db = TestDatabase.Create("Torrens_no_owner")
-                SignIn(db)
+                SignInTorrens(db)
                 Dim editor As ITorrensCertificateControl = GetTorrensControl()
                 Dim reported As ValidationErrorEventArgs = Nothing
                 AddHandler editor.ValidationError, Sub(sender, e) reported = e
@@ -136,7 +127,7 @@ Namespace TorrensTests
         <Fact>
         Public Sub CertificateIsFoundByNumber()
             Using db = TestDatabase.Create("Torrens_search")
-                SignIn(db)
+                SignInTorrens(db)
                 Processed("First Owner")
                 Dim second As ITorrensCertificate = Processed("Second Owner", New TorrensMemorial With {.DocumentNumber = "D-9", .SortOrder = 1})
 
