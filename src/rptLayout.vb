@@ -2,7 +2,7 @@ Imports DataDynamics.ActiveReports
 
 Namespace BrateNo
 ''' <summary>
-''' Layout steps the report classes share.
+''' Layout and data steps the report classes share.
 ''' </summary>
 Friend Module modReportLayout
 
@@ -32,6 +32,15 @@ Friend Module modReportLayout
             c.Width = Width
         Next
     End Sub
+
+    ''' <summary>
+    ''' The child rows of a document through one of the DataSet's relations; none when the caller
+    ''' could not add that relation.
+    ''' </summary>
+    Friend Function ChildRows(ByVal row As DataRow, ByVal Relation As String) As DataRow()
+        If row.Table.DataSet.Relations.Contains(Relation) Then Return row.GetChildRows(Relation)
+        Return New DataRow() {}
+    End Function
 
 End Module
 End Namespace

@@ -86,15 +86,6 @@ Public Class rptLienSearch
         End If
     End Sub
 
-    ''' <summary>
-    ''' The child rows of a document through one of the DataSet's relations; none when the caller
-    ''' could not add that relation.
-    ''' </summary>
-    Private Function ChildRows(ByVal row As DataRow, ByVal Relation As String) As DataRow()
-        If row.Table.DataSet.Relations.Contains(Relation) Then Return row.GetChildRows(Relation)
-        Return New DataRow() {}
-    End Function
-
     Private Sub GroupFooter1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupFooter1.Format
         txtTotalDocs.Text = iDocCount
     End Sub

@@ -27,11 +27,9 @@ Namespace DataDynamics.ActiveReports
 
         Public Delegate Sub FetchEventHandler(ByVal sender As Object, ByVal eArgs As FetchEventArgs)
 
-        ''' <summary>Passed to FetchData for each record; setting EOF ends the data.</summary>
+        ''' <summary>Passed to FetchData for each record.</summary>
         Public Class FetchEventArgs
             Inherits EventArgs
-
-            Public Property EOF As Boolean
         End Class
 
         Public Sub New()
@@ -78,7 +76,7 @@ Namespace DataDynamics.ActiveReports
 
         Public Property DataMember As String
 
-        ''' <summary>Named values of the current record; fields added in DataInitialize can be filled in FetchData.</summary>
+        ''' <summary>Named values of the current record.</summary>
         <Browsable(False)>
         Public ReadOnly Property Fields As FieldCollection
             Get

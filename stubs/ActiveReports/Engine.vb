@@ -70,7 +70,8 @@ Namespace DataDynamics.ActiveReports
             _rows = DataRows.FromSource(DataSource, DataMember, _parentRecord)
             RaiseEvent DataInitialize(Me, EventArgs.Empty)
             RunScript("ActiveReport_DataInitialize")
-            If _rows Is Nothing Then _rows = FetchUnbound()
+            ' A report with no data source has no records: no caller fetches its own.
+            If _rows Is Nothing Then _rows = New DataRows(New List(Of Object))
 
             Dim rh As Section = Nothing, rf As Section = Nothing, detail As Section = Nothing
             _groupHeaders = New List(Of GroupHeader)
@@ -98,14 +99,8 @@ Namespace DataDynamics.ActiveReports
             Emit(rh)
             Dim last As Integer = -1
             For i As Integer = 0 To n - 1
-                If _rows.Bound Then
-                    _rows.LoadFields(i, _fields)
-                    Dim e As New FetchEventArgs With {.EOF = False}
-                    RaiseEvent FetchData(Me, e)
-                    If e.EOF Then Exit For
-                Else
-                    _rows.LoadFields(i, _fields)
-                End If
+                _rows.LoadFields(i, _fields)
+                RaiseEvent FetchData(Me, New FetchEventArgs)
                 Dim level As Integer = If(i = 0, 0, _breakLevel(i))
                 If i > 0 Then CloseGroups(level, i - 1)
                 _cur = i
@@ -136,25 +131,6 @@ Namespace DataDynamics.ActiveReports
                 _repeat.Remove(k)
             Next
         End Sub
-
-        ''' <summary>Records come from FetchData when there is no data source: each call that leaves EOF False gives one,
-        ''' from the values it put in Fields.</summary>
-        Private Function FetchUnbound() As DataRows
-            Dim list As New List(Of Object)
-            If FetchDataEvent IsNot Nothing Then
-                Do
-                    Dim e As New FetchEventArgs With {.EOF = False}
-                    RaiseEvent FetchData(Me, e)
-                    If e.EOF Then Exit Do
-                    Dim rec As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
-                    For Each f As Field In _fields
-                        rec(f.Name) = f.Value
-                    Next
-                    list.Add(rec)
-                Loop
-            End If
-            Return New DataRows(list, False)
-        End Function
 
         ''' <summary>For each record, the outermost group level whose DataField value differs from the record before.</summary>
         Private Sub ComputeBreaks()
@@ -640,11 +616,9 @@ Namespace DataDynamics.ActiveReports
     ''' <summary>The records a report runs over, with their field values by name.</summary>
     Friend Class DataRows
         Private ReadOnly _items As List(Of Object)
-        Public ReadOnly Bound As Boolean
 
-        Public Sub New(ByVal items As List(Of Object), ByVal bound As Boolean)
+        Public Sub New(ByVal items As List(Of Object))
             _items = items
-            Me.Bound = bound
         End Sub
 
         Public ReadOnly Property Count As Integer
@@ -660,7 +634,7 @@ Namespace DataDynamics.ActiveReports
         End Property
 
         ''' <summary>The records of a data source: a DataSet's DataMember table (or first table), a DataTable's rows, a
-        ''' DataView's rows, or the items of any list. Nothing when there is no source (the report fetches its own).</summary>
+        ''' DataView's rows, or the items of any list. Nothing when there is no source.</summary>
         Public Shared Function FromSource(ByVal source As Object, ByVal member As String, ByVal parentRecord As Object) As DataRows
             If source Is Nothing AndAlso parentRecord IsNot Nothing AndAlso Not String.IsNullOrEmpty(member) Then
                 source = ValueOf(parentRecord, member)
@@ -675,7 +649,7 @@ Namespace DataDynamics.ActiveReports
                 ElseIf ds.Tables.Count > 0 Then
                     source = ds.Tables(0)
                 Else
-                    Return New DataRows(items, True)
+                    Return New DataRows(items)
                 End If
             End If
             If TypeOf source Is DataTable Then
@@ -693,7 +667,7 @@ Namespace DataDynamics.ActiveReports
             Else
                 items.Add(source)
             End If
-            Return New DataRows(items, True)
+            Return New DataRows(items)
         End Function
 
         Public Function GetValue(ByVal i As Integer, ByVal field As String) As Object
@@ -715,12 +689,6 @@ Namespace DataDynamics.ActiveReports
                 Dim r As DataRow = CType(item, DataRow)
                 If r.Table.Columns.Contains(field) Then Return r(field)
                 Return Nothing
-            End If
-            If TypeOf item Is IDictionary(Of String, Object) Then
-                Dim d As IDictionary(Of String, Object) = CType(item, IDictionary(Of String, Object))
-                Dim v As Object = Nothing
-                d.TryGetValue(field, v)
-                Return v
             End If
             Dim p As PropertyDescriptor = TypeDescriptor.GetProperties(item).Find(field, True)
             If p Is Nothing Then Return Nothing

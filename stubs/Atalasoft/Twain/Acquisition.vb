@@ -145,11 +145,13 @@ Namespace Atalasoft.Twain
                 Try
                     Using fs As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                         Dim ms As MemoryStream = Imaging.ImageFile.ReadAll(fs)
-                        Dim count As Integer = If(Imaging.ImageFile.IsTiff(ms), Imaging.Codec.TiffCodec.PageCount(ms), 1)
-                        For i As Integer = 0 To count - 1
-                            ms.Position = 0
-                            pages.Add(Imaging.ImageFile.Load(ms, i))
-                        Next
+                        If Imaging.ImageFile.IsTiff(ms) Then
+                            For i As Integer = 0 To Imaging.Codec.TiffCodec.PageCount(ms) - 1
+                                pages.Add(Imaging.Codec.TiffCodec.ReadPage(ms, i))
+                            Next
+                        Else
+                            pages.Add(Imaging.ImageFile.Load(ms, 0))
+                        End If
                     End Using
                 Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidDataException OrElse TypeOf ex Is OutOfMemoryException
                     Continue For    ' not an image file
