@@ -62,7 +62,6 @@ Public Class frmExport
             txtFolder.Focus()
             Exit Sub
         End If
-        If Not folder.EndsWith("\") Then folder &= "\"
         IO.Directory.CreateDirectory(folder)
 
         Dim exp As New Exporter

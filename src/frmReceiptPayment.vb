@@ -184,14 +184,8 @@ Public Class frmReceiptPayment
             MessageBox.Show("Reference field is required.  Please enter the reference info.", "Payment Reference", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtReference.Focus()
         Else
-            ' IDs stay unique, so the receipt's change log can match payments by ID.
-            Dim nextID As Integer = 1
-            For Each dr As DataRow In _payments.Rows
-                nextID = Math.Max(nextID, CInt(Val(dr("PaymentID") & "")) + 1)
-            Next
-
             Dim drNew As DataRow = _payments.NewRow
-            drNew("PaymentID") = nextID
+            drNew("PaymentID") = NextPaymentID(_payments)
             drNew("PaymentTypeID") = payType("PaymentTypeID")
             drNew("PaymentType") = payType("Name") & ""
             drNew("Amount") = CSng(CDec(txtAmount.Text))
@@ -204,6 +198,18 @@ Public Class frmReceiptPayment
             txtAmount.Focus()
         End If
     End Sub
+
+    ''' <summary>
+    ''' One above the highest PaymentID in the table (1 when empty): IDs stay unique, so the
+    ''' receipt's change log can match payments by ID.
+    ''' </summary>
+    Private Shared Function NextPaymentID(ByVal payments As DataTable) As Integer
+        Dim nextID As Integer = 1
+        For Each dr As DataRow In payments.Rows
+            nextID = Math.Max(nextID, CInt(Val(dr("PaymentID") & "")) + 1)
+        Next
+        Return nextID
+    End Function
 
     Private Sub lvwPayments_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwPayments.SelectedIndexChanged
         btnDelete.Enabled = (lvwPayments.SelectedItems.Count = 1)
@@ -244,11 +250,7 @@ Public Class frmReceiptPayment
             ' as a saved receipt's payments are read back.
             If change > 0 Then
                 Dim changeType As DataRow = CType(cboChangeType.SelectedItem, DataRowView).Row
-                Dim nextID As Integer = 1
-                For Each dr As DataRow In .dtPayments.Rows
-                    nextID = Math.Max(nextID, CInt(Val(dr("PaymentID") & "")) + 1)
-                Next
-                .dtPayments.Rows.Add(nextID, changeType("PaymentTypeID"), changeType("Name") & "", CSng(-change), "")
+                .dtPayments.Rows.Add(NextPaymentID(.dtPayments), changeType("PaymentTypeID"), changeType("Name") & "", CSng(-change), "")
             End If
             .dChange = dChange
             .sChangeType = sChangeType
