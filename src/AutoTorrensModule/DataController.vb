@@ -66,12 +66,6 @@ Namespace AutoTorrensModule
                 End Using
             End Function
 
-            Public Sub SetValue(ByVal key As String, ByVal value As String)
-                Using session As DataSession = OpenSession()
-                    session.SetOption(key, value)
-                End Using
-            End Sub
-
             Private Function IsTrue(ByVal key As String) As Boolean
                 Return GetValue(key).Equals("True", StringComparison.OrdinalIgnoreCase)
             End Function

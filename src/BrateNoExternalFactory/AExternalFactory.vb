@@ -1,5 +1,4 @@
 Imports System.Collections
-Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Reflection
 
@@ -50,12 +49,8 @@ Public MustInherit Class AExternalFactory
     ''' The database-wide value of an option; "" when it has no row.
     ''' </summary>
     Protected Function GetOption(ByVal key As String) As String
-        Using con As New SqlConnection(_connectionString)
-            con.Open()
-            Using cmd As New SqlCommand("SELECT OptionValue FROM Options WHERE OptionKey = @key AND UserID = 0 AND DeptID = 0", con)
-                cmd.Parameters.AddWithValue("@key", key)
-                Return cmd.ExecuteScalar() & ""
-            End Using
+        Using session As New MarriageLicenseModule.Data.DataSession(_connectionString)
+            Return session.GetOption(key)
         End Using
     End Function
 

@@ -61,15 +61,6 @@ Public Class DocumentBinding
     End Property
 
     ''' <summary>
-    ''' The annotations made on each page (by page number) while the document is reviewed.
-    ''' </summary>
-    Public ReadOnly Property PageAnnotations As Dictionary(Of Integer, List(Of WpfAnnotationUI))
-        Get
-            Return _pageAnnotations
-        End Get
-    End Property
-
-    ''' <summary>
     ''' Puts the page's annotations into the layer the editor shows (the editor clears it first).
     ''' </summary>
     Public Sub LoadAnnotations(ByVal layer As WpfLayerAnnotation, ByVal page As Integer)

@@ -6,7 +6,7 @@ Namespace ERecordingModule
 
 ''' <summary>
 ''' The eRecording tables (ePackage, ePackageDocuments, ePackageStatus, ePackageRejections,
-''' eRejectionReasons, ePackageHistory), read and written on the program's database connection.
+''' eRejectionReasons), read on the program's database connection.
 ''' </summary>
 Public Class DataController
 
@@ -60,28 +60,6 @@ Public Class PackageStorage
             Return ReadPackages(con, PackageSelect & "WHERE p.StatusID = ? ORDER BY p.DateTimeReceived", statusId)
         End Using
     End Function
-
-    ''' <summary>
-    ''' Stores the package's status and rejection reasons (those of Status.Errors that are
-    ''' rejections and selected), and adds a history entry for the user.
-    ''' </summary>
-    Public Sub StorePackage(ByVal package As IRequestPackage, ByVal userId As Integer)
-        Using con As OleDbConnection = DataController.OpenConnection()
-            Using trans As OleDbTransaction = con.BeginTransaction()
-                Execute(con, trans, "UPDATE ePackage SET StatusID = ? WHERE ePackageID = ?", package.Status.StatusID, package.PackageID)
-                Execute(con, trans, "DELETE FROM ePackageRejections WHERE ePackageID = ?", package.PackageID)
-                For Each rejection As IRecordingError In package.Status.Errors
-                    If rejection.IsRejection AndAlso rejection.IsSelected Then
-                        Execute(con, trans, "INSERT INTO ePackageRejections (ePackageID, DocumentSequence, eRejectionReasonID, eRejectionText) VALUES (?, ?, ?, ?)",
-                                package.PackageID, If(rejection.PRIADocumentIndex < 0, CObj(DBNull.Value), rejection.PRIADocumentIndex), rejection.RejectionReasonID, rejection.Message)
-                    End If
-                Next
-                Execute(con, trans, "INSERT INTO ePackageHistory (StatusID, ePackageID, [DateTime], UserID, Title, Workstation) VALUES (?, ?, ?, ?, ?, ?)",
-                        package.Status.StatusID, package.PackageID, Now, userId, "Package " & package.Status.Name, Environment.MachineName)
-                trans.Commit()
-            End Using
-        End Using
-    End Sub
 
     Private Shared Function ReadPackages(ByVal con As OleDbConnection, ByVal sql As String, ByVal value As Integer) As List(Of IRequestPackage)
         Dim packages As New List(Of IRequestPackage)

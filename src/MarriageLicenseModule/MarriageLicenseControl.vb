@@ -18,7 +18,6 @@ Namespace MarriageLicenseModule
         Private _loading As Boolean
 
         Public Event ValidationError As EventHandler(Of ValidationErrorEventArgs)
-        Public Event LicenseSaved As EventHandler
         ''' <summary>
         ''' Raised when the clerk changes any value.
         ''' </summary>
@@ -157,7 +156,6 @@ Namespace MarriageLicenseModule
                 _loading = True
                 ShowNumber()
                 _loading = False
-                RaiseEvent LicenseSaved(Me, EventArgs.Empty)
                 Return True
             Catch ex As Exception
                 EventManager.ReportError(Me, ex)
