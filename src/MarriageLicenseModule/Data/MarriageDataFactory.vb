@@ -125,21 +125,6 @@ Namespace MarriageLicenseModule.Data
             Return String.Empty
         End Function
 
-        Public Shared Function SaveLookupValue(ByVal type As ValidationType, ByVal id As Integer, ByVal text As String, ByVal extra As String) As Integer
-            Using session As DataSession = OpenSession()
-                id = session.SaveLookup(Lookup(type), id, text, extra)
-            End Using
-            ClearLookupCache()
-            Return id
-        End Function
-
-        Public Shared Sub SetLookupActive(ByVal type As ValidationType, ByVal id As Integer, ByVal active As Boolean)
-            Using session As DataSession = OpenSession()
-                session.SetLookupActive(Lookup(type), id, active)
-            End Using
-            ClearLookupCache()
-        End Sub
-
         Public Shared Sub ClearLookupCache()
             SyncLock _lookupCache
                 _lookupCache.Clear()

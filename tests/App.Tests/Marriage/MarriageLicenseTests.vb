@@ -158,25 +158,31 @@ Namespace MarriageTests
         Public Sub LookupValueIsAddedEditedAndDisabled()
             Using db = TestDatabase.Create("Marriage_lookup")
                 SignInMarriage(db)
-                Dim id As Integer = MarriageDataFactory.SaveLookupValue(ValidationType.Race, 0, "Test Race", "9")
-                Dim license As MarriageLicense = Application("Lee", "Park")
-                license.PartyToLicense(MarriagePartyType.Groom).RaceId = id
-                MarriageDataFactory.SaveLicense(license)
+                ' As the lookup dialog saves (LookupValueControl.Save) and the list disables (LookupListControl).
+                Dim races As LookupTable = MarriageDataFactory.Lookup(ValidationType.Race)
+                Using session As New DataSession(MarriageDataFactory.ConnectionString)
+                    Dim id As Integer = session.SaveLookup(races, 0, "Test Race", "9")
+                    Dim license As MarriageLicense = Application("Lee", "Park")
+                    license.PartyToLicense(MarriagePartyType.Groom).RaceId = id
+                    MarriageDataFactory.SaveLicense(license)
 
-                MarriageDataFactory.SaveLookupValue(ValidationType.Race, id, "Edited Race", "10")
-                Assert.Equal("Edited Race", MarriageDataFactory.GetLicense(license.Id).PartyToLicense(MarriagePartyType.Groom).RaceName())
-                Assert.Equal("10", db.Scalar("SELECT ExportValue FROM MarriageRaces WHERE RaceID = ?", id).ToString)
+                    session.SaveLookup(races, id, "Edited Race", "10")
+                    MarriageDataFactory.ClearLookupCache()
+                    Assert.Equal("Edited Race", MarriageDataFactory.GetLicense(license.Id).PartyToLicense(MarriagePartyType.Groom).RaceName())
+                    Assert.Equal("10", db.Scalar("SELECT ExportValue FROM MarriageRaces WHERE RaceID = ?", id).ToString)
 
-                ' A disabled value is no longer offered, but licences that use it still show it.
-                MarriageDataFactory.SetLookupActive(ValidationType.Race, id, False)
-                Assert.DoesNotContain(id, MarriageDataFactory.GetLookupValues(ValidationType.Race, False).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID"))))
-                Assert.Equal("Edited Race", MarriageDataFactory.LookupText(ValidationType.Race, id))
+                    ' A disabled value is no longer offered, but licences that use it still show it.
+                    session.SetLookupActive(races, id, False)
+                    MarriageDataFactory.ClearLookupCache()
+                    Assert.DoesNotContain(id, MarriageDataFactory.GetLookupValues(ValidationType.Race, False).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID"))))
+                    Assert.Equal("Edited Race", MarriageDataFactory.LookupText(ValidationType.Race, id))
 
-                ' States have no identity key: a new one takes the next free id.
-                Dim highest As Integer = CInt(db.Scalar("SELECT MAX(StateID) FROM States"))
-                Dim stateId As Integer = MarriageDataFactory.SaveLookupValue(ValidationType.State, 0, "Test State", "TS")
-                Assert.Equal(highest + 1, stateId)
-                Assert.Equal("TS", db.Scalar("SELECT Abbreviation FROM States WHERE StateID = ?", stateId).ToString)
+                    ' States have no identity key: a new one takes the next free id.
+                    Dim highest As Integer = CInt(db.Scalar("SELECT MAX(StateID) FROM States"))
+                    Dim stateId As Integer = session.SaveLookup(MarriageDataFactory.Lookup(ValidationType.State), 0, "Test State", "TS")
+                    Assert.Equal(highest + 1, stateId)
+                    Assert.Equal("TS", db.Scalar("SELECT Abbreviation FROM States WHERE StateID = ?", stateId).ToString)
+                End Using
             End Using
         End Sub
 
