@@ -83,22 +83,14 @@ Namespace DevExpress.XtraBars
         Inherits EventArgs
 
         Private ReadOnly mItem As BarItem
-        Private ReadOnly mLink As BarItemLink
 
-        Public Sub New(ByVal item As BarItem, ByVal link As BarItemLink)
+        Public Sub New(ByVal item As BarItem)
             mItem = item
-            mLink = link
         End Sub
 
         Public ReadOnly Property Item() As BarItem
             Get
                 Return mItem
-            End Get
-        End Property
-
-        Public ReadOnly Property Link() As BarItemLink
-            Get
-                Return mLink
             End Get
         End Property
     End Class
@@ -108,19 +100,11 @@ Namespace DevExpress.XtraBars
     Public Class ListItemClickEventArgs
         Inherits EventArgs
 
-        Private ReadOnly mItem As BarItem
         Private ReadOnly mIndex As Integer
 
-        Public Sub New(ByVal item As BarItem, ByVal index As Integer)
-            mItem = item
+        Public Sub New(ByVal index As Integer)
             mIndex = index
         End Sub
-
-        Public ReadOnly Property Item() As BarItem
-            Get
-                Return mItem
-            End Get
-        End Property
 
         Public ReadOnly Property Index() As Integer
             Get
@@ -184,8 +168,8 @@ Namespace DevExpress.XtraBars
         Inherits DevExpress.Utils.AddRangeCollection(Of LinkPersistInfo)
     End Class
 
-    ''' <summary>One place an item is shown: the item, its group line and paint style.</summary>
-    Public Class BarItemLink
+    ''' <summary>One place an item is shown: the item and its paint style.</summary>
+    Friend Class BarItemLink
         Private ReadOnly mInfo As LinkPersistInfo
         Friend ReadOnly OnToolbar As Boolean
 
@@ -194,21 +178,9 @@ Namespace DevExpress.XtraBars
             Me.OnToolbar = onToolbar
         End Sub
 
-        Public ReadOnly Property Item() As BarItem
+        Friend ReadOnly Property Item() As BarItem
             Get
                 Return mInfo.Item
-            End Get
-        End Property
-
-        Public ReadOnly Property Caption() As String
-            Get
-                Return mInfo.Item.Caption
-            End Get
-        End Property
-
-        Public ReadOnly Property BeginGroup() As Boolean
-            Get
-                Return mInfo.BeginGroup
             End Get
         End Property
 
@@ -240,8 +212,7 @@ Namespace DevExpress.XtraBars
         Public Property Id As Integer
         Public Property MergeOrder As Integer
         Public Property MergeType As BarMenuMerge = BarMenuMerge.Add
-        Public Property Tag As Object
-        Public Property Manager As BarManager
+        Friend Property Manager As BarManager
 
         Public Property Caption() As String
             Get
@@ -316,12 +287,12 @@ Namespace DevExpress.XtraBars
         End Property
 
         Public Sub PerformClick()
-            OnClick(Nothing)
+            OnClick()
         End Sub
 
-        Friend Overridable Sub OnClick(ByVal link As BarItemLink)
+        Friend Overridable Sub OnClick()
             If Not mEnabled Then Return
-            RaiseEvent ItemClick(Me, New ItemClickEventArgs(Me, link))
+            RaiseEvent ItemClick(Me, New ItemClickEventArgs(Me))
         End Sub
 
         ''' <summary>Shows the item's current state on every ToolStripItem that realises it.</summary>
@@ -362,7 +333,7 @@ Namespace DevExpress.XtraBars
             Else
                 tsi = New ToolStripButton
             End If
-            AddHandler tsi.Click, Sub(s, e) OnClick(link)
+            AddHandler tsi.Click, Sub(s, e) OnClick()
             Return {Track(tsi, link)}
         End Function
 
@@ -391,14 +362,14 @@ Namespace DevExpress.XtraBars
                 If mDown = value Then Return
                 mDown = value
                 UpdateLinks()
-                RaiseEvent DownChanged(Me, New ItemClickEventArgs(Me, Nothing))
+                RaiseEvent DownChanged(Me, New ItemClickEventArgs(Me))
             End Set
         End Property
 
-        Friend Overrides Sub OnClick(ByVal link As BarItemLink)
+        Friend Overrides Sub OnClick()
             If Not Enabled Then Return
             If ButtonStyle = BarButtonStyle.Check Then Down = Not mDown
-            MyBase.OnClick(link)
+            MyBase.OnClick()
         End Sub
 
         Friend Overrides Sub UpdateRealized(ByVal tsi As ToolStripItem)
@@ -422,14 +393,14 @@ Namespace DevExpress.XtraBars
                 If mChecked = value Then Return
                 mChecked = value
                 UpdateLinks()
-                RaiseEvent CheckedChanged(Me, New ItemClickEventArgs(Me, Nothing))
+                RaiseEvent CheckedChanged(Me, New ItemClickEventArgs(Me))
             End Set
         End Property
 
-        Friend Overrides Sub OnClick(ByVal link As BarItemLink)
+        Friend Overrides Sub OnClick()
             If Not Enabled Then Return
             Checked = Not mChecked
-            MyBase.OnClick(link)
+            MyBase.OnClick()
         End Sub
 
         Friend Overrides Sub UpdateRealized(ByVal tsi As ToolStripItem)
@@ -497,7 +468,7 @@ Namespace DevExpress.XtraBars
             Else
                 tsi = New ToolStripLabel
             End If
-            AddHandler tsi.Click, Sub(s, e) OnClick(link)
+            AddHandler tsi.Click, Sub(s, e) OnClick()
             Return {Track(tsi, link)}
         End Function
 
@@ -626,7 +597,7 @@ Namespace DevExpress.XtraBars
                 Dim index As Integer = i
                 Dim mi As New ToolStripMenuItem(mStrings(i))
                 mi.Enabled = Enabled
-                AddHandler mi.Click, Sub(s, e) RaiseEvent ListItemClick(Me, New ListItemClickEventArgs(Me, index))
+                AddHandler mi.Click, Sub(s, e) RaiseEvent ListItemClick(Me, New ListItemClickEventArgs(index))
                 list.Add(mi)
             Next
             Return list
@@ -920,7 +891,7 @@ Namespace DevExpress.XtraBars
         Public Property CanDockStyle As BarCanDockStyle = BarCanDockStyle.All
         Public Property FloatLocation As Point
         Public Property BarItemHorzIndent As Integer
-        Public Property Manager As BarManager
+        Friend Property Manager As BarManager
 
         Public ReadOnly Property LinksPersistInfo() As LinksInfo
             Get
@@ -937,12 +908,6 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property IsMainMenu() As Boolean
             Get
                 Return Manager IsNot Nothing AndAlso Manager.MainMenu Is Me
-            End Get
-        End Property
-
-        Public ReadOnly Property IsStatusBar() As Boolean
-            Get
-                Return Manager IsNot Nothing AndAlso Manager.StatusBar Is Me
             End Get
         End Property
 
@@ -1275,13 +1240,12 @@ Namespace DevExpress.XtraBars
         End Class
     End Class
 
-    ''' <summary>A context menu made from links; ShowPopup shows it at a screen point.</summary>
+    ''' <summary>A context menu's links, as the designer sets them.</summary>
     Public Class PopupMenu
         Inherits Component
         Implements ISupportInitialize
 
         Private ReadOnly mLinksPersistInfo As New LinksInfo
-        Private mMenu As ContextMenuStrip
 
         Public Property Name As String = ""
         Public Property Manager As BarManager
@@ -1291,12 +1255,6 @@ Namespace DevExpress.XtraBars
                 Return mLinksPersistInfo
             End Get
         End Property
-
-        Public Sub ShowPopup(ByVal p As Point)
-            If mMenu Is Nothing Then mMenu = New ContextMenuStrip
-            BarRealizer.Fill(mMenu.Items, mLinksPersistInfo, True, False)
-            mMenu.Show(p)
-        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

@@ -63,14 +63,12 @@ Namespace DevExpress.XtraEditors
         ''' <summary>Checks the text against the mask; raises InvalidValue and returns False when it does not fit.</summary>
         Public Overridable Function DoValidate() As Boolean
             If mProperties.Mask.IsValid(Text) Then Return True
-            Dim e As New InvalidValueExceptionEventArgs("Invalid value", Text)
-            RaiseEvent InvalidValue(Me, e)
-            If e.ExceptionMode = ExceptionMode.ThrowException Then Throw New FormatException(e.ErrorText)
+            RaiseInvalidValue()
             Return False
         End Function
 
-        Friend Sub RaiseInvalidValue(ByVal e As InvalidValueExceptionEventArgs)
-            RaiseEvent InvalidValue(Me, e)
+        Friend Sub RaiseInvalidValue()
+            RaiseEvent InvalidValue(Me, New InvalidValueExceptionEventArgs)
         End Sub
 
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
@@ -122,7 +120,7 @@ Namespace DevExpress.XtraEditors
                 b.Width = If(eb.Width > 0, eb.Width, 18)
                 b.Dock = If(eb.IsLeft, DockStyle.Left, DockStyle.Right)
                 b.Tag = eb
-                AddHandler b.MouseDown, Sub(s, e) If e.Button = MouseButtons.Left Then mOnPress(eb)
+                AddHandler b.MouseDown, Sub(s, e) If e.Button = MouseButtons.Left Then mOnPress?.Invoke(eb)
                 AddHandler b.Click, Sub(s, e) mOnClick(eb)
                 mButtons.Add(b)
                 mOwner.Controls.Add(b)
@@ -142,7 +140,7 @@ Namespace DevExpress.XtraEditors
             For Each b As Button In mButtons
                 Dim eb As EditorButton = CType(b.Tag, EditorButton)
                 If eb.Enabled AndAlso eb.Shortcut IsNot Nothing AndAlso eb.Shortcut.Key <> Keys.None AndAlso eb.Shortcut.Key = key Then
-                    mOnPress(eb)
+                    mOnPress?.Invoke(eb)
                     mOnClick(eb)
                     Return True
                 End If
@@ -180,7 +178,6 @@ Namespace DevExpress.XtraEditors
 
         Friend Overridable Sub OnEditorButtonPressed(ByVal button As EditorButton)
             RaiseEvent ButtonPressed(Me, New ButtonPressedEventArgs(button))
-            Properties.RaiseButtonPressed(Me, button)
         End Sub
 
         Friend Overridable Sub OnEditorButtonClick(ByVal button As EditorButton)
@@ -262,8 +259,6 @@ Namespace DevExpress.XtraEditors
         Inherits ButtonEdit
 
         Private WithEvents mPopup As New PopupHost
-        Public Event Popup As EventHandler
-        Public Event CloseUp As CloseUpEventHandler
 
         Friend Overrides Function CreateProperties() As RepositoryItemTextEdit
             Return New RepositoryItemPopupBase
@@ -272,12 +267,6 @@ Namespace DevExpress.XtraEditors
         Public Shadows ReadOnly Property Properties() As RepositoryItemPopupBase
             Get
                 Return CType(MyBase.Properties, RepositoryItemPopupBase)
-            End Get
-        End Property
-
-        Public ReadOnly Property IsPopupOpen() As Boolean
-            Get
-                Return mPopup.IsOpen
             End Get
         End Property
 
@@ -297,7 +286,6 @@ Namespace DevExpress.XtraEditors
             If Not Enabled OrElse mPopup.IsOpen Then Return
             Dim content As Control = GetPopupContent()
             If content Is Nothing Then Return
-            RaiseEvent Popup(Me, EventArgs.Empty)
             Properties.RaisePopup(Me)
             mPopup.Show(Me, content)
         End Sub
@@ -308,7 +296,6 @@ Namespace DevExpress.XtraEditors
 
         Private Sub mPopup_Closed(ByVal mode As PopupCloseMode) Handles mPopup.Closed
             Dim e As New CloseUpEventArgs(GetPopupValue(), mode <> PopupCloseMode.Cancel, mode)
-            RaiseEvent CloseUp(Me, e)
             Properties.RaiseCloseUp(Me, e)
             If e.AcceptValue Then AcceptPopupValue(e.Value)
         End Sub
@@ -447,7 +434,7 @@ Namespace DevExpress.XtraEditors
             ElseIf IsDate(s) Then
                 EditValue = CDate(s)
             Else
-                RaiseInvalidValue(New InvalidValueExceptionEventArgs("Invalid date", s))
+                RaiseInvalidValue()
                 ShowValue()
             End If
             MyBase.OnValidating(e)
@@ -542,9 +529,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnItemCheck(ByVal ice As Windows.Forms.ItemCheckEventArgs)
             MyBase.OnItemCheck(ice)
-            Dim item As CheckedListBoxItem = TryCast(MyBase.Items(ice.Index), CheckedListBoxItem)
-            If item IsNot Nothing Then item.CheckState = ice.NewValue
-            Dim args As New DevExpress.XtraEditors.Controls.ItemCheckEventArgs(ice.Index, ice.NewValue)
+            Dim args As New DevExpress.XtraEditors.Controls.ItemCheckEventArgs
             ' The base sets the new state after this returns; the event is raised once it is set.
             If IsHandleCreated Then
                 BeginInvoke(New Action(Sub() RaiseEvent ItemCheck(Me, args)))
@@ -569,31 +554,15 @@ Namespace DevExpress.XtraEditors
             mOwner = owner
         End Sub
 
-        Public Function Add(ByVal value As Object) As Integer
-            Return Add(value, CheckState.Unchecked)
-        End Function
-
         Public Function Add(ByVal value As Object, ByVal state As CheckState) As Integer
             Dim item As CheckedListBoxItem = TryCast(value, CheckedListBoxItem)
-            If item Is Nothing Then item = New CheckedListBoxItem(value, state) Else item.CheckState = state
+            If item Is Nothing Then item = New CheckedListBoxItem(value)
             Return mOwner.BaseItems.Add(item, state)
         End Function
 
         Public Sub Clear()
             mOwner.BaseItems.Clear()
         End Sub
-
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return mOwner.BaseItems.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As CheckedListBoxItem
-            Get
-                Return CType(mOwner.BaseItems(index), CheckedListBoxItem)
-            End Get
-        End Property
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return mOwner.BaseItems.GetEnumerator()

@@ -34,9 +34,7 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Enum ExceptionMode
         DisplayError
-        ThrowException
         NoAction
-        Ignore
     End Enum
 
     Public Enum StyleIndeterminate
@@ -55,7 +53,6 @@ Namespace DevExpress.XtraEditors.Controls
         Private mIsLeft As Boolean
         Private mImage As Image
         Private mShortcut As KeyShortcut
-        Private mToolTip As String = ""
         Private mTag As Object
         Friend Event Changed As EventHandler
 
@@ -77,21 +74,8 @@ Namespace DevExpress.XtraEditors.Controls
             mIsLeft = isLeft
             mImage = image
             mShortcut = shortcut
-            mToolTip = If(toolTip, "")
             mTag = tag
         End Sub
-
-        Public ReadOnly Property Kind() As ButtonPredefines
-            Get
-                Return mKind
-            End Get
-        End Property
-
-        Public ReadOnly Property Caption() As String
-            Get
-                Return mCaption
-            End Get
-        End Property
 
         Public ReadOnly Property Width() As Integer
             Get
@@ -120,12 +104,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public ReadOnly Property Shortcut() As KeyShortcut
             Get
                 Return mShortcut
-            End Get
-        End Property
-
-        Public ReadOnly Property ToolTip() As String
-            Get
-                Return mToolTip
             End Get
         End Property
 
@@ -234,15 +212,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class InvalidValueExceptionEventArgs
         Inherits EventArgs
-
-        Public Sub New(ByVal errorText As String, ByVal value As Object)
-            Me.ErrorText = errorText
-            Me.Value = value
-        End Sub
-
-        Public Property ErrorText As String
-        Public Property Value As Object
-        Public Property ExceptionMode As ExceptionMode = ExceptionMode.DisplayError
     End Class
 
     Public Delegate Sub ItemCheckEventHandler(ByVal sender As Object, ByVal e As ItemCheckEventArgs)
@@ -250,26 +219,6 @@ Namespace DevExpress.XtraEditors.Controls
     ''' <summary>Raised after an item's check state has changed.</summary>
     Public Class ItemCheckEventArgs
         Inherits EventArgs
-
-        Private ReadOnly mIndex As Integer
-        Private ReadOnly mState As CheckState
-
-        Public Sub New(ByVal index As Integer, ByVal state As CheckState)
-            mIndex = index
-            mState = state
-        End Sub
-
-        Public ReadOnly Property Index() As Integer
-            Get
-                Return mIndex
-            End Get
-        End Property
-
-        Public ReadOnly Property State() As CheckState
-            Get
-                Return mState
-            End Get
-        End Property
     End Class
 
     Public Class ListBoxItem
@@ -284,26 +233,13 @@ Namespace DevExpress.XtraEditors.Controls
         End Function
     End Class
 
-    ''' <summary>An entry of a CheckedListBoxControl: a value with an optional description.</summary>
+    ''' <summary>An entry of a CheckedListBoxControl.</summary>
     Public Class CheckedListBoxItem
         Inherits ListBoxItem
 
         Public Sub New(ByVal value As Object)
             MyBase.New(value)
         End Sub
-
-        Public Sub New(ByVal value As Object, ByVal checkState As CheckState)
-            MyBase.New(value)
-            Me.CheckState = checkState
-        End Sub
-
-        Public Property Description As String = ""
-        Public Property CheckState As CheckState
-
-        Public Overrides Function ToString() As String
-            If Description <> "" Then Return Description
-            Return MyBase.ToString()
-        End Function
     End Class
 
 End Namespace
@@ -489,7 +425,6 @@ Namespace DevExpress.XtraEditors.Repository
         Private mButtonsStyle As BorderStyles = BorderStyles.Default
         Private mTextEditStyle As TextEditStyles = TextEditStyles.Standard
         Public Event ButtonClick As ButtonPressedEventHandler
-        Public Event ButtonPressed As ButtonPressedEventHandler
 
         Public Sub New()
             AddHandler mButtons.Changed, Sub(s, e) OnPropertiesChanged()
@@ -520,10 +455,6 @@ Namespace DevExpress.XtraEditors.Repository
                 OnPropertiesChanged()
             End Set
         End Property
-
-        Friend Sub RaiseButtonPressed(ByVal editor As Object, ByVal button As EditorButton)
-            RaiseEvent ButtonPressed(editor, New ButtonPressedEventArgs(button))
-        End Sub
 
         Friend Sub RaiseButtonClick(ByVal editor As Object, ByVal button As EditorButton)
             RaiseEvent ButtonClick(editor, New ButtonPressedEventArgs(button))

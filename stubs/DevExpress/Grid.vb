@@ -95,11 +95,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         Inherits EventArgs
 
         Private ReadOnly mRowHandle As Integer
-        Private ReadOnly mRow As Object
 
-        Public Sub New(ByVal rowHandle As Integer, ByVal row As Object)
+        Public Sub New(ByVal rowHandle As Integer)
             mRowHandle = rowHandle
-            mRow = row
         End Sub
 
         Public ReadOnly Property RowHandle() As Integer
@@ -107,23 +105,16 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Return mRowHandle
             End Get
         End Property
-
-        Public ReadOnly Property Row() As Object
-            Get
-                Return mRow
-            End Get
-        End Property
     End Class
 
     Public Class ValidateRowEventArgs
         Inherits RowObjectEventArgs
 
-        Public Sub New(ByVal rowHandle As Integer, ByVal row As Object)
-            MyBase.New(rowHandle, row)
+        Public Sub New(ByVal rowHandle As Integer)
+            MyBase.New(rowHandle)
         End Sub
 
         Public Property Valid As Boolean = True
-        Public Property ErrorText As String = "Invalid row"
     End Class
 
     Public Delegate Sub InvalidRowExceptionEventHandler(ByVal sender As Object, ByVal e As InvalidRowExceptionEventArgs)
@@ -131,13 +122,10 @@ Namespace DevExpress.XtraGrid.Views.Base
     Public Class InvalidRowExceptionEventArgs
         Inherits RowObjectEventArgs
 
-        Public Sub New(ByVal rowHandle As Integer, ByVal row As Object, ByVal errorText As String)
-            MyBase.New(rowHandle, row)
-            Me.ErrorText = errorText
+        Public Sub New(ByVal rowHandle As Integer)
+            MyBase.New(rowHandle)
         End Sub
 
-        Public Property ErrorText As String
-        Public Property WindowCaption As String = "Error"
         Public Property ExceptionMode As ExceptionMode = ExceptionMode.DisplayError
     End Class
 
@@ -1105,7 +1093,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub mGrid_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mGrid.SelectionChanged
             If mSyncing Then Return
-            RaiseEvent SelectionChanged(Me, New DevExpress.Data.SelectionChangedEventArgs(CollectionChangeAction.Refresh, GridControl.InvalidRowHandle))
+            RaiseEvent SelectionChanged(Me, New DevExpress.Data.SelectionChangedEventArgs)
         End Sub
 
 #End Region
@@ -1198,24 +1186,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>Raises ValidateRow for a row and, when it is rejected, InvalidRowException; returns whether it may be committed.</summary>
         Private Function CheckRow(ByVal rowIndex As Integer) As Boolean
             Dim handle As Integer = HandleOf(rowIndex)
-            Dim item As Object = mGrid.Rows(rowIndex).DataBoundItem
-            Dim v As New ValidateRowEventArgs(handle, item)
+            Dim v As New ValidateRowEventArgs(handle)
             RaiseEvent ValidateRow(Me, v)
             If v.Valid Then Return True
-            Dim x As New InvalidRowExceptionEventArgs(handle, item, v.ErrorText)
+            Dim x As New InvalidRowExceptionEventArgs(handle)
             RaiseEvent InvalidRowException(Me, x)
-            Select Case x.ExceptionMode
-                Case ExceptionMode.DisplayError
-                    If MessageBox.Show(mGrid.FindForm(), x.ErrorText & Environment.NewLine & "Do you want to correct the value?", x.WindowCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Error) = DialogResult.No Then
-                        CancelUpdateCurrentRow()
-                        Return True
-                    End If
-                Case ExceptionMode.ThrowException
-                    Throw New InvalidOperationException(x.ErrorText)
-                Case ExceptionMode.Ignore
+            If x.ExceptionMode = ExceptionMode.DisplayError Then
+                If MessageBox.Show(mGrid.FindForm(), "Invalid row" & Environment.NewLine & "Do you want to correct the value?", "Error", MessageBoxButtons.YesNo, MessageBoxIcon.Error) = DialogResult.No Then
                     CancelUpdateCurrentRow()
                     Return True
-            End Select
+                End If
+            End If
             Return False
         End Function
 
@@ -1350,7 +1331,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Not mHookedEditors.TryGetValue(tb, strip) Then
                 AddHandler tb.KeyDown, AddressOf Editor_KeyDown
                 AddHandler tb.KeyPress, AddressOf Editor_KeyPress
-                strip = New EditorButtonStrip(tb, AddressOf EditorButtonPressed, AddressOf EditorButtonClick)
+                strip = New EditorButtonStrip(tb, Nothing, AddressOf EditorButtonClick)
                 mHookedEditors(tb) = strip
             End If
             strip.Clear()
@@ -1359,11 +1340,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If te IsNot Nothing AndAlso te.MaxLength > 0 Then tb.MaxLength = te.MaxLength Else tb.MaxLength = 32767
             Dim be As RepositoryItemButtonEdit = TryCast(item, RepositoryItemButtonEdit)
             If be IsNot Nothing Then strip.Build(be.Buttons)
-        End Sub
-
-        Private Sub EditorButtonPressed(ByVal button As EditorButton)
-            Dim be As RepositoryItemButtonEdit = TryCast(EditorOf(mGrid.CurrentCell), RepositoryItemButtonEdit)
-            If be IsNot Nothing Then be.RaiseButtonPressed(mGrid.EditingControl, button)
         End Sub
 
         ''' <summary>The first button of a popup editor opens its drop-down; the others raise ButtonClick.</summary>
@@ -1571,16 +1547,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If GridControl IsNot Nothing AndAlso GridControl.MainView Is Me Then GridControl.HideDetail()
         End Sub
 
-        Public Sub SaveLayoutToStream(ByVal stream As IO.Stream)
-            GridLayout.Save(Me, stream, mOptionsLayout)
-        End Sub
-
         Public Sub SaveLayoutToStream(ByVal stream As IO.Stream, ByVal options As OptionsLayoutGrid)
             GridLayout.Save(Me, stream, If(options, mOptionsLayout))
-        End Sub
-
-        Public Sub RestoreLayoutFromStream(ByVal stream As IO.Stream)
-            GridLayout.Restore(Me, stream, mOptionsLayout)
         End Sub
 
         Public Sub RestoreLayoutFromStream(ByVal stream As IO.Stream, ByVal options As OptionsLayoutGrid)

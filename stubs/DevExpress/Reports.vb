@@ -44,31 +44,21 @@ Namespace DevExpress.XtraReports.UI
 
     Public Class StyleUsing
         Public Property UseFont As Boolean = True
-        Public Property UseBackColor As Boolean = True
-        Public Property UseForeColor As Boolean = True
     End Class
 
     ''' <summary>A report control property bound to a column of the report's data.</summary>
     Public Class XRBinding
         Private ReadOnly mPropertyName As String
-        Private ReadOnly mDataSource As Object
         Private ReadOnly mDataMember As String
 
         Public Sub New(ByVal propertyName As String, ByVal dataSource As Object, ByVal dataMember As String)
             mPropertyName = propertyName
-            mDataSource = dataSource
             mDataMember = dataMember
         End Sub
 
         Public ReadOnly Property PropertyName() As String
             Get
                 Return mPropertyName
-            End Get
-        End Property
-
-        Public ReadOnly Property DataMember() As String
-            Get
-                Return mDataMember
             End Get
         End Property
 

@@ -168,12 +168,6 @@ Namespace DevExpress.XtraTabbedMdi
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal index As Integer) As XtraMdiTabPage
-            Get
-                Return List(index)
-            End Get
-        End Property
-
         Default Public ReadOnly Property Item(ByVal child As Form) As XtraMdiTabPage
             Get
                 Return List.FirstOrDefault(Function(p) p.MdiChild Is child)

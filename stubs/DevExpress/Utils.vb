@@ -263,26 +263,6 @@ Namespace DevExpress.Data
 
     Public Class SelectionChangedEventArgs
         Inherits EventArgs
-
-        Private ReadOnly mAction As CollectionChangeAction
-        Private ReadOnly mControllerRow As Integer
-
-        Public Sub New(ByVal action As CollectionChangeAction, ByVal controllerRow As Integer)
-            mAction = action
-            mControllerRow = controllerRow
-        End Sub
-
-        Public ReadOnly Property Action() As CollectionChangeAction
-            Get
-                Return mAction
-            End Get
-        End Property
-
-        Public ReadOnly Property ControllerRow() As Integer
-            Get
-                Return mControllerRow
-            End Get
-        End Property
     End Class
 
 End Namespace

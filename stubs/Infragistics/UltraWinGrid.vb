@@ -87,12 +87,6 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Class InitializeLayoutEventArgs
         Inherits EventArgs
-
-        Public Sub New(layout As UltraGridLayout)
-            Me.Layout = layout
-        End Sub
-
-        Public ReadOnly Property Layout As UltraGridLayout
     End Class
 
 #End Region
@@ -101,10 +95,7 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Class ColScrollRegion
         Public Sub New(width As Integer)
-            Me.Width = width
         End Sub
-
-        Public Property Width As Integer
     End Class
 
     ''' <summary>Grid-wide behaviour; the grid applies it at EndInit and when it is bound.</summary>
@@ -158,13 +149,11 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Class UltraGridBand
         Public Sub New(key As String, parentIndex As Integer)
-            Me.Key = key
             Columns = New ColumnsCollection(Me)
             Summaries = New SummarySettingsCollection(Me)
         End Sub
 
         Friend Property Grid As UltraGrid
-        Public ReadOnly Property Key As String
         Public ReadOnly Property Columns As ColumnsCollection
         Public ReadOnly Property Summaries As SummarySettingsCollection
         Public Property ColHeadersVisible As Boolean = True
@@ -294,7 +283,7 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         Public Function Add(key As String, summaryType As SummaryType, sourceColumn As UltraGridColumn, summaryPosition As SummaryPosition) As SummarySettings
-            Dim s As New SummarySettings(mBand, key, summaryType, sourceColumn, summaryPosition)
+            Dim s As New SummarySettings(mBand, sourceColumn, summaryPosition)
             mList.Add(s)
             If mBand.Grid IsNot Nothing Then mBand.Grid.RefreshFooter()
             Return s
@@ -323,16 +312,12 @@ Namespace Infragistics.Win.UltraWinGrid
         Private ReadOnly mBand As UltraGridBand
         Private mDisplayFormat As String = "Sum = {0}"
 
-        Friend Sub New(band As UltraGridBand, key As String, summaryType As SummaryType, sourceColumn As UltraGridColumn, summaryPosition As SummaryPosition)
+        Friend Sub New(band As UltraGridBand, sourceColumn As UltraGridColumn, summaryPosition As SummaryPosition)
             mBand = band
-            Me.Key = key
-            Me.SummaryType = summaryType
             Me.SourceColumn = sourceColumn
             Me.SummaryPosition = summaryPosition
         End Sub
 
-        Public ReadOnly Property Key As String
-        Public ReadOnly Property SummaryType As SummaryType
         Public ReadOnly Property SourceColumn As UltraGridColumn
         Public ReadOnly Property SummaryPosition As SummaryPosition
 
@@ -601,7 +586,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     Next
                 End If
                 ApplyLayout()
-                RaiseEvent InitializeLayout(Me, New InitializeLayoutEventArgs(DisplayLayout))
+                RaiseEvent InitializeLayout(Me, New InitializeLayoutEventArgs)
             End Set
         End Property
 
