@@ -216,10 +216,10 @@ Namespace SqlServerStandIn
         End Sub
 
         ''' <summary>The columns of a table as the database has them now (for the rewrites that need them).</summary>
-        Friend Function ColumnsOf(table As String, transaction As MySqlTransaction, Optional via As MySqlConnection = Nothing) As List(Of ColumnInfo)
+        Friend Function ColumnsOf(table As String, transaction As MySqlTransaction, via As MySqlConnection) As List(Of ColumnInfo)
             Dim result As New List(Of ColumnInfo)
             Using cmd As New MySqlCommand("SELECT COLUMN_NAME, COLUMN_DEFAULT, EXTRA FROM information_schema.COLUMNS " &
-                                          "WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t ORDER BY ORDINAL_POSITION", If(via, Inner), transaction)
+                                          "WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t ORDER BY ORDINAL_POSITION", via, transaction)
                 cmd.Parameters.AddWithValue("@t", table)
                 Using r = cmd.ExecuteReader()
                     While r.Read()

@@ -161,12 +161,11 @@ Namespace SqlServerStandIn
             Dim open = NextSig(head, i + 1)
             Dim close = CloseOf(head, open)
             Dim cond = Join(head, open + 1, close)
-            Dim condToks = Tokenize(cond)
             ' IF NOT EXISTS (SELECT * FROM sys.indexes …) CREATE INDEX / sys.sql_logins … CREATE LOGIN: MariaDB says
             ' IF NOT EXISTS in the CREATE itself.
             Dim sysView = ""
-            For j = 0 To condToks.Count - 3
-                If condToks(j).IsName("sys") AndAlso condToks(j + 1).IsSymbol(".") Then sysView = condToks(j + 2).Name.ToLowerInvariant
+            For j = open + 1 To close - 3
+                If head(j).IsName("sys") AndAlso head(j + 1).IsSymbol(".") Then sysView = head(j + 2).Name.ToLowerInvariant
             Next
             If negate AndAlso sysView = "indexes" AndAlso FirstWord(body) = "CREATE" Then
                 Dim r = Tokenize(RewriteStatement(body))
@@ -414,9 +413,8 @@ Namespace SqlServerStandIn
                     If size = "" OrElse isMax Then Return "CHAR"
                     Return "CHAR(" & size & ")"
                 Case "bigint", "smallint", "tinyint", "bit" : Return "SIGNED"
-                Case "datetime", "smalldatetime", "datetime2"
-                    If m.Groups(1).Value.Equals("datetime", StringComparison.OrdinalIgnoreCase) Then Return "DATETIME(3)"
-                    Return "DATETIME"
+                Case "datetime" : Return "DATETIME(3)"
+                Case "smalldatetime", "datetime2" : Return "DATETIME"
                 Case "float" : Return "DOUBLE"
                 Case "real" : Return "FLOAT"
                 Case "uniqueidentifier" : Return "CHAR(36)"
@@ -739,7 +737,6 @@ Namespace SqlServerStandIn
             Select Case values(0).ToLowerInvariant
                 Case "db_datareader" : rights = "SELECT"
                 Case "db_datawriter" : rights = "INSERT, UPDATE, DELETE"
-                Case "db_owner" : rights = "ALL PRIVILEGES"
                 Case Else : Return ""
             End Select
             Return "GRANT " & rights & " ON `" & mDatabase.ToLowerInvariant.Replace("`", "``") & "`.* TO " & Account(values(1))
@@ -865,7 +862,8 @@ Namespace SqlServerStandIn
             Return col
         End Function
 
-        ' CONSTRAINT [PK_x] PRIMARY KEY CLUSTERED (…) WITH (…) ON [PRIMARY] → CONSTRAINT [PK_x] PRIMARY KEY (…)
+        ' CONSTRAINT [PK_x] PRIMARY KEY CLUSTERED (…) WITH (…) ON [PRIMARY] → CONSTRAINT [PK_x] PRIMARY KEY (…), and
+        ' CREATE [UNIQUE] [NON]CLUSTERED INDEX x ON t (…) INCLUDE (…) WITH (…) ON [PRIMARY] → CREATE INDEX x ON t (…)
         Private Function TableConstraint(toks As List(Of Token), s As Integer, e As Integer) As String
             Dim sb As New StringBuilder
             Dim j = s
@@ -873,15 +871,11 @@ Namespace SqlServerStandIn
             While j < e
                 Dim t = toks(j)
                 If t.IsWord("CLUSTERED", "NONCLUSTERED") Then
-                    j += 1
+                    j = NextSig(toks, j + 1, e)
                     Continue While
                 End If
-                If closedList AndAlso t.IsWord("WITH") Then
-                    Dim n = NextSig(toks, j + 1, e)
-                    j = If(n < e AndAlso toks(n).IsSymbol("("), CloseOf(toks, n) + 1, j + 1)
-                    Continue While
-                End If
-                If closedList AndAlso t.IsWord("ON") Then Exit While
+                ' INCLUDE (…), WITH (…) and ON [PRIMARY] after the column list have no MariaDB meaning.
+                If closedList AndAlso t.IsWord("ON", "WITH", "INCLUDE") Then Exit While
                 If t.IsSymbol("(") AndAlso Not closedList Then
                     Dim c = CloseOf(toks, j)
                     sb.Append(Join(toks, j, c + 1))
@@ -916,34 +910,7 @@ Namespace SqlServerStandIn
             Dim i = NextSig(toks, NextSig(toks, 0) + 1)
             If i >= toks.Count Then Return sql
             If toks(i).IsWord("TABLE") Then Return CreateTable(toks, i)
-            ' CREATE [UNIQUE] [NON]CLUSTERED INDEX x ON t (…) INCLUDE (…) WITH (…) ON [PRIMARY]
-            Dim sb As New StringBuilder
-            Dim listDone = False
-            Dim j = 0
-            While j < toks.Count
-                Dim t = toks(j)
-                If t.IsWord("CLUSTERED", "NONCLUSTERED") Then
-                    j = NextSig(toks, j + 1)
-                    Continue While
-                End If
-                If t.IsSymbol("(") Then
-                    Dim c = CloseOf(toks, j)
-                    sb.Append(Join(toks, j, c + 1))
-                    j = c + 1
-                    If listDone Then Continue While
-                    listDone = True
-                    Dim n = NextSig(toks, j)
-                    If n < toks.Count AndAlso toks(n).IsWord("INCLUDE", "WITH") Then
-                        ' INCLUDE (…), WITH (…) and ON [PRIMARY] have no MariaDB meaning.
-                        Return sb.ToString
-                    End If
-                    Continue While
-                End If
-                If listDone AndAlso t.IsWord("ON", "WITH", "INCLUDE") Then Exit While
-                sb.Append(t.Text)
-                j += 1
-            End While
-            Return sb.ToString.TrimEnd
+            Return TableConstraint(toks, 0, toks.Count)
         End Function
 
         Private Function CreateTable(toks As List(Of Token), tableWord As Integer) As String
@@ -1038,13 +1005,8 @@ Namespace SqlServerStandIn
                     If toks(rest).IsWord("CONSTRAINT") Then
                         Dim n = NextSig(toks, rest + 1)
                         Dim name = toks(n).Name
-                        If name.StartsWith("PK", StringComparison.OrdinalIgnoreCase) Then
-                            actions.Add("DROP PRIMARY KEY")
-                        ElseIf name.StartsWith("DF_" & table & "_", StringComparison.OrdinalIgnoreCase) Then
-                            actions.Add("ALTER COLUMN " & name.Substring(4 + table.Length) & " DROP DEFAULT")
-                        Else
-                            Return sql
-                        End If
+                        If Not name.StartsWith("PK", StringComparison.OrdinalIgnoreCase) Then Return sql
+                        actions.Add("DROP PRIMARY KEY")
                     Else
                         Dim from = If(toks(rest).IsWord("COLUMN"), NextSig(toks, rest + 1), rest)
                         For Each r In TopLevelItems(toks, from, toks.Count)
