@@ -93,8 +93,6 @@ Namespace Jobs
         ''' A complete application stored as the licence editor stores it.
         ''' </summary>
         Private Shared Function SavedLicense(ByVal groomLast As String, ByVal brideLast As String) As MarriageLicense
-            EventManager.CurrentUser = New MarriageLicenseModule.BrateNoUser(modMain.CurrentUser.UserName, modMain.CurrentUser.UserID, modMain.CurrentUser.FullName,
-                                                                              modMain.CurrentUser.CurrentDept, modMain.CurrentUser.CurrentDeptID, modMain.CurrentUser.CashDrawerID)
             Dim license As MarriageLicense = MarriageDataFactory.NewLicense()
             license.MarriageDate = Today.AddDays(10)
             With license.PartyToLicense(MarriagePartyType.Groom)
@@ -121,7 +119,7 @@ Namespace Jobs
         <Fact>
         Public Sub LicenseListShowsTheChosenLicensesAndOpensOneFoundByNumber()
             Using db = TestDatabase.Create("Jobs_marriage_list")
-                Assert.True(db.LogIn())
+                SignInMarriage(db)
                 Dim first = SavedLicense("Smith", "Jones")
                 Dim second = SavedLicense("Miller", "Baker")
                 Dim f = OpenMainWindow()
@@ -192,7 +190,7 @@ Namespace Jobs
             Dim layoutFile As String = Path.Combine(Path.GetTempPath(), "brateno-license-" & Guid.NewGuid.ToString("N") & ".license")
             Dim noPrinter As DialogAnswer = Nothing
             Using db = TestDatabase.Create("Jobs_marriage_print")
-                Assert.True(db.LogIn())
+                SignInMarriage(db)
                 Dim license = SavedLicense("Smith", "Jones")
                 ' What the layout designer saves for the licence layout.
                 Dim layout As New CustomLayouts.MarriageLayout
@@ -240,7 +238,7 @@ Namespace Jobs
             Dim folder As String = Path.Combine(Path.GetTempPath(), "brateno-state-" & Guid.NewGuid().ToString("N"))
             Using db = TestDatabase.Create("Jobs_marriage_export")
                 db.AddUser("clerk", "", "ml_export_group")
-                Assert.True(db.LogIn("clerk"))
+                SignInMarriage(db, "clerk")
                 Dim port As Integer = FreePort()
                 ' What the export set-up (frmMarriageFTPSetup) stores.
                 modMain.SetOption("license_export_type", "1")

@@ -205,22 +205,30 @@ Namespace Jobs
             End Using
         End Sub
 
-        ' The connect screen's Browse (frmConnect): the servers that answer and their databases.
+        ' J002: the connect screen's Browse lists the servers that answer and their databases; the database
+        ' chosen fills the screen's server and database.
         <Fact>
         Public Sub ServerBrowserListsTheLocalServersDatabases()
             Using db = TestDatabase.Create("Jobs_browse_servers")
-                Dim f As New frmBrowseForDBServer
+                Dim f As New frmConnect
                 f.Show()
-                WaitFor(Function() f.tvwServers.Nodes.Count > 0, 15)
-                Dim server = f.tvwServers.Nodes(0)
-                server.Expand()
-                WaitFor(Function() f.tvwServers.Enabled AndAlso server.Nodes.Cast(Of TreeNode).Any(Function(n) n.Text = db.Name), 15)
-
-                f.tvwServers.SelectedNode = server.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = db.Name)
-                Assert.True(f.btnSelect.Enabled)
-                f.btnSelect.PerformClick()
-                Assert.Equal(server.Text, f.SelectedServer)
-                Assert.Equal(db.Name, f.SelectedDatabase)
+                Dim server As String = Nothing
+                Using answers As New Dialogs
+                    answers.Answer(Of frmBrowseForDBServer)(Sub(b)
+                                                                Assert.True(WaitFor(Function() b.tvwServers.Nodes.Count > 0, 15))
+                                                                Dim node = b.tvwServers.Nodes(0)
+                                                                server = node.Text
+                                                                node.Expand()
+                                                                Assert.True(WaitFor(Function() b.tvwServers.Enabled AndAlso node.Nodes.Cast(Of TreeNode).Any(Function(n) n.Text = db.Name), 15))
+                                                                b.tvwServers.SelectedNode = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = db.Name)
+                                                                Assert.True(b.btnSelect.Enabled)
+                                                                b.btnSelect.PerformClick()
+                                                            End Sub)
+                    f.btnBrowse.PerformClick()
+                    answers.AllAnswered()
+                End Using
+                Assert.Equal(server, f.txtServer.Text)
+                Assert.Equal(db.Name, f.txtDatabase.Text)
                 f.Dispose()
             End Using
         End Sub
@@ -269,12 +277,7 @@ Namespace Jobs
                 Directory.CreateDirectory(first)
                 Directory.CreateDirectory(second)
 
-                Dim f As New frmMain
-                f.fSplash = New frmSplash
-                GetType(frmMain).GetField("bLoggedIn", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, True)
-                modMain.MainForm = f
-                f.Show()
-                Application.DoEvents()
+                Dim f = OpenMainWindow()
                 Try
                     Answering(Sub() f.tbbNDRINExport.PerformClick(), Sub(d) ChooseFolder(d, first))
                     Assert.Equal({"2024-000040.xml", "2024-000041.xml"}, Directory.GetFiles(first, "*.xml").Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n).ToArray)
@@ -284,8 +287,7 @@ Namespace Jobs
                     Answering(Sub() f.tbbNDRINExport.PerformClick(), Sub(d) ChooseFolder(d, second))
                     Assert.Equal({"2024-000040.xml"}, Directory.GetFiles(second, "*.xml").Select(Function(p) Path.GetFileName(p)).ToArray)
                 Finally
-                    f.Dispose()
-                    modMain.MainForm = Nothing
+                    CloseMainWindow(f)
                 End Try
             End Using
         End Sub
@@ -514,9 +516,7 @@ Namespace Jobs
         <Fact>
         Public Sub TorrensReportDefinitionIsSavedAndOpenedAgain()
             Using db = TestDatabase.Create("Jobs_torrens_designer")
-                Assert.True(db.LogIn())
-                Dim current As cUser = modMain.CurrentUser
-                AutoTorrensModule.Domain.EventManager.CurrentUser = New AutoTorrensModule.Domain.BrateNoUser(current.UserName, current.UserID, current.FullName, current.CurrentDept, current.CurrentDeptID, current.CashDrawerID)
+                SignInTorrens(db)
                 modMain.MainForm = Nothing
 
                 Dim designer As frmReportDesigner = OpenTorrensDesigner()
@@ -557,9 +557,7 @@ Namespace Jobs
         <Fact>
         Public Sub MarriageReportDefinitionKeepsItsNameAndLayoutFile()
             Using db = TestDatabase.Create("Jobs_marriage_reports")
-                Assert.True(db.LogIn())
-                Dim current As cUser = modMain.CurrentUser
-                MarriageLicenseModule.Domain.EventManager.CurrentUser = New MarriageLicenseModule.BrateNoUser(current.UserName, current.UserID, current.FullName, current.CurrentDept, current.CurrentDeptID, current.CashDrawerID)
+                SignInMarriage(db)
                 Dim f As New frmMarriageReportDefinition
                 f.Show()
                 f.lstReports.SelectedIndex = 0
