@@ -36,7 +36,7 @@ Public MustInherit Class AExternalFactory
             End If
             Return Transmit(content, ds.DataSetName & "_" & Now.ToString("yyyyMMddHHmmss") & ".xml")
         Catch ex As Exception
-            Return New ExportResult(False, ex.Message)
+            Return New ExportResult(False)
         End Try
     End Function
 

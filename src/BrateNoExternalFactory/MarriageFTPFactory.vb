@@ -17,7 +17,7 @@ Public Class MarriageFTPFactory
 
     Protected Overrides Function Transmit(ByVal content As String, ByVal fileName As String) As AExportResult
         Dim address As String = GetOption("license_export_address").Trim()
-        If address = "" Then Return New ExportResult(False, "No FTP address is set for the marriage licence export.")
+        If address = "" Then Return New ExportResult(False)
         If Not address.StartsWith("ftp://", StringComparison.OrdinalIgnoreCase) Then address = "ftp://" & address
 
         Dim target As String = address.TrimEnd("/"c) & "/"
@@ -36,7 +36,7 @@ Public Class MarriageFTPFactory
             stream.Write(bytes, 0, bytes.Length)
         End Using
         Using response As FtpWebResponse = CType(request.GetResponse(), FtpWebResponse)
-            Return New ExportResult(True, "Uploaded " & target & ": " & response.StatusDescription)
+            Return New ExportResult(True)
         End Using
     End Function
 

@@ -19,7 +19,7 @@ Public Class MarriageServiceFactory
     End Sub
 
     Protected Overrides Function Transmit(ByVal content As String, ByVal fileName As String) As AExportResult
-        If String.IsNullOrEmpty(_endpoint) Then Return New ExportResult(False, "No service address is set for the marriage licence export.")
+        If String.IsNullOrEmpty(_endpoint) Then Return New ExportResult(False)
 
         Dim request As HttpWebRequest = CType(WebRequest.Create(_endpoint), HttpWebRequest)
         request.Method = "POST"
@@ -35,7 +35,7 @@ Public Class MarriageServiceFactory
         End Using
         ' A status outside 2xx throws a WebException, which Send turns into an unsuccessful result.
         Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
-            Return New ExportResult(True, "Sent " & fileName & " to " & _endpoint & ": " & CInt(response.StatusCode) & " " & response.StatusDescription)
+            Return New ExportResult(True)
         End Using
     End Function
 

@@ -23,19 +23,14 @@ End Enum
 Public MustInherit Class AExportResult
 
     Public Property Successful As Boolean
-    ''' <summary>
-    ''' What was sent where, or why it failed.
-    ''' </summary>
-    Public Property Message As String
 
 End Class
 
 Public Class ExportResult
     Inherits AExportResult
 
-    Public Sub New(ByVal successful As Boolean, ByVal message As String)
+    Public Sub New(ByVal successful As Boolean)
         Me.Successful = successful
-        Me.Message = message
     End Sub
 
 End Class

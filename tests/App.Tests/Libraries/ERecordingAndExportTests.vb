@@ -64,7 +64,7 @@ Namespace Libraries
                     state.Start("127.0.0.1", port)
                     Dim result = ExternalExportProxy.SendMarriageLicense(license)
 
-                    Assert.True(result.Successful, result.Message)
+                    Assert.True(result.Successful)
                     Dim received As String = File.ReadAllText(state.Received.Single())
                     Assert.Contains("<Number>ML-2024-0042</Number>", received)
                     Assert.Contains("<LastName>DOE</LastName>", received)
