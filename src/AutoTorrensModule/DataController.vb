@@ -60,7 +60,7 @@ Namespace AutoTorrensModule
         ''' </summary>
         Public Class OptionData
 
-            Public Function GetValue(ByVal key As String) As String
+            Private Function GetValue(ByVal key As String) As String
                 Using session As DataSession = OpenSession()
                     Return session.GetOption(key)
                 End Using

@@ -162,12 +162,6 @@ Namespace DevExpress.XtraTabbedMdi
 
         Friend ReadOnly List As New List(Of XtraMdiTabPage)
 
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-
         Default Public ReadOnly Property Item(ByVal child As Form) As XtraMdiTabPage
             Get
                 Return List.FirstOrDefault(Function(p) p.MdiChild Is child)

@@ -526,7 +526,7 @@ Namespace Jobs
 
                     Assert.False(options.Visible)
                     Dim stored = AutoTorrensModule.DataController.Options
-                    Assert.Equal("100", stored.GetValue("torrens_nextnumber"))
+                    Assert.Equal("100", modMain.GetOption("torrens_nextnumber"))
                     Assert.Equal("County Auditor", stored.DefaultGrantorName())
                     Assert.Equal(instrument, stored.GetRecordingInstrument())
                     Assert.Equal(1, stored.GetRecordingDepartment())

@@ -185,7 +185,7 @@ Namespace Jobs
                     Dim second As New Form With {.Text = "Second", .MdiParent = f}
                     second.Show()
                     Application.DoEvents()
-                    Assert.Equal(3, f.TabbedMdiManager.Pages.Count)
+                    Assert.Equal(3, f.TabbedMdiManager.Pages.Cast(Of DevExpress.XtraTabbedMdi.XtraMdiTabPage).Count)
 
                     Assert.Same(second, f.TabbedMdiManager.SelectedPage.MdiChild)
                     f.tsbMDICloseAllButThis.PerformClick()
