@@ -146,22 +146,10 @@ Namespace Atalasoft.Annotate
 
     Public Class AnnotationEventArgs
         Inherits EventArgs
-
-        Friend Sub New(annotation As UI.AnnotationUI)
-            Me.Annotation = annotation
-        End Sub
-
-        Public ReadOnly Property Annotation As UI.AnnotationUI
     End Class
 
     Public Class AnnotationLocationChangedEventArgs
         Inherits EventArgs
-
-        Friend Sub New(location As PointF)
-            NewLocation = location
-        End Sub
-
-        Public ReadOnly Property NewLocation As PointF
     End Class
 
     Public Class AnnotationPropertyChangingEventArgs
@@ -178,18 +166,11 @@ Namespace Atalasoft.Annotate
     End Class
 
     ''' <summary>
-    ''' A straight line and the pen that draws it.
+    ''' A straight line and the pen that draws it (only handed to the WPF stand-in, which draws nothing).
     ''' </summary>
     Public Class LineData
         Public Sub New(pen As AnnotationPen, startPoint As PointF, endPoint As PointF)
-            Me.Pen = pen
-            Me.StartPoint = startPoint
-            Me.EndPoint = endPoint
         End Sub
-
-        Public Property Pen As AnnotationPen
-        Public Property StartPoint As PointF
-        Public Property EndPoint As PointF
     End Class
 
     Public Class PolygonData
@@ -197,15 +178,11 @@ Namespace Atalasoft.Annotate
     End Class
 
     ''' <summary>
-    ''' The picture of an image stamp.
+    ''' The picture of an image stamp (only handed to the WPF stand-in, which draws nothing).
     ''' </summary>
     Public Class AnnotationImage
-
         Public Sub New(image As System.Drawing.Image)
-            Me.Image = image
         End Sub
-
-        Public ReadOnly Property Image As System.Drawing.Image
     End Class
 
 End Namespace

@@ -19,7 +19,6 @@ Namespace Atalasoft.Imaging
     Public Enum ResolutionUnit
         Undefined = 0
         DotsPerInch = 1
-        DotsPerCentimeter = 2
     End Enum
 
     Public Structure Dpi
@@ -58,13 +57,11 @@ Namespace Atalasoft.Imaging
         ''' Reads page <paramref name="frame"/> (zero-based) of the file.
         ''' </summary>
         Public Sub New(fileName As String, frame As Integer, progress As Object)
-            Using fs As New FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                _bitmap = ImageFile.Load(fs, frame)
-            End Using
+            _bitmap = ImageFile.Load(ImageFile.ReadFile(fileName), frame)
         End Sub
 
         Public Sub New(stream As Stream)
-            _bitmap = ImageFile.Load(stream, 0)
+            _bitmap = ImageFile.Load(ImageFile.ReadAll(stream), 0)
         End Sub
 
         Public Sub New(width As Integer, height As Integer, pixelFormat As PixelFormat)
@@ -102,7 +99,7 @@ Namespace Atalasoft.Imaging
             End Get
             Set(value As Bitmap)
                 If value Is _bitmap Then Return
-                value.SetResolution(_bitmap.HorizontalResolution, _bitmap.VerticalResolution)
+                If _bitmap.HorizontalResolution > 0 Then value.SetResolution(_bitmap.HorizontalResolution, _bitmap.VerticalResolution)
                 _bitmap.Dispose()
                 _bitmap = value
             End Set
@@ -143,8 +140,7 @@ Namespace Atalasoft.Imaging
                 Return New Dpi(_bitmap.HorizontalResolution, _bitmap.VerticalResolution, ResolutionUnit.DotsPerInch)
             End Get
             Set(value As Dpi)
-                Dim f As Double = If(value.Units = ResolutionUnit.DotsPerCentimeter, 2.54, 1.0)
-                _bitmap.SetResolution(CSng(value.X * f), CSng(value.Y * f))
+                _bitmap.SetResolution(CSng(value.X), CSng(value.Y))
             End Set
         End Property
 
@@ -279,6 +275,15 @@ Namespace Atalasoft.Imaging
             Return ms
         End Function
 
+        ''' <summary>
+        ''' The whole file in memory; it may be open for writing elsewhere.
+        ''' </summary>
+        Friend Function ReadFile(fileName As String) As MemoryStream
+            Using fs As New FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                Return ReadAll(fs)
+            End Using
+        End Function
+
         Friend Function IsTiff(ms As MemoryStream) As Boolean
             Dim b As Byte() = ms.GetBuffer()
             If ms.Length < 4 Then Return False
@@ -286,13 +291,24 @@ Namespace Atalasoft.Imaging
                    (b(0) = &H4D AndAlso b(1) = &H4D AndAlso b(2) = 0 AndAlso b(3) = 42)
         End Function
 
-        Friend Function Load(stream As Stream, frame As Integer) As Bitmap
-            Dim ms As MemoryStream = ReadAll(stream)
+        ''' <summary>
+        ''' Page <paramref name="frame"/> of image data read by ReadAll or ReadFile.
+        ''' </summary>
+        Friend Function Load(ms As MemoryStream, frame As Integer) As Bitmap
+            ms.Position = 0
             If IsTiff(ms) Then Return Codec.TiffCodec.ReadPage(ms, frame)
             Using img As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
                 If frame > 0 Then img.SelectActiveFrame(System.Drawing.Imaging.FrameDimension.Page, frame)
                 Return Raster.Copy(img)
             End Using
+        End Function
+
+        ''' <summary>
+        ''' The XMP packet of the first page, or Nothing when the data is no TIFF or has none.
+        ''' </summary>
+        Friend Function ReadXmp(ms As MemoryStream) As Byte()
+            If Not IsTiff(ms) Then Return Nothing
+            Return Codec.TiffCodec.ReadXmp(ms)
         End Function
     End Module
 

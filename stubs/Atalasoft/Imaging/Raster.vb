@@ -103,7 +103,7 @@ Namespace Atalasoft.Imaging
         End Function
 
         ''' <summary>
-        ''' The raw index bytes of an indexed bitmap, row by row with the bitmap's stride.
+        ''' The raw pixel bytes of a bitmap (the index bits of an indexed one), row by row with the bitmap's stride.
         ''' </summary>
         Friend Function IndexBytes(bmp As Bitmap, ByRef stride As Integer) As Byte()
             Dim data As BitmapData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), ImageLockMode.ReadOnly, bmp.PixelFormat)

@@ -45,7 +45,6 @@ Namespace Atalasoft.Twain
 
     Public Enum DocumentFeederOrder
         FirstPageFirst
-        LastPageFirst
     End Enum
 
     Public Enum UnitType
@@ -141,18 +140,14 @@ Namespace Atalasoft.Twain
         Public Sub Acquire()
             Dim files As IEnumerable(Of String) = Directory.GetFiles(_folder).OrderBy(Function(f) f, StringComparer.OrdinalIgnoreCase)
             For Each file As String In files
-                Dim pages As New List(Of Bitmap)
+                Dim pages As List(Of Bitmap)
                 Try
-                    Using fs As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                        Dim ms As MemoryStream = Imaging.ImageFile.ReadAll(fs)
-                        If Imaging.ImageFile.IsTiff(ms) Then
-                            For i As Integer = 0 To Imaging.Codec.TiffCodec.PageCount(ms) - 1
-                                pages.Add(Imaging.Codec.TiffCodec.ReadPage(ms, i))
-                            Next
-                        Else
-                            pages.Add(Imaging.ImageFile.Load(ms, 0))
-                        End If
-                    End Using
+                    Dim ms As MemoryStream = Imaging.ImageFile.ReadFile(file)
+                    If Imaging.ImageFile.IsTiff(ms) Then
+                        pages = Imaging.Codec.TiffCodec.ReadPages(ms)
+                    Else
+                        pages = New List(Of Bitmap) From {Imaging.ImageFile.Load(ms, 0)}
+                    End If
                 Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidDataException OrElse TypeOf ex Is OutOfMemoryException
                     Continue For    ' not an image file
                 End Try

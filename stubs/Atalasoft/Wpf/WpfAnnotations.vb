@@ -67,27 +67,20 @@ Namespace Atalasoft.Annotate.Wpf
         Inherits WpfAnnotationUI
 
         Public Sub New(data As LineData)
-            Me.Data = data
         End Sub
-
-        Public Property Data As LineData
     End Class
 
     Public Class WpfPolygonAnnotation
         Inherits WpfAnnotationUI
 
         Public Sub New(data As PolygonData)
-            Me.Data = data
         End Sub
 
-        Public Property Data As PolygonData
         Public Property Fill As AnnotationBrush
     End Class
 
     Public Class WpfRectangleAnnotation
         Inherits WpfAnnotationUI
-
-        Public Property Fill As AnnotationBrush
     End Class
 
     Public Class WpfEmbeddedImageAnnotation

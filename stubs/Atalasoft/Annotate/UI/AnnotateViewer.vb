@@ -59,9 +59,11 @@ Namespace Atalasoft.Annotate.UI
         ''' <paramref name="loadAnnotations"/> is set (they replace the layers shown).
         ''' </summary>
         Public Sub Open(fileName As String, frame As Integer, loadAnnotations As Boolean)
-            Image = New AtalaImage(fileName, frame, Nothing)
+            ' The file is read once, for the page and for the annotations.
+            Dim ms As IO.MemoryStream = ImageFile.ReadFile(fileName)
+            Image = New AtalaImage(ImageFile.Load(ms, frame))
             If loadAnnotations Then
-                Dim data As Byte() = New Imaging.Metadata.XmpParser().BytesFromImage(fileName)
+                Dim data As Byte() = ImageFile.ReadXmp(ms)
                 If data IsNot Nothing Then
                     _annotations.Layers.Clear()
                     _annotations.Load(data, AnnotationDataFormat.Xmp)
@@ -251,9 +253,9 @@ Namespace Atalasoft.Annotate.UI
                     ' A plain click gives a box of two inches by half an inch.
                     If _drag.Size.Width < 4 OrElse _drag.Size.Height < 4 Then _drag.Size = New SizeF(CSng(Image.Resolution.X * 2), CSng(Image.Resolution.Y / 2))
                 Case DragKind.Move
-                    If _drag.Location <> _dragLocation Then _annotations.RaiseMoved(_drag)
+                    If _drag.Location <> _dragLocation Then _annotations.RaiseMoved()
                 Case DragKind.Resize
-                    If _drag.Size <> _dragSize Then _annotations.RaiseResized(_drag)
+                    If _drag.Size <> _dragSize Then _annotations.RaiseResized()
             End Select
             _dragKind = DragKind.None
             _drag = Nothing

@@ -165,12 +165,12 @@ Namespace Atalasoft.Annotate.UI
             RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
 
-        Friend Sub RaiseMoved(annotation As AnnotationUI)
-            RaiseEvent Moved(Me, New AnnotationEventArgs(annotation))
+        Friend Sub RaiseMoved()
+            RaiseEvent Moved(Me, New AnnotationEventArgs())
         End Sub
 
-        Friend Sub RaiseResized(annotation As AnnotationUI)
-            RaiseEvent Resized(Me, New AnnotationEventArgs(annotation))
+        Friend Sub RaiseResized()
+            RaiseEvent Resized(Me, New AnnotationEventArgs())
         End Sub
     End Class
 

@@ -100,7 +100,7 @@ Namespace Atalasoft.Annotate.UI
         End Sub
 
         Friend Sub RaiseMoving()
-            RaiseEvent Moving(Me, New AnnotationLocationChangedEventArgs(_location))
+            RaiseEvent Moving(Me, New AnnotationLocationChangedEventArgs())
         End Sub
 
         Friend Sub RaiseDoubleClick()

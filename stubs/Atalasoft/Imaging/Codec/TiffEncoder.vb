@@ -11,7 +11,6 @@ Namespace Atalasoft.Imaging.Codec
 
     Public Enum TiffCompression
         [Default] = 0
-        NoCompression = 1
         Group4FaxEncoding = 2
         Group4Fax = 2
         Group3FaxEncoding = 3
@@ -25,7 +24,7 @@ Namespace Atalasoft.Imaging.Codec
 
     ''' <summary>
     ''' Writes an image as a TIFF file. Fax compressions need 1-bit pixels, so other images are reduced to black
-    ''' and white for them; without fax compression a colour or grey image is written as 24-bit RGB.
+    ''' and white for them; without fax compression a colour or grey image is written as 24-bit RGB (LZW).
     ''' </summary>
     Public Class TiffEncoder
         Inherits ImageEncoder
@@ -85,16 +84,6 @@ Namespace Atalasoft.Imaging.Codec
             Return t
         End Function
 
-        Friend Function PageCount(ms As MemoryStream) As Integer
-            ms.Position = 0
-            Dim t As LibTiff = Open(ms, "r")
-            Try
-                Return t.NumberOfDirectories()
-            Finally
-                t.Close()
-            End Try
-        End Function
-
         ''' <summary>
         ''' The XMP packet of the first page, or Nothing.
         ''' </summary>
@@ -110,64 +99,88 @@ Namespace Atalasoft.Imaging.Codec
         End Function
 
         ''' <summary>
-        ''' Page <paramref name="frame"/> (zero-based). Bilevel pages stay 1-bit (palette from the photometric
-        ''' tag); all others are decoded to 24-bit RGB.
+        ''' Page <paramref name="frame"/> (zero-based).
         ''' </summary>
         Friend Function ReadPage(ms As MemoryStream, frame As Integer) As Bitmap
             ms.Position = 0
             Dim t As LibTiff = Open(ms, "r")
             Try
                 If Not t.SetDirectory(CShort(frame)) Then Throw New ArgumentOutOfRangeException(NameOf(frame))
-                Dim w As Integer = t.GetField(TiffTag.IMAGEWIDTH)(0).ToInt()
-                Dim h As Integer = t.GetField(TiffTag.IMAGELENGTH)(0).ToInt()
-                Dim bps As Integer = t.GetFieldDefaulted(TiffTag.BITSPERSAMPLE)(0).ToInt()
-                Dim spp As Integer = t.GetFieldDefaulted(TiffTag.SAMPLESPERPIXEL)(0).ToInt()
-                Dim pf As FieldValue() = t.GetField(TiffTag.PHOTOMETRIC)
-                Dim photo As Photometric = If(pf Is Nothing, Photometric.MINISWHITE, CType(pf(0).ToInt(), Photometric))
-                Dim bmp As Bitmap
-                If bps = 1 AndAlso spp = 1 AndAlso Not t.IsTiled() AndAlso
-                   (photo = Photometric.MINISWHITE OrElse photo = Photometric.MINISBLACK) Then
-                    bmp = New Bitmap(w, h, GdiFormat.Format1bppIndexed)
-                    Dim pal As ColorPalette = bmp.Palette
-                    pal.Entries(0) = If(photo = Photometric.MINISWHITE, Color.White, Color.Black)
-                    pal.Entries(1) = If(photo = Photometric.MINISWHITE, Color.Black, Color.White)
-                    bmp.Palette = pal
-                    Dim stride As Integer
-                    Dim bytes As Byte() = Raster.IndexBytes(bmp, stride)
-                    Dim line(t.ScanlineSize() - 1) As Byte
-                    Dim rowBytes As Integer = Math.Min(line.Length, stride)
-                    For y As Integer = 0 To h - 1
-                        t.ReadScanline(line, y)
-                        Buffer.BlockCopy(line, 0, bytes, y * stride, rowBytes)
-                    Next
-                    Raster.WriteIndexBytes(bmp, bytes)
-                Else
-                    Dim rgba(w * h - 1) As Integer
-                    If Not t.ReadRGBAImageOriented(w, h, rgba, Orientation.TOPLEFT) Then Throw New InvalidDataException("The TIFF page cannot be decoded.")
-                    bmp = New Bitmap(w, h, GdiFormat.Format24bppRgb)
-                    Dim data As BitmapData = bmp.LockBits(New Rectangle(0, 0, w, h), ImageLockMode.WriteOnly, GdiFormat.Format24bppRgb)
-                    Dim row(data.Stride - 1) As Byte
-                    For y As Integer = 0 To h - 1
-                        For x As Integer = 0 To w - 1
-                            Dim p As Integer = rgba(y * w + x)
-                            row(x * 3) = CByte((p >> 16) And &HFF)
-                            row(x * 3 + 1) = CByte((p >> 8) And &HFF)
-                            row(x * 3 + 2) = CByte(p And &HFF)
-                        Next
-                        Runtime.InteropServices.Marshal.Copy(row, 0, data.Scan0 + y * data.Stride, row.Length)
-                    Next
-                    bmp.UnlockBits(data)
-                End If
-                Dim xr As FieldValue() = t.GetField(TiffTag.XRESOLUTION)
-                Dim yr As FieldValue() = t.GetField(TiffTag.YRESOLUTION)
-                If xr IsNot Nothing AndAlso yr IsNot Nothing AndAlso xr(0).ToFloat() > 0 AndAlso yr(0).ToFloat() > 0 Then
-                    Dim f As Single = If(t.GetFieldDefaulted(TiffTag.RESOLUTIONUNIT)(0).ToInt() = ResUnit.CENTIMETER, 2.54F, 1.0F)
-                    bmp.SetResolution(xr(0).ToFloat() * f, yr(0).ToFloat() * f)
-                End If
-                Return bmp
+                Return Decode(t)
             Finally
                 t.Close()
             End Try
+        End Function
+
+        ''' <summary>
+        ''' Every page, in order.
+        ''' </summary>
+        Friend Function ReadPages(ms As MemoryStream) As List(Of Bitmap)
+            ms.Position = 0
+            Dim pages As New List(Of Bitmap)
+            Dim t As LibTiff = Open(ms, "r")
+            Try
+                Do
+                    pages.Add(Decode(t))
+                Loop While t.ReadDirectory()
+            Finally
+                t.Close()
+            End Try
+            Return pages
+        End Function
+
+        ''' <summary>
+        ''' The current page. Bilevel pages stay 1-bit (palette from the photometric tag); all others are
+        ''' decoded to 24-bit RGB.
+        ''' </summary>
+        Private Function Decode(t As LibTiff) As Bitmap
+            Dim w As Integer = t.GetField(TiffTag.IMAGEWIDTH)(0).ToInt()
+            Dim h As Integer = t.GetField(TiffTag.IMAGELENGTH)(0).ToInt()
+            Dim bps As Integer = t.GetFieldDefaulted(TiffTag.BITSPERSAMPLE)(0).ToInt()
+            Dim spp As Integer = t.GetFieldDefaulted(TiffTag.SAMPLESPERPIXEL)(0).ToInt()
+            Dim pf As FieldValue() = t.GetField(TiffTag.PHOTOMETRIC)
+            Dim photo As Photometric = If(pf Is Nothing, Photometric.MINISWHITE, CType(pf(0).ToInt(), Photometric))
+            Dim bmp As Bitmap
+            If bps = 1 AndAlso spp = 1 AndAlso Not t.IsTiled() AndAlso
+               (photo = Photometric.MINISWHITE OrElse photo = Photometric.MINISBLACK) Then
+                bmp = New Bitmap(w, h, GdiFormat.Format1bppIndexed)
+                Dim pal As ColorPalette = bmp.Palette
+                pal.Entries(0) = If(photo = Photometric.MINISWHITE, Color.White, Color.Black)
+                pal.Entries(1) = If(photo = Photometric.MINISWHITE, Color.Black, Color.White)
+                bmp.Palette = pal
+                Dim stride As Integer
+                Dim bytes As Byte() = Raster.IndexBytes(bmp, stride)
+                Dim line(t.ScanlineSize() - 1) As Byte
+                Dim rowBytes As Integer = Math.Min(line.Length, stride)
+                For y As Integer = 0 To h - 1
+                    t.ReadScanline(line, y)
+                    Buffer.BlockCopy(line, 0, bytes, y * stride, rowBytes)
+                Next
+                Raster.WriteIndexBytes(bmp, bytes)
+            Else
+                Dim rgba(w * h - 1) As Integer
+                If Not t.ReadRGBAImageOriented(w, h, rgba, Orientation.TOPLEFT) Then Throw New InvalidDataException("The TIFF page cannot be decoded.")
+                bmp = New Bitmap(w, h, GdiFormat.Format24bppRgb)
+                Dim data As BitmapData = bmp.LockBits(New Rectangle(0, 0, w, h), ImageLockMode.WriteOnly, GdiFormat.Format24bppRgb)
+                Dim row(data.Stride - 1) As Byte
+                For y As Integer = 0 To h - 1
+                    For x As Integer = 0 To w - 1
+                        Dim p As Integer = rgba(y * w + x)
+                        row(x * 3) = CByte((p >> 16) And &HFF)
+                        row(x * 3 + 1) = CByte((p >> 8) And &HFF)
+                        row(x * 3 + 2) = CByte(p And &HFF)
+                    Next
+                    Runtime.InteropServices.Marshal.Copy(row, 0, data.Scan0 + y * data.Stride, row.Length)
+                Next
+                bmp.UnlockBits(data)
+            End If
+            Dim xr As FieldValue() = t.GetField(TiffTag.XRESOLUTION)
+            Dim yr As FieldValue() = t.GetField(TiffTag.YRESOLUTION)
+            If xr IsNot Nothing AndAlso yr IsNot Nothing AndAlso xr(0).ToFloat() > 0 AndAlso yr(0).ToFloat() > 0 Then
+                Dim f As Single = If(t.GetFieldDefaulted(TiffTag.RESOLUTIONUNIT)(0).ToInt() = ResUnit.CENTIMETER, 2.54F, 1.0F)
+                bmp.SetResolution(xr(0).ToFloat() * f, yr(0).ToFloat() * f)
+            End If
+            Return bmp
         End Function
 
         Private Function IsFax(c As TiffCompression) As Boolean
@@ -204,7 +217,6 @@ Namespace Atalasoft.Imaging.Codec
                     Select Case mode
                         Case TiffCompression.Group3FaxEncoding : t.SetField(TiffTag.COMPRESSION, Compression.CCITTFAX3)
                         Case TiffCompression.Rle : t.SetField(TiffTag.COMPRESSION, Compression.CCITTRLE)
-                        Case TiffCompression.NoCompression : t.SetField(TiffTag.COMPRESSION, Compression.NONE)
                         Case TiffCompression.Lzw : t.SetField(TiffTag.COMPRESSION, Compression.LZW)
                         Case Else : t.SetField(TiffTag.COMPRESSION, Compression.CCITTFAX4)
                     End Select
@@ -220,11 +232,7 @@ Namespace Atalasoft.Imaging.Codec
                     t.SetField(TiffTag.BITSPERSAMPLE, 8)
                     t.SetField(TiffTag.SAMPLESPERPIXEL, 3)
                     t.SetField(TiffTag.PHOTOMETRIC, Photometric.RGB)
-                    Select Case mode
-                        Case TiffCompression.NoCompression : t.SetField(TiffTag.COMPRESSION, Compression.NONE)
-                        Case TiffCompression.Rle : t.SetField(TiffTag.COMPRESSION, Compression.PACKBITS)
-                        Case Else : t.SetField(TiffTag.COMPRESSION, Compression.LZW)
-                    End Select
+                    t.SetField(TiffTag.COMPRESSION, Compression.LZW)
                     t.SetField(TiffTag.ROWSPERSTRIP, t.DefaultStripSize(0))
                     Dim data As BitmapData = src.LockBits(New Rectangle(0, 0, w, h), ImageLockMode.ReadOnly, GdiFormat.Format24bppRgb)
                     Dim line(w * 3 - 1) As Byte
@@ -264,9 +272,8 @@ Namespace Atalasoft.Imaging.Codec.Tiff
 
         Public Sub Read(stream As Stream)
             Images.Clear()
-            Dim ms As MemoryStream = ImageFile.ReadAll(stream)
-            For i As Integer = 0 To TiffCodec.PageCount(ms) - 1
-                Images.Add(New AtalaImage(TiffCodec.ReadPage(ms, i)))
+            For Each page As Bitmap In TiffCodec.ReadPages(ImageFile.ReadAll(stream))
+                Images.Add(New AtalaImage(page))
             Next
         End Sub
 

@@ -113,36 +113,26 @@ Namespace Atalasoft.Imaging.ImageProcessing.Channels
 
         Protected Overrides Sub Process(image As AtalaImage)
             Dim bmp As Bitmap = image.Bitmap
-            If bmp.PixelFormat = GdiFormat.Format1bppIndexed Then
-                Dim stride As Integer
-                Dim bytes As Byte() = Raster.IndexBytes(bmp, stride)
-                For i As Integer = 0 To bytes.Length - 1
-                    bytes(i) = CByte(bytes(i) Xor &HFF)
-                Next
-                Raster.WriteIndexBytes(bmp, bytes)
-            ElseIf Raster.IsIndexed(bmp) Then
+            If Raster.IsIndexed(bmp) AndAlso bmp.PixelFormat <> GdiFormat.Format1bppIndexed Then
                 Dim pal As System.Drawing.Imaging.ColorPalette = bmp.Palette
                 For i As Integer = 0 To pal.Entries.Length - 1
                     Dim c As Color = pal.Entries(i)
                     pal.Entries(i) = Color.FromArgb(c.A, 255 - c.R, 255 - c.G, 255 - c.B)
                 Next
                 bmp.Palette = pal
-            Else
-                If bmp.PixelFormat <> GdiFormat.Format24bppRgb Then
-                    image.Bitmap = Raster.Convert(bmp, GdiFormat.Format24bppRgb)
-                    bmp = image.Bitmap
-                End If
-                Dim stride As Integer
-                Dim data As System.Drawing.Imaging.BitmapData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), System.Drawing.Imaging.ImageLockMode.ReadWrite, bmp.PixelFormat)
-                stride = data.Stride
-                Dim bytes(stride * bmp.Height - 1) As Byte
-                Runtime.InteropServices.Marshal.Copy(data.Scan0, bytes, 0, bytes.Length)
-                For i As Integer = 0 To bytes.Length - 1
-                    bytes(i) = CByte(bytes(i) Xor &HFF)
-                Next
-                Runtime.InteropServices.Marshal.Copy(bytes, 0, data.Scan0, bytes.Length)
-                bmp.UnlockBits(data)
+                Return
             End If
+            If Not Raster.IsIndexed(bmp) AndAlso bmp.PixelFormat <> GdiFormat.Format24bppRgb Then
+                image.Bitmap = Raster.Convert(bmp, GdiFormat.Format24bppRgb)
+                bmp = image.Bitmap
+            End If
+            ' 1-bit index bits and 24-bit colour bytes alike: every byte is inverted.
+            Dim stride As Integer
+            Dim bytes As Byte() = Raster.IndexBytes(bmp, stride)
+            For i As Integer = 0 To bytes.Length - 1
+                bytes(i) = CByte(bytes(i) Xor &HFF)
+            Next
+            Raster.WriteIndexBytes(bmp, bytes)
         End Sub
     End Class
 
@@ -244,11 +234,13 @@ Namespace Atalasoft.Imaging.ImageProcessing.Document
 
     ''' <summary>
     ''' Whitens the dark bands along the page edges that scanning leaves: from each edge inwards, every row or
-    ''' column that is at least half black, up to the first one that is not, and at most SearchPercent of the
+    ''' column that is at least half black, up to the first one that is not, and at most the search percent of the
     ''' page.
     ''' </summary>
     Public Class BorderRemovalCommand
         Inherits ImageCommand
+
+        Private ReadOnly _searchPercent As Integer
 
         Public Sub New()
             Me.New(BorderRemovalEdges.All, 10)
@@ -257,17 +249,15 @@ Namespace Atalasoft.Imaging.ImageProcessing.Document
         ''' <param name="searchPercent">How far in from each edge a border may reach, in percent of the page.</param>
         Public Sub New(edges As BorderRemovalEdges, searchPercent As Integer)
             Me.Edges = edges
-            Me.SearchPercent = searchPercent
+            _searchPercent = searchPercent
         End Sub
 
         Public Property Edges As BorderRemovalEdges
 
-        Public Property SearchPercent As Integer
-
         Protected Overrides Sub Process(image As AtalaImage)
             Dim w As Integer = image.Width, h As Integer = image.Height
             Dim mask As Boolean() = Raster.BlackMask(image.Bitmap)
-            Dim maxX As Integer = w * SearchPercent \ 100, maxY As Integer = h * SearchPercent \ 100
+            Dim maxX As Integer = w * _searchPercent \ 100, maxY As Integer = h * _searchPercent \ 100
             Dim top As Integer = Band(maxY, Function(i) Dark(mask, w, 0, i, 1, 0, w))
             Dim bottom As Integer = Band(maxY, Function(i) Dark(mask, w, 0, h - 1 - i, 1, 0, w))
             Dim left As Integer = Band(maxX, Function(i) Dark(mask, w, i, 0, 0, 1, h))

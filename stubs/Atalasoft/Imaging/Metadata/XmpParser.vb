@@ -1,7 +1,5 @@
 ' Stand-in for the imaging toolkit's metadata reader (Atalasoft.Imaging.Metadata): reads the XMP packet that a
 ' TIFF file carries in tag 700, through BitMiracle.LibTiff.NET.
-Imports System.IO
-
 Namespace Atalasoft.Imaging.Metadata
 
     Public Class XmpParser
@@ -9,11 +7,7 @@ Namespace Atalasoft.Imaging.Metadata
         ''' The XMP packet of the file's first page, or Nothing when the file is no TIFF or has none.
         ''' </summary>
         Public Function BytesFromImage(fileName As String) As Byte()
-            Using fs As New FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                Dim ms As MemoryStream = ImageFile.ReadAll(fs)
-                If Not ImageFile.IsTiff(ms) Then Return Nothing
-                Return Codec.TiffCodec.ReadXmp(ms)
-            End Using
+            Return ImageFile.ReadXmp(ImageFile.ReadFile(fileName))
         End Function
     End Class
 

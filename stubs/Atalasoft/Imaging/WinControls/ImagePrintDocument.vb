@@ -18,12 +18,6 @@ Namespace Atalasoft.Imaging.WinControls
 
     Public Class PrintImageEventArgs
         Inherits EventArgs
-
-        Friend Sub New(image As AtalaImage)
-            Me.Image = image
-        End Sub
-
-        Public ReadOnly Property Image As AtalaImage
     End Class
 
     ''' <summary>
@@ -76,7 +70,7 @@ Namespace Atalasoft.Imaging.WinControls
                 y += (m.Height - h) / 2
             End If
             e.Graphics.DrawImage(img.Bitmap, x, y, w, h)
-            RaiseEvent AfterPrintPage(Me, New PrintImageEventArgs(img))
+            RaiseEvent AfterPrintPage(Me, New PrintImageEventArgs())
             _index += 1
             e.HasMorePages = _index <= _last
         End Sub

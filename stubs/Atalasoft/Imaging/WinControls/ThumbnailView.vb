@@ -65,21 +65,26 @@ Namespace Atalasoft.Imaging.WinControls
         End Function
 
         Private Function Insert(index As Integer, image As AtalaImage, text As String) As Thumbnail
-            _nextKey += 1
-            Dim key As String = "t" & _nextKey
-            _view.LargeImageList.Images.Add(key, _view.Draw(image))
-            Dim thumb As New Thumbnail(text, key)
+            Dim thumb As New Thumbnail(text, AddPicture(image))
             _view.BaseItems.Insert(index, thumb)
             Return thumb
         End Function
 
         Public Sub Update(thumbnail As Thumbnail, image As AtalaImage)
             Dim old As String = thumbnail.ImageKey
-            _nextKey += 1
-            _view.LargeImageList.Images.Add("t" & _nextKey, _view.Draw(image))
-            thumbnail.ImageKey = "t" & _nextKey
+            thumbnail.ImageKey = AddPicture(image)
             _view.LargeImageList.Images.RemoveByKey(old)
         End Sub
+
+        ''' <summary>
+        ''' Draws the page into the view's image list under a new key, which it returns.
+        ''' </summary>
+        Private Function AddPicture(image As AtalaImage) As String
+            _nextKey += 1
+            Dim key As String = "t" & _nextKey
+            _view.LargeImageList.Images.Add(key, _view.Draw(image))
+            Return key
+        End Function
 
         Public Sub Remove(thumbnail As Thumbnail)
             _view.BaseItems.Remove(thumbnail)
