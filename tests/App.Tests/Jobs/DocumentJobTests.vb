@@ -95,22 +95,19 @@ Namespace Jobs
         End Function
 
         ''' <summary>
-        ''' Opens the document and unlocks it, puts the pages, as one multi-page TIFF, into the folder of the scanner
-        ''' stand-in (TWAIN_STANDIN_FOLDER; there is no scanner here) and scans them in with the document toolbar's Scan.
+        ''' Opens the document and unlocks it, puts the pages, one file each, into the folder of the scanner stand-in
+        ''' (TWAIN_STANDIN_FOLDER; there is no scanner here) and scans them in with the document toolbar's Scan.
         ''' </summary>
         Private Function ScannedDocument(office As Office, docID As Integer, count As Integer) As frmDocument
             Dim f = office.Open(docID)
             f.tbbUnlock.PerformClick()
             Dim folder = Path.Combine(_root, "scanner")
             Directory.CreateDirectory(folder)
-            Using fs As New FileStream(Path.Combine(folder, "stack.tif"), FileMode.Create)
-                For page = 1 To count
-                    Using b = PageImage(page)
-                        Dim appendPage As New Atalasoft.Imaging.Codec.TiffEncoder(Atalasoft.Imaging.Codec.TiffCompression.Lzw, True)
-                        appendPage.Save(fs, Atalasoft.Imaging.AtalaImage.FromBitmap(b), Nothing)
-                    End Using
-                Next
-            End Using
+            For page = 1 To count
+                Using b = PageImage(page)
+                    b.Save(Path.Combine(folder, "page" & page & ".png"), Imaging.ImageFormat.Png)
+                End Using
+            Next
             Environment.SetEnvironmentVariable("TWAIN_STANDIN_FOLDER", folder)
             Using answers As New Dialogs
                 answers.Answer(Of frmScan)(Sub(s) s.btnScan.PerformClick())

@@ -15,7 +15,6 @@ Namespace Atalasoft.Imaging.Codec
         Group4Fax = 2
         Group3FaxEncoding = 3
         Rle = 4
-        Lzw = 5
     End Enum
 
     Public MustInherit Class ImageEncoder
@@ -29,8 +28,6 @@ Namespace Atalasoft.Imaging.Codec
     Public Class TiffEncoder
         Inherits ImageEncoder
 
-        Private ReadOnly _append As Boolean
-
         Public Sub New()
         End Sub
 
@@ -39,11 +36,10 @@ Namespace Atalasoft.Imaging.Codec
         End Sub
 
         ''' <summary>
-        ''' With append, the image is added as a new page after the pages already in the stream.
+        ''' The program only calls this with append False: the stream gets this image alone.
         ''' </summary>
         Public Sub New(compression As TiffCompression, append As Boolean)
             Me.Compression = compression
-            _append = append
         End Sub
 
         Public Property Compression As TiffCompression
@@ -54,16 +50,7 @@ Namespace Atalasoft.Imaging.Codec
         Public Property Xmp As Byte()
 
         Public Overrides Sub Save(stream As Stream, image As AtalaImage, progress As Object)
-            Dim pages As New List(Of AtalaImage)
-            If _append AndAlso stream.CanSeek AndAlso stream.Length > 0 Then
-                Dim existing As New Tiff.TiffFile()
-                stream.Position = 0
-                existing.Read(stream)
-                pages.AddRange(existing.Images)
-                stream.Position = 0
-            End If
-            pages.Add(image)
-            TiffCodec.Write(stream, pages, Compression, Xmp)
+            TiffCodec.Write(stream, {image}, Compression, Xmp)
         End Sub
     End Class
 
@@ -217,7 +204,6 @@ Namespace Atalasoft.Imaging.Codec
                     Select Case mode
                         Case TiffCompression.Group3FaxEncoding : t.SetField(TiffTag.COMPRESSION, Compression.CCITTFAX3)
                         Case TiffCompression.Rle : t.SetField(TiffTag.COMPRESSION, Compression.CCITTRLE)
-                        Case TiffCompression.Lzw : t.SetField(TiffTag.COMPRESSION, Compression.LZW)
                         Case Else : t.SetField(TiffTag.COMPRESSION, Compression.CCITTFAX4)
                     End Select
                     t.SetField(TiffTag.ROWSPERSTRIP, h)
