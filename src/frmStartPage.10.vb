@@ -456,6 +456,7 @@ Partial Public Class frmStartPage
         AutoTorrensModule.Domain.EventManager.CurrentUser = New AutoTorrensModule.Domain.BrateNoUser(CurrentUser.UserName, CurrentUser.UserID, CurrentUser.FullName, CurrentUser.CurrentDept, CurrentUser.CurrentDeptID, CurrentUser.CashDrawerID)
 
         TorrensTaskControl.ConnectionString = My.Settings.PrimaryConnectionString
+        TorrensTaskControl.CanAddNew = CurrentUser.HasRights("at_add_torrens")
         ' This first load goes straight to the grid, so the stored Torrens layout is applied only
         ' on later FilterTorrens calls.
         TorrensGridControl.FilterLicenses(New AutoTorrensModule.Domain.Filter())

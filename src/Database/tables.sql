@@ -341,6 +341,7 @@ CREATE TABLE [CachedArticles] (
   [ArticleID] INT NOT NULL,
   [Title] VARCHAR(255) NULL,
   [BeginDate] DATETIME(3) NULL,
+  [Content] LONGTEXT NULL,
   PRIMARY KEY ([ArticleID])
 );
 CREATE TABLE [RoleKeys] (

@@ -1,8 +1,9 @@
 #!/bin/bash
 # Stands in for the SQL Server the program connects to: starts MariaDB (Debian's mariadb-server, set up by
 # my.cnf beside this script) on 127.0.0.1 when it is not running, and creates DATABASE from the base schema
-# in src/Database (version 0) when that database is missing. The program's own updater (frmDBUpdate) then
-# brings it to the current version.
+# in src/Database (version 0) when that database is missing, with a new resource folder (the option
+# resource_path, which a site sets up with its database) in the data folder's resources/. The program's own
+# updater (frmDBUpdate) then brings it to the current version.
 #
 # Usage: stubs/sqlserver/start.sh [--fresh] [DATABASE]
 #   --fresh   drop DATABASE first, so that it is made anew from src/Database
@@ -64,7 +65,15 @@ if [ -n "$database" ]; then
     found=$("${client[@]}" -N -e "SELECT COUNT(*) FROM information_schema.SCHEMATA WHERE SCHEMA_NAME = '${name//\'/\'\'}'")
     if [ "$found" = 0 ]; then
         "${client[@]}" -e "CREATE DATABASE $quoted"
-        if ! cat "$schema/tables.sql" "$schema/rows.sql" | "${client[@]}" "$name"; then
+        # The folder is named after the database, with no / or . that could lead out of resources/.
+        resources="$(cd "$data" && pwd)/resources/${name//[\/.]/_}"
+        rm -rf "$resources"
+        mkdir -p "$resources"
+        # The path goes in as a hex literal, so no character of it can end the SQL string.
+        hex=$(printf '%s' "$resources" | od -An -v -tx1 | tr -d ' \n')
+        if ! { cat "$schema/tables.sql" "$schema/rows.sql"
+               echo "INSERT INTO [Options] ([OptionKey], [OptionValue]) VALUES ('resource_path', CONVERT(X'$hex' USING utf8mb4));"
+             } | "${client[@]}" "$name"; then
             "${client[@]}" -e "DROP DATABASE IF EXISTS $quoted"
             echo "Could not create $database from $schema" >&2
             exit 1

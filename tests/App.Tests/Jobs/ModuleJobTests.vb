@@ -27,9 +27,23 @@ Namespace Jobs
             Application.DoEvents()
         End Sub
 
+        ' What frmStartPage_Load does once the licence AT is found (its pane stays enabled, the module is loaded),
+        ' then View > Torrens Certificates.
+        Private Shared Sub LoadTorrensModule(ByVal f As frmMain)
+            f.fStart.navAutoTorrens.Enabled = True
+            GetType(frmStartPage).GetMethod("LoadTorrensModule", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.fStart, Nothing)
+            f.tbbAutoTorrens.PerformClick()
+            Application.DoEvents()
+        End Sub
+
+        ' A link of a module's task pane.
+        Private Shared Function TaskLink(ByVal pane As Control, ByVal text As String) As LinkLabel
+            Return Find(Of FlowLayoutPanel)(pane, "pnlTasks").Controls.OfType(Of LinkLabel).Single(Function(l) l.Text = text)
+        End Function
+
         ' A link of a module's task pane, clicked.
         Private Shared Sub ClickLink(ByVal pane As Control, ByVal text As String)
-            Dim link = Find(Of FlowLayoutPanel)(pane, "pnlTasks").Controls.OfType(Of LinkLabel).Single(Function(l) l.Text = text)
+            Dim link = TaskLink(pane, text)
             GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(link, New Object() {EventArgs.Empty})
             Application.DoEvents()
         End Sub
@@ -214,7 +228,8 @@ Namespace Jobs
                     ' The preview's print job, its page drawn as the preview draws it.
                     Dim preview = Application.OpenForms.OfType(Of PrintPreviewDialog).Single
                     Dim document = preview.Document
-                    Assert.Equal("Document Pro Marriage License", document.DocumentName)
+                    ' The product's name, as the About item names it.
+                    Assert.Equal(f.tbbAbout.Caption.Substring("About ".Length) & " Marriage License", document.DocumentName)
                     Dim printPage = CType(GetType(Drawing.Printing.PrintDocument).GetField("PrintPage", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(document), Drawing.Printing.PrintPageEventHandler)
                     Using page As New Drawing.Bitmap(850, 1100), g = Drawing.Graphics.FromImage(page)
                         Dim bounds As New Drawing.Rectangle(0, 0, 850, 1100)
@@ -390,11 +405,7 @@ Namespace Jobs
                     ProcessedCertificate(f, "First Owner").Close()
                     ProcessedCertificate(f, "Second Owner").Close()
 
-                    ' What frmStartPage_Load does once the licence AT is found, then View > Torrens Certificates.
-                    f.fStart.navAutoTorrens.Enabled = True
-                    GetType(frmStartPage).GetMethod("LoadTorrensModule", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.fStart, Nothing)
-                    f.tbbAutoTorrens.PerformClick()
-                    Application.DoEvents()
+                    LoadTorrensModule(f)
                     Dim list = f.fStart.TorrensGridControl
                     Assert.Equal({"First Owner", "Second Owner"}, GridColumn(list, "Owner").OrderBy(Function(o) o).ToArray)
 
@@ -409,6 +420,40 @@ Namespace Jobs
                     Dim opened = f.MdiChildren.OfType(Of frmTorrensCertificate).Single
                     Assert.Equal("Torrens Certificate 2", opened.Text)
                     Assert.Equal("Second Owner", Find(Of TextBox)(opened, "txtOwnerName").Text)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
+        ' J129: the Torrens task pane shows "Add New Certificate" to a user holding at_add_torrens, and it opens a new
+        ' certificate; a user without the right does not see it.
+        <Fact>
+        Public Sub AddNewCertificateShowsForItsRightAndOpensANewCertificate()
+            Using db = TestDatabase.Create("Jobs_torrens_add")
+                db.AddUser("clerk", "", "at_add_torrens")
+                db.AddUser("viewer", "", "at_edit_torrens")
+
+                SignInTorrens(db, "viewer")
+                Dim f = OpenMainWindow()
+                Try
+                    LoadTorrensModule(f)
+                    Assert.True(TaskLink(f.fStart.TorrensTaskControl, "All Certificates").Visible)
+                    Assert.False(TaskLink(f.fStart.TorrensTaskControl, "Add New Certificate").Visible)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+
+                SignInTorrens(db, "clerk")
+                f = OpenMainWindow()
+                Try
+                    LoadTorrensModule(f)
+                    Assert.True(TaskLink(f.fStart.TorrensTaskControl, "Add New Certificate").Visible)
+                    ClickLink(f.fStart.TorrensTaskControl, "Add New Certificate")
+                    Dim window = f.MdiChildren.OfType(Of frmTorrensCertificate).Single
+                    Assert.Equal("New Torrens Certificate *", window.Text)
+                    Assert.Equal(0, window.TorrensId)
+                    Assert.False(window.IsSaved)
                 Finally
                     CloseMainWindow(f)
                 End Try

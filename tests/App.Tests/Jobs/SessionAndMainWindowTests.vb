@@ -231,6 +231,26 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J014: the welcome pane's news, the cached articles read as LoadNews reads them (it draws them in the
+        ' browser, which stays empty here).
+        <Fact>
+        Public Sub WelcomeNewsReadsTheCachedArticles()
+            Using db = TestDatabase.Create("Jobs_welcome_news")
+                Assert.True(db.LogIn())
+                db.Execute("INSERT INTO CachedArticles (ArticleID, Title, BeginDate, Content, URL) VALUES (?, ?, ?, ?, ?)",
+                           1, "Office closed", New Date(2024, 7, 1), "Closed on the Fourth of July.", "")
+                Using cmd = modMain.conMain.CreateCommand()
+                    cmd.CommandText = "SELECT * FROM CachedArticles ORDER BY BeginDate DESC"
+                    Using rs = cmd.ExecuteReader()
+                        Assert.True(rs.Read())
+                        Assert.Equal("Office closed", CStr(rs("Title")))
+                        Assert.Equal("", rs("URL") & "")
+                        Assert.Equal("Closed on the Fourth of July.", CStr(rs("Content")))
+                    End Using
+                End Using
+            End Using
+        End Sub
+
         ' J015: the documents pane lists today's documents (not older ones); a double-click opens one.
         <Fact>
         Public Sub DocumentsPaneListsTodaysDocumentsAndOpensOne()
@@ -376,10 +396,9 @@ Namespace Jobs
         End Sub
 
         ' J021: View > Save Grid View stores the documents grid's layout as the user's default, which a new
-        ' start page then shows. (Restore Grid View brings back the layout the program ships, which here is
-        ' the plainest one the grid reads, so it changes nothing to check.)
+        ' start page then shows; Restore Grid View brings back the layout the program ships.
         <Fact>
-        Public Sub SavedGridViewBecomesTheUsersDefault()
+        Public Sub SavedGridViewBecomesTheUsersDefaultUntilRestored()
             Using db = TestDatabase.Create("Jobs_grid_view")
                 Assert.True(db.LogIn())
                 Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
@@ -399,6 +418,10 @@ Namespace Jobs
                 f = OpenDocumentsPane()
                 Try
                     Assert.False(f.fStart.gvMain.Columns("Grantor").Visible)
+
+                    Assert.Single(WithDialogs(Sub() f.tbbRestoreGridView.PerformClick(), Function(d) DialogResult.Yes))
+                    Assert.True(f.fStart.gvMain.Columns("Grantor").Visible)
+                    Assert.False(f.fStart.gvMain.Columns("DocID").Visible)
                 Finally
                     CloseMainWindow(f)
                 End Try

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Windows.Forms
 Imports BrateNo
 
@@ -65,6 +66,30 @@ Namespace Start
                     Assert.False(f.txtPassword.Enabled)
                     Assert.True(f.btnCancel.Enabled)
                 End Using
+            End Using
+        End Sub
+
+        ' J005 on a database just made by start.sh: the login screen finds no licence and keeps OK disabled; behind
+        ' the check, what OK runs then: the pending application updates, which work in the resource folder start.sh
+        ' made for the database, and the sign-in.
+        <Fact>
+        Public Sub FirstSignInOnANewDatabaseRunsTheApplicationUpdates()
+            Using db = TestDatabase.Create("Start_first_sign_in")
+                SaveDefaultConnection(TestDatabase.Server, db.Name)
+                Using f As New frmLogin
+                    f.Show()
+                    Application.DoEvents()
+                    Assert.False(f.btnOK.Enabled)
+                End Using
+
+                Dim updates As New AppUpdates.UpdateManager
+                Assert.True(updates.UpdatesPending())
+                Assert.True(updates.DoUpdates())
+                Assert.True(db.LogIn())
+
+                Assert.Equal("2", modMain.GetOption("update_version"))
+                Assert.True(Directory.Exists(Path.Combine(modMain.GetOption("resource_path"), "Receipts")))
+                Assert.Equal({"Primary Label", "Secondary Label"}, LabelController.GetUserDefinedLabelDefinitions().Select(Function(l) l.Name).ToArray)
             End Using
         End Sub
 
