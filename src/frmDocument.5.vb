@@ -615,8 +615,10 @@ Partial Public Class frmDocument
                     "\" & tblImages.Item("Filename")
             mRow = dtImages.NewRow
 
-            mRow("Filename") = Path.GetFileName(sFile)
-            mRow("Path") = Path.GetDirectoryName(sFile)
+            ' Path is built as SaveImages builds a filed page's, so saving again finds the page in place
+            ' (Mono's GetDirectoryName turns the backslashes, and a File.Copy onto itself empties the file).
+            mRow("Filename") = tblImages.Item("Filename")
+            mRow("Path") = sImagesPath & "\" & tblImages.Item("RelativePath")
             mRow("Page") = tblImages.Item("PageNumber")
             mRow("ImageTypeID") = iType
             ' Marks rows loaded from the database, as opposed to pages added during editing.

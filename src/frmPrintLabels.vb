@@ -13,7 +13,7 @@ Public Class frmPrintLabels
         cboLabel.Items.Clear()
         For Each nvp As NameValuePair In GetLabelList()
             cboLabel.Items.Add(nvp)
-            If nvp.Name = defaultLabel Then cboLabel.SelectedItem = nvp
+            If nvp.Value = defaultLabel Then cboLabel.SelectedItem = nvp
         Next
         If cboLabel.SelectedIndex < 0 And cboLabel.Items.Count > 0 Then cboLabel.SelectedIndex = 0
     End Sub

@@ -613,6 +613,44 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J035: a saved document opened again, unlocked and its page 2 turned, is saved with both pages; they show
+        ' again when it is reopened.
+        <Fact>
+        Public Sub ReopenedDocumentSavesItsTurnedPageAndKeepsTheOther()
+            Using db = TestDatabase.Create("Jobs_doc_resave")
+                Dim office As New Office(db, _root)
+                Dim docID = office.AddDocument(db, "D-22", New Date(2024, 3, 5, 10, 30, 0))
+                Try
+                    Dim f = ScannedDocument(office, docID, 2)
+                    f.tbbSave.PerformClick()
+                    f.Close()
+                    Application.DoEvents()
+
+                    f = office.Open(docID)
+                    f.tbbUnlock.PerformClick()
+                    f.tsbNextImage.PerformClick()
+                    f.tsbRotateRight.PerformClick()
+                    f.tbbSave.PerformClick()
+                    Application.DoEvents()
+                    f.Close()
+                    Application.DoEvents()
+
+                    Using first As New Bitmap(PageFile(db, docID, 1)), second As New Bitmap(PageFile(db, docID, 2))
+                        Assert.True(IsBlack(first, 300, 330))
+                        Assert.Equal(New Size(1100, 850), second.Size)
+                        Assert.True(IsBlack(second, 570, 300))
+                    End Using
+                    f = office.Open(docID)
+                    Assert.Equal(2, f.tvThumbs.Items.Count)
+                    Assert.True(IsBlack(f.imgMain.Image.ToBitmap, 300, 330))
+                    f.tsbNextImage.PerformClick()
+                    Assert.Equal(1100, f.imgMain.Image.Width)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' J036: a text note and a redaction drawn on a page are saved with the page file and come back with it.
         <Fact>
         Public Sub TextNoteAndRedactionAreSavedWithThePageAndShownAgain()
@@ -775,7 +813,14 @@ Namespace Jobs
                 For Each name In {"Deed label", "Return label"}
                     Call New LabelDefinition With {.DisplayName = name, .Width = 4, .Height = 2}.Save(Path.Combine(_root, "Labels", name.Replace(" ", "") & ".xml"))
                 Next
-                modMain.SetOption("default_doc_label", "Return label")
+                ' The default label is chosen on the Options form, which keeps the label's file; it is the one listed
+                ' last, so not the one the print form falls back on.
+                Dim defaultLabel = modMain.GetLabelList().Cast(Of NameValuePair).Last.Name
+                Using options As New frmOptions
+                    options.Show()
+                    options.cboDefaultDocLabel.SelectedItem = defaultLabel
+                    options.btnOK.PerformClick()
+                End Using
                 Try
                     Dim offered As String() = Nothing
                     Dim chosen As String = Nothing
@@ -793,7 +838,7 @@ Namespace Jobs
                     End Using
 
                     Assert.Equal({"Deed label", "Return label"}, offered)
-                    Assert.Equal("Return label", chosen)
+                    Assert.Equal(defaultLabel, chosen)
                 Finally
                     office.Close()
                 End Try
