@@ -34,7 +34,8 @@ Public Class frmRestoreDeletedDocs
             For Each fPath In FileName
                 file = New FileInfo(fPath)
                 docNumber = file.Name.Replace(".xml", "")
-                folderPath = folderTemp.Replace(resourceFolder, "")
+                ' The folder's own name: under Mono the listed path has a "/" after the folder asked for.
+                folderPath = Path.GetFileName(folderTemp)
                 folderArray = folderPath.Split(New Char() {" "c})
                 ' Folder names are space-separated; the second token holds six time digits, e.g.
                 ' "143005".

@@ -377,9 +377,9 @@ Partial Module modMain
                 ForceCloseDocument(docID)
 
                 Dim fullString As String
-                ' The hour uses the unpadded "H" format, so 9:05:07 gives "90507" and 14:05:07
-                ' gives "140507". CurrentUser must be set before this call.
-                fullString = s & Now.ToString("yyyy-MM-dd Hmmss") & " " & CurrentUser.UserName & " " & docID & "\"
+                ' The time is six digits, as frmRestoreDeletedDocs reads it: 9:05:07 gives "090507".
+                ' CurrentUser must be set before this call.
+                fullString = s & Now.ToString("yyyy-MM-dd HHmmss") & " " & CurrentUser.UserName & " " & docID & "\"
 
                 Directory.CreateDirectory(fullString)
 

@@ -124,12 +124,16 @@ Namespace Libraries
                 Dim docID = AddDocument(db, resources)
                 modMain.MainForm = New Form With {.IsMdiContainer = True}
 
+                Dim deleted = Now.AddSeconds(-1)
                 Assert.True(modMain.RecycleDocument(docID, False))
                 Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Documents WHERE DocID = ?", docID)))
 
                 ' The restore form lists the folders RecycleDocument wrote and restores the chosen one.
                 Dim folder As String = Directory.GetDirectories(modMain.GetOption("resource_path") & "\DeletedDocs\").Single()
                 Using restore As New frmRestoreDeletedDocs
+                    restore.Show()
+                    ' The list shows the time of the deletion, which the folder's name keeps (before 10:00 too).
+                    Assert.InRange(CDate(restore.lvwDeletedDocs.Items(0).SubItems(3).Text), deleted, Now)
                     Assert.True(restore.RestoreDocument(folder))
                 End Using
 
