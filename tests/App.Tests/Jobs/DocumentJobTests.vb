@@ -79,13 +79,19 @@ Namespace Jobs
             list.SaveCurrentRow()
         End Sub
 
-        ''' <summary>A test page: white, letter size at 100 dpi, with a black bar whose height tells the page.</summary>
-        Private Shared Function PageImage(page As Integer) As Bitmap
+        ''' <summary>A test page: white, letter size at 100 dpi, with a black bar whose height tells the page, and the word
+        ''' given in large letters at x 100, y 720.</summary>
+        Private Shared Function PageImage(page As Integer, word As String) As Bitmap
             Dim b As New Bitmap(850, 1100, Imaging.PixelFormat.Format24bppRgb)
             b.SetResolution(100, 100)
             Using g = Graphics.FromImage(b)
                 g.Clear(Color.White)
                 g.FillRectangle(Brushes.Black, 100, 100 + page * 200, 400, 60)
+                If word IsNot Nothing Then
+                    Using big As New Font(FontFamily.GenericSansSerif, 48, FontStyle.Bold)
+                        g.DrawString(word, big, Brushes.Black, 100, 720)
+                    End Using
+                End If
             End Using
             Return b
         End Function
@@ -98,13 +104,13 @@ Namespace Jobs
         ''' Opens the document and unlocks it, puts the pages, one file each, into the folder of the scanner stand-in
         ''' (TWAIN_STANDIN_FOLDER; there is no scanner here) and scans them in with the document toolbar's Scan.
         ''' </summary>
-        Private Function ScannedDocument(office As Office, docID As Integer, count As Integer) As frmDocument
+        Private Function ScannedDocument(office As Office, docID As Integer, count As Integer, Optional word As String = Nothing) As frmDocument
             Dim f = office.Open(docID)
             f.tbbUnlock.PerformClick()
             Dim folder = Path.Combine(_root, "scanner")
             Directory.CreateDirectory(folder)
             For page = 1 To count
-                Using b = PageImage(page)
+                Using b = PageImage(page, word)
                     b.Save(Path.Combine(folder, "page" & page & ".png"), Imaging.ImageFormat.Png)
                 End Using
             Next
@@ -684,15 +690,15 @@ Namespace Jobs
             End Using
         End Sub
 
-        ' J037: an area dragged with Copy goes to the clipboard as an image; Copy Text hands the area to OCR (a plain
-        ' stand-in here, which finds no text), so the clipboard keeps the image.
+        ' J037: an area dragged with Copy goes to the clipboard as an image; Copy Text hands the area around a word to
+        ' OCR (the tesseract command), and the word, pasted into a field, fills it.
         <Fact>
-        Public Sub AreaDraggedWithCopyIsOnTheClipboard()
+        Public Sub AreaDraggedWithCopyIsOnTheClipboardAndCopyTextReadsItsWord()
             Using db = TestDatabase.Create("Jobs_doc_copy")
                 Dim office As New Office(db, _root, "doc_copy_images", "doc_copy_text")
                 Dim docID = office.AddDocument(db, "D-8", New Date(2024, 3, 5, 10, 30, 0))
                 Try
-                    Dim f = ScannedDocument(office, docID, 1)
+                    Dim f = ScannedDocument(office, docID, 1, "RECORDED")
                     ' Inside the bar of page 1 (x 100–500, y 300–360). Mono's clipboard takes the image but does not give
                     ' images back, so only its presence is checked.
                     Clipboard.Clear()
@@ -702,10 +708,10 @@ Namespace Jobs
                     Assert.True(Clipboard.ContainsImage())
 
                     f.tsbCopyText.PerformClick()
-                    Drag(f.imgMain, OnScreen(f.imgMain, 150, 310), OnScreen(f.imgMain, 450, 350))
+                    Drag(f.imgMain, OnScreen(f.imgMain, 80, 700), OnScreen(f.imgMain, 800, 830))
                     Application.DoEvents()
-                    Assert.False(Clipboard.ContainsText())
-                    Assert.True(Clipboard.ContainsImage())
+                    f.txtNotes.Paste()
+                    Assert.Equal("RECORDED", f.txtNotes.Text)
                 Finally
                     office.Close()
                 End Try
