@@ -417,7 +417,7 @@ Public Class frmTorrensCertificate
         toolcode("ViewDetails")
     End Sub
 
-    Private Sub btnPrintCert_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrintCert.ItemClick
+    Private Sub btnPrintCert_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrintCert.ItemClick, btnPrint.ItemClick
         toolcode(Print)
     End Sub
 

@@ -251,7 +251,6 @@ Public Class ReportDefinition
     End Function
 
     ''' <summary>
-    ''' Unlike Preview, no DataSource is assigned here, so the report uses whatever it already has.
     ''' Print(True, True) shows the print dialog and a progress dialog.
     ''' </summary>
     Public Function Print() As Boolean
@@ -260,6 +259,7 @@ Public Class ReportDefinition
 
         rpt = _Report
 
+        rpt.DataSource = _DataSource
         rpt.Run()
         rpt.Document.Print(True, True)
 

@@ -135,10 +135,11 @@ Namespace DataDynamics.ActiveReports.Document
             Me.Height = height
         End Sub
 
-        ''' <summary>Draws the page on a Graphics at the given zoom (1 = actual size), its top-left corner at (x, y) pixels.</summary>
-        Friend Sub Draw(ByVal g As Graphics, ByVal x As Single, ByVal y As Single, ByVal zoom As Single)
+        ''' <summary>Draws the page on a Graphics at the given zoom (1 = actual size), its top-left corner at (x, y) pixels
+        ''' (or the units given).</summary>
+        Friend Sub Draw(ByVal g As Graphics, ByVal x As Single, ByVal y As Single, ByVal zoom As Single, Optional ByVal unit As GraphicsUnit = GraphicsUnit.Pixel)
             Dim state As Drawing2D.GraphicsState = g.Save()
-            g.PageUnit = GraphicsUnit.Pixel
+            g.PageUnit = unit
             g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
             g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
             Dim canvas As New GdiCanvas(g, x, y, zoom)
@@ -204,9 +205,10 @@ Namespace DataDynamics.ActiveReports.Document
         Protected Overrides Sub OnPrintPage(ByVal e As PrintPageEventArgs)
             MyBase.OnPrintPage(e)
             If _next <= _last AndAlso _next < _document.Pages.Count Then
-                ' The Graphics starts at the printable area; the page is drawn from the sheet's corner.
+                ' The Graphics starts at the printable area; the page is drawn from the sheet's corner, in points: Mono's
+                ' printer Graphics places text at its coordinates read as points, whatever the page unit.
                 Dim g As Graphics = e.Graphics
-                _document.Pages(_next).Draw(g, -e.PageSettings.HardMarginX / 100.0F * g.DpiX, -e.PageSettings.HardMarginY / 100.0F * g.DpiY, 1)
+                _document.Pages(_next).Draw(g, -e.PageSettings.HardMarginX * 0.72F, -e.PageSettings.HardMarginY * 0.72F, 72 / g.DpiX, GraphicsUnit.Point)
             End If
             _next += 1
             e.HasMorePages = _next <= _last

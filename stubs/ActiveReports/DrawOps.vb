@@ -131,8 +131,8 @@ Namespace DataDynamics.ActiveReports.Document
         End Function
     End Class
 
-    ''' <summary>Replays operations on a Graphics in pixels: inches times the device resolution and the zoom, from an
-    ''' origin in pixels.</summary>
+    ''' <summary>Replays operations on a Graphics in its page units (pixels, or points when printing): inches times the
+    ''' device resolution and the zoom, from an origin in the same units.</summary>
     Friend Class GdiCanvas
         Implements ICanvas
 
@@ -161,7 +161,7 @@ Namespace DataDynamics.ActiveReports.Document
             If op.Lines Is Nothing OrElse op.Lines.Length = 0 Then Return
             Dim clip As Region = _g.Clip
             _g.SetClip(Box(op.X, op.Y, op.W, op.H), CombineMode.Intersect)
-            Using f As Font = TextMeasure.MakeFont(op.FontFamily, op.FontSize * _sy / 72, op.FontStyle, GraphicsUnit.Pixel), b As New SolidBrush(op.Color)
+            Using f As Font = TextMeasure.MakeFont(op.FontFamily, op.FontSize * _sy / 72, op.FontStyle, GraphicsUnit.World), b As New SolidBrush(op.Color)
                 Dim y As Single = op.Y + op.TextOffset
                 For Each line As String In op.Lines
                     Dim x As Single = PX(op.X)

@@ -1808,7 +1808,7 @@ Namespace DevExpress.XtraGrid
             OnDoubleClick(e)
         End Sub
 
-        ''' <summary>Shows a print preview of the main view's visible columns and rows.</summary>
+        ''' <summary>Shows a print preview of the main view's visible columns and rows, whose Print button prints them.</summary>
         Public Sub ShowPreview()
             Dim gv As GridView = TryCast(mMainView, GridView)
             If gv Is Nothing Then Return
@@ -1816,6 +1816,15 @@ Namespace DevExpress.XtraGrid
                 Using dlg As New PrintPreviewDialog
                     dlg.Document = doc
                     dlg.WindowState = FormWindowState.Maximized
+                    ' Mono's preview dialog gives its Print button no job and leaves the document on its preview
+                    ' controller: the button prints the document on the default printer here.
+                    For Each bar As ToolBar In dlg.Controls.OfType(Of ToolBar)()
+                        AddHandler bar.ButtonClick, Sub(s, e)
+                                                        If e.Button.ToolTipText <> "Print" Then Return
+                                                        doc.PrintController = New Printing.StandardPrintController
+                                                        doc.Print()
+                                                    End Sub
+                    Next
                     dlg.ShowDialog(FindForm())
                 End Using
             End Using
@@ -1842,6 +1851,10 @@ Namespace DevExpress.XtraGrid
             AddHandler doc.BeginPrint, Sub(s, e) nextRow = 0
             AddHandler doc.PrintPage, Sub(s, e)
                                           Dim g As Graphics = e.Graphics
+                                          ' In hundredths of an inch, drawn as points scaled: Mono's printer Graphics places
+                                          ' text at its coordinates read as points, whatever the page unit.
+                                          g.PageUnit = GraphicsUnit.Point
+                                          g.ScaleTransform(0.72F, 0.72F)
                                           Dim area As Rectangle = e.MarginBounds
                                           Using f As New Font("Arial", 8), bf As New Font("Arial", 8, FontStyle.Bold)
                                               Dim lineH As Single = f.GetHeight(g) + 4

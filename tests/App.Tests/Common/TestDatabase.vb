@@ -90,14 +90,24 @@ Public NotInheritable Class TestDatabase
         Return db
     End Function
 
-    ' stubs/sqlserver/start.sh --fresh NAME, found above the test assembly.
+    ' stubs/sqlserver/start.sh --fresh NAME.
     Private Shared Sub RunStartScript(name As String)
+        RunStub(Path.Combine("sqlserver", "start.sh"), "--fresh " & name)
+    End Sub
+
+    ''' <summary>Runs a script of stubs/ (found above the test assembly) with bash; returns what it printed.</summary>
+    Friend Shared Function RunStub(script As String, arguments As String) As String
         Dim dir = New DirectoryInfo(Path.GetDirectoryName(GetType(TestDatabase).Assembly.Location))
-        While dir IsNot Nothing AndAlso Not File.Exists(Path.Combine(dir.FullName, "stubs", "sqlserver", "start.sh"))
+        While dir IsNot Nothing AndAlso Not File.Exists(Path.Combine(dir.FullName, "stubs", script))
             dir = dir.Parent
         End While
-        If dir Is Nothing Then Throw New FileNotFoundException("stubs/sqlserver/start.sh not found above the tests")
-        Dim info As New ProcessStartInfo("bash", """" & Path.Combine(dir.FullName, "stubs", "sqlserver", "start.sh") & """ --fresh " & name)
+        If dir Is Nothing Then Throw New FileNotFoundException("stubs/" & script & " not found above the tests")
+        Return Run("bash", """" & Path.Combine(dir.FullName, "stubs", script) & """ " & arguments)
+    End Function
+
+    ''' <summary>Runs a command of this machine; returns what it printed, or throws with its errors when it fails.</summary>
+    Friend Shared Function Run(command As String, arguments As String) As String
+        Dim info As New ProcessStartInfo(command, arguments)
         info.UseShellExecute = False
         info.RedirectStandardError = True
         info.RedirectStandardOutput = True
@@ -105,9 +115,10 @@ Public NotInheritable Class TestDatabase
             Dim errors = p.StandardError.ReadToEndAsync()
             Dim output = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
-            If p.ExitCode <> 0 Then Throw New InvalidOperationException("start.sh failed: " & output & errors.Result)
+            If p.ExitCode <> 0 Then Throw New InvalidOperationException(command & " " & arguments & " failed: " & output & errors.Result)
+            Return output
         End Using
-    End Sub
+    End Function
 
     ' What DatabaseVersion.CheckDBVersion and the OK button of frmDBUpdate do, without the dialog.
     Private Sub Update()

@@ -674,8 +674,8 @@ Namespace Jobs
             End Using
         End Sub
 
-        ' J038: Print opens the print form with the document's pages, the page shown as the current one. There is no
-        ' printer here (Mono's printer settings refuse to give paper sizes), so the job stops at that form.
+        ' J038: Print opens the print form with the document's pages, the page shown as the current one, and its Print
+        ' sends the pages to the default printer (the printer stand-in).
         <Fact>
         Public Sub PrintFormOffersThePagesOfTheDocument()
             Using db = TestDatabase.Create("Jobs_doc_print")
@@ -689,11 +689,12 @@ Namespace Jobs
 
                     Dim offered As List(Of ImageInfo) = Nothing
                     Dim current As Integer
+                    Dim printer = TestPrinter.Start()
                     Using answers As New Dialogs
                         answers.Answer(Of frmPrintImage)(Sub(p)
                                                              offered = p._Images.ToList
                                                              current = p.SelectedPage
-                                                             p.btnCancel.PerformClick()
+                                                             p.btnPrint.PerformClick()
                                                          End Sub)
                         f.tbbPrint.PerformClick()
                         answers.AllAnswered()
@@ -703,6 +704,7 @@ Namespace Jobs
                     Assert.Equal({1, 2}, offered.Select(Function(i) i.PageNumber).ToArray)
                     Assert.False(offered.Any(Function(i) i.IsPrivate OrElse i.IsExtra))
                     Assert.Equal(2, current)
+                    Assert.Equal(2, TestPrinter.Pages(printer.Printed().Single))
                 Finally
                     office.Close()
                 End Try
@@ -763,19 +765,22 @@ Namespace Jobs
         End Sub
 
         ' J040: Tools ▸ Print Document Labels offers the label files of the resource folder, the default one chosen,
-        ' and prints the chosen label for the documents of the numbers given. There is no printer here (Mono's page
-        ' settings refuse to work without one, even for the preview), so the job ends in the program's message that
-        ' it could not print, after the label was opened and the document found.
+        ' and prints the chosen label for the documents of the numbers given on the workstation's label printer, one a
+        ' page of the document.
         <Fact>
         Public Sub DocumentLabelGoesToTheLabelPrinterForTheDocumentsOfTheNumbers()
             Using db = TestDatabase.Create("Jobs_doc_labels")
                 Dim office As New Office(db, _root, "print_doc_labels")
                 Dim docID = office.AddDocument(db, "D-12", New Date(2024, 3, 5, 10, 30, 0))
+                db.Execute("UPDATE Documents SET Pages = ? WHERE DocID = ?", 2, docID)
                 Directory.CreateDirectory(Path.Combine(_root, "Labels"))
                 For Each name In {"Deed label", "Return label"}
-                    Call New LabelDefinition With {.DisplayName = name, .Width = 4, .Height = 2}.Save(Path.Combine(_root, "Labels", name.Replace(" ", "") & ".xml"))
+                    Call New LabelDefinition With {.DisplayName = name, .Width = 4, .Height = 2, .OnePerPage = True}.Save(Path.Combine(_root, "Labels", name.Replace(" ", "") & ".xml"))
                 Next
                 modMain.SetOption("default_doc_label", "Return label")
+                ' The label printer as Workstation Settings stores it: name|source|size (the PDF printer has no sources).
+                modMain.SetOptionByWorkstation("doc_label_printer", TestPrinter.Name & "||")
+                Dim printer = TestPrinter.Start()
                 Try
                     Dim offered As String() = Nothing
                     Dim chosen As String = Nothing
@@ -787,13 +792,13 @@ Namespace Jobs
                                                               p.btnPrint.PerformClick()
                                                               p.btnClose.PerformClick()
                                                           End Sub)
-                        answers.Press("Print Document Labels", "OK")
                         office.Main.tbbPrintDocLabels.PerformClick()
                         answers.AllAnswered()
                     End Using
 
                     Assert.Equal({"Deed label", "Return label"}, offered)
                     Assert.Equal("Return label", chosen)
+                    Assert.Equal(2, TestPrinter.Pages(printer.Printed().Single))
                 Finally
                     office.Close()
                 End Try

@@ -183,12 +183,11 @@ Namespace Jobs
             End Using
         End Sub
 
-        ' J124: the licence window's Preview prints the licence through the licence layout set up for it.
-        ' (A printer is not to be had here: the preview's document is rendered as the preview renders it.)
+        ' J124: the licence window's Print prints the licence through the licence layout set up for it, on the licence
+        ' printer of the workstation.
         <Fact>
-        Public Sub LicensePreviewFillsTheLicenseLayout()
+        Public Sub LicensePrintFillsTheLicenseLayout()
             Dim layoutFile As String = Path.Combine(Path.GetTempPath(), "brateno-license-" & Guid.NewGuid.ToString("N") & ".license")
-            Dim noPrinter As DialogAnswer = Nothing
             Using db = TestDatabase.Create("Jobs_marriage_print")
                 SignInMarriage(db)
                 Dim license = SavedLicense("Smith", "Jones")
@@ -198,6 +197,9 @@ Namespace Jobs
                                                                                 .Location = New Drawing.Point(50, 50), .Size = New Drawing.Size(500, 30), .Font = New Drawing.Font("Arial", 12)})
                 layout.Save(layoutFile)
                 modMain.SetOption("license_custom_design_file", layoutFile)
+                ' The licence printer as the report set-up stores it for this workstation: name|source|size.
+                modMain.SetOptionByWorkstation("license_printer", TestPrinter.Name & "||")
+                Dim printer = TestPrinter.Start()
 
                 Dim f = OpenMainWindow()
                 Try
@@ -205,27 +207,11 @@ Namespace Jobs
                     window.MdiParent = f
                     window.LoadLicense(license.Id)
                     window.Show()
-                    ' No printer is installed here, so the preview window reports (each time it draws) that it
-                    ' cannot reach one.
-                    noPrinter = New DialogAnswer(Choose(DialogResult.OK), True)
-                    window.btnPreview.PerformClick()
-                    Application.DoEvents()
+                    window.btnPrint.PerformClick()
 
-                    ' The preview's print job, its page drawn as the preview draws it.
-                    Dim preview = Application.OpenForms.OfType(Of PrintPreviewDialog).Single
-                    Dim document = preview.Document
-                    Assert.Equal("Document Pro Marriage License", document.DocumentName)
-                    Dim printPage = CType(GetType(Drawing.Printing.PrintDocument).GetField("PrintPage", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(document), Drawing.Printing.PrintPageEventHandler)
-                    Using page As New Drawing.Bitmap(850, 1100), g = Drawing.Graphics.FromImage(page)
-                        Dim bounds As New Drawing.Rectangle(0, 0, 850, 1100)
-                        printPage(document, New Drawing.Printing.PrintPageEventArgs(g, bounds, bounds, document.DefaultPageSettings))
-                    End Using
-                    Assert.Equal(license.Number & ": Smith and Jones", CType(printPage.Target, CustomLayouts.MarriageLayout).LayoutItems.Single.Value)
-                    preview.Close()
+                    Assert.Contains(license.Number & ": Smith and Jones", TestPrinter.Text(printer.Printed().Single))
                 Finally
                     CloseMainWindow(f)
-                    Application.DoEvents()
-                    noPrinter.Dispose()
                 End Try
             End Using
             File.Delete(layoutFile)
@@ -467,6 +453,14 @@ Namespace Jobs
                     Application.DoEvents()
                     Dim txt = PreviewText("Torrens Certificate 1")
                     Assert.True(txt.Contains("Ann Owner"), txt)
+
+                    Dim printer = TestPrinter.Start()
+                    Using answers As New Dialogs
+                        answers.Answer(Of Form)(Sub(d) d.AcceptButton.PerformClick(), "PrintDialog")
+                        window.btnPrint.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+                    Assert.Contains("Ann Owner", TestPrinter.Text(printer.Printed().Single))
                 Finally
                     CloseMainWindow(f)
                 End Try

@@ -309,8 +309,8 @@ Namespace Jobs
             End Using
         End Sub
 
-        ' J056: there is no printer here, so no receipt printer is set up and the report goes to the print
-        ' dialog; its print job is the receipt report (rptMyReceipt), and the dialog is then cancelled.
+        ' J056: with no receipt printer set up, the report goes to the print dialog; its print job is the receipt
+        ' report (rptMyReceipt), and the dialog is then cancelled.
         <Fact>
         Public Sub PrintedReceiptShowsItsChargesAndIsMarkedPrinted()
             Using db = TestDatabase.Create("Jobs_receipt_print")
@@ -339,6 +339,29 @@ Namespace Jobs
                     Assert.Equal({"Doc# 500", "Warranty Deed", "3 pages", "$16.00"}, line.ItemArray.Select(Function(v) CStr(v)).ToArray)
                     Assert.Equal("$16.00", report.lblAmountReceived.Text)
                     Assert.True(CBool(db.Scalar("SELECT Printed FROM Receipts WHERE ReceiptID = ?", receiptID)))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J056 on letter paper: the receipt goes, without a dialog, to the receipt printer of Workstation Settings.
+        <Fact>
+        Public Sub LetterReceiptIsPrintedOnTheReceiptPrinter()
+            Using db = TestDatabase.Create("Jobs_receipt_print_letter")
+                Dim office As New Office(db)
+                Try
+                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    modMain.SetOptionByWorkstation("receipt_size", "Letter")
+                    modMain.SetOptionByWorkstation("receipt_printer", TestPrinter.Name & "||")
+                    Dim printer = TestPrinter.Start()
+                    modMain.OpenReceipt(receiptID)
+                    office.Receipts().Single.tbbPrintReceipt.PerformClick()
+
+                    Dim text = TestPrinter.Text(printer.Printed().Single)
+                    Assert.Contains("Receipt #1000", text)
+                    Assert.Contains("Acme Title", text)
+                    Assert.Matches("Doc# 500 +Warranty Deed +3 pages +\$16\.00", text)
                 Finally
                     office.Close()
                 End Try

@@ -44,7 +44,7 @@ Namespace Jobs
         End Sub
 
         <Fact>
-        Public Sub PreviewExportsTheReportAndEMailsItAsPdf()
+        Public Sub PreviewPrintsExportsAndEMailsTheReport()
             Using db = TestDatabase.Create("Jobs_report_export")
                 db.AddUser("clerk", "", "rep_export_reports", "rep_email_reports")
                 Assert.True(db.LogIn("clerk"))
@@ -60,8 +60,15 @@ Namespace Jobs
                 If Directory.Exists(folder) Then Directory.Delete(folder, True)
                 Directory.CreateDirectory(folder)
                 Try
-                    ' The preview toolbar's export buttons, each through its save dialog (printing goes to the
-                    ' document's PrintDocument, and there is no printer here).
+                    ' Print: the print dialog's OK sends the report to the printer chosen there (the default one).
+                    Dim printer = TestPrinter.Start()
+                    Using answers As New Dialogs
+                        answers.Answer(Of Form)(Sub(d) d.AcceptButton.PerformClick(), "PrintDialog")
+                        ClickTool(preview, "Print")
+                        answers.AllAnswered()
+                    End Using
+                    Assert.Contains("Zebra Quitclaim Deed", TestPrinter.Text(printer.Printed().Single))
+                    ' The preview toolbar's export buttons, each through its save dialog.
                     AnsweringDialogs(Path.Combine(folder, "list.doc"), Sub() ClickTool(preview, "Export to Word..."))
                     Assert.Contains("Zebra Quitclaim Deed", File.ReadAllText(Path.Combine(folder, "list.doc")))
                     AnsweringDialogs(Path.Combine(folder, "list.pdf"), Sub() ClickTool(preview, "Export to PDF..."))

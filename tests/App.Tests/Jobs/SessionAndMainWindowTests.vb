@@ -452,26 +452,30 @@ Namespace Jobs
             End Using
         End Sub
 
-        ' J024: the start page's Preview puts the documents grid into a print preview over the start page.
-        ' (How the page is drawn is the grid stand-in's.)
+        ' J024: the start page's Preview puts the documents grid into a print preview over the start page, whose
+        ' Print prints it on the default printer. (How the page is drawn is the grid stand-in's.)
         <Fact>
         Public Sub PreviewPrintsTheDocumentsGrid()
             Using db = TestDatabase.Create("Jobs_grid_preview")
                 Assert.True(db.LogIn())
                 Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
                 AddDocument(db, "P-1", Now, instrumentID, "SMITH JOHN", validated:=True)
+                Dim printer = TestPrinter.Start()
 
                 Dim f = OpenDocumentsPane()
                 Try
                     Dim previewed As String = Nothing
                     WithDialogs(Sub() f.fStart.tbbPreview.PerformClick(),
                                 Function(d)
-                                    ' Mono's preview control reports the missing printer in a message box.
-                                    If Not TypeOf d Is PrintPreviewDialog Then Return DialogResult.OK
                                     previewed = CType(d, PrintPreviewDialog).Document.DocumentName
+                                    ' The Print button of the preview's toolbar, clicked.
+                                    Dim bar = d.Controls.OfType(Of ToolBar).Single
+                                    GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(bar,
+                                        {New ToolBarButtonClickEventArgs(bar.Buttons.Cast(Of ToolBarButton).Single(Function(b) b.ToolTipText = "Print"))})
                                     Return DialogResult.Cancel
                                 End Function)
                     Assert.Equal(f.fStart.Text, previewed)
+                    Assert.Contains("P-1", TestPrinter.Text(printer.Printed().Single))
                 Finally
                     CloseMainWindow(f)
                 End Try
