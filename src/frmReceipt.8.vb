@@ -322,7 +322,7 @@ Partial Public Class frmReceipt
         ' the later groups are ignored. With no refund rows, dChange and sChangeType keep whatever
         ' values they already had.
         If dtrReader.Read Then
-            dChange = Math.Abs(dtrReader.Item("Amount") & "")
+            dChange = Math.Abs(Val(dtrReader.Item("Amount") & ""))
             sChangeType = dtrReader.Item("PaymentType") & ""
         End If
 

@@ -49,6 +49,18 @@ Partial Class frmReceiptPayment
         Me.chkPrintReturnLabels = New System.Windows.Forms.CheckBox()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.cboCustomer = New System.Windows.Forms.ComboBox()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.txtAddress1 = New System.Windows.Forms.TextBox()
+        Me.txtAddress2 = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.txtCity = New System.Windows.Forms.TextBox()
+        Me.txtState = New System.Windows.Forms.TextBox()
+        Me.txtZip = New System.Windows.Forms.TextBox()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.lblReturnTo = New System.Windows.Forms.Label()
+        Me.btnReturnTo = New System.Windows.Forms.Button()
         Me.lvwPayments.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -254,7 +266,7 @@ Partial Class frmReceiptPayment
         '
         'btnOK
         '
-        Me.btnOK.Location = New System.Drawing.Point(264, 350)
+        Me.btnOK.Location = New System.Drawing.Point(536, 350)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(75, 23)
         Me.btnOK.TabIndex = 20
@@ -263,11 +275,110 @@ Partial Class frmReceiptPayment
         'btnCancel
         '
         Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnCancel.Location = New System.Drawing.Point(345, 350)
+        Me.btnCancel.Location = New System.Drawing.Point(617, 350)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(75, 23)
         Me.btnCancel.TabIndex = 21
         Me.btnCancel.Text = "Cancel"
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.Location = New System.Drawing.Point(436, 40)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(54, 13)
+        Me.Label8.TabIndex = 22
+        Me.Label8.Text = "Customer:"
+        '
+        'cboCustomer
+        '
+        Me.cboCustomer.Location = New System.Drawing.Point(436, 56)
+        Me.cboCustomer.MaxLength = 50
+        Me.cboCustomer.Name = "cboCustomer"
+        Me.cboCustomer.Size = New System.Drawing.Size(256, 21)
+        Me.cboCustomer.TabIndex = 23
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.Location = New System.Drawing.Point(436, 86)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(48, 13)
+        Me.Label9.TabIndex = 24
+        Me.Label9.Text = "Address:"
+        '
+        'txtAddress1
+        '
+        Me.txtAddress1.Location = New System.Drawing.Point(436, 102)
+        Me.txtAddress1.MaxLength = 50
+        Me.txtAddress1.Name = "txtAddress1"
+        Me.txtAddress1.Size = New System.Drawing.Size(256, 20)
+        Me.txtAddress1.TabIndex = 25
+        '
+        'txtAddress2
+        '
+        Me.txtAddress2.Location = New System.Drawing.Point(436, 128)
+        Me.txtAddress2.MaxLength = 50
+        Me.txtAddress2.Name = "txtAddress2"
+        Me.txtAddress2.Size = New System.Drawing.Size(256, 20)
+        Me.txtAddress2.TabIndex = 26
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.Location = New System.Drawing.Point(436, 154)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(82, 13)
+        Me.Label10.TabIndex = 27
+        Me.Label10.Text = "City, state, zip:"
+        '
+        'txtCity
+        '
+        Me.txtCity.Location = New System.Drawing.Point(436, 170)
+        Me.txtCity.MaxLength = 50
+        Me.txtCity.Name = "txtCity"
+        Me.txtCity.Size = New System.Drawing.Size(130, 20)
+        Me.txtCity.TabIndex = 28
+        '
+        'txtState
+        '
+        Me.txtState.Location = New System.Drawing.Point(572, 170)
+        Me.txtState.MaxLength = 2
+        Me.txtState.Name = "txtState"
+        Me.txtState.Size = New System.Drawing.Size(40, 20)
+        Me.txtState.TabIndex = 29
+        '
+        'txtZip
+        '
+        Me.txtZip.Location = New System.Drawing.Point(618, 170)
+        Me.txtZip.MaxLength = 10
+        Me.txtZip.Name = "txtZip"
+        Me.txtZip.Size = New System.Drawing.Size(74, 20)
+        Me.txtZip.TabIndex = 30
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Location = New System.Drawing.Point(436, 202)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(55, 13)
+        Me.Label11.TabIndex = 31
+        Me.Label11.Text = "Return to:"
+        '
+        'lblReturnTo
+        '
+        Me.lblReturnTo.Location = New System.Drawing.Point(436, 218)
+        Me.lblReturnTo.Name = "lblReturnTo"
+        Me.lblReturnTo.Size = New System.Drawing.Size(256, 67)
+        Me.lblReturnTo.TabIndex = 32
+        '
+        'btnReturnTo
+        '
+        Me.btnReturnTo.Location = New System.Drawing.Point(607, 291)
+        Me.btnReturnTo.Name = "btnReturnTo"
+        Me.btnReturnTo.Size = New System.Drawing.Size(85, 23)
+        Me.btnReturnTo.TabIndex = 33
+        Me.btnReturnTo.Text = "Return To..."
         '
         'frmReceiptPayment
         '
@@ -293,10 +404,22 @@ Partial Class frmReceiptPayment
         Me.Controls.Add(Me.chkPrintReturnLabels)
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.cboCustomer)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.txtAddress1)
+        Me.Controls.Add(Me.txtAddress2)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.txtCity)
+        Me.Controls.Add(Me.txtState)
+        Me.Controls.Add(Me.txtZip)
+        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.lblReturnTo)
+        Me.Controls.Add(Me.btnReturnTo)
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New System.Drawing.Size(432, 385)
+        Me.ClientSize = New System.Drawing.Size(704, 385)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -334,5 +457,17 @@ Partial Class frmReceiptPayment
     Friend WithEvents chkPrintReturnLabels As System.Windows.Forms.CheckBox
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cboCustomer As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtAddress1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtCity As System.Windows.Forms.TextBox
+    Friend WithEvents txtState As System.Windows.Forms.TextBox
+    Friend WithEvents txtZip As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents lblReturnTo As System.Windows.Forms.Label
+    Friend WithEvents btnReturnTo As System.Windows.Forms.Button
 End Class
 End Namespace

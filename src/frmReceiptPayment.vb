@@ -4,10 +4,12 @@ Namespace BrateNo
 ''' <summary>
 ''' Takes the payments of the receipt that owns it (frmReceipt): payment type, reference and
 ''' amount per payment, the total paid against the receipt total, and the change due with the
-''' payment type it is given back in. The payments are edited on a copy of the receipt's dtPayments
-''' and written back on OK, with the change in dChange and sChangeType and as a negative payment of
-''' that type; Cancel leaves the receipt as it was. In EditMode (an existing receipt) a payment may be
-''' negative, a refund.
+''' payment type it is given back in; and the receipt's customer (picked from the active customers,
+''' its row filling the fields, or typed: CustomerID 0) and return-to (the customer's, or another
+''' typed on frmReturnTo). The payments are edited on a copy of the receipt's dtPayments and
+''' written back on OK, with the change in dChange and sChangeType and as a negative payment of
+''' that type, the customer and return-to in ciCustomer and ciReturnTo; Cancel leaves the receipt
+''' as it was. In EditMode (an existing receipt) a payment may be negative, a refund.
 ''' </summary>
 Public Class frmReceiptPayment
 
@@ -20,6 +22,10 @@ Public Class frmReceiptPayment
     Private _overrideLabels As Boolean
     Private _payments As DataTable
     Private _paymentTypes As New DataTable
+    Private _customers As New DataTable
+    Private _customer As CustomerInfo
+    Private _returnTo As CustomerInfo
+    Private _returnToTyped As Boolean
 
     ''' <summary>
     ''' True when the user changed the return-label choice offered.
@@ -44,6 +50,14 @@ Public Class frmReceiptPayment
                 _payments.Rows.Remove(dr)
             Next
         End If
+
+        LoadCustomers()
+        cboCustomer.Text = Receipt.ciCustomer.Name & ""
+        ShowCustomer(Receipt.ciCustomer)
+        _returnTo = Receipt.ciReturnTo
+        ' A return-to other than the customer's address was typed for this receipt.
+        _returnToTyped = FormatAddress(_returnTo) <> "" And FormatAddress(_returnTo) <> FormatAddress(_customer)
+        ShowReturnTo()
 
         LoadPaymentTypes()
         lblReceiptTotal.Text = Format(ReceiptTotal, "Currency")
@@ -73,14 +87,98 @@ Public Class frmReceiptPayment
         cboChangeType.DisplayMember = "Name"
         cboChangeType.ValueMember = "PaymentTypeID"
 
-        ' A receipt for an account customer starts on the charge default type, any other on the
-        ' non-charge default; the default refund type takes the change.
-        Dim defaultColumn As String = If(Val(Receipt.ciCustomer.CustomerID & "") > 0, "ChargeDefault", "NonChargeDefault")
+        SelectDefaultPaymentType()
+        ' The default refund type takes the change.
         For Each dr As DataRow In _paymentTypes.Rows
-            If Flag(dr, defaultColumn) Then SelectByName(cboPaymentType, dr("Name") & "")
             If Flag(dr, "DefaultRefund") And Flag(dr, "Refund") Then SelectByName(cboChangeType, dr("Name") & "")
         Next
     End Sub
+
+    ''' <summary>
+    ''' A receipt for an account customer starts on the charge default type, any other on the
+    ''' non-charge default.
+    ''' </summary>
+    Private Sub SelectDefaultPaymentType()
+        Dim defaultColumn As String = If(_customer.CustomerID > 0, "ChargeDefault", "NonChargeDefault")
+        For Each dr As DataRow In _paymentTypes.Rows
+            If Flag(dr, defaultColumn) Then SelectByName(cboPaymentType, dr("Name") & "")
+        Next
+    End Sub
+
+#Region " Customer and Return To "
+
+    Private Sub LoadCustomers()
+        Dim da As New OleDbDataAdapter(SQLCompat("SELECT * FROM Customers WHERE Active = <TRUE /> ORDER BY [Name]"), conMain)
+        da.Fill(_customers)
+        da.Dispose()
+
+        For Each dr As DataRow In _customers.Rows
+            cboCustomer.Items.Add(dr("Name") & "")
+        Next
+    End Sub
+
+    Private Sub ShowCustomer(ByVal customer As CustomerInfo)
+        _customer = customer
+        txtAddress1.Text = customer.Address1 & ""
+        txtAddress2.Text = customer.Address2 & ""
+        txtCity.Text = customer.City & ""
+        txtState.Text = customer.State & ""
+        txtZip.Text = customer.Zip & ""
+    End Sub
+
+    ''' <summary>
+    ''' A customer picked from the list fills the fields from its row.
+    ''' </summary>
+    Private Sub cboCustomer_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCustomer.SelectedIndexChanged
+        If cboCustomer.SelectedIndex < 0 Then Exit Sub
+        Dim dr As DataRow = _customers.Rows(cboCustomer.SelectedIndex)
+        Dim picked As New CustomerInfo
+        picked.CustomerID = CInt(dr("CustomerID"))
+        picked.Name = dr("Name") & ""
+        picked.Address1 = dr("Address1") & ""
+        picked.Address2 = dr("Address2") & ""
+        picked.City = dr("City") & ""
+        picked.State = dr("State") & ""
+        picked.Zip = dr("Zip") & ""
+        ShowCustomer(picked)
+        SelectDefaultPaymentType()
+    End Sub
+
+    ''' <summary>
+    ''' The customer as the fields hold it: a name typed over the one picked is not on file (CustomerID 0).
+    ''' </summary>
+    Private Function EnteredCustomer() As CustomerInfo
+        Dim ci As New CustomerInfo
+        If cboCustomer.Text = _customer.Name Then ci.CustomerID = _customer.CustomerID
+        ci.Name = cboCustomer.Text
+        ci.Address1 = txtAddress1.Text
+        ci.Address2 = txtAddress2.Text
+        ci.City = txtCity.Text
+        ci.State = txtState.Text
+        ci.Zip = txtZip.Text
+        Return ci
+    End Function
+
+    Private Sub ShowReturnTo()
+        If _returnToTyped Then
+            lblReturnTo.Text = FormatAddress(_returnTo)
+        Else
+            lblReturnTo.Text = "Same as customer"
+        End If
+    End Sub
+
+    Private Sub btnReturnTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReturnTo.Click
+        Dim frm As New frmReturnTo
+        frm.Address = If(_returnToTyped, _returnTo, EnteredCustomer())
+        frm.Owner = Me
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            _returnTo = frm.Address
+            _returnToTyped = True
+            ShowReturnTo()
+        End If
+    End Sub
+
+#End Region
 
     Private Shared Function Flag(ByVal dr As DataRow, ByVal column As String) As Boolean
         If Not dr.Table.Columns.Contains(column) Then Return False
@@ -254,6 +352,8 @@ Public Class frmReceiptPayment
             End If
             .dChange = dChange
             .sChangeType = sChangeType
+            .ciCustomer = EnteredCustomer()
+            .ciReturnTo = If(_returnToTyped, _returnTo, .ciCustomer)
         End With
 
         Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -391,9 +391,8 @@ Public Class frmReceiptReports
 
         Dim frm As New frmPreview(processControl, report, Me)
         Dim d As New setMDIParent(AddressOf setParentInThread)
-        ' Shows the preview through the form's message queue and waits until setParentInThread has
-        ' finished.
-        EndInvoke(BeginInvoke(d, New Object() {frm}))
+        ' Shows the preview on the form's thread and waits until setParentInThread has finished.
+        Invoke(d, New Object() {frm})
     End Sub
     Private Sub setParentInThread(ByVal form As Form)
         ' The preview becomes an MDI child of this dialog's Owner, not of this fixed dialog.

@@ -135,6 +135,8 @@ Partial Public Class frmStartPage
         oDa.SelectCommand = oCm
         oDa.Fill(dtReceipts)
 
+        ' The plain table has no "Receipts" member, which LoadReceipts and a search of several matches set.
+        gcReceipts.DataMember = ""
         gcReceipts.DataSource = dtReceipts
         dtReceipts.TableName = "Receipts"
 

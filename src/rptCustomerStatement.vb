@@ -357,6 +357,8 @@ Public Class rptCustomerStatement
         cm.Parameters.Clear()
         cm.CommandText = SQLCompat("SELECT ReceiptID, PaymentType, PaymentReference, Amount FROM Transactions WHERE ReceiptID = ? AND TransactionType = 'POA' AND Void = <FALSE />")
         cm.Parameters.AddWithValue("?", 0)
+        ' The POAPayments relation below needs the payments' columns, also when no POA was found.
+        da.FillSchema(dtPayments, SchemaType.Source)
 
         dt.Columns.Add("Date")
         dt.Columns.Add("PaymentType")

@@ -7,8 +7,9 @@ Namespace Jobs
     ''' Receipts, payments on account and refunds (jobs J050–J063), run the way the main window runs them after
     ''' login: the receipt form opened by modMain.NewReceipt / OpenReceipt, the POA form by NewPOA / NewRefund /
     ''' OpenPOA, their buttons clicked and their dialogs answered as a clerk would.
-    ''' Already covered elsewhere: J052 (Forms.ReceiptPaymentTests) and J063 (Logic.DatabaseLogicTests,
-    ''' ReceiptSavesItsChargeDocumentAndNumbers).
+    ''' Also the receipt-number search of the start page (J050) and Reports ▸ Receipt Reports (J066). Already covered
+    ''' elsewhere: the change worked out in the Payments dialog (Forms.ReceiptPaymentTests) and J063
+    ''' (Logic.DatabaseLogicTests, ReceiptSavesItsChargeDocumentAndNumbers).
     ''' </summary>
     <Collection("Database")>
     Public Class ReceiptTests
@@ -81,10 +82,13 @@ Namespace Jobs
             End Using
         End Sub
 
-        ''' <summary>Takes one payment through the Payments dialog.</summary>
-        Private Shared Sub Pay(receipt As frmReceipt, type As String, amount As Decimal, Optional reference As String = "")
+        ''' <summary>Takes one payment through the Payments dialog, for the customer picked in its list, or typed when
+        ''' the list has no such name.</summary>
+        Private Shared Sub Pay(receipt As frmReceipt, customer As String, type As String, amount As Decimal, Optional reference As String = "")
             Using answers As New Dialogs
                 answers.Answer(Of frmReceiptPayment)(Sub(p)
+                                                         Dim listed = p.cboCustomer.FindStringExact(customer)
+                                                         If listed >= 0 Then p.cboCustomer.SelectedIndex = listed Else p.cboCustomer.Text = customer
                                                          p.cboPaymentType.SelectedIndex = p.cboPaymentType.FindStringExact(type)
                                                          p.txtReference.Text = reference
                                                          p.txtAmount.Text = amount.ToString
@@ -96,13 +100,11 @@ Namespace Jobs
             End Using
         End Sub
 
-        ''' <summary>A deed of 3 pages (16.00) for the customer, paid as given. The form has no control that picks the
-        ''' customer: it takes the one it holds.</summary>
-        Private Shared Function PaidReceipt(office As Office, customer As Integer, name As String, payment As String, amount As Decimal, Optional reference As String = "") As frmReceipt
+        ''' <summary>A deed of 3 pages (16.00) for the customer, paid as given.</summary>
+        Private Shared Function PaidReceipt(office As Office, customer As String, payment As String, amount As Decimal, Optional reference As String = "") As frmReceipt
             Dim receipt = office.NewReceipt()
             AddDeed(receipt, 3)
-            Pay(receipt, payment, amount, reference)
-            receipt.ciCustomer = New modMain.CustomerInfo With {.CustomerID = customer, .Name = name}
+            Pay(receipt, customer, payment, amount, reference)
             Return receipt
         End Function
 
@@ -116,8 +118,8 @@ Namespace Jobs
         End Sub
 
         ''' <summary>A deed of 3 pages paid in full, saved with Save.</summary>
-        Private Shared Function SavedReceipt(office As Office, customer As Integer, name As String, payment As String, Optional reference As String = "") As Integer
-            Dim receipt = PaidReceipt(office, customer, name, payment, 16D, reference)
+        Private Shared Function SavedReceipt(office As Office, customer As String, payment As String, Optional reference As String = "") As Integer
+            Dim receipt = PaidReceipt(office, customer, payment, 16D, reference)
             Save(receipt)
             Return receipt.iReceiptID
         End Function
@@ -179,11 +181,13 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_receipt_save")
                 Dim office As New Office(db)
                 Try
-                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
 
                     Assert.True(receiptID > 0)
                     Assert.Equal("1000", db.Scalar("SELECT ReceiptNumber FROM Receipts WHERE ReceiptID = ?", receiptID).ToString)
                     Assert.Equal("Acme Title", db.Scalar("SELECT CustomerName FROM Receipts WHERE ReceiptID = ?", receiptID).ToString)
+                    ' No other return-to was typed: the customer's.
+                    Assert.Equal("12 Main St", db.Scalar("SELECT ReturnAdd1 FROM Receipts WHERE ReceiptID = ?", receiptID).ToString)
                     Assert.Equal("1001", modMain.GetOption("next_receipt_number"))
                     Dim docID = CInt(db.Scalar("SELECT DocID FROM ReceiptItems WHERE ReceiptID = ?", receiptID))
                     Assert.Equal("500", db.Scalar("SELECT DocNumber FROM Documents WHERE DocID = ?", docID).ToString)
@@ -200,13 +204,56 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J052: the customer picked in the Payments dialog fills its address; the return-to is typed there.
+        <Fact>
+        Public Sub ReceiptIsSavedForTheCustomerPickedWithTheReturnToTyped()
+            Using db = TestDatabase.Create("Jobs_receipt_customer")
+                Dim office As New Office(db)
+                Try
+                    Dim receipt = office.NewReceipt()
+                    AddDeed(receipt, 3)
+                    Using answers As New Dialogs
+                        answers.Answer(Of frmReceiptPayment)(Sub(p)
+                                                                 p.cboCustomer.SelectedIndex = p.cboCustomer.FindStringExact("Baker Abstract")
+                                                                 Assert.Equal("4 Elm St", p.txtAddress1.Text)
+                                                                 ' An account customer's payment starts on the charge default.
+                                                                 Assert.Equal("On Account", p.cboPaymentType.Text)
+                                                                 p.btnReturnTo.PerformClick()
+                                                                 p.cboPaymentType.SelectedIndex = p.cboPaymentType.FindStringExact("Check")
+                                                                 p.txtReference.Text = "1001"
+                                                                 p.btnAdd.PerformClick()
+                                                                 p.btnOK.PerformClick()
+                                                             End Sub)
+                        answers.Answer(Of frmReturnTo)(Sub(r)
+                                                           Assert.Equal("Baker Abstract", r.txtName.Text)
+                                                           r.txtName.Text = "Dakota Land Title"
+                                                           r.txtAddress1.Text = "9 Oak Ave"
+                                                           r.txtCity.Text = "Fargo"
+                                                           r.txtZip.Text = "58102"
+                                                           r.btnOK.PerformClick()
+                                                       End Sub)
+                        receipt.btnPayments.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+                    Assert.StartsWith("Baker Abstract", receipt.lblCustomer.Text)
+                    Save(receipt)
+
+                    Dim row = db.Scalar("SELECT CONCAT_WS('|', CustomerID, CustomerName, CustomerAdd1, CustomerCity, ReturnName, ReturnAdd1, ReturnCity, ReturnState, ReturnZip) FROM Receipts WHERE ReceiptNumber = ?", "1000")
+                    Assert.Equal(office.Baker & "|Baker Abstract|4 Elm St|Mandan|Dakota Land Title|9 Oak Ave|Fargo|ND|58102", row.ToString)
+                    Assert.Empty(office.Receipts())
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' J053: money over the charges comes back as change in the type chosen for it.
         <Fact>
         Public Sub OverpaymentIsRecordedWithItsChange()
             Using db = TestDatabase.Create("Jobs_receipt_change_due")
                 Dim office As New Office(db)
                 Try
-                    Dim receipt = PaidReceipt(office, 0, "Walk-in", "Check", 20D, "1001")
+                    Dim receipt = PaidReceipt(office, "Walk-in", "Check", 20D, "1001")
                     Assert.Equal(4D, receipt.dChange)
                     Save(receipt)
 
@@ -214,19 +261,27 @@ Namespace Jobs
                     Assert.Equal(4D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND TransactionType = ? AND PaymentType = ?", id, "Change", "Check")))
                     Assert.Equal(-4D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND TransactionType = ? AND PaymentType = ?", id, "Refund", "Cash")))
                     Assert.Equal(0D, CDec(db.Scalar("SELECT SUM(Amount) FROM Transactions WHERE ReceiptID = ?", id)))
+                    ' A customer typed is not on file.
+                    Assert.Equal(0, CInt(db.Scalar("SELECT CustomerID FROM Receipts WHERE ReceiptID = ?", id)))
+
+                    ' Opened again, the receipt shows the change it gave.
+                    modMain.OpenReceipt(id)
+                    Dim opened = office.Receipts().Single
+                    Assert.Equal(4D, opened.dChange)
+                    Assert.Equal("Cash", opened.sChangeType)
                 Finally
                     office.Close()
                 End Try
             End Using
         End Sub
 
-        ' J053: a receipt whose payments don't cover its charges is refused, and stays open.
+        ' J053: a receipt whose payments don't cover its charges, or that has no customer, is refused, and stays open.
         <Fact>
-        Public Sub ReceiptIsNotSavedUntilItsPaymentsMeetItsCharges()
+        Public Sub ReceiptIsNotSavedUntilPaidInFullForACustomer()
             Using db = TestDatabase.Create("Jobs_receipt_proof")
                 Dim office As New Office(db)
                 Try
-                    Dim receipt = PaidReceipt(office, 0, "Walk-in", "Check", 10D, "1001")
+                    Dim receipt = PaidReceipt(office, "", "Check", 10D, "1001")
                     Dim warnings As String() = Nothing
                     Using answers As New Dialogs
                         answers.Answer(Of frmWarnList)(Sub(w)
@@ -238,7 +293,7 @@ Namespace Jobs
                         answers.AllAnswered()
                     End Using
 
-                    Assert.Equal({"Payments should equal charges.  Proof must be zero."}, warnings)
+                    Assert.Equal({"Payments should equal charges.  Proof must be zero.", "Customer information has not been entered."}, warnings)
                     Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Receipts")))
                     Assert.Same(receipt, office.Receipts().Single)
                 Finally
@@ -276,7 +331,7 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_receipt_change")
                 Dim office As New Office(db)
                 Try
-                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
                     modMain.OpenReceipt(receiptID)
                     Dim receipt = office.Receipts().Single
                     Assert.False(receipt.btnSave.Enabled)
@@ -316,7 +371,7 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_receipt_print")
                 Dim office As New Office(db)
                 Try
-                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
                     modMain.SetOptionByWorkstation("receipt_size", "Continuous")
                     modMain.OpenReceipt(receiptID)
                     Dim receipt = office.Receipts().Single
@@ -351,7 +406,7 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_receipt_endorse")
                 Dim office As New Office(db)
                 Try
-                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
                     modMain.SetOptionByWorkstation("print_endorsement", "yes")
                     modMain.SetOptionByWorkstation("endorse_printer", "Endorser " & db.Name & "||")
                     modMain.OpenReceipt(receiptID)
@@ -376,13 +431,68 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J050: the receipt-number search of the start page's receipts pane opens the one receipt it finds.
+        <Fact>
+        Public Sub ReceiptNumberSearchOpensTheReceipt()
+            Using db = TestDatabase.Create("Jobs_receipt_search")
+                Dim office As New Office(db)
+                Try
+                    SavedReceipt(office, "Acme Title", "Check", "1001")
+                    Dim start = office.Main.fStart
+                    ' What frmStartPage_Load leaves once the licence RC is found: the receipts pane enabled.
+                    start.navReceipts.Enabled = True
+                    office.Main.tbbViewReceipts.PerformClick()
+                    Application.DoEvents()
+                    start.btnReceiptLogin.PerformClick()
+                    Application.DoEvents()
+
+                    start.radReceiptNumber.Checked = True
+                    start.txtReceiptNumber.Text = "1000"
+                    start.btnRecQuickSearch.PerformClick()
+                    Application.DoEvents()
+
+                    Assert.Equal("1000", office.Receipts().Single.txtReceiptNumber.Text)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J066: Reports ▸ Receipt Reports… ▸ Preview fills its preview.
+        <Fact>
+        Public Sub ReceiptReportPreviewListsTheDaysReceipts()
+            Using db = TestDatabase.Create("Jobs_receipt_report")
+                Dim office As New Office(db)
+                Try
+                    SavedReceipt(office, "Acme Title", "Check", "1001")
+                    office.Main.tbbReceiptReports.PerformClick()
+                    Dim form = Application.OpenForms.OfType(Of frmReceiptReports).Single
+                    form.txtDateStart.Text = Today.ToShortDateString
+                    form.txtDateEnd.Text = Today.ToShortDateString
+                    form.btnPreview.PerformClick()
+
+                    Dim preview As frmPreview = Nothing
+                    Assert.True(WaitFor(Function()
+                                            preview = office.Main.MdiChildren.OfType(Of frmPreview).FirstOrDefault
+                                            Return preview IsNot Nothing AndAlso preview.arView.Visible
+                                        End Function), "The preview was not filled.")
+                    Dim text = PageText(preview.arView.Document)
+                    Assert.Contains("1000", text)
+                    Assert.Contains("$16.00", text)
+                    form.Dispose()
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' J058
         <Fact>
         Public Sub VoidedReceiptKeepsItsReasonAndDeletesItsDocument()
             Using db = TestDatabase.Create("Jobs_receipt_void")
                 Dim office As New Office(db)
                 Try
-                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
                     Dim docID = CInt(db.Scalar("SELECT DocID FROM ReceiptItems WHERE ReceiptID = ?", receiptID))
                     Dim resources = IO.Path.Combine(IO.Path.GetTempPath(), db.Name & "-resources")
                     modMain.SetOption("resource_path", resources)
@@ -432,7 +542,7 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_receipt_applied")
                 Dim office As New Office(db)
                 Try
-                    Dim receiptID = SavedReceipt(office, office.Baker, "Baker Abstract", "On Account")
+                    Dim receiptID = SavedReceipt(office, "Baker Abstract", "On Account")
                     PaidFromPOA(db, office, receiptID)
                     modMain.OpenReceipt(receiptID)
                     Dim receipt = office.Receipts().Single
@@ -458,7 +568,7 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_poa_new")
                 Dim office As New Office(db)
                 Try
-                    Dim receiptID = SavedReceipt(office, office.Baker, "Baker Abstract", "On Account")
+                    Dim receiptID = SavedReceipt(office, "Baker Abstract", "On Account")
                     Dim item = CInt(db.Scalar("SELECT ReceiptItemID FROM ReceiptItems WHERE ReceiptID = ?", receiptID))
                     modMain.NewPOA(office.Drawer)
                     Application.DoEvents()
@@ -543,7 +653,7 @@ Namespace Jobs
                 Try
                     Dim poaID = AcmePOA(db, office)
                     ' Acme's receipt on account is paid from the POA as it is saved.
-                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "On Account")
+                    Dim receiptID = SavedReceipt(office, "Acme Title", "On Account")
                     Assert.Equal(16D, CDec(db.Scalar("SELECT Amount FROM Transactions WHERE ReceiptID = ? AND POAReceiptID = ?", receiptID, poaID)))
 
                     modMain.OpenPOA(poaID, office.Drawer)

@@ -125,7 +125,7 @@ Namespace Reports
         End Sub
 
         <Fact>
-        Public Sub CustomerStatementShowsWhatIsOwedAndThePaymentsOnAccount()
+        Public Sub CustomerStatementsShowWhatIsOwedAndThePaymentsOnAccount()
             Using db = TestDatabase.Create("Reports_customer_statement")
                 Assert.True(db.LogIn())
                 db.Execute("INSERT INTO Customers (Name, Address1, City, State, Zip, Credit, Debit, Active) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
@@ -144,6 +144,10 @@ Namespace Reports
                 ' A payment on account that nothing has been taken from yet.
                 Dim poa = AddReceipt(db, "3002", "POA", #3/6/2024 9:00:00 AM#, customer, 0)
                 AddTransaction(db, poa, DBNull.Value, DBNull.Value, DBNull.Value, 100D, "Check", "POA", "777", poa)
+                ' A second customer, charged for a search, with no payment on account.
+                db.Execute("INSERT INTO Customers (Name, Credit, Debit, Active) VALUES (?, ?, ?, ?)", "Baker Abstract", True, False, True)
+                Dim baker = AddReceipt(db, "3003", "Receipt", #3/7/2024 9:00:00 AM#, NewID(db, "Customers", "CustomerID"), 0, "Baker Abstract")
+                AddTransaction(db, baker, AddItem(db, baker, DBNull.Value, "Search", 7.5D), DBNull.Value, DBNull.Value, -7.5D, "Charge", "Search")
 
                 Dim form As New frmCustomerStatement
                 form.Show()
@@ -154,7 +158,7 @@ Namespace Reports
                 form.chkOutstanding.Checked = False
                 form.chkShowParties.Checked = True
                 For Each item As ListViewItem In form.lvCustomers.Items
-                    item.Checked = (item.Text = "Acme Title")
+                    item.Checked = True
                 Next
                 form.DoStatement()
                 form.Close()
@@ -169,6 +173,8 @@ Namespace Reports
                 Assert.Contains("$35.00", text)
                 Assert.Contains("$25.00", text)
                 Assert.Contains("$100.00", text)
+                Assert.Contains("Baker Abstract", text)
+                Assert.Contains("$7.50", text)
             End Using
         End Sub
 
