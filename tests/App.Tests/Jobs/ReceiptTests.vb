@@ -406,7 +406,7 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_receipt_print_letter")
                 Dim office As New Office(db)
                 Try
-                    Dim receiptID = SavedReceipt(office, office.Acme, "Acme Title", "Check", "1001")
+                    Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
                     modMain.SetOptionByWorkstation("receipt_size", "Letter")
                     modMain.SetOptionByWorkstation("receipt_printer", TestPrinter.Name & "||")
                     Dim printer = TestPrinter.Start()
