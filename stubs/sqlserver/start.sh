@@ -69,10 +69,8 @@ if [ -n "$database" ]; then
         resources="$(cd "$data" && pwd)/resources/${name//[\/.]/_}"
         rm -rf "$resources"
         mkdir -p "$resources"
-        # The path goes in as a hex literal, so no character of it can end the SQL string.
-        hex=$(printf '%s' "$resources" | od -An -v -tx1 | tr -d ' \n')
         if ! { cat "$schema/tables.sql" "$schema/rows.sql"
-               echo "INSERT INTO [Options] ([OptionKey], [OptionValue]) VALUES ('resource_path', CONVERT(X'$hex' USING utf8mb4));"
+               echo "INSERT INTO [Options] ([OptionKey], [OptionValue]) VALUES ('resource_path', '${resources//\'/\'\'}');"
              } | "${client[@]}" "$name"; then
             "${client[@]}" -e "DROP DATABASE IF EXISTS $quoted"
             echo "Could not create $database from $schema" >&2
