@@ -178,7 +178,7 @@ Namespace DevExpress.XtraReports.UI
 
         Friend Overrides Sub Draw(ByVal p As PagePainter, ByVal top As Single, ByVal row As Object)
             Dim r As RectangleF = p.ToDevice(Location.X, top + Location.Y + Size.Height / 2.0!, Size.Width, 0)
-            Using pen As New Pen(Color.Black, Math.Max(1.0!, LineWidth * p.Graphics.DpiX / 96.0!))
+            Using pen As New Pen(Color.Black, LineWidth * 72.0! / 96.0!)
                 p.Graphics.DrawLine(pen, r.Left, r.Top, r.Right, r.Top)
             End Using
         End Sub
@@ -206,14 +206,23 @@ Namespace DevExpress.XtraReports.UI
         Friend Function MeasureHeight(ByVal p As PagePainter, ByVal row As Object) As Single
             Dim h As Single = Height
             For Each c As XRControl In mControls
-                If c.Visible Then h = Math.Max(h, c.Location.Y + c.MeasureHeight(p, row) + (Height - c.Location.Y - c.Size.Height))
+                If c.Visible Then h = Math.Max(h, c.Location.Y + PushedDown(p, c, row) + c.MeasureHeight(p, row) + (Height - c.Location.Y - c.Size.Height))
             Next
             Return h
         End Function
 
+        ''' <summary>How far a control moves down: as far as the most any control above it has grown.</summary>
+        Private Function PushedDown(ByVal p As PagePainter, ByVal c As XRControl, ByVal row As Object) As Single
+            Dim d As Single = 0
+            For Each o As XRControl In mControls
+                If o.Visible AndAlso o.Location.Y + o.Size.Height <= c.Location.Y Then d = Math.Max(d, o.MeasureHeight(p, row) - o.Size.Height)
+            Next
+            Return d
+        End Function
+
         Friend Sub Draw(ByVal p As PagePainter, ByVal top As Single, ByVal row As Object)
             For Each c As XRControl In mControls
-                If c.Visible Then c.Draw(p, top, row)
+                If c.Visible Then c.Draw(p, top + PushedDown(p, c, row), row)
             Next
         End Sub
     End Class
@@ -246,8 +255,9 @@ Namespace DevExpress.XtraReports.UI
     End Class
 
     ''' <summary>
-    ''' Draws in device pixels: report units are scaled by hand, since page units and page scale do
-    ''' not reach text drawing on every GDI+ implementation.
+    ''' Draws in points: report units are scaled by hand, since page scale does not reach text drawing on
+    ''' every GDI+ implementation, and Mono's printer Graphics places text at its coordinates read as points,
+    ''' whatever the page unit.
     ''' </summary>
     Friend Class PagePainter
         Friend ReadOnly Graphics As Graphics
@@ -257,8 +267,8 @@ Namespace DevExpress.XtraReports.UI
 
         Friend Sub New(ByVal g As Graphics, ByVal unitsPerInch As Single, ByVal left As Single, ByVal defaultFont As Font)
             Graphics = g
-            g.PageUnit = GraphicsUnit.Pixel
-            Scale = g.DpiX / unitsPerInch
+            g.PageUnit = GraphicsUnit.Point
+            Scale = 72.0! / unitsPerInch
             Me.Left = left
             Me.DefaultFont = defaultFont
         End Sub

@@ -364,8 +364,8 @@ Namespace Jobs
             End Using
         End Sub
 
-        ' J056: with no receipt printer set up, the report goes to the print dialog; its print job is the receipt
-        ' report (rptMyReceipt), and the dialog is then cancelled.
+        ' J056: the continuous receipt (rptMyReceipt) goes, without a dialog, to the receipt printer of Workstation
+        ' Settings, and the receipt is marked printed.
         <Fact>
         Public Sub PrintedReceiptShowsItsChargesAndIsMarkedPrinted()
             Using db = TestDatabase.Create("Jobs_receipt_print")
@@ -373,26 +373,15 @@ Namespace Jobs
                 Try
                     Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
                     modMain.SetOptionByWorkstation("receipt_size", "Continuous")
+                    modMain.SetOptionByWorkstation("receipt_printer", TestPrinter.Name & "||")
+                    Dim printer = TestPrinter.Start()
                     modMain.OpenReceipt(receiptID)
-                    Dim receipt = office.Receipts().Single
+                    office.Receipts().Single.tbbPrint.PerformClick()
 
-                    Dim report As rptMyReceipt = Nothing
-                    Using answers As New Dialogs
-                        answers.Answer(Of Form)(Sub(f)
-                                                    Dim dialog = CType(f.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), PrintDialog)
-                                                    report = CType(CType(GetType(Drawing.Printing.PrintDocument).GetField("PrintPage", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog.Document), [Delegate]).Target, rptMyReceipt)
-                                                    f.CancelButton.PerformClick()
-                                                End Sub, "PrintDialog")
-                        receipt.tbbPrint.PerformClick()
-                        answers.AllAnswered()
-                    End Using
-
-                    Assert.Equal("Receipt #1000", report.lblReceiptNumber.Text)
-                    Assert.Equal("Cust: Acme Title", report.lblCustomer.Text)
-                    Assert.False(report.lblReprint.Visible)
-                    Dim line = CType(report.DataSource, DataTable).Rows(0)
-                    Assert.Equal({"Doc# 500", "Warranty Deed", "3 pages", "$16.00"}, line.ItemArray.Select(Function(v) CStr(v)).ToArray)
-                    Assert.Equal("$16.00", report.lblAmountReceived.Text)
+                    Dim text = TestPrinter.Text(printer.Printed().Single)
+                    Assert.Contains("Receipt #1000", text)
+                    Assert.Contains("Cust: Acme Title", text)
+                    Assert.Matches("Doc# 500\s+Warranty Deed\s+3 pages +\$16\.00", text)
                     Assert.True(CBool(db.Scalar("SELECT Printed FROM Receipts WHERE ReceiptID = ?", receiptID)))
                 Finally
                     office.Close()
