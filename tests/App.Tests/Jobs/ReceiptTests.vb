@@ -364,15 +364,17 @@ Namespace Jobs
             End Using
         End Sub
 
-        ' J056: the continuous receipt (rptMyReceipt) goes, without a dialog, to the receipt printer of Workstation
-        ' Settings, and the receipt is marked printed.
-        <Fact>
-        Public Sub PrintedReceiptShowsItsChargesAndIsMarkedPrinted()
-            Using db = TestDatabase.Create("Jobs_receipt_print")
+        ' J056: the receipt, continuous (rptMyReceipt) or on letter paper (rptReceiptLetter), goes without a dialog to
+        ' the receipt printer of Workstation Settings, and the receipt is marked printed.
+        <Theory>
+        <InlineData("Continuous", "Cust: Acme Title", "Doc# 500\s+Warranty Deed\s+3 pages +\$16\.00")>
+        <InlineData("Letter", "Acme Title", "Doc# 500 +Warranty Deed +3 pages +\$16\.00")>
+        Public Sub PrintedReceiptShowsItsChargesAndIsMarkedPrinted(size As String, customer As String, itemLine As String)
+            Using db = TestDatabase.Create("Jobs_receipt_print_" & size)
                 Dim office As New Office(db)
                 Try
                     Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
-                    modMain.SetOptionByWorkstation("receipt_size", "Continuous")
+                    modMain.SetOptionByWorkstation("receipt_size", size)
                     modMain.SetOptionByWorkstation("receipt_printer", TestPrinter.Name & "||")
                     Dim printer = TestPrinter.Start()
                     modMain.OpenReceipt(receiptID)
@@ -380,32 +382,9 @@ Namespace Jobs
 
                     Dim text = TestPrinter.Text(printer.Printed().Single)
                     Assert.Contains("Receipt #1000", text)
-                    Assert.Contains("Cust: Acme Title", text)
-                    Assert.Matches("Doc# 500\s+Warranty Deed\s+3 pages +\$16\.00", text)
+                    Assert.Contains(customer, text)
+                    Assert.Matches(itemLine, text)
                     Assert.True(CBool(db.Scalar("SELECT Printed FROM Receipts WHERE ReceiptID = ?", receiptID)))
-                Finally
-                    office.Close()
-                End Try
-            End Using
-        End Sub
-
-        ' J056 on letter paper: the receipt goes, without a dialog, to the receipt printer of Workstation Settings.
-        <Fact>
-        Public Sub LetterReceiptIsPrintedOnTheReceiptPrinter()
-            Using db = TestDatabase.Create("Jobs_receipt_print_letter")
-                Dim office As New Office(db)
-                Try
-                    Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
-                    modMain.SetOptionByWorkstation("receipt_size", "Letter")
-                    modMain.SetOptionByWorkstation("receipt_printer", TestPrinter.Name & "||")
-                    Dim printer = TestPrinter.Start()
-                    modMain.OpenReceipt(receiptID)
-                    office.Receipts().Single.tbbPrintReceipt.PerformClick()
-
-                    Dim text = TestPrinter.Text(printer.Printed().Single)
-                    Assert.Contains("Receipt #1000", text)
-                    Assert.Contains("Acme Title", text)
-                    Assert.Matches("Doc# 500 +Warranty Deed +3 pages +\$16\.00", text)
                 Finally
                     office.Close()
                 End Try
