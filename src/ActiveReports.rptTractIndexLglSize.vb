@@ -86,7 +86,7 @@ Public Class rptTractIndexLglSize
                         "FROM RelatedDocs " & _
                         "INNER JOIN Documents ON RelatedDocs.RelatedDocID = Documents.DocID " & _
                         "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-                        "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+                        "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                         "WHERE RelatedDocs.DocID = " & mDocID & " ORDER BY PrimaryID"
 
                 mCmd.CommandText = SQLCompat(mSql)
@@ -110,7 +110,7 @@ Public Class rptTractIndexLglSize
                         "FROM RelatedDocs " & _
                         "INNER JOIN Documents ON RelatedDocs.DocID = Documents.DocID " & _
                         "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-                        "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+                        "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                         "WHERE RelatedDocs.RelatedDocID IN (" & mDocID & ") ORDER BY PrimaryID"
                 mCmd.CommandText = SQLCompat(mSql)
                 mAdapt.SelectCommand = mCmd
