@@ -32,11 +32,11 @@ Namespace BrateNo.AppUpdates.Versions
       Dim labels As IEnumerable(Of LabelContract) = LabelController.GetUserDefinedLabelDefinitions()
       For Each label as LabelContract in labels
         Dim path As String = label.RelativeFilePath
-        ' Drops "Labels\" and then every other backslash, so "Labels\Sub\a.lbl" becomes
-        ' "Suba.lbl". Replace removes all matches in one pass.
+        ' Drops "Labels\" and then every remaining folder, so "Labels\Sub\a.lbl" becomes
+        ' "a.lbl". Replace removes all matches in one pass.
         path = path.Replace("Labels\", String.Empty)
         While path.Contains("\")
-          path = path.Replace("\", String.Empty)
+          path = path.Substring(path.IndexOf("\") + 1)
         End While
 
         label.RelativeFilePath = path
