@@ -119,11 +119,17 @@ Namespace BrateNo.Automation.Documents
       ' Group 3 fax compression only encodes bilevel images, so anything deeper than 1 bit is
       ' reduced to 1bpp first.
       If atala.ColorDepth > 1 Then
+        Dim source As AtalaImage = atala
         atala = AtalaImage.PixelFormatChanger.ChangePixelFormat(atala, PixelFormat.Pixel1bppIndexed, Nothing)
+        If source IsNot atala Then source.Dispose()
       End If
 
       Dim tiffEncoder As New TiffEncoder(TiffCompression.Group3FaxEncoding)
-      atala.Save(fullPath, tiffEncoder, Nothing)
+      Try
+        atala.Save(fullPath, tiffEncoder, Nothing)
+      Finally
+        atala.Dispose()
+      End Try
 
       Dim i As Image = New Image()
       i.DocID = DocumentId
