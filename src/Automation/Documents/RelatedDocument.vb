@@ -19,7 +19,8 @@ Namespace BrateNo.Automation.Documents
         ''' <remarks></remarks>
         Public Sub New(ByVal DocumentNumber As String)
 
-            With New ServerDataDC
+            Using dc As New ServerDataDC
+            With dc
                 Dim d = .Documents.Where(Function(p) p.DocNumber = DocumentNumber)
 
                 ' When no document matches, DocID stays 0 and Book and Page stay Nothing.
@@ -39,6 +40,7 @@ Namespace BrateNo.Automation.Documents
                 ' Set whether or not a match was found.
                 Me.DocNumber = DocumentNumber
             End With
+            End Using
 
         End Sub
 
