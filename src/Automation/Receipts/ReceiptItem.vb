@@ -136,13 +136,15 @@ Namespace BrateNo.Automation.Receipts
 
             Dim formula As String
 
-            Dim value As Integer
+            Dim value As Double
 
             Dim total As Decimal
 
             ' Each item is rounded to two places before it is added, so the line amount is the sum
             ' of rounded fees.
             For Each item As FeeItem In FeeStructure.Items
+
+                If Not item.Active Then Continue For
 
                 formula = item.Formula
 
@@ -163,7 +165,7 @@ Namespace BrateNo.Automation.Receipts
                     End If
                     ' Each input code is replaced in the formula text with its number before
                     ' evaluation.
-                    formula = formula.Replace(input.Code, value)
+                    formula = formula.Replace(input.Code, value.ToString(Globalization.CultureInfo.InvariantCulture))
                 Next
 
                 item.Total = mcE.evaluate(formula)
