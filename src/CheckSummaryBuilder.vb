@@ -131,7 +131,6 @@ Public Class CheckSummaryBuilder
 
         Dim dataAdapter As New OleDbDataAdapter(statement, conMain)
         Dim dtMain As New System.Data.DataTable
-        dataAdapter.Fill(dtMain)
 
         Dim passedItems As Integer = 0
         Dim failedItems As Integer = 0
@@ -139,18 +138,18 @@ Public Class CheckSummaryBuilder
         Dim summaries As New List(Of CheckSummaryBuilder)
 
         Try
-
+            dataAdapter.Fill(dtMain)
 
             For Each row As System.Data.DataRow In dtMain.Rows
 
                 summaries.Add(New CheckSummaryBuilder( _
                     CInt(row("ReceiptNumber")), _
                     CDate(row("ReceiptDateTime")), _
-                    CStr(row("CustomerName")), _
+                    row("CustomerName").ToString(), _
                     CStr(row("Name")), _
                     CStr(row("UserName")), _
                     CStr(row("PaymentType")), _
-                    CStr(row("PaymentReference")), _
+                    row("PaymentReference").ToString(), _
                     CDec(row("Amount"))))
 
 
