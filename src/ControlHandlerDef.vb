@@ -406,7 +406,7 @@ Friend Class ControlStateSerialization
                     states &= c.Name & "=" & tb.Text
                 Case "NumericUpDown"
                     Dim nud As NumericUpDown = CType(c, NumericUpDown)
-                    states &= c.Name & "=" & nud.Value.ToString
+                    states &= c.Name & "=" & nud.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
             End Select
 
         Next
@@ -423,7 +423,7 @@ Friend Class ControlStateSerialization
             If controlInfo.IndexOf("=") < 0 Then Continue For
             ' The name ends at the first "="; "txtA=a=b" gives name "txtA" and value "a=b".
             Dim controlName As String = controlInfo.Substring(0, controlInfo.IndexOf("="))
-            Dim value As String = controlInfo.Replace(controlName & "=", "")
+            Dim value As String = controlInfo.Substring(controlInfo.IndexOf("=") + 1)
             ' Every added control with that name takes the value, and names with no matching
             ' control are ignored.
             For Each c As Control In col
