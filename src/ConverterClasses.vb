@@ -15,7 +15,7 @@ Public Class CurrencyConverter
         If Not value Is Nothing Then
             ' Val reads only the leading numeric part and yields 0 for text with none, so "12.5kg"
             ' shows as 12.50 and "abc" as 0.00 in currency form.
-            var = Val(value)
+            var = Val(value).ToString(CultureInfo.InvariantCulture)
             ' The format uses the thread's current culture, not the culture argument.
             var = String.Format("{0:C2}", Val(var))
         End If
@@ -48,6 +48,9 @@ Public Class BookPageConverter
         Dim bookVar As String = String.Empty
         Dim pageVer As String = String.Empty
         Dim prop As Reflection.PropertyInfo
+        If ver Is Nothing Then
+            Return var
+        End If
         prop = ver.GetType.GetProperty("Book")
         If Not prop Is Nothing Then
             ' A missing property leaves that part empty, so it is left out of the text.
