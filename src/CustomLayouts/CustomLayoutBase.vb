@@ -113,6 +113,7 @@ Namespace BrateNo.CustomLayouts
             _subSections.Clear()
             _Background = Nothing
 
+            Try
             If reader.ReadToFollowing("Layout") Then
                 _DisplayName = reader.GetAttribute("Name")
                 _Width = CType(reader.GetAttribute("Width"), Integer)
@@ -136,10 +137,13 @@ Namespace BrateNo.CustomLayouts
                     Loop
 
                     ' An empty Background element leaves the layout without a background.
+                    ' The bitmap reads from the stream for its whole life, so the stream stays open
+                    ' while it is in use.
                     If mStream.Length > 0 Then
                         _Background = New Bitmap(mStream)
+                    Else
+                        mStream.Close()
                     End If
-                    mStream.Close()
                 End If
 
                 If reader.IsStartElement("Items") Then
@@ -166,7 +170,9 @@ Namespace BrateNo.CustomLayouts
 
                 returnValue = True
             End If
+            Finally
             reader.Close()
+            End Try
 
             Return returnValue
         End Function
@@ -232,6 +238,7 @@ Namespace BrateNo.CustomLayouts
             settings.Indent = True
             settings.NewLineOnAttributes = True
             Dim writer As XmlWriter = XmlWriter.Create(filename, settings)
+            Try
             writer.WriteStartDocument()
             writer.WriteStartElement("Layout")
             writer.WriteAttributeString("Version", 2)
@@ -298,7 +305,9 @@ Namespace BrateNo.CustomLayouts
             writer.WriteEndElement()
             writer.WriteEndElement()
             writer.WriteEndDocument()
+            Finally
             writer.Close()
+            End Try
             Return True
         End Function
 
@@ -376,6 +385,8 @@ Namespace BrateNo.CustomLayouts
             ' heights above it. The stored list is replaced by the sorted copy, so a later Save
             ' writes the sections in this order.
             _subSections = SortSubsectionList(_subSections)
+            ' Section rows are placed relative to the same margin origin as the top-level items.
+            g.TranslateTransform(lMarg, tMarg)
             For Each ss As CustomLayoutSubSection In _subSections
                 ' Sections are drawn before the top-level items because their rendered heights
                 ' decide how far those items shift down.
@@ -383,6 +394,7 @@ Namespace BrateNo.CustomLayouts
                 top = top + ss.Height
                 subs.Add(ss)
             Next
+            g.TranslateTransform(-lMarg, -tMarg)
 
             Dim data As LayoutDataTable
             RaiseEvent DataBinding("", data)
@@ -409,7 +421,7 @@ Namespace BrateNo.CustomLayouts
                 ' The font is rebuilt in points so its size stays independent of the pixel page
                 ' unit.
                 Dim fnt As New Font(item.Font.Name, item.Font.Size, item.Font.Style, GraphicsUnit.Point)
-                g.DrawString(item.Value, fnt, New Drawing.SolidBrush(Color.Black), New Drawing.Rectangle(tx, ty, tw, th), sPs)
+                g.DrawString(item.Value, fnt, Brushes.Black, New Drawing.Rectangle(tx, ty, tw, th), sPs)
                 fnt.Dispose()
             Next
 
@@ -513,7 +525,7 @@ Namespace BrateNo.CustomLayouts
                     ReplaceTags(item, row)
 
                     Dim fnt As New Font(item.Font.Name, item.Font.Size, item.Font.Style, GraphicsUnit.Point)
-                    g.DrawString(item.Value, fnt, New Drawing.SolidBrush(Color.Black), New Drawing.Rectangle(tx, ty, tw, th), sPs)
+                    g.DrawString(item.Value, fnt, Brushes.Black, New Drawing.Rectangle(tx, ty, tw, th), sPs)
                     fnt.Dispose()
                 Next
             Next
