@@ -292,6 +292,7 @@ Namespace BrateNo.CustomLayouts
                     witnessOrderNumber = 2
                 ElseIf witnessOrderNumber = 2 Then
                     dataRow.Add("[witness2_name]", marriageWitness.Name)
+                    witnessOrderNumber = 3
                 Else
                     Exit For
                 End If
