@@ -200,7 +200,7 @@ Namespace BrateNo.CustomLayouts
 
             ' ExecuteScalar returns Nothing when no receipt row matches. Appending "" turns that,
             ' or a NULL Type, into "" so the comparison does not fail.
-            If cmd.ExecuteScalar & "" = "POA" Then _isPOA = True
+            _isPOA = (cmd.ExecuteScalar & "" = "POA")
 
             'Receipt
             sql = "SELECT " & _
