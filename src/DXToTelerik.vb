@@ -24,10 +24,10 @@ Public Class DXToTelerik
 
     Private Function ConvertLayout(dxLayout As String) As String
         Dim doc As New XDocument
-        doc = XDocument.Load(dxLayout)
+        doc = XDocument.Parse(dxLayout)
 
         ' Only elements whose name attribute starts with Item are taken as columns.
-        Dim columns As IEnumerable(Of XElement) = (From t In doc.Descendants Where t.Attribute("name").Value Like "Item*")
+        Dim columns As IEnumerable(Of XElement) = (From t In doc.Descendants Where t.Attribute("name") IsNot Nothing AndAlso t.Attribute("name").Value Like "Item*")
 
         For Each xcolumn In columns
 
