@@ -72,10 +72,10 @@ Public Class DocCopyUtil
 
         Dim sql As String
         If PartyType = PartyTypeEnum.Grantors Then
-            sql = "SELECT Parties.PartyName, PartyAddresses.* FROM Parties LEFT JOIN PartyAddresses ON Parties.PartyID = PartyAddresses.PartyID " & _
+            sql = "SELECT Parties.PartyID AS PartyPartyID, Parties.SortOrder AS PartySortOrder, Parties.PartyName, PartyAddresses.* FROM Parties LEFT JOIN PartyAddresses ON Parties.PartyID = PartyAddresses.PartyID " & _
                 "WHERE DocID = " & DocID & " AND PartyType = 1 ORDER BY Parties.SortOrder"
         Else
-            sql = "SELECT Parties.PartyName, PartyAddresses.* FROM Parties LEFT JOIN PartyAddresses ON Parties.PartyID = PartyAddresses.PartyID " & _
+            sql = "SELECT Parties.PartyID AS PartyPartyID, Parties.SortOrder AS PartySortOrder, Parties.PartyName, PartyAddresses.* FROM Parties LEFT JOIN PartyAddresses ON Parties.PartyID = PartyAddresses.PartyID " & _
                 "WHERE DocID = " & DocID & " AND PartyType = 2 ORDER BY Parties.SortOrder"
         End If
 
@@ -85,6 +85,8 @@ Public Class DocCopyUtil
         Do While dr.Read()
             drNew = dt.NewRow
             ' Appending "" turns DBNull into "", so the filled columns never hold DBNull.
+            drNew("PartyID") = dr("PartyPartyID") & ""
+            drNew("SortOrder") = dr("PartySortOrder") & ""
             drNew("PartyName") = dr("PartyName") & ""
             drNew("Address1") = dr("Address1") & ""
             drNew("Address2") = dr("Address2") & ""
