@@ -65,7 +65,7 @@ Namespace BrateNo.DocImaging
         End Property
 
         Public Function Remove(ByVal item As BrateNo.DocImaging.IImageSource) As Boolean Implements System.Collections.Generic.ICollection(Of BrateNo.DocImaging.IImageSource).Remove
-            _list.Remove(item)
+            Return _list.Remove(item)
         End Function
 
         Public Function GetEnumerator() As System.Collections.Generic.IEnumerator(Of BrateNo.DocImaging.IImageSource) Implements System.Collections.Generic.IEnumerable(Of BrateNo.DocImaging.IImageSource).GetEnumerator
