@@ -64,7 +64,9 @@ Namespace BrateNo.DocImaging
             Select Case mode
                 Case ImageSourceModes.CacheToDisk
                     ' A copy is saved, so the caller keeps ownership of the bitmap it passed in.
-                    CacheToDisk(New Bitmap(image))
+                    Using copy As New Bitmap(image)
+                        CacheToDisk(copy)
+                    End Using
                 Case ImageSourceModes.KeepInMemory
                     _image = New Bitmap(image)
                 Case ImageSourceModes.LinkToSourceFile
