@@ -32,6 +32,7 @@ Namespace BrateNo.DocImaging
             Else
                 _images.Add(New Bitmap(img))
             End If
+            img.Dispose()
             _currentFrame = 0
         End Sub
 
