@@ -44,8 +44,9 @@ Namespace BrateNo.DocImaging
         Public Function GetImage(ByVal page As Integer) As System.Drawing.Image Implements BrateNo.DocImaging.IImageList.GetImage
             ' DotImage takes a zero-based frame, hence page - 1. Each call decodes the page from
             ' the file again, and page is not range-checked here.
-            Dim img As New Atalasoft.Imaging.AtalaImage(_imageFile, page - 1, Nothing)
-            Return img.ToBitmap
+            Using img As New Atalasoft.Imaging.AtalaImage(_imageFile, page - 1, Nothing)
+                Return img.ToBitmap
+            End Using
         End Function
 
         Public Function GoToPage(ByVal page As Integer) As Boolean Implements BrateNo.DocImaging.IImageList.GoToPage
