@@ -217,8 +217,12 @@ Partial Public Class DocSearchEngine
     End Sub
 
     Private Sub _worker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _worker.RunWorkerCompleted
-        ' If DoWork threw, reading e.Result rethrows that error here, wrapped in a
-        ' TargetInvocationException.
+        ' If DoWork threw, reading e.Result would rethrow that error here, so it is reported
+        ' instead.
+        If e.Error IsNot Nothing Then
+            MessageBox.Show("The search could not be completed: " & e.Error.Message)
+            Return
+        End If
         Dim results As IList = e.Result
         RaiseEvent QueryComplete(results)
     End Sub
