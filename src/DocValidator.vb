@@ -76,6 +76,8 @@ Namespace BrateNo
                     LoadFields(di.InstrumentID)
                 End If
 
+                mGrantors.Clear()
+                mGrantees.Clear()
                 Dim p As PartyInfo
                 For Each pty As Party In qGrantors
                     ' Resets every member, so a party without an address gets Nothing rather than
