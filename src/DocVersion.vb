@@ -232,7 +232,7 @@ Public Class Legal
 			If (String.Equals(Me._Legal, value) = false) Then
 				Me.SendPropertyChanging
 				Me._Legal = value
-				Me.SendPropertyChanged("Legal")
+				Me.SendPropertyChanged("nh")
 			End If
 		End Set
 	End Property
