@@ -11,7 +11,8 @@ Public Class GridSorter
     Public Shared TargetProperty As DependencyProperty = DependencyProperty.Register(
    "Target",
    GetType(RadGridView),
-   GetType(GridSorter))
+   GetType(GridSorter),
+   New PropertyMetadata(Nothing, AddressOf OnTargetChanged))
 
     Public Property SpecialColumns As New List(Of ColumnInfo)
     Public Property Target As RadGridView
@@ -19,8 +20,7 @@ Public Class GridSorter
             Return CType(GetValue(TargetProperty), RadGridView)
         End Get
         Set(value As RadGridView)
-            ' Only sets through this property attach; a binding sets the value directly and skips
-            ' this code.
+            ' A binding sets the value directly and skips this code; OnTargetChanged attaches then.
             SetValue(TargetProperty, value)
             ' Errors while attaching, such as a Nothing target, are ignored.
             Try
@@ -37,7 +37,19 @@ Public Class GridSorter
     End Sub
 
     Private Sub AttachEvents()
+        RemoveHandler Target.Sorting, AddressOf Sorting
         AddHandler Target.Sorting, AddressOf Sorting
+    End Sub
+
+    Private Shared Sub OnTargetChanged(d As DependencyObject, e As DependencyPropertyChangedEventArgs)
+        Dim sorter As GridSorter = CType(d, GridSorter)
+        Dim oldGrid As RadGridView = TryCast(e.OldValue, RadGridView)
+        If oldGrid IsNot Nothing Then
+            RemoveHandler oldGrid.Sorting, AddressOf sorter.Sorting
+        End If
+        If e.NewValue IsNot Nothing Then
+            sorter.AttachEvents()
+        End If
     End Sub
 
     Private Sub DetachEvents()
