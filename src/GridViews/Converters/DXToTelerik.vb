@@ -103,9 +103,9 @@ Public Class DXToTelerik
         ' OrderBy is stable, so columns with equal indexes keep their document order.
         Dim newInfos As IOrderedEnumerable(Of ColumnInfo) = infos.OrderBy(Function(c1) c1.VisibleIndex)
 
-        ' Visible columns are renumbered from 1 without gaps; hidden ones keep their old index.
-        ' Visible indexes 0, 2, 5 become 1, 2, 3.
-        Dim index As Integer = 1
+        ' Visible columns are renumbered from 0 without gaps; hidden ones keep their old index.
+        ' Visible indexes 0, 2, 5 become 0, 1, 2.
+        Dim index As Integer = 0
         For Each column In newInfos
             Dim columnNode As New XElement("Column")
             If column.IsVisible Then
