@@ -17,9 +17,32 @@ Namespace Telerik.Windows.Controls
 
     Public Class GridViewColumn
         Public Property Header As Object
-        Public Property Width As Double = Double.NaN
+        Public Property Width As New GridViewLength(Double.NaN)
         Public Property DisplayIndex As Integer
         Public Property IsVisible As Boolean = True
+    End Class
+
+    ''' <summary>A column width in pixels, or Auto (NaN); its text is the number or "Auto".</summary>
+    <System.ComponentModel.TypeConverter(GetType(GridViewLengthConverter))>
+    Public Structure GridViewLength
+        Public ReadOnly Property Value As Double
+
+        Public Sub New(value As Double)
+            Me.Value = value
+        End Sub
+
+        Public Overrides Function ToString() As String
+            Return If(Double.IsNaN(Value), "Auto", Value.ToString(Globalization.CultureInfo.InvariantCulture))
+        End Function
+    End Structure
+
+    Public Class GridViewLengthConverter
+        Inherits System.ComponentModel.TypeConverter
+
+        Public Overrides Function ConvertFrom(context As System.ComponentModel.ITypeDescriptorContext, culture As Globalization.CultureInfo, value As Object) As Object
+            Dim text = CStr(value)
+            Return New GridViewLength(If(text = "Auto", Double.NaN, Double.Parse(text, Globalization.CultureInfo.InvariantCulture)))
+        End Function
     End Class
 
     Public Class GridViewSortingEventArgs

@@ -43,7 +43,7 @@ Public Class TelerikGridViewProvider
 
             If telerikColumn IsNot Nothing Then
                 telerikColumn.DisplayIndex = Val(column.Attribute("index").Value)
-                telerikColumn.Width = Val(column.Attribute("width").Value)
+                telerikColumn.Width = CType(System.ComponentModel.TypeDescriptor.GetConverter(GetType(GridViewLength)).ConvertFromInvariantString(column.Attribute("width").Value), GridViewLength)
                 ' Boolean.Parse accepts the True/False text written by GetGridLayout.
                 telerikColumn.IsVisible = Boolean.Parse(column.Attribute("visible").Value)
             End If
