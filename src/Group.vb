@@ -50,24 +50,26 @@ Public Class Group
 
         con.ConnectionString = DBConStr
         cmd.Connection = con
-        con.Open()
+        Try
+            con.Open()
 
-        cmd.CommandText = SQLCompat("SELECT * FROM Groups ORDER BY Name")
-        Dim rs As OleDbDataReader = cmd.ExecuteReader
+            cmd.CommandText = SQLCompat("SELECT * FROM Groups ORDER BY Name")
+            Dim rs As OleDbDataReader = cmd.ExecuteReader
 
-        Dim groups As New List(Of Group)
+            Dim groups As New List(Of Group)
 
-        ' Added before the query rows so it always stays first; its ID 0 is not read from the
-        ' table.
-        If addDefaultBlank Then groups.Add(New Group(0, "All Customers", String.Empty))
+            ' Added before the query rows so it always stays first; its ID 0 is not read from the
+            ' table.
+            If addDefaultBlank Then groups.Add(New Group(0, "All Customers", String.Empty))
 
-        While rs.Read
-            groups.Add(New Group(rs("GroupID"), rs("Name"), rs("Description")))
-        End While
+            While rs.Read
+                groups.Add(New Group(rs("GroupID"), rs("Name"), rs("Description")))
+            End While
 
-        con.Close()
-
-        Return groups
+            Return groups
+        Finally
+            con.Close()
+        End Try
     End Function
 
     ''' <summary>
