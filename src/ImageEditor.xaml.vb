@@ -352,6 +352,7 @@ Partial Public Class ImageEditor
         g.DrawString(txt, f, Brushes.DarkGray, New PointF(CSng(stamp.Width / 2 - (s.Width / 2)), CSng(stamp.Height / 2 - (s.Height / 2))))
 
         p.Dispose()
+        f.Dispose()
         g.Dispose()
 
         Return stamp
@@ -422,8 +423,8 @@ Partial Public Class ImageEditor
         Me.PrintImages()
     End Sub
     Private Sub Hand_Click(sender As Object, e As System.Windows.RoutedEventArgs) Handles Hand.Click
-        ' Switches the tool directly, so EditorTool keeps its previous value.
-        ShowHandTool()
+        ' Setting the property also installs the panning tool.
+        Me.EditorTool = DocImaging.EditorToolEnum.Hand
     End Sub
 
     Private Sub ToggleGrid_Click(sender As Object, e As System.Windows.RoutedEventArgs) Handles ToggleGrid.Click
