@@ -68,7 +68,7 @@ Public Class ImageType
 						= false) Then
 				Me.SendPropertyChanging
 				Me._Private = value
-				Me.SendPropertyChanged("[Private]")
+				Me.SendPropertyChanged("Private")
 			End If
 		End Set
 	End Property
