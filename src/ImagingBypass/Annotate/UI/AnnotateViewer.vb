@@ -22,6 +22,9 @@ Namespace BrateNo.ImagingBypass.Annotate.UI
 			' At 10,10 a 10-point line of text fits inside the 40-pixel banner.
 			Dim f As New Font("Verdana", 10, FontStyle.Bold, GraphicsUnit.Point)
 			e.Graphics.DrawString("ImagingBypass", f, Brushes.White, 10, 10)
+			f.Dispose()
+			gbdlg.Dispose()
+			gbg.Dispose()
 		End Sub
 
 	End Class
