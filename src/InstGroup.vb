@@ -53,6 +53,7 @@ Namespace BrateNo
             myConnection.ConnectionString = DBConStr
             myCommand.Connection = myConnection
             myConnection.Open()
+            Try
             mySQL = "SELECT * FROM InstrumentGroups ORDER BY Name"
             myCommand.CommandText = mySQL
             myOut = myCommand.ExecuteReader
@@ -68,7 +69,9 @@ Namespace BrateNo
                 item = New InstGroup(CInt(myOut("ID")), CStr(myOut("Name")), CStr(myOut("Description")))
                 IGList.Add(item)
             End While
-            myConnection.Close()
+            Finally
+                myConnection.Close()
+            End Try
 
             Return IGList
         End Function
