@@ -23,6 +23,7 @@ Namespace BrateNo
             End Get
             Set(ByVal value As String)
                 _name = value
+                NotifyPropertyChanged("Name")
             End Set
         End Property
         Public Property RelativeFilePath As String
@@ -31,6 +32,7 @@ Namespace BrateNo
             End Get
             Set(ByVal value As String)
                 _fileLocation = value
+                NotifyPropertyChanged("RelativeFilePath")
             End Set
         End Property
         Public Property AbsoluteFilePath As String
@@ -39,6 +41,7 @@ Namespace BrateNo
             End Get
             Set(ByVal value As String)
                 _absoluteFilePath = value
+                NotifyPropertyChanged("AbsoluteFilePath")
             End Set
         End Property
         ''' <summary>
@@ -49,7 +52,8 @@ Namespace BrateNo
             Get
                 If Not String.IsNullOrEmpty(_fileLocation) Then
                     Dim fileWithExtension = _fileLocation.Substring(_fileLocation.LastIndexOf("\") + 1)
-                    Dim nameOnly = fileWithExtension.Substring(0, fileWithExtension.LastIndexOf("."))
+                    Dim dotIndex = fileWithExtension.LastIndexOf(".")
+                    Dim nameOnly = If(dotIndex >= 0, fileWithExtension.Substring(0, dotIndex), fileWithExtension)
                     Return nameOnly
                 Else
                     Return String.Empty
@@ -70,6 +74,7 @@ Namespace BrateNo
             End Get
             Set(ByVal value As ICondition)
                 _condition = value
+                NotifyPropertyChanged("Condition")
             End Set
         End Property
 
@@ -88,6 +93,7 @@ Namespace BrateNo
             End Get
             Set(ByVal value As LabelPrinterType)
                 _printerType = value
+                NotifyPropertyChanged("PrinterType")
             End Set
         End Property
 
@@ -97,6 +103,7 @@ Namespace BrateNo
             End Get
             Set(ByVal value As Boolean)
                 _isCurrentlySelected = value
+                NotifyPropertyChanged("IsCurrentlySelected")
             End Set
         End Property
 
@@ -112,6 +119,7 @@ Namespace BrateNo
             End Get
             Set(ByVal value As String)
                 _printerDefinition = value
+                NotifyPropertyChanged("PrinterDefinition")
             End Set
         End Property
 
