@@ -4,6 +4,7 @@ Public Class LabelContractsControl
 
     Private _definitionControls As New List(Of LabelContractControl)
     Private _definitions As New List(Of LabelContract)
+    Private _nextTemporaryId As Integer = 0
 
     Public Shadows Event SelectingPrinter(sender As Object, e As BrateNoEventArgs(Of String))
     Public Sub LoadDefinitionsIntoControls()
@@ -18,6 +19,9 @@ Public Class LabelContractsControl
         Next
 
         ' Cleared before adding, so reloading after a save does not duplicate entries.
+        While Me.DefinitionsLayoutPanel.Controls.Count > 0
+            Me.DefinitionsLayoutPanel.Controls(0).Dispose()
+        End While
         Me.DefinitionsLayoutPanel.Controls.Clear()
         For Each definitionControl As LabelContractControl In definitionControls
             AddDefinitions(definitionControl)
@@ -28,9 +32,10 @@ Public Class LabelContractsControl
     Public Sub AddDefinitions(definition As LabelContractControl)
         AddHandler definition.SelectingPrinter, AddressOf fireSelectingPrinter
         AddHandler definition.RemovingControl, AddressOf RemoveControl
-        Dim nLabelCount As Integer = Me.DefinitionsLayoutPanel.Controls.Count
-        ' Offsets the id by the number of entries already in the panel, so a control with id 0
-        ' added after 3 entries gets id 3; RemoveControl finds entries by this id.
+        Dim nLabelCount As Integer = _nextTemporaryId
+        _nextTemporaryId += 1
+        ' Offsets the id by a counter that only increases, so a control with id 0
+        ' added after 3 additions gets id 3; RemoveControl finds entries by this id.
         definition.TemproraryId += nLabelCount
         Me.DefinitionsLayoutPanel.Controls.Add(definition)
     End Sub
@@ -38,6 +43,9 @@ Public Class LabelContractsControl
     Public Sub ResetDefinitions()
         _definitionControls = New List(Of LabelContractControl)
         LabelController.RemoveLabelContracts()
+        While Me.DefinitionsLayoutPanel.Controls.Count > 0
+            Me.DefinitionsLayoutPanel.Controls(0).Dispose()
+        End While
         Me.DefinitionsLayoutPanel.Controls.Clear()
     End Sub
 
@@ -86,7 +94,9 @@ Public Class LabelContractsControl
     Private Sub RemoveControl(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs)
         Dim senderControl As LabelContractControl = DirectCast(sender, LabelContractControl)
         If Not senderControl Is Nothing Then
-            For Each control As Control In Me.DefinitionsLayoutPanel.Controls
+            Dim panelControls(Me.DefinitionsLayoutPanel.Controls.Count - 1) As Control
+            Me.DefinitionsLayoutPanel.Controls.CopyTo(panelControls, 0)
+            For Each control As Control In panelControls
                 If TypeOf (control) Is LabelContractControl Then
                     Dim c As LabelContractControl = DirectCast(control, LabelContractControl)
                     ' Matches on TemproraryId, not on the control itself, so every entry sharing
