@@ -107,6 +107,7 @@ Namespace BrateNo
             mLabelType = LabelTypeEnum.ReturnLabel
         End If
 
+        Return True
     End Function
 
     Public Function Open(ByVal fileName As String, ByVal isSecondary As Boolean) As Boolean
@@ -114,6 +115,7 @@ Namespace BrateNo
 
         ' The loaded label type is replaced by DocumentLabelSecondary.
         mLabelType = LabelTypeEnum.DocumentLabelSecondary
+        Return True
     End Function
 
     Public Function Open(ByVal Filename As String) As Boolean
@@ -123,8 +125,11 @@ Namespace BrateNo
         Dim labelFile As New FileStream(Filename, FileMode.Open, FileAccess.Read)
         Dim labelDef As LabelDefinition
 
-        labelDef = labelSerializer.Deserialize(labelFile)
-        labelFile.Close()
+        Try
+            labelDef = labelSerializer.Deserialize(labelFile)
+        Finally
+            labelFile.Close()
+        End Try
 
         ' The serializer builds a separate object, so its values are copied into this instance.
         ' The item lists are taken over by reference.
@@ -138,6 +143,7 @@ Namespace BrateNo
 
         ' Clears any page range left over from an earlier PrintDocLabelsByRange call.
         mPageRange = False
+        Return True
     End Function
 
     Public Overridable Function Save(ByVal Filename As String) As Boolean
@@ -198,12 +204,15 @@ Namespace BrateNo
                     Else
                         g.DrawString(li.Text, fnt, b, r)
                     End If
+                    fnt.Dispose()
+                    b.Dispose()
                 Case LabelItem.LabelItemType.Box
                     ' Boxes are always drawn in black with a 2 pixel pen, whatever the item's font
                     ' colour.
                     pen = New Pen(Color.Black, 2)
                     r = New Rectangle(CInt(li.Left * g.DpiX), CInt(li.Top * g.DpiY), CInt(li.Width * g.DpiX), CInt(li.Height * g.DpiY))
                     g.DrawRectangle(pen, r)
+                    pen.Dispose()
             End Select
         Next
     End Sub
@@ -369,6 +378,7 @@ Namespace BrateNo
             & " LEFT JOIN Receipts ON Documents.ReceiptID = Receipts.ReceiptID WHERE Documents.DocID = " & DocID
 
         con.ConnectionString = DBConStr
+        Try
         con.Open()
         cmd.Connection = con
         cmd.CommandText = SQLCompat(sql)
@@ -445,8 +455,10 @@ Namespace BrateNo
         dr.Close()
         cmd.Dispose()
 
+        Finally
         con.Close()
         con.Dispose()
+        End Try
 
         Fields.Add(New NameValuePair("[CountyName]", GetOption("county_name")))
         Fields.Add(New NameValuePair("[CountySeat]", GetOption("county_seat")))
