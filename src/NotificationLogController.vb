@@ -14,7 +14,7 @@ Public Class NotificationLogController
     Public Shared Sub LogEvent(format As String, ParamArray args() As Object)
         NotificationServiceLogViewModel.Log.Add(New NotificationLogEntry With {.Message = String.Format(format, args)})
     End Sub
-    Private Shared Function getMessage(type As NotificationLogType, notification As INotification)
+    Private Shared Function getMessage(type As NotificationLogType, notification As INotification) As String
         ' A missing notification logs as "Unknown"; only the Callback text uses it, so the
         ' parameterless overload suits the other types.
         Dim notificationText = If(notification Is Nothing, "Unknown", notification.Type.ToString())
