@@ -37,7 +37,7 @@ Public Class ObservableReport
 
     Public ReadOnly Property Span As Integer Implements IProgressable.Span
         Get
-            Return CInt(String.Empty)
+            Return 0
         End Get
     End Property
 
