@@ -46,6 +46,7 @@ Public Class PartyListEdit
         End Get
         Set(ByVal Value As DataTable)
             mData = Value
+            gridParty.DataSource = mData
         End Set
     End Property
 
@@ -217,14 +218,14 @@ Public Class PartyListEdit
     End Sub
 
     Private Sub gridParty_EditorKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gridParty.EditorKeyDown
-        If mAutoLookup = True Then
-            'Do party code automatic lookup
-            DoAutoLookup(GridView1.EditingValue & ChrW(e.KeyValue))
-        End If
+
     End Sub
 
     Private Sub gridParty_EditorKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles gridParty.EditorKeyPress
-
+        If mAutoLookup = True And Not Char.IsControl(e.KeyChar) Then
+            'Do party code automatic lookup
+            DoAutoLookup(GridView1.EditingValue & e.KeyChar)
+        End If
     End Sub
 
     Private Sub gridParty_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridParty.GotFocus
@@ -238,6 +239,7 @@ Public Class PartyListEdit
     End Sub
 
     Public Sub AddSelectedFromLookup()
+        If lstPartyLookup.SelectedItem Is Nothing Then Exit Sub
         ' With no focused data row, a row is added first so there is a DataRow to fill.
         If GridView1.FocusedRowHandle < 0 Then
             GridView1.AddNewRow()
@@ -563,8 +565,9 @@ Public Class PartyListEdit
     Public Sub DoAutoLookup(ByVal code As String)
         Dim FoundRow As DataRow
         Dim PartyDetails, Details As modMain.PartyDetails
+        code = code.Trim
         If code <> "" Then
-            ' Lookup is by the code exactly as passed, matched without regard to case.
+            ' Lookup is by the trimmed code, matched without regard to case.
             If mPartyCodes.Contains(code) Then
                 PartyDetails = mPartyCodes(code)
                 ' With no focused data row, a new row is added to receive the looked-up party.
