@@ -94,6 +94,7 @@ Partial Public Class ProcessIndicatorControl
             EndInvoke(results)
         Catch ex As Exception
             'No need to see errors here, they will be shown on the progress screen.
+            BeginInvoke(New ProcessFailing(AddressOf processFailed), New Object() {New RunWorkerCompletedEventArgs(Nothing, ex, False)})
         End Try
     End Sub
 
@@ -115,7 +116,10 @@ Partial Public Class ProcessIndicatorControl
 
     Public Sub processFailed(e As RunWorkerCompletedEventArgs)
         'Do some logic on a cross-thread call.
-        If e.Error IsNot Nothing Then AddError(e.Error)
+        If e.Error IsNot Nothing Then
+            AddError(e.Error)
+            lnkErrors.Visible = True
+        End If
     End Sub
 #End Region
 
@@ -211,9 +215,14 @@ Partial Public Class ProcessIndicatorControl
     ''' </summary>
     Private Sub ProcessIndicatorControl_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         AddHandler threadManager.DoWork, AddressOf threadManager_doWork
+        AddHandler threadManager.RunWorkerCompleted, AddressOf threadManager_RunWorkerCompleted
 
         threadManager.WorkerReportsProgress = True
         threadManager.RunWorkerAsync()
+    End Sub
+
+    Private Sub threadManager_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+        processFailed(e)
     End Sub
 End Class
 End Namespace
