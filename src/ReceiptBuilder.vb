@@ -215,6 +215,7 @@ Public Class ReceiptBuilder
 
         strSQL = "SELECT Receipts.ReceiptID, Receipts.ReceiptNumber, Receipts.ReceiptDateTime, Receipts.Type, Receipts.CustomerID, Receipts.CustomerName, Receipts.Void, Receipts.Memo, CashDrawers.Name AS CashDrawer, Users.UserName FROM Receipts LEFT JOIN Users ON Receipts.UserID = Users.UserID LEFT JOIN CashDrawers ON Receipts.CashDrawerID = CashDrawers.CashDrawerID WHERE " & where & " ORDER BY " & sortsql & ""
 
+        Try
         conn.ConnectionString = DBConStr
         conn.Open()
 
@@ -699,11 +700,10 @@ Public Class ReceiptBuilder
         End If
         If ShowCash = True Then
             For Each row In tbl.Rows
-                ' Val turns a DBNull cell, read as "", into 0 and converts the Float column to a
-                ' number.
-                decPaid = Val(row.Item("RecPaid") & "")
+                ' A DBNull cell counts as 0, and any other value is converted to a number.
+                decPaid = If(IsDBNull(row.Item("RecPaid")), 0D, CDec(row.Item("RecPaid")))
                 row.Item("RecPaid") = decPaid
-                decAmount = Val(row.Item("POAApp") & "")
+                decAmount = If(IsDBNull(row.Item("POAApp")), 0D, CDec(row.Item("POAApp")))
                 row.Item("POAApp") = decAmount
                 ' For example, RecPaid 120 plus POAApp 30 gives a Total of 150.
                 row("Total") = decPaid + decAmount
@@ -734,7 +734,7 @@ Public Class ReceiptBuilder
                     ' These scalar queries are not wrapped in Try, so a failure leaves
                     ' BuildStatement and ProcessComplete is never raised. Val turns a DBNull sum
                     ' into 0.
-                    decAccrualPaid = Val(cmd.ExecuteScalar & "")
+                    decAccrualPaid = Val(Convert.ToString(cmd.ExecuteScalar, Globalization.CultureInfo.InvariantCulture))
                     row("Paid") = decAccrualPaid
 
                     'Debited (Deferred Revenue on Account)
@@ -750,11 +750,11 @@ Public Class ReceiptBuilder
                         & "AND Transactions.Void = <FALSE /> " _
                         & "AND Receipts.Type NOT IN ('POA','ROA')"
                     cmd.CommandText = SQLCompat(strSQL)
-                    decAccrualEMP = Val(cmd.ExecuteScalar & "")
+                    decAccrualEMP = Val(Convert.ToString(cmd.ExecuteScalar, Globalization.CultureInfo.InvariantCulture))
                     row("Debited") = decAccrualEMP
 
                     'Charged (Revenue)
-                    row("Charged") = (Val(row("Total")) - (Val(row("Paid")) + Val(row("Debited"))))
+                    row("Charged") = (Val(row("Total")) - (CDec(row("Paid")) + CDec(row("Debited"))))
                 End If
             Next
 
@@ -777,7 +777,7 @@ Public Class ReceiptBuilder
                     row = tbl.NewRow
                     ' Negative-revenue payment types appear as extra rows with their totals
                     ' negated. Name holds the payment type name, and AccountID stays empty.
-                    row("Total") = Val(asNeg("Total") & "") * -1
+                    row("Total") = Val(Convert.ToString(asNeg("Total"), Globalization.CultureInfo.InvariantCulture)) * -1
                     row("Name") = asNeg("PaymentType") & ""
                     row("AccountNumber") = asNeg("AccountNumber") & ""
                     tbl.Rows.Add(row)
@@ -904,10 +904,12 @@ Public Class ReceiptBuilder
         dCon.Tables.Add(tbl)
 
         ' The DataSet is disconnected, so the connection can close before the report binds to it.
-        adapter.Dispose()
-        cmd.Dispose()
-        conn.Close()
-        conn.Dispose()
+        Finally
+            adapter.Dispose()
+            cmd.Dispose()
+            conn.Close()
+            conn.Dispose()
+        End Try
 
         ' rptFNRReceipts takes the data and applied total through its own fields; every other
         ' report binds through DataSource.
