@@ -113,8 +113,11 @@ Public Class ReceiptLayout
 		Dim oFS As New FileStream(Filename, FileMode.Open, FileAccess.Read)
 		Dim oReceipt As ReceiptLayout
 
-		oReceipt = CType(Serializer.Deserialize(oFS), ReceiptLayout)
-		oFS.Close()
+		Try
+			oReceipt = CType(Serializer.Deserialize(oFS), ReceiptLayout)
+		Finally
+			oFS.Close()
+		End Try
 
 		DisplayName = oReceipt.DisplayName
 		Width = oReceipt.Width
@@ -141,10 +144,13 @@ Public Class ReceiptLayout
 		' An empty prefix mapped to an empty namespace stops XmlSerializer from writing the
 		' default xsi and xsd declarations on the root element.
 		NS.Add("", "")
-		oReceiptSerializer.Serialize(oFS, Me, NS)
-		oFS.Flush()
-		oFS.Close()
-		oFS.Dispose()
+		Try
+			oReceiptSerializer.Serialize(oFS, Me, NS)
+			oFS.Flush()
+		Finally
+			oFS.Close()
+			oFS.Dispose()
+		End Try
 
 		Return True
 
@@ -183,7 +189,7 @@ Public Class ReceiptLayout
 		AddHandler oDoc.EndPrint, AddressOf PDEndPrint
 
 		' PrintPreviewDialog builds its pages by running the document through a preview
-		' controller. That also raises EndPrint, so PDEndPrint runs for a preview too.
+		' controller. That also raises EndPrint, which PDEndPrint ignores for a preview.
 		If Preview Then
 
 			Dim oFrmPreview As New PrintPreviewDialog
@@ -211,6 +217,8 @@ Public Class ReceiptLayout
 
 		Dim oCn As New OleDbConnection
 		Dim oCmd As New OleDbCommand
+
+		If e.PrintAction = PrintAction.PrintToPreview Then Exit Sub
 
 		Try
 
@@ -300,9 +308,9 @@ Public Class ReceiptLayout
 
 			' The font size stays in points, so the Pixel page unit does not shrink or enlarge the
 			' text.
-			Dim ft As New Font(item.Font.Name, item.Font.Size, item.Font.Style, GraphicsUnit.Point)
-
-			g.DrawString(item.Value, ft, New SolidBrush(Color.Black), New Rectangle(x, y, w, h), sf)
+			Using ft As New Font(item.Font.Name, item.Font.Size, item.Font.Style, GraphicsUnit.Point), br As New SolidBrush(Color.Black)
+				g.DrawString(item.Value, ft, br, New Rectangle(x, y, w, h), sf)
+			End Using
 
 		Next
 
@@ -362,9 +370,9 @@ Public Class ReceiptLayout
 				Dim w As Integer = ToPointX(item.Size.Width, g)
 				Dim h As Integer = ToPointY(item.Size.Height, g)
 
-				Dim ft As New Font(item.Font.Name, item.Font.Size, item.Font.Style, GraphicsUnit.Point)
-
-				g.DrawString(item.Value, ft, New SolidBrush(Color.Black), New Rectangle(x, y, w, h), sf)
+				Using ft As New Font(item.Font.Name, item.Font.Size, item.Font.Style, GraphicsUnit.Point), br As New SolidBrush(Color.Black)
+					g.DrawString(item.Value, ft, br, New Rectangle(x, y, w, h), sf)
+				End Using
 
 			Next
 		Next
@@ -404,6 +412,7 @@ Public Class ReceiptLayout
 		Dim sSQL As String
 
 		oCn.ConnectionString = DBConStr
+		Try
 		oCn.Open()
 
 		oCmd.Connection = oCn
@@ -415,6 +424,8 @@ Public Class ReceiptLayout
 		' not POA.
 		If oCmd.ExecuteScalar & "" = "POA" Then
 			IsPOA = True
+		Else
+			IsPOA = False
 		End If
 
 		'
@@ -603,12 +614,14 @@ Public Class ReceiptLayout
 
 		oDs.Tables.Add(dt)
 
-		oDa.Dispose()
+		Finally
+			oDa.Dispose()
 
-		oCmd.Dispose()
+			oCmd.Dispose()
 
-		oCn.Close()
-		oCn.Dispose()
+			oCn.Close()
+			oCn.Dispose()
+		End Try
 
 		Return oDs
 
@@ -753,6 +766,7 @@ Public Class ReceiptLayout
 		Dim sSQL As String
 
 		oCn.ConnectionString = DBConStr
+		Try
 		oCn.Open()
 
 		oCmd.Connection = oCn
@@ -785,11 +799,13 @@ Public Class ReceiptLayout
 
 		Loop
 
-		oReader.Close()
-		oCmd.Dispose()
+		Finally
+			If oReader IsNot Nothing Then oReader.Close()
+			oCmd.Dispose()
 
-		oCn.Close()
-		oCn.Dispose()
+			oCn.Close()
+			oCn.Dispose()
+		End Try
 
 		Return oPairs
 
