@@ -140,19 +140,21 @@ Public Class ReportDefinition
         Dim dataDC As New ServerDataDC
         Dim def As BrateNo.ReportDefinition
 
-        ' First throws InvalidOperationException when no row matches this name and type.
-        def = dataDC.ReportDefinitions.First(Function(d) d.Name = name AndAlso d.ReportType = type)
+        ' FirstOrDefault yields Nothing when no row matches this name and type.
+        def = dataDC.ReportDefinitions.FirstOrDefault(Function(d) d.Name = name AndAlso d.ReportType = type)
 
         If Not def Is Nothing Then LoadDefinition(def)
+        Return Not def Is Nothing
     End Function
 
     Public Function Open(ByVal id As Integer, ByVal type As ReportTypeEnum) As Boolean
         Dim dataDC As New ServerDataDC
         Dim def As BrateNo.ReportDefinition
 
-        def = dataDC.ReportDefinitions.First(Function(d) d.ReportDefinitionID = id AndAlso d.ReportType = type)
+        def = dataDC.ReportDefinitions.FirstOrDefault(Function(d) d.ReportDefinitionID = id AndAlso d.ReportType = type)
 
         If Not def Is Nothing Then LoadDefinition(def)
+        Return Not def Is Nothing
     End Function
 
     ''' <summary>
@@ -162,6 +164,8 @@ Public Class ReportDefinition
     Public Function Save() As Boolean
         Dim dataDC As New ServerDataDC
         Dim def As BrateNo.ReportDefinition
+
+        If Not ValidLayout() Then Return False
 
         FromReport(_Report)
 
@@ -192,6 +196,9 @@ Public Class ReportDefinition
             sub_report.ReportDefinitionID = _DefinitionID
             sub_report.Save()
         Next
+
+        _IsNew = False
+        Return True
     End Function
 
     ''' <summary>
