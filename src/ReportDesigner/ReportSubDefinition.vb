@@ -65,9 +65,10 @@ Namespace BrateNo.ReportDesigner
       Dim dataContext As New ServerDataDC
       Dim definition As Global.BrateNo.ReportSubDefinition
 
-      ' First throws InvalidOperationException when no row has this id.
-      definition = dataContext.ReportSubDefinitions.Where(Function(d) d.ReportSubDefinitionID = id).First
+      ' FirstOrDefault yields Nothing when no row has this id.
+      definition = dataContext.ReportSubDefinitions.Where(Function(d) d.ReportSubDefinitionID = id).FirstOrDefault
       If definition IsNot Nothing Then LoadDefinition(definition)
+      Return definition IsNot Nothing
     End Function
 
     Public Function Save() As Boolean
@@ -90,6 +91,8 @@ Namespace BrateNo.ReportDesigner
       definition.ReportDefinitionID = _ReportDefinitionID
       definition.LayoutData = _LayoutData
       dataContext.SubmitChanges()
+      _SubDefinitionID = definition.ReportSubDefinitionID
+      Return True
     End Function
 
     Public Function ToReport() As DataDynamics.ActiveReports.ActiveReport
