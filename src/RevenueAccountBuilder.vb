@@ -128,7 +128,7 @@ Namespace BrateNo
             sqlStatement.Append("AND (Transactions.Amount <> 0) ")
             sqlStatement.Append("AND (Receipts.Type = 'Receipt') ")
             sqlStatement.Append("AND Receipts.Type <> 'Suspended')")
-            sqlStatement.Append(" GROUP BY Transactions.AccountID, Accounts.Name, Accounts.AccountNumber, Accounts.SortOrder, Accounts.AccountType,Transactions.Amount , FeeItems.Name ")
+            sqlStatement.Append(" GROUP BY Transactions.AccountID, Accounts.Name, Accounts.AccountNumber, Accounts.SortOrder, Accounts.AccountType, FeeItems.Name ")
 
             If _showCash Then
 
@@ -343,7 +343,7 @@ Namespace BrateNo
 
         Public Shared ReadOnly Property GrandTotal(ByVal accountNumber As String) As Decimal
             Get
-                Return If(_grandTotal.Contains(accountNumber), CType(_grandTotal(accountNumber), Decimal), CType(String.Empty, Decimal))
+                Return If(_grandTotal.Contains(accountNumber), CType(_grandTotal(accountNumber), Decimal), 0D)
             End Get
         End Property
 
