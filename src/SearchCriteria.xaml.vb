@@ -70,13 +70,13 @@ Partial Public Class SearchCriteria
     Private Sub ExtendedFieldSetCombo_SelectionChanged(sender As System.Object, e As System.Windows.Controls.SelectionChangedEventArgs) Handles ExtendedFieldSetCombo.SelectionChanged
         Try
             ' An empty selection casts to Nothing, so handlers receive Nothing; a non-detail item
-            ' throws and is dropped.
+            ' throws and is passed on.
             Dim fieldSet As ExtendedFieldSetDetail = DirectCast(ExtendedFieldSetCombo.SelectedItem, ExtendedFieldSetDetail)
             RaiseEvent ExtendedFieldSetChanged(fieldSet)
         Catch ex As Exception
-            ' This also swallows exceptions from ExtendedFieldSetChanged handlers, since they run
+            ' This also passes on exceptions from ExtendedFieldSetChanged handlers, since they run
             ' inside RaiseEvent.
-            Exit Sub
+            Throw
         End Try
 
     End Sub
