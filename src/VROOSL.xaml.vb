@@ -14,7 +14,23 @@ Partial Public Class VROOSL
         DependencyProperty.Register( _
             "CurrentLegal", _
             GetType(String), _
-            GetType(VROOSL))
+            GetType(VROOSL), _
+            New PropertyMetadata(Nothing, AddressOf OnCurrentLegalChanged))
+
+    Private Shared Sub OnCurrentLegalChanged(ByVal d As DependencyObject, ByVal e As DependencyPropertyChangedEventArgs)
+        Dim oCtl As VROOSL = CType(d, VROOSL)
+        Dim sLegal As String = CType(e.NewValue, String)
+        ' Text written back by UpdateCurrentLegal already matches the grid.
+        If String.Equals(sLegal, oCtl._CurrentLegal) Then Return
+        Try
+            oCtl.SetCurrentLegal(sLegal)
+        Catch ex As Exception
+            ' Keep the previous text so it still matches the grid, then report the rejection.
+            oCtl.SetCurrentValue(CurrentLegalProperty, oCtl._CurrentLegal)
+            Throw
+        End Try
+        oCtl._CurrentLegal = sLegal
+    End Sub
 
     Public Event LegalUpdated(ByVal legal As String)
 
@@ -30,19 +46,13 @@ Partial Public Class VROOSL
     Private _CurrentLegal As String
     Public Property CurrentLegal() As String
         Get
-            Return _CurrentLegal
+            Return CType(GetValue(CurrentLegalProperty), String)
         End Get
         Set(value As String)
             ' The grid is rebuilt from the text, but LegalUpdated is not raised, so only clicks
             ' report changes.
-            _CurrentLegal = value
-            ' If parsing throws, _CurrentLegal already holds the new text while the grid keeps its
-            ' previous state.
-            Try
-                SetCurrentLegal(_CurrentLegal)
-            Catch ex As Exception
-
-            End Try
+            ' If parsing throws, the previous text is kept and the exception reaches the caller.
+            SetValue(CurrentLegalProperty, value)
         End Set
     End Property
 
@@ -149,8 +159,9 @@ Partial Public Class VROOSL
         Next
     End Function
     Private Function UpdateCurrentLegal()
-        ' Writes the field rather than the property, so the text is not parsed back into the grid.
+        ' Writes the field before the property, so the text is not parsed back into the grid.
         _CurrentLegal = GetCurrentLegal()
+        SetCurrentValue(CurrentLegalProperty, _CurrentLegal)
 
         RaiseEvent LegalUpdated(_CurrentLegal)
     End Function
