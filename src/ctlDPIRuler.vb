@@ -34,6 +34,7 @@ Public Class ctlDPIRuler
         Dim Zero As New Drawing.SolidBrush(Drawing.Color.Black)
         Dim fmt As New System.Drawing.StringFormat
         Dim fnt As New System.Drawing.Font(System.Drawing.FontFamily.GenericSansSerif, 8, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point)
+        fnt.Dispose()
         fnt = New System.Drawing.Font("Arial", 10)
 
         'draw horizontal line
@@ -90,6 +91,7 @@ Public Class ctlDPIRuler
         Loop
         fnt.Dispose()
         Zero.Dispose()
+        pnBlack.Dispose()
     End Sub
 
     Private Sub ctlDPIRuler_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
