@@ -89,6 +89,7 @@ Public Class frmAccountDetails
         MyConnection.ConnectionString = DBConStr
         MyConnection.Open()
         MyCommand.Connection = MyConnection
+        Try
         Dim strSQL As String
 
         If bNew Then
@@ -118,9 +119,11 @@ Public Class frmAccountDetails
             MyCommand.ExecuteNonQuery()
         End If
 
+        Finally
         MyCommand.Dispose()
         MyConnection.Close()
         MyConnection.Dispose()
+        End Try
     End Sub
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If IsFormValid Then
@@ -151,6 +154,7 @@ Public Class frmAccountDetails
         MyCommand.Connection = MyConnection
         MyCommand.CommandText = strSQL
         MyCommand.Parameters.AddWithValue("?", AccountName)
+        Try
         ' ExecuteScalar returns the first column of the first row, or Nothing when no row matches;
         ' appending "" turns Nothing into "", so an empty result means the name is free.
         If MyCommand.ExecuteScalar & "" = "" Then
@@ -158,6 +162,11 @@ Public Class frmAccountDetails
         Else
             Return True
         End If
+        Finally
+            MyCommand.Dispose()
+            MyConnection.Close()
+            MyConnection.Dispose()
+        End Try
 
     End Function
     Function SortExists(ByVal Sort As Integer) As Boolean
@@ -170,11 +179,17 @@ Public Class frmAccountDetails
         MyConnection.Open()
         MyCommand.Connection = MyConnection
         MyCommand.CommandText = strSQL
+        Try
         If MyCommand.ExecuteScalar & "" = "" Then
             Return False
         Else
             Return True
         End If
+        Finally
+            MyCommand.Dispose()
+            MyConnection.Close()
+            MyConnection.Dispose()
+        End Try
     End Function
 
     ''' <summary>
