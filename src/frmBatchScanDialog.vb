@@ -58,10 +58,10 @@ Public Class frmBatchScanDialog
             Me.dev.Threshold = CSng(Me.tbThreshold.Value * 2.55)
         End If
         If tbBrightness.Enabled Then
-            Me.dev.Brightness = CSng(Me.tbBrightness.Value * 2.55)
+            Me.dev.Brightness = CSng((Me.tbBrightness.Value - 50) * 2.55)
         End If
         If tbContrast.Enabled Then
-            Me.dev.Contrast = CSng(Me.tbContrast.Value * 2.55)
+            Me.dev.Contrast = CSng((Me.tbContrast.Value - 50) * 2.55)
         End If
 
         ' All settings are saved even when a slider was disabled.
