@@ -96,6 +96,7 @@ Public Class frmBookTypes
             frmOptions = New frmBookTypeOptions
             frmOptions.LoadBookTypes(lviSelected.Tag)
             frmOptions.ShowDialog(Me)
+            frmOptions.Dispose()
 
         End If
 
@@ -107,6 +108,7 @@ Public Class frmBookTypes
 
         frmOptions = New frmBookTypeOptions
         frmOptions.ShowDialog(Me)
+        frmOptions.Dispose()
 
     End Sub
 
@@ -164,6 +166,8 @@ Public Class frmBookTypes
         cnInstruments = New OleDbConnection
         cmdBookTypes = New OleDbCommand
 
+        Try
+
         With cnInstruments
             .ConnectionString = DBConStr
             .Open()
@@ -188,10 +192,12 @@ Public Class frmBookTypes
 
         cmdBookTypes.ExecuteNonQuery()
 
+        Finally
         cmdBookTypes.Dispose()
 
         cnInstruments.Close()
         cnInstruments.Dispose()
+        End Try
 
     End Sub
 
