@@ -49,6 +49,9 @@ Public Class frmBrowseForDBServer
 
         Catch ex As Exception
 
+        Finally
+            svrConnection.Disconnect()
+            srv.ConnectionContext.Disconnect()
         End Try
 
     End Sub
@@ -58,6 +61,12 @@ Public Class frmBrowseForDBServer
     End Sub
 
     Private Sub _ServerLoader_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _ServerLoader.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            pbLoading.Visible = False
+            MessageBox.Show(e.Error.Message)
+            Exit Sub
+        End If
+
         For Each row As Data.DataRow In _Servers.Rows
             Dim _newNode As New TreeNode(row("Name"))
             _newNode.ImageKey = "computer"

@@ -65,6 +65,10 @@ Namespace Microsoft.SqlServer.Management.Common
             Using con = LocalServer.Open(ServerInstance, ConnectTimeout)
             End Using
         End Sub
+
+        ''' <summary>Nothing stays open: each read opens and closes its own connection.</summary>
+        Public Sub Disconnect()
+        End Sub
     End Class
 
 End Namespace
@@ -122,6 +126,8 @@ Namespace Microsoft.SqlServer.Management.Smo
         End Sub
 
         Public ReadOnly Property Name As String
+
+        Public ReadOnly Property ConnectionContext As New Common.ServerConnection
 
         Public ReadOnly Property Information As Information
             Get
