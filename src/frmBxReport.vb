@@ -52,7 +52,7 @@ Public Class frmBxReport
 
         Dim frmMn As frmMain = CType(MainForm, frmMain)
 
-        If frmMn.ActiveMdiChild.Name = "frmDocument" Then
+        If frmMn.ActiveMdiChild IsNot Nothing AndAlso frmMn.ActiveMdiChild.Name = "frmDocument" Then
             Dim frmDoc As frmDocument = CType(frmMn.ActiveMdiChild, frmDocument)
             iDocID = frmDoc.lDocID
             dtRecorded = frmDoc.dtRecordDate.DateTime
@@ -791,7 +791,7 @@ Public Class frmBxReport
                     ' Only the first grantee row of a document gets the record date and legal
                     ' lines. Its later rows get blanks, so the document's details print once,
                     ' followed by the extra grantees.
-                    If rDoc("SortOrder") = 1 Then
+                    If IsDBNull(rDoc("SortOrder")) OrElse rDoc("SortOrder") = 1 Then
 
                         ' if sort order is 1 then set the legal information and record date
                         rDoc("RecordDate") = DateValue(rDoc("RecordDateTime")).ToShortDateString
@@ -1102,7 +1102,7 @@ Public Class frmBxReport
                     iSheet += 1
                     dtTmp = rDoc("RecordDateTime")
 
-                    If rDoc("SortOrder") = 1 Then
+                    If IsDBNull(rDoc("SortOrder")) OrElse rDoc("SortOrder") = 1 Then
 
                         ' if sort order is 1 then set the legal information and record date
                         rDoc("RecordDate") = DateValue(rDoc("RecordDateTime")).ToShortDateString
@@ -1342,7 +1342,7 @@ Public Class frmBxReport
 
         ' check if all values are equal to 0
         If Val(GetOption("deed_class_exempt")) = 0 And Val(GetOption("deed_class_full")) = 0 And _
-            Val(GetOption("deed_class_schedulea")) = 0 And Val(GetOption("deed_class_schedulebx")) = 0 Then
+            Val(GetOption("deed_class_schedulea")) = 0 And Val(GetOption("deed_class_bx")) = 0 Then
 
             ' if no document class is set in options
             MessageBox.Show("No document class has been assigned to any of the reporting catagories. Please make this change under Deed Classes in Global Options.")
@@ -1391,12 +1391,12 @@ Public Class frmBxReport
             Else
                 bDocsCert = False
             End If
-
-            daDocs.Dispose()
-            dbCmdDeeds.Dispose()
-            dbConDeeds.Close()
-            dbConDeeds.Dispose()
         End If
+
+        daDocs.Dispose()
+        dbCmdDeeds.Dispose()
+        dbConDeeds.Close()
+        dbConDeeds.Dispose()
 
     End Sub
 
@@ -1520,12 +1520,12 @@ Public Class frmBxReport
             Else
                 bDocsCert = False
             End If
-
-            daDocs.Dispose()
-            dbCmdDeeds.Dispose()
-            dbConDeeds.Close()
-            dbConDeeds.Dispose()
         End If
+
+        daDocs.Dispose()
+        dbCmdDeeds.Dispose()
+        dbConDeeds.Close()
+        dbConDeeds.Dispose()
 
     End Sub
 
@@ -1892,6 +1892,8 @@ Public Class frmBxReport
         cboYear.DisplayMember = "RecYear"
 
         cmdYears.Dispose()
+        cnYears.Close()
+        cnYears.Dispose()
 
     End Sub
 
@@ -1924,16 +1926,12 @@ Public Class frmBxReport
     End Sub
 
     ''' <summary>
-    ''' Enter here calls DoReport directly, bypassing the report-option check in btnPreview_Click,
-    ''' and then closes the form without looking at bReprompt.
+    ''' Enter here runs the same path as the Preview button, including its report-option check
+    ''' and its bReprompt handling.
     ''' </summary>
     Private Sub txtDateStart_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDateStart.KeyDown
         If e.KeyCode = Windows.Forms.Keys.Enter Then
-            Cursor = Cursors.WaitCursor
-            Application.DoEvents()
-            DoReport(True)
-            Cursor = Cursors.Default
-            Me.Close()
+            btnPreview_Click(btnPreview, System.EventArgs.Empty)
         End If
     End Sub
 
