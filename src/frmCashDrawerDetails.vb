@@ -67,6 +67,7 @@ Public Class frmCashDrawerDetails
 
     cn.ConnectionString = DBConStr
     cn.Open()
+    Try
     cmd.Connection = cn
 
     'save cash drawer:
@@ -110,9 +111,11 @@ Public Class frmCashDrawerDetails
       cmd.ExecuteNonQuery()
     End If
 
+    Finally
     cmd.Dispose()
     cn.Close()
     cn.Dispose()
+    End Try
   End Sub
 
   Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
@@ -143,6 +146,7 @@ Public Class frmCashDrawerDetails
       If o.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then bOk = True
     End If
 
+    o.Dispose()
     Return bOk
   End Function
 
