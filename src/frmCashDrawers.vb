@@ -79,6 +79,7 @@ Public Class frmCashDrawers
                 ' The list is requeried only on OK; a cancelled dialog leaves it as it was.
                 Call LoadCashDrawers()
             End If
+            dlg.Dispose()
         End If
     End Sub
 
@@ -105,6 +106,7 @@ Public Class frmCashDrawers
         If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Call LoadCashDrawers()
         End If
+        dlg.Dispose()
     End Sub
 
     Public Sub DeleteCashDrawer(ByVal CashDrawerID As Integer)
