@@ -25,6 +25,7 @@ Public Class frmChangeDocDepartment
                          Where i.DocID = _DocID _
                          Order By i.PageNumber
 
+            Dim replacedFiles As New List(Of String)
             For Each image In images
                 Dim filename As String = resourcePath & image.RelativePath & "\" & image.Filename
 
@@ -32,7 +33,7 @@ Public Class frmChangeDocDepartment
                 ' path, not just the department folder.
                 Dim newRelativePath As String = image.RelativePath.Replace(txtCurrentDept.Text, cboNewDept.Text)
 
-                Dim newFilename As String = filename.Replace(txtCurrentDept.Text, cboNewDept.Text)
+                Dim newFilename As String = resourcePath & newRelativePath & "\" & image.Filename
 
                 Debug.WriteLine(filename & " will be moved to " & newFilename)
 
@@ -50,8 +51,8 @@ Public Class frmChangeDocDepartment
                     ' The path is changed only after the copy succeeds, and the original is
                     ' deleted only after that. Row changes are saved only by SubmitChanges.
                     image.RelativePath = newRelativePath
-                    'Delete original image
-                    IO.File.Delete(filename)
+                    'Original image is deleted once the changes are saved
+                    replacedFiles.Add(filename)
                 End If
 
             Next
@@ -67,12 +68,16 @@ Public Class frmChangeDocDepartment
             Dim ri = From r In db.ReceiptItems _
                      Where r.DocID = _DocID
 
-            ' Only the first matching receipt item gets the new department.
-            If ri.Any Then
-                ri.First.DepartmentID = departmentID
-            End If
+            ' Every matching receipt item gets the new department.
+            For Each receiptItem In ri
+                receiptItem.DepartmentID = departmentID
+            Next
 
             db.SubmitChanges()
+
+            For Each oldFile In replacedFiles
+                IO.File.Delete(oldFile)
+            Next
 
             LogEvent("Department Changed", "Department was changed from " & txtCurrentDept.Text & " to " & cboNewDept.Text & ".", EventLogItemType.Document, _DocID)
             Return True
