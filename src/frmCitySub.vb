@@ -232,6 +232,7 @@ Public Class frmCitySub
         cn.ConnectionString = DBConStr
         cn.Open()
         cm.Connection = cn
+        Try
 
         For Each nodeCity In tvCitySubs.Nodes
             iCityID = Val(nodeCity.Tag)
@@ -242,11 +243,12 @@ Public Class frmCitySub
                 cm.CommandText = sSQL
                 cm.ExecuteNonQuery()
                 ' The new ID is read back by name, so this depends on the case-insensitive
-                ' uniqueness enforced in AfterLabelEdit; two cities with the same name would
-                ' return either ID.
-                sSQL = "SELECT CityID FROM Cities WHERE CityName = '" & SQLSafe(sTempName, False) & "'"
+                ' uniqueness enforced in AfterLabelEdit; two cities with the same name, such as one
+                ' queued for deletion, return the highest ID, which is the row just inserted.
+                sSQL = "SELECT MAX(CityID) FROM Cities WHERE CityName = '" & SQLSafe(sTempName, False) & "'"
                 cm.CommandText = sSQL
                 iCityID = Val(cm.ExecuteScalar & "")
+                nodeCity.Tag = iCityID
             Else
                 sSQL = "UPDATE Cities SET [CityName] = '" & SQLSafe(sTempName, False) & "' WHERE CityID = " & iCityID
                 cm.CommandText = sSQL
@@ -264,7 +266,7 @@ Public Class frmCitySub
                     sSQL = Join(SubSQL, "")
                     cm.CommandText = sSQL
                     cm.ExecuteNonQuery()
-                    SubSQL(0) = "SELECT SubdivisionID FROM Subdivisions WHERE CityID = "
+                    SubSQL(0) = "SELECT MAX(SubdivisionID) FROM Subdivisions WHERE CityID = "
                     SubSQL(1) = iCityID
                     SubSQL(2) = " AND SubdivisionName ='"
                     SubSQL(3) = SQLSafe(sTempName, False)
@@ -272,6 +274,7 @@ Public Class frmCitySub
                     sSQL = Join(SubSQL, "")
                     cm.CommandText = sSQL
                     iSubdivID = Val(cm.ExecuteScalar & "")
+                    nodeSubdiv.Tag = iSubdivID
                 Else
                     sSQL = "UPDATE Subdivisions SET [SubdivisionName] = '" & SQLSafe(sTempName, False) & "' WHERE SubdivisionID = " & iSubdivID
                     cm.CommandText = sSQL
@@ -294,9 +297,11 @@ Public Class frmCitySub
             End If
         Next
         colDelete.Clear()
+        Finally
         cm.Dispose()
         cn.Close()
         cn.Dispose()
+        End Try
     End Sub
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         DeleteItem()
@@ -391,9 +396,10 @@ Public Class frmCitySub
         Dim mergeUtil As New frmMergeSubdivisions
         mergeUtil.bCitySubs = True
         mergeUtil.iCitySubs = iCity
-        ' LoadCitySubs rebuilds the tree from the database, so unsaved additions and renames are
-        ' lost; it does not clear colDelete.
+        ' LoadCitySubs rebuilds the tree from the database, so unsaved additions, renames and
+        ' deletions are lost; colDelete is cleared to match the rebuilt tree.
         If mergeUtil.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            colDelete.Clear()
             LoadCitySubs()
         End If
     End Sub
