@@ -194,7 +194,7 @@ Public Class frmCustomField
             End If
         Next
 
-        If cboType.SelectedItem Is Nothing Then
+        If cboType.SelectedItem Is Nothing OrElse Convert.ToString(cboType.SelectedValue) = "" Then
             bHasWarnings = True
             frmWarn.AddWarning("Please choose a field type from the list.", True)
         End If
@@ -224,8 +224,10 @@ Public Class frmCustomField
 
         If bHasWarnings = True Then
             frmWarn.ShowDialog(Me)
+            frmWarn.Dispose()
             Return False
         Else
+            frmWarn.Dispose()
             Return True
         End If
     End Function
