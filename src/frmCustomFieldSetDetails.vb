@@ -259,11 +259,13 @@ Public Class frmCustomFieldSetDetails
 
         ' iFieldGroupID is reset from the saved row so that SaveRelatedInstrumentTypes writes the
         ' right ID for a newly created group.
-        strSQL = "SELECT FieldGroupID FROM CustomFieldGroups WHERE GroupName = ?"
-        cmd.CommandText = strSQL
-        cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("GroupName", strGroupName)
-        iFieldGroupID = CInt(cmd.ExecuteScalar().ToString)
+        If Not bEdit Then
+            strSQL = "SELECT FieldGroupID FROM CustomFieldGroups WHERE GroupName = ? ORDER BY FieldGroupID DESC"
+            cmd.CommandText = strSQL
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("GroupName", strGroupName)
+            iFieldGroupID = CInt(cmd.ExecuteScalar().ToString)
+        End If
 
         ' This runs on conMain, not on the local connection opened above.
         SaveRelatedInstrumentTypes()
@@ -558,7 +560,11 @@ Public Class frmCustomFieldSetDetails
         cmd.Parameters.AddWithValue("GroupName", FieldGroupName & "")
         ' ExecuteScalar returns Nothing when no row matches. Appending "" makes that an empty
         ' string, which means the name is not found.
-        If cmd.ExecuteScalar & "" = "" Then
+        Dim strResult As String = cmd.ExecuteScalar & ""
+        cmd.Dispose()
+        con.Close()
+        con.Dispose()
+        If strResult = "" Then
             Return False
         Else
             Return True
@@ -577,7 +583,11 @@ Public Class frmCustomFieldSetDetails
         cmd.Connection = con
         cmd.CommandText = strSQL
         cmd.Parameters.AddWithValue("TabName", TabLabel & "")
-        If cmd.ExecuteScalar & "" = "" Then
+        Dim strResult As String = cmd.ExecuteScalar & ""
+        cmd.Dispose()
+        con.Close()
+        con.Dispose()
+        If strResult = "" Then
             Return False
         Else
             Return True
