@@ -44,7 +44,7 @@ Public Class frmCustomFieldSets
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim dlgAdd As New frmCustomFieldSetDetails
-        ' Only Add reloads the list. After an edit in OpenSelected the list is not refreshed.
+        ' Add, like an edit in OpenSelected, reloads the list when the dialog returns OK.
         If dlgAdd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             LoadFieldSets()
         End If
@@ -62,7 +62,9 @@ Public Class frmCustomFieldSets
             objItem = lvwGroups.SelectedItems(0)
             dlgEdit = New frmCustomFieldSetDetails
             dlgEdit.OpenFieldGroup(CInt(objItem.Tag))
-            dlgEdit.ShowDialog(Me)
+            If dlgEdit.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                LoadFieldSets()
+            End If
         End If
         dlgEdit.Dispose()
     End Sub
