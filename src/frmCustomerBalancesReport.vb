@@ -102,6 +102,7 @@ Public Class frmCustomerBalancesReport
 
         'Open database connection
         cnDB.ConnectionString = DBConStr
+        Try
         cnDB.Open()
 
         cmdDB.Connection = cnDB
@@ -129,8 +130,8 @@ Public Class frmCustomerBalancesReport
                         "FROM Receipts LEFT OUTER " & _
                         "JOIN Transactions ON Receipts.ReceiptID = Transactions.ReceiptID WHERE Transactions.Void = <FALSE /> " & _
                         "AND Receipts.Type <> 'Suspended' AND Transactions.PaymentType <> 'On Account' " & _
-                        "AND Receipts.ReceiptDateTime <= '" & effectiveDate & _
-                        "' GROUP BY Receipts.CustomerID) AS CustomerTransactions ON Customers.CustomerID = CustomerTransactions.CustID " & _
+                        "AND Receipts.ReceiptDateTime <= <DT>" & effectiveDate.ToString & _
+                        "</DT> GROUP BY Receipts.CustomerID) AS CustomerTransactions ON Customers.CustomerID = CustomerTransactions.CustID " & _
                     "WHERE CustomerID IN(" & GetSelectedList() & ") " & _
                     orderBy
 
@@ -172,9 +173,11 @@ Public Class frmCustomerBalancesReport
         Else
             MessageBox.Show("No items found")
         End If
+        Finally
         cmdDB.Dispose()
         cnDB.Close()
         cnDB.Dispose()
+        End Try
     End Sub
 
     Public Function GetCustomerBalanceByDept(ByVal CustomerID As Integer, ByVal AsOf As Date) As Decimal
@@ -209,19 +212,25 @@ Public Class frmCustomerBalancesReport
         Dim _sqlString As String = "SELECT SUM(CASE WHEN TransactionType = 'ROA' THEN -(Transactions.Amount) ELSE " & _
                                     "Transactions.Amount END) AS Balance FROM Receipts " & _
                                       "INNER JOIN Transactions ON Receipts.ReceiptID = Transactions.ReceiptID " & _
-                                      "INNER JOIN (SELECT ReceiptID, DepartmentID FROM ReceiptItems) " & _
-                                      "AS DeptRec ON Transactions.ReceiptID = DeptRec.ReceiptID " & _
                                       "WHERE (Receipts.CustomerID = " & _
                                       CustomerID & " AND Receipts.Type <> 'Suspended' " & _
                                       "AND Transactions.Void = <FALSE /> AND Transactions.PaymentType <> 'On Account' " & _
-                                      "AND Receipts.ReceiptDateTime <= <DT>" & AsOf.ToString & "</DT> " & Criteria & ")"
+                                      "AND Receipts.ReceiptDateTime <= <DT>" & AsOf.ToString & "</DT> " & _
+                                      "AND EXISTS (SELECT DeptRec.ReceiptID FROM ReceiptItems AS DeptRec " & _
+                                      "WHERE DeptRec.ReceiptID = Transactions.ReceiptID" & Criteria & "))"
         cmdDB.CommandText = SQLCompat(_sqlString)
 
         Dim balString As String = ""
 
         ' When no rows match, the sum comes back empty. Appending "" turns that into an empty
         ' string, and Val then gives 0 for it.
-        balString = cmdDB.ExecuteScalar & ""
+        Try
+            balString = cmdDB.ExecuteScalar & ""
+        Finally
+            cmdDB.Dispose()
+            cnDB.Close()
+            cnDB.Dispose()
+        End Try
         Balance = Val(balString)
 
         Return Balance
@@ -294,15 +303,16 @@ Public Class frmCustomerBalancesReport
         dt.TableName = "dtAcctsRec"
         ds.Tables.Add(dt)
 
-        dt.Columns.Add("Balance")
+        dt.Columns.Add("Balance", GetType(Decimal))
 
         For Each row As DataRow In dt.Rows
             ' This runs one query per customer row, so preview time grows with the number of
             ' customers.
-            row("Balance") = GetCustomerBalanceByDept(row("CustomerID"), dtEffectiveDate.DateTime)
+            row("Balance") = GetCustomerBalanceByDept(row("CustomerID"), effectiveDate)
         Next
 
         Dim view As New DataView(dt)
+        view.Sort = orderBy.Replace("Order By ", "")
 
         If Not chkZeroBalance.Checked Then
             view.RowFilter = "Balance <> 0"
@@ -460,8 +470,14 @@ Public Class frmCustomerBalancesReport
             Application.DoEvents()
             SetFormLockState(True)
             Cursor = Cursors.WaitCursor
-            Call DoReport()
-            Cursor = Cursors.Default
+            Try
+                Call DoReport()
+            Catch
+                SetFormLockState(False)
+                Throw
+            Finally
+                Cursor = Cursors.Default
+            End Try
 
             ' The form is hidden rather than closed, so it can be shown again with the same
             ' choices.
@@ -611,7 +627,7 @@ Public Class frmCustomerBalancesReport
                                 "Receipts.Type <> 'Suspended' " & _
                                 "AND Transactions.Void = <FALSE /> " & _
                                 "GROUP BY Customers.CustomerID " & _
-                                "HAVING SUM(Transactions.Amount) <> 0"
+                                "HAVING SUM(CASE WHEN Transactions.TransactionType = 'ROA' THEN -(Transactions.Amount) ELSE Transactions.Amount END) <> 0"
         cmdDB.CommandText = SQLCompat(_sql)
 
         Debug.WriteLine(SQLCompat(_sql))
