@@ -140,6 +140,9 @@ Public Class frmCustomerStatement
         cboCashDrawer.ValueMember = "Value"
 
         Rs.Close()
+        Cmd.Dispose()
+        Cn.Close()
+        Cn.Dispose()
 
     End Sub
 
