@@ -30,6 +30,7 @@ Public Class frmCustomers
 		' BeginUpdate holds off repainting until the whole list is rebuilt.
 		lvwCustomers.BeginUpdate()
 		lvwCustomers.Items.Clear()
+		Try
         Conn.ConnectionString = modMain.DBConStr
         Conn.Open()
 		Dim cmdString As String
@@ -73,18 +74,21 @@ Public Class frmCustomers
 			End If
 			lvwCustomers.Items.Add(item)
 		Loop 
+		Finally
 		lvwCustomers.EndUpdate()
 		Me.Cursor = Cursors.Default
-		OleRec.Close()
+		If OleRec IsNot Nothing Then OleRec.Close()
 		OleCmd.Dispose()
 		Conn.Close()
 		Conn.Dispose()
+		End Try
 	End Sub
 
 	Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
 		Dim dlg As New frmCustomerDetails
 		dlg.bAddCustomer = True
 		Dim res As DialogResult = dlg.ShowDialog(Me)
+		dlg.Dispose()
 		If res = Windows.Forms.DialogResult.OK Then
 			LoadCustomers()
 		End If
@@ -101,6 +105,7 @@ Public Class frmCustomers
 			Dim dlg As New frmCustomerDetails
 			dlg.LoadCustomer(Val(item.Tag))
 			Dim res As DialogResult = dlg.ShowDialog(Me)
+			dlg.Dispose()
 			If res = Windows.Forms.DialogResult.OK Then
 				LoadCustomers()
 			End If
