@@ -92,9 +92,16 @@ Public Class frmDBUpdate
                 ' db_ver is written inside the same transaction as this version's commands, so the
                 ' recorded version and the schema changes commit together.
                 sCommand = "UPDATE Options SET OptionValue = " & i & " WHERE OptionKey = 'db_ver'"
-                cmd.CommandText = sCommand
-                cmd.ExecuteNonQuery()
-                CommandTransaction.Commit()
+                Try
+                    cmd.CommandText = sCommand
+                    cmd.ExecuteNonQuery()
+                    CommandTransaction.Commit()
+                Catch ex As Exception
+                    Debug.WriteLine(ex.Message)
+                    bOK = False
+                    CommandTransaction.Rollback()
+                    Exit For
+                End Try
             Else
                 Exit For
             End If
