@@ -17,6 +17,7 @@ Public Class frmDatabaseInfo
 
     Sub LoadInfo()
         db = srv.Databases(conMain.Database)
+        db.Refresh()
 
         'Load server info
         lblServer.Text = srv.Name
@@ -60,6 +61,7 @@ Public Class frmDatabaseInfo
     End Sub
 
     Sub LoadStatus()
+        db.Refresh()
         lblStatus.Text = db.Status.ToString
     End Sub
 

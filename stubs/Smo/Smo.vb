@@ -279,6 +279,10 @@ Namespace Microsoft.SqlServer.Management.Smo
             End Get
         End Property
 
+        ''' <summary>Nothing is kept to drop: its properties ask the server each time.</summary>
+        Public Sub Refresh()
+        End Sub
+
         Public Sub SetOffline()
             Server.OfflineDatabases.Add(Name)
         End Sub
