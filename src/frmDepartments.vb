@@ -10,7 +10,7 @@ Public Class frmDepartments
     Public Sub LoadDepts()
         Dim conMain As New OleDbConnection
         Dim cmdMain As New OleDbCommand
-        Dim drMain As OleDbDataReader
+        Dim drMain As OleDbDataReader = Nothing
         Dim sSQL As String
 
         lvwDepartments.Items.Clear()
@@ -18,6 +18,7 @@ Public Class frmDepartments
         sSQL = "SELECT * FROM Departments ORDER BY DeptName"
 
         conMain.ConnectionString = DBConStr
+        Try
         conMain.Open()
 
         cmdMain.Connection = conMain
@@ -34,11 +35,13 @@ Public Class frmDepartments
 
             lvwDepartments.Items.Add(itmX)
         End While
-        drMain.Close()
+        Finally
+        If drMain IsNot Nothing Then drMain.Close()
 
         cmdMain.Dispose()
         conMain.Close()
         conMain.Dispose()
+        End Try
     End Sub
 
     Private Sub frmDepartments_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -81,8 +84,8 @@ Public Class frmDepartments
     Public Sub UpdateEnabledState()
         Dim lngCount As Integer = lvwDepartments.SelectedItems.Count
 
-        btnEdit.Enabled = (lngCount > 0)
-        btnDelete.Enabled = (lngCount > 0)
+        btnEdit.Enabled = (lngCount = 1)
+        btnDelete.Enabled = (lngCount = 1)
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
@@ -169,6 +172,7 @@ Public Class frmDepartments
         Dim sSQL As String
 
         conMain.ConnectionString = DBConStr
+        Try
         conMain.Open()
 
         cmdMain.Connection = conMain
@@ -184,9 +188,11 @@ Public Class frmDepartments
         cmdMain.CommandText = sSQL
         cmdMain.ExecuteNonQuery()
 
+        Finally
         cmdMain.Dispose()
         conMain.Close()
         conMain.Dispose()
+        End Try
     End Sub
 
 
