@@ -141,6 +141,7 @@ Public Class frmDocClasses
         objConnection.ConnectionString = DBConStr
         objConnection.Open()
 
+        Try
         objCommand.Connection = objConnection
         ' OleDb binds ? placeholders by position, so the parameter name is ignored.
         objCommand.CommandText = "SELECT ClassID FROM Classes WHERE ClassName = ?"
@@ -165,9 +166,11 @@ Public Class frmDocClasses
             lvwClasses.Items.Add(objItem)
         End If
 
+        Finally
         objCommand.Dispose()
         objConnection.Close()
         objConnection.Dispose()
+        End Try
     End Sub
 
     Public Sub UpdateClass(ByVal ClassID As Integer, ByVal ClassName As String)
