@@ -29,6 +29,7 @@ Public Class frmDocNumbers
         cmdData.CommandText = strCmd
 
         rsData = cmdData.ExecuteReader
+        Try
 
         lvDocNumbers.Items.Clear()
 
@@ -40,8 +41,10 @@ Public Class frmDocNumbers
             lvItem.SubItems.Add(Format(rsData.Item("ReservedTime"), "General Date"))
         Loop
 
+        Finally
         rsData.Close()
         cmdData.Dispose()
+        End Try
     End Sub
 
     Private Sub frmDocNumbers_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
