@@ -182,6 +182,7 @@ Partial Public Class frmDocument
             ' These returns skip the warning dialog, so the user cannot override a collateral
             ' error.
             If Not UpdateCollateral() Then
+                frmValidate.Dispose()
                 Return False
             End If
         Else
@@ -190,6 +191,7 @@ Partial Public Class frmDocument
                 If CollateralIsValid(False) Then
                     AddCollateral()
                 Else
+                    frmValidate.Dispose()
                     Return False
                 End If
             End If
@@ -369,6 +371,7 @@ Partial Public Class frmDocument
             End If
         End If
 
+        frmValidate.Dispose()
         ValidateDoc = fResult
     End Function
 
@@ -383,6 +386,7 @@ Partial Public Class frmDocument
 
         For Each drImage As DataRow In dtImages.Rows
             sImageName = drImage("Path") & "\" & drImage("Filename")
+            If Not imgCurrent Is Nothing Then imgCurrent.Dispose()
             imgCurrent = SafeLoadImage(sImageName)
             If Not imgCurrent Is Nothing AndAlso imgCurrent.PixelFormat <> Atalasoft.Imaging.PixelFormat.Pixel1bppIndexed Then
                 fInvalid = True
