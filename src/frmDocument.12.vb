@@ -381,7 +381,7 @@ Partial Public Class frmDocument
         Dim legalFields As String = NewLegal.City & _
                                     NewLegal.Subdivision & _
                                     NewLegal.Block & _
-                                    NewLegal.Lot & _
+                                    txtLot.Text & _
                                     NewLegal.Twp & _
                                     NewLegal.Rge & _
                                     NewLegal.Sec & _
@@ -389,7 +389,9 @@ Partial Public Class frmDocument
                                     NewLegal.Custom1 & _
                                     NewLegal.Custom2 & _
                                     NewLegal.Custom3 & _
-                                    NewLegal.Notes
+                                    NewLegal.Notes & _
+                                    NewLegal.Abstract & _
+                                    NewLegal.Survey
         If legalFields = "" Then
             warning.AddWarning("Please enter legal information before saving.", True)
             warningCount = True
