@@ -114,6 +114,7 @@ Partial Public Class frmDocument
 
         ' Each call inserts one row; nothing here checks whether the combination is already in
         ' TRS.
+        Try
         conAddress.ConnectionString = DBConStr
         conAddress.Open()
         docuCmd.Connection = conAddress
@@ -129,9 +130,11 @@ Partial Public Class frmDocument
         docuCmd.Parameters.AddWithValue("@RgeDir", RDir)
         docuCmd.Parameters.AddWithValue("@Section", sTemp)
         docuCmd.ExecuteNonQuery()
-        docuCmd.Dispose()
-        conAddress.Close()
-        conAddress.Dispose()
+        Finally
+            docuCmd.Dispose()
+            conAddress.Close()
+            conAddress.Dispose()
+        End Try
 
     End Sub
 
@@ -683,7 +686,7 @@ Partial Public Class frmDocument
                 UpdateCurrentImage()
                 ZoomImage()
                 ' Thumbnail index iPage - 1 assumes thumbnails are in page order.
-                If tvThumbs.Items.Count > 0 Then
+                If tvThumbs.Items.Count >= iPage Then
                     tvThumbs.Items(iPage - 1).Selected = True
                     tvThumbs.EnsureVisible(iPage - 1)
                 End If
