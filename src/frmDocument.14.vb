@@ -80,9 +80,13 @@ Partial Public Class frmDocument
         ' The origin moves to the bottom-left corner before rotating, so the text starts there.
         g.TranslateTransform(0, height)
 
-        g.RotateTransform(deg)
+        g.RotateTransform(-deg)
 
-        g.DrawString("TEST WATERMARK", New Font("Arial", 1.0, FontStyle.Bold, GraphicsUnit.Inch), Brushes.Silver, 0.0, 0.0)
+        Dim fnt As New Font("Arial", 1.0, FontStyle.Bold, GraphicsUnit.Inch)
+        g.DrawString("TEST WATERMARK", fnt, Brushes.Silver, 0.0, 0.0)
+        fnt.Dispose()
+        g.Dispose()
+        bmp.Dispose()
 
         Return img
 
