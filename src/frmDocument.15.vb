@@ -91,6 +91,8 @@ Namespace BrateNo
                     drClone("Status") = "changed"
                     drClone("New") = drDown("New")
                     drClone("ImageTypeID") = drDown("ImageTypeID")
+                    drClone("OldFilename") = drDown("OldFilename")
+                    drClone("OldPath") = drDown("OldPath")
                     ' Now make all the changes to the thumbview
                     tvThumbs.SuspendLayout()
                     ' Selecting page 3 (index 2): index 2 is relabelled "Page 2", index 1 is
@@ -145,6 +147,8 @@ Namespace BrateNo
                     drClone("Status") = "changed"
                     drClone("New") = drUp("New")
                     drClone("ImageTypeID") = drUp("ImageTypeID")
+                    drClone("OldFilename") = drUp("OldFilename")
+                    drClone("OldPath") = drUp("OldPath")
                     ' Now make all the changes to the listbox
                     tvThumbs.Items(iSource).Text = "Page " & iSource
                     tvThumbs.Items.Remove(tvThumbs.Items(iSource - 1))
@@ -175,9 +179,11 @@ Namespace BrateNo
         '*****************************************************************************************************************************************
         Public Sub UpdateThumb(ByVal Page As Integer, ByVal Filename As String)
             For Each r As DataRow In dtImages.Rows
-                If r("Page") = Page Then
+                If Val(r("Page") & "") = Page Then
                     ' Thumbnail index is Page - 1, because pages are numbered from 1.
-                    tvThumbs.Items.Update(tvThumbs.Items(Page - 1), AtalaImage.FromBitmap(Bitmap.FromFile(Filename)))
+                    Using bmp As New Bitmap(Filename)
+                        tvThumbs.Items.Update(tvThumbs.Items(Page - 1), AtalaImage.FromBitmap(bmp))
+                    End Using
                 End If
             Next
         End Sub
@@ -286,7 +292,7 @@ Namespace BrateNo
                     Else
                         NewImage = New AtalaImage(oldPath)
                     End If
-                    Dim fs As New IO.FileStream(strTempPath, IO.FileMode.OpenOrCreate)
+                    Dim fs As New IO.FileStream(strTempPath, IO.FileMode.Create)
                     Tiff.Compression = TiffCompression.Rle
                     Tiff.Save(fs, NewImage, Nothing)
                     fs.Close()
@@ -453,7 +459,8 @@ Namespace BrateNo
                         If Val(GetNumber(LastNo)) > Val(GetNumber(FirstNo)) Then
                             strPrefix = GetPrefix(FirstNo)
                             If GetOption("assessor_pad") = "yes" Then
-                                iPaddingLength = Val(GetOption("assessor_pad_length"))
+                                ' The option's length counts the prefix too, as in AddAssessorNumber.
+                                iPaddingLength = Val(GetOption("assessor_pad_length")) - strPrefix.Length
                             Else
                                 ' Without the pad option, the range keeps the digit count of the
                                 ' From number.
@@ -462,10 +469,10 @@ Namespace BrateNo
                             Dim intFirst As Integer = Val(GetNumber(FirstNo))
                             Dim intLast As Integer = Val(GetNumber(LastNo))
                             For i As Integer = intFirst To intLast
-                                ' Padding applies to prefix and number together. With From "0098"
+                                ' Padding applies to the number, then the prefix goes in front. With From "0098"
                                 ' and To "0101" the prefix is empty and the length is 4, giving
                                 ' "0098", "0099", "0100" and "0101".
-                                MultiNo = (strPrefix & i.ToString).PadLeft(iPaddingLength, "0")
+                                MultiNo = strPrefix & i.ToString.PadLeft(iPaddingLength, "0")
                                 AddAssessorNumber(MultiNo)
                             Next
                         End If
