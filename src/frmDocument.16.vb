@@ -779,7 +779,7 @@ Partial Public Class frmDocument
 
             ta = CType(Me.imgMain.Annotations.ActiveAnnotation, TextAnnotation)
 
-            If Not ta.Text = "" And Not txtDocID.Text = "" Then
+            If Not ta.Text = "" Then
                 ta.Text += vbCrLf & "Released By: " & txtReleasedBy.Text
             Else
                 ta.Text = "Released By: " & txtReleasedBy.Text
