@@ -211,7 +211,8 @@ Partial Public Class frmDocument
 
 
     Private Sub _BackgroundOCR_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles _BackgroundOCR.RunWorkerCompleted
-        Dim retval As String = e.Result.ToString()
+        Dim retval As String = ""
+        If e.Error Is Nothing Then retval = e.Result.ToString()
         selRect.Cancel()
         ' Empty text and the bare "~ " result both leave the clipboard unchanged. The selection is
         ' cancelled and the working form closed either way.
@@ -294,6 +295,9 @@ Partial Public Class frmDocument
             label = label & ":"
         End If
 
+        locCmd.Dispose()
+        locCon.Close()
+        locCon.Dispose()
         Return label
     End Function
 
