@@ -450,9 +450,9 @@ Partial Public Class frmDocument
                     ' negative or non-numeric text is stored as typed.
                     If Val(sFieldValue) > 0 Then sFieldValue = Format(sFieldValue, "Currency")
                 End If
-                ' Values longer than 255 characters are cut to their first 255, so a 300-character
-                ' entry keeps 255.
-                If sFieldValue.Length > 255 Then sFieldValue = sFieldValue.Substring(0, 255)
+                ' Values longer than 256 characters are cut to their first 256, so a 300-character
+                ' entry keeps 256.
+                If sFieldValue.Length > 256 Then sFieldValue = sFieldValue.Substring(0, 256)
 
                 sSQL = "INSERT INTO CustomFieldValues ([FieldID], [DocID], [FieldValue]) VALUES (" & nFieldID & ", " & lDocID & ", ?)"
                 cmFields.CommandText = sSQL
