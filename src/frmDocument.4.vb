@@ -358,12 +358,12 @@ Partial Public Class frmDocument
             eRecorded = (rs("eRecorded") = SQL_TRUE)
             UpdateTabIcon()
 
-            bExportToNDRIN = (rs("ExportToNDRIN") = SQL_TRUE)
+            bExportToNDRIN = (Not IsDBNull(rs("ExportToNDRIN"))) AndAlso (rs("ExportToNDRIN") = SQL_TRUE)
 
             txtDocID.Text = DocNumber
             txtPages.Text = "" & rs("Pages")
 
-            If IsDate(dRecorded) = True Then
+            If dRecorded <> Date.MinValue Then
                 If GetOption("use_long_time_format") = "yes" Then
                     txtRecordTime.Text = Format(dRecorded, "hh:mm:ss tt")
                 Else
@@ -377,7 +377,7 @@ Partial Public Class frmDocument
                 dtDocDate.Text = ""
             End If
 
-            If IsDate(dRecorded) = True Then
+            If dRecorded <> Date.MinValue Then
                 dtRecordDate.Text = Format(dRecorded, "Short Date")
             Else
                 dtRecordDate.Text = ""
@@ -407,7 +407,7 @@ Partial Public Class frmDocument
             sReleasedBy = "" & rs("ReleasedBy")
             txtReleasedBy.Text = sReleasedBy
 
-            iReceiptID = Val(rs("ReceiptID"))
+            iReceiptID = Val("" & rs("ReceiptID"))
 
             ' The receipt link is enabled only for a positive receipt id.
             If iReceiptID > 0 Then
@@ -426,8 +426,7 @@ Partial Public Class frmDocument
                 'Get Last Checked Time
                 Dim sLastExportTime As String = GetOption("last_ndrin_export")
 
-                ' When the option does not hold a date, the flag stays True and UpdateNDRINDisplay
-                ' is not called.
+                ' When the option does not hold a date, the flag stays True.
                 If IsDate(sLastExportTime) Then
 
                     Dim dLastExportTime As Date = Date.Parse(sLastExportTime)
@@ -443,15 +442,14 @@ Partial Public Class frmDocument
                         End If
                     End If
 
-                    ' UpdateNDRINDisplay runs only on this path. On the other paths the main
-                    ' form's indicator keeps whatever state it had.
-                    UpdateNDRINDisplay()
-
                 End If
 
             Else
                 ExportedToNDRIN = False
             End If
+
+            ' The main form's indicator is refreshed for every opened document.
+            UpdateNDRINDisplay()
 
         End If
         ' The reader has to be closed here, because the loads below reuse conMain and an OleDb
@@ -557,6 +555,7 @@ Partial Public Class frmDocument
 
         pleGrantors.GridView1.Appearance.Row.BackColor = nColor
         pleGrantors.GridView1.Appearance.FocusedCell.BackColor = nColor
+        pleGrantors.GridView1.FormatConditions.Clear()
 
         pleGrantors.btnMoveUp.Visible = True
         pleGrantors.btnMoveDown.Visible = True
@@ -565,6 +564,7 @@ Partial Public Class frmDocument
 
         pleGrantees.GridView1.Appearance.Row.BackColor = nColor
         pleGrantees.GridView1.Appearance.FocusedCell.BackColor = nColor
+        pleGrantees.GridView1.FormatConditions.Clear()
 
         pleGrantees.btnMoveUp.Visible = True
         pleGrantees.btnMoveDown.Visible = True
