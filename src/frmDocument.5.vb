@@ -532,11 +532,14 @@ Partial Public Class frmDocument
             ' writing.
             Dim filestr As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
 
-            Dim MyImage As New AtalaImage(filestr)
-
-            ' The handle is released before returning, so the file is not held open while the
-            ' image is displayed.
-            filestr.Close()
+            Dim MyImage As AtalaImage
+            Try
+                MyImage = New AtalaImage(filestr)
+            Finally
+                ' The handle is released before returning, so the file is not held open while the
+                ' image is displayed.
+                filestr.Close()
+            End Try
 
             Return MyImage
         End If
@@ -608,6 +611,7 @@ Partial Public Class frmDocument
         cmdImages.CommandText = SQL
         cmdImages.Connection = conMain
         tblImages = cmdImages.ExecuteReader
+        Try
 
         Do While tblImages.Read 'add the file list to a datatable
             iType = Val(tblImages.Item("ImageTypeID"))
@@ -643,8 +647,9 @@ Partial Public Class frmDocument
                 dtImages.Rows.Add(mRow)
             End If
         Loop
-
-        tblImages.Close()
+        Finally
+            tblImages.Close()
+        End Try
 
         imgMain.AntialiasDisplay = AntialiasDisplayMode.Fast 'always set to fast for performance reasons
 
