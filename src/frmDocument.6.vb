@@ -432,12 +432,13 @@ Partial Public Class frmDocument
         ' Loads the vehicles that are related to this document
         Dim cn As New OleDbConnection
         Dim cmd As New OleDbCommand
-        Dim rs As OleDbDataReader
+        Dim rs As OleDbDataReader = Nothing
         Dim sSQL As String
         Dim li As ListViewItem
 
         lvwCollateral.BeginUpdate()
         lvwCollateral.Items.Clear()
+        Try
 
         cn.ConnectionString = DBConStr
         cn.Open()
@@ -450,20 +451,22 @@ Partial Public Class frmDocument
 
         Do While rs.Read
             li = New ListViewItem
-            li.Text = rs("Year")
+            li.Text = rs("Year") & ""
             li.SubItems.Add(rs("Make") & "")
             li.SubItems.Add(rs("VIN") & "")
             li.SubItems.Add(rs("Notes") & "")
 
             lvwCollateral.Items.Add(li)
         Loop
+        Finally
         lvwCollateral.EndUpdate()
 
-        rs.Close()
+        If rs IsNot Nothing Then rs.Close()
         cmd.Dispose()
 
         cn.Close()
         cn.Dispose()
+        End Try
     End Sub
 
 End Class
