@@ -162,17 +162,17 @@ Partial Public Class frmDocument
                         Legal.City = dr("City") & ""
                         Legal.SubdivisionID = CInt(dr("SubdivisionID"))
                         Legal.Subdivision = dr("Subdivision") & ""
-                        Legal.Block = dr("Block")
-                        Legal.Lot = dr("Lot")
+                        Legal.Block = dr("Block") & ""
+                        Legal.Lot = dr("Lot") & ""
                         Legal.Twp = dr("Twp")
                         Legal.Rge = dr("Rge")
                         Legal.Sec = dr("Sec")
                         Legal.Legal = dr("Legal")
                         Legal.LegalCompare = u.GetLegalBits(Legal.Legal)
-                        Legal.Notes = dr("Notes")
-                        Legal.Custom1 = dr("Custom1")
-                        Legal.Custom2 = dr("Custom2")
-                        Legal.Custom3 = dr("Custom3")
+                        Legal.Notes = dr("Notes") & ""
+                        Legal.Custom1 = dr("Custom1") & ""
+                        Legal.Custom2 = dr("Custom2") & ""
+                        Legal.Custom3 = dr("Custom3") & ""
                         ' The sort position follows the legals already in the list, so copied
                         ' legals land after them.
                         Legal.Sort = lvwLegals.Items.Count + 1
