@@ -61,11 +61,11 @@ Public Class frmDocumentReport
                 End If
 
                 ' One day is added so that records timed later on the end date still fall in
-                ' range. The test is <=, so a record at exactly midnight of the following day is
-                ' included too.
+                ' range. The test is <, so a record at exactly midnight of the following day is
+                ' left out.
                 dDateEnd = DateAdd(DateInterval.Day, 1, dDateEnd)
 
-                sWhere = "Documents.RecordDateTime >= <DT>" & dDateStart.ToString & "</DT> AND Documents.RecordDateTime <= <DT>" & dDateEnd.ToString() & "</DT> "
+                sWhere = "Documents.RecordDateTime >= <DT>" & dDateStart.ToString & "</DT> AND Documents.RecordDateTime < <DT>" & dDateEnd.ToString() & "</DT> "
             Else
                 'Use document Number range
 
