@@ -52,7 +52,7 @@ Public Class frmEmailImage
 		End Get
 		Set(ByVal value As Boolean)
 			_SupportsSplitting = value
-            ' This only hides the controls. AssignImagesToGroups still uses the combo's selection.
+            ' This hides the controls. When False, all images are sent in a single message.
             lblMaxMessageSize.Visible = value
             cboMaxMessageSize.Visible = value
         End Set
@@ -148,7 +148,7 @@ Public Class frmEmailImage
 
 				Me.GetImageSizes()
 
-				Me.AssignImagesToGroups(GetMaxKBs)
+				Me.AssignImagesToGroups(If(_SupportsSplitting, GetMaxKBs, Integer.MaxValue))
 			Else
 				lblStatus.Text = "Preparing message..."
 				Application.DoEvents()
@@ -236,7 +236,10 @@ Public Class frmEmailImage
         If str = "yes" Then
             _SMTP.EnableSsl = True
         End If
-        Dim _ToAddresses As List(Of String) = GetValidToAddresses()
+        Dim _ToAddresses As New List(Of String)
+        For Each s As String In MessageDetails.To.Split(";"c)
+            If s.Length > 0 AndAlso IsValidEmail(s.Trim) Then _ToAddresses.Add(s.Trim)
+        Next
         Dim MyName As String = GetOptionByUser("email_name", CurrentUser.UserID)
         Dim MyAddress As String = GetOptionByUser("email_address", CurrentUser.UserID)
         If _images.Count > 0 Then
@@ -280,7 +283,7 @@ Public Class frmEmailImage
             Me._sender.ReportProgress(50, "Sending message...")
 
             For Each _to As String In _ToAddresses
-                m.To.Add(_to)
+                If Not m.To.Contains(New System.Net.Mail.MailAddress(_to)) Then m.To.Add(_to)
             Next
             m.From = New System.Net.Mail.MailAddress(MyAddress, MyName)
             m.Body = MessageDetails.Body
@@ -318,6 +321,7 @@ Public Class frmEmailImage
             stream.Position = 0
             DirectCast(v, Atalasoft.Imaging.WinControls.WorkspaceViewer).Images.Clear()
         End If
+		v.Dispose()
 		Return stream
 	End Function
 
@@ -330,7 +334,7 @@ Public Class frmEmailImage
 	End Sub
 
 	Private Sub _sender_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _sender.RunWorkerCompleted
-		Dim ex As Exception = e.Result
+		Dim ex As Exception = If(e.Error, DirectCast(e.Result, Exception))
 		If ex IsNot Nothing Then
 			MessageBox.Show(ex.Message, "Email Images", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			' The controls are re-enabled only on failure so the user can retry. On success the
@@ -380,7 +384,7 @@ Public Class frmEmailImage
         Next
 
         If errors Then
-            ' Choosing OK sends anyway. GetValidToAddresses then drops the invalid entries.
+            ' Choosing OK sends anyway. The invalid entries are then dropped when sending.
             If warn.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
                 Return False
             End If
@@ -392,7 +396,7 @@ Public Class frmEmailImage
 	End Function
 
 	Public Function IsValidEmail(ByVal Address As String) As Boolean
-        Dim validator As New Regex("^(['_a-z0-9-]+)(\.['_a-z0-9-]+)*@([a-z0-9-]+)(\.[a-z0-9-]+)*(\.[a-z]{2,5})$", _
+        Dim validator As New Regex("^(['_a-z0-9-]+)(\.['_a-z0-9-]+)*@([a-z0-9-]+)(\.[a-z0-9-]+)*(\.[a-z]{2,})$", _
                                    RegexOptions.IgnoreCase)
         Return validator.IsMatch(Address)
 	End Function
