@@ -85,6 +85,7 @@ Partial Public Class frmFeeAndReceptionReport
         Dim cmdLkup As String
 
         cn.ConnectionString = DBConStr
+        Try
         cn.Open()
         cmd.Connection = cn
         ' Department IDs collected here are the fallback filter whenever no department is chosen.
@@ -107,8 +108,10 @@ Partial Public Class frmFeeAndReceptionReport
         dr.Close()
         LoadClasses(cn)
         LoadBookTypes(cn)
+        Finally
         cn.Close()
         cn.Dispose()
+        End Try
 
     End Sub
 
@@ -276,8 +279,8 @@ Partial Public Class frmFeeAndReceptionReport
 
         If sClasses <> "" Then
             sMyClause &= " AND (" & sClasses & ")"
-            ' Documents are joined to their classes without DISTINCT. A document in two checked
-            ' classes therefore yields two rows, and its DocID is added twice.
+            ' Documents are joined to their classes. A document in two checked classes yields two
+            ' rows, which the DISTINCT in the document query collapses to one.
             sJoin &= "INNER JOIN DocClasses ON Documents.DocID = DocClasses.DocID "
 
         End If
@@ -324,6 +327,7 @@ Partial Public Class frmFeeAndReceptionReport
         Else
             ' With no department chosen, documents are limited to the departments linked to the
             ' current user.
+            If dep = "" Then Exit Function
             sMyClause &= " AND Documents.DepartmentID IN (" & dep & ")"
         End If
 
@@ -333,11 +337,12 @@ Partial Public Class frmFeeAndReceptionReport
             sCriteria &= "; User: " & res.Name
         End If
 
-        Dim scmd As String = "SELECT Documents.DocID FROM Documents " & sJoin & "WHERE " & sMyClause
+        Dim scmd As String = "SELECT DISTINCT Documents.DocID FROM Documents " & sJoin & "WHERE " & sMyClause
         ' Both the logged text and the executed text go through SQLCompat, because the clause
         ' holds <DT> and <TRUE /> markers rather than literal values.
         Debug.WriteLine(SQLCompat(scmd))
         cn.ConnectionString = DBConStr
+        Try
         cn.Open()
         cmdDocList.Connection = cn
         cmdDocList.CommandText = SQLCompat(scmd)
@@ -348,9 +353,11 @@ Partial Public Class frmFeeAndReceptionReport
         Loop
 
         rdr.Close()
+        Finally
         cmdDocList.Dispose()
         cn.Close()
         cn.Dispose()
+        End Try
 
     End Function
 
@@ -428,7 +435,7 @@ Partial Public Class frmFeeAndReceptionReport
             sMyClause &= " AND (ReceiptItems.DepartmentID = " & res.Value & " OR Receipts.type IN ('POA', 'ROA'))"
             sCriteria &= "; Dept: " & res.Name
         Else
-            sMyClause &= " AND (ReceiptItems.DepartmentID IN (" & sDeptUser & ") OR Receipts.Type IN ('POA','ROA'))"
+            sMyClause &= " AND (ReceiptItems.DepartmentID IN (" & If(sDeptUser = "", "NULL", sDeptUser) & ") OR Receipts.Type IN ('POA','ROA'))"
         End If
 
         If cboUsers.Text <> "" Then
@@ -443,13 +450,13 @@ Partial Public Class frmFeeAndReceptionReport
             sCriteria &= "; Drawer: " & res.Name
         End If
 
-        ' The LEFT JOIN keeps receipts that have no items. Because DISTINCT includes DepartmentID,
-        ' a receipt with items in two departments comes back twice, and its ReceiptID is added
-        ' twice.
-        sTemp = "SELECT DISTINCT Receipts.ReceiptID, ReceiptItems.DepartmentID FROM Receipts LEFT JOIN ReceiptItems " & _
+        ' The LEFT JOIN keeps receipts that have no items. Only ReceiptID is selected, so DISTINCT
+        ' gives each receipt once however many departments its items are in.
+        sTemp = "SELECT DISTINCT Receipts.ReceiptID FROM Receipts LEFT JOIN ReceiptItems " & _
             "ON Receipts.ReceiptID = ReceiptItems.ReceiptID WHERE " & sMyClause & " AND Receipts.Type <> 'Suspended'"
         Debug.WriteLine(SQLCompat(sTemp))
         cn.ConnectionString = DBConStr
+        Try
         cn.Open()
         cmdDocList.Connection = cn
         cmdDocList.CommandText = SQLCompat(sTemp)
@@ -460,9 +467,11 @@ Partial Public Class frmFeeAndReceptionReport
         Loop
 
         rdr.Close()
+        Finally
         cmdDocList.Dispose()
         cn.Close()
         cn.Dispose()
+        End Try
 
     End Function
 
@@ -497,9 +506,9 @@ Partial Public Class frmFeeAndReceptionReport
 
             sCriteria = "By Date: " & dDateStart.ToShortDateString & " - " & dDateEnd.ToShortDateString
             dDateEnd = DateAdd(DateInterval.Day, 1, dDateEnd)
-            ' The end date is one day past the chosen date and the bound is inclusive, so a
-            ' receipt stamped exactly at midnight of the following day also matches.
-            sMyClause = "Receipts.ReceiptDateTime >= <DT>" & dDateStart.ToString() & "</DT> AND Receipts.ReceiptDateTime <= <DT>" & dDateEnd.ToString() & "</DT> "
+            ' The end date is one day past the chosen date and the bound is exclusive, so the
+            ' whole chosen end day is covered and the following midnight is not.
+            sMyClause = "Receipts.ReceiptDateTime >= <DT>" & dDateStart.ToString() & "</DT> AND Receipts.ReceiptDateTime < <DT>" & dDateEnd.ToString() & "</DT> "
 
         Else
 
@@ -536,7 +545,7 @@ Partial Public Class frmFeeAndReceptionReport
             sMyClause &= " AND (ReceiptItems.DepartmentID = " & res.Value & " OR Receipts.type IN ('POA', 'ROA'))"
             sCriteria &= "; Dept: " & res.Name
         Else
-            sMyClause &= " AND (ReceiptItems.DepartmentID IN (" & sDeptUser & ") OR Receipts.Type IN ('POA','ROA'))"
+            sMyClause &= " AND (ReceiptItems.DepartmentID IN (" & If(sDeptUser = "", "NULL", sDeptUser) & ") OR Receipts.Type IN ('POA','ROA'))"
         End If
 
         If cboUsers.Text <> "" Then
