@@ -42,6 +42,7 @@ Partial Public Class frmFeeAndReceptionReport
          End If
          If IsDate(txtDateEnd.Text) Then
             lr = DateTime.Parse(txtDateEnd.Text)
+            If lr.TimeOfDay = TimeSpan.Zero Then lr = lr.AddDays(1).AddSeconds(-1)
          End If
          l2 = From r In l2
               Where r.r.ReceiptDateTime >= ls AndAlso r.r.ReceiptDateTime <= lr
@@ -91,6 +92,16 @@ Partial Public Class frmFeeAndReceptionReport
       sDeptIDHack = ""
       colReceiptIDs = New Collection
 
+      If IsDate(txtDateStart.Text) Or IsDate(txtDateEnd.Text) Then
+         sSQL = " AND Receipts.ReceiptDateTime >= ? AND Receipts.ReceiptDateTime <= ?"
+         oCmd.Parameters.AddWithValue("@ls", ls)
+         oCmd.Parameters.AddWithValue("@lr", lr)
+      Else
+         sSQL = " AND Receipts.ReceiptNumber >= ? AND Receipts.ReceiptNumber <= ?"
+         oCmd.Parameters.AddWithValue("@lu", lu)
+         oCmd.Parameters.AddWithValue("@lt", lt)
+      End If
+
       'Build a list of the depts that this user has access to
       For Each sDeptID In colDeptUser
          ' Joins the IDs into an SQL list, such as 3, 7 and 12 giving "3, 7, 12".
@@ -107,7 +118,7 @@ Partial Public Class frmFeeAndReceptionReport
          sSQL = sSQL & " AND (ReceiptItems.DepartmentID = " & oItem.Value & " OR Receipts.type IN ('POA', 'ROA'))"
          sCriteria = sCriteria & "; Dept: " & oItem.Name
       Else
-         sSQL = sSQL & " AND (ReceiptItems.DepartmentID IN (" & sAllowedDeptIDs & ") OR Receipts.Type IN ('POA','ROA'))"
+         sSQL = sSQL & " AND (ReceiptItems.DepartmentID IN (" & If(sAllowedDeptIDs = "", "NULL", sAllowedDeptIDs) & ") OR Receipts.Type IN ('POA','ROA'))"
       End If
 
       If cboUsers.Text <> "" Then
@@ -124,25 +135,29 @@ Partial Public Class frmFeeAndReceptionReport
 
       ' Suspended receipts are always excluded. The LEFT JOIN keeps receipts without items.
       sCurrDeptID = "SELECT DISTINCT Receipts.ReceiptID, ReceiptItems.DepartmentID FROM Receipts " &
-                    "LEFT JOIN ReceiptItems ON Receipts.ReceiptID = ReceiptItems.ReceiptID WHERE " & sSQL & " AND Receipts.Type <> 'Suspended'"
+                    "LEFT JOIN ReceiptItems ON Receipts.ReceiptID = ReceiptItems.ReceiptID WHERE Receipts.Type <> 'Suspended'" & sSQL
       Debug.WriteLine(SQLCompat(sCurrDeptID))
       oConn.ConnectionString = DBConStr
-      oConn.Open()
-      oCmd.Connection = oConn
-      oCmd.CommandText = SQLCompat(sCurrDeptID)
-      oDr = oCmd.ExecuteReader()
+      Try
+         oConn.Open()
+         oCmd.Connection = oConn
+         oCmd.CommandText = SQLCompat(sCurrDeptID)
+         oDr = oCmd.ExecuteReader()
 
-      Do While oDr.Read
-         ' A receipt ID is added once for each distinct department on its items, so IDs can
-         ' repeat.
-         colReceiptIDs.Add(oDr("ReceiptID"))
-      Loop
-      oDr.Close()
-      oCmd.Dispose()
-      oConn.Close()
-      oConn.Dispose()
+         Do While oDr.Read
+            ' A receipt ID is added once for each distinct department on its items, so IDs can
+            ' repeat.
+            colReceiptIDs.Add(oDr("ReceiptID"))
+         Loop
+      Finally
+         If oDr IsNot Nothing Then oDr.Close()
+         oCmd.Dispose()
+         oConn.Close()
+         oConn.Dispose()
+      End Try
 
-      Return DirectCast(CObj(colReceiptIDs), IQueryable(Of Receipt))
+      Dim idSet As New HashSet(Of Object)(colReceiptIDs.Cast(Of Object)())
+      Return (From rc In l2.Select(Function(x) x.r).AsEnumerable() Where idSet.Contains(rc.ReceiptID)).Distinct().AsQueryable()
    End Function
 End Class
 End Namespace
