@@ -179,8 +179,6 @@ Partial Public Class frmFeeAndReceptionReport
                     Else
                         ClassName = ClassName & ", " & dr.Item("ClassName")
                     End If
-                Else
-                    ClassName = ""
                 End If
             Loop
             dr.Close()
@@ -384,7 +382,7 @@ Partial Public Class frmFeeAndReceptionReport
         "Instruments.Name as InstrumentName, PrimaryID " & _
         "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.RelatedDocID = Documents.DocID " & _
         "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-        "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+        "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
         "WHERE RelatedDocs.DocID IN (" & DoCIDs & ") " & _
         "ORDER BY PrimaryID"
         cmd.CommandText = SQLCompat(strSQL)
@@ -401,7 +399,7 @@ Partial Public Class frmFeeAndReceptionReport
         "Instruments.Name as InstrumentName, PrimaryID " & _
         "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.DocID = Documents.DocID " & _
         "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-        "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+        "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
         "WHERE RelatedDocs.RelatedDocID IN (" & DoCIDs & ") ORDER BY PrimaryID"
         cmd.CommandText = SQLCompat(strSQL)
         da.Fill(dt)
