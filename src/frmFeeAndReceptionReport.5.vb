@@ -38,6 +38,7 @@ Partial Public Class frmFeeAndReceptionReport
             "LEFT JOIN CashDrawers ON Receipts.CashDrawerID = CashDrawers.CashDrawerID " & _
             "WHERE " & sWhere & " ORDER BY RIGHT('00000000' + ReceiptNumber,8)"
         cn.ConnectionString = DBConStr
+        Try
         cn.Open()
         cmd.Connection = cn
         'Get the top-level information (Receipts table).
@@ -412,10 +413,11 @@ Partial Public Class frmFeeAndReceptionReport
         ds.Tables.Add(dt)
         Try
             ' PaymentInfo has no receipt Type filter, so it can hold ReceiptIDs of POA or ROA
-            ' receipts that have no parent in Receipts. The empty Catch lets the report go on
-            ' without the PaymentDetails relation instead of failing.
+            ' receipts that have no parent in Receipts. The relation is added without constraints,
+            ' so those rows are simply left without a parent; the empty Catch lets the report go on
+            ' without the PaymentDetails relation instead of failing if it still cannot be added.
             ds.Relations.Add("PaymentDetails", ds.Tables("Receipts").Columns("ReceiptID"), _
-                ds.Tables("PaymentInfo").Columns("ReceiptID"))
+                ds.Tables("PaymentInfo").Columns("ReceiptID"), False)
         Catch ex As Exception
 
         End Try
@@ -433,11 +435,11 @@ Partial Public Class frmFeeAndReceptionReport
         ada.Fill(dt)
         dt.TableName = "POAPayments"
         ds.Tables.Add(dt)
-        ' No Try here. A POA transaction on a receipt in sIdList that is missing from POAs, for
-        ' example one whose user or cash drawer did not match the INNER JOINs above, makes this
-        ' throw.
+        ' No Try here. The relation is added without constraints, so a POA transaction on a
+        ' receipt in sIdList that is missing from POAs, for example one whose user or cash drawer
+        ' did not match the INNER JOINs above, is simply left without a parent.
         ds.Relations.Add("POAPayments", ds.Tables("POAs").Columns("ReceiptID"), _
-                    ds.Tables("POAPayments").Columns("ReceiptID"))
+                    ds.Tables("POAPayments").Columns("ReceiptID"), False)
 
         'Get the totals table, one more time
         dt = New DataTable
@@ -691,12 +693,14 @@ Partial Public Class frmFeeAndReceptionReport
         Next
         dt.TableName = "Instruments"
         ds.Tables.Add(dt)
-        'Don't forget to close your stuff.
-        ada.Dispose()
-        cmd.Dispose()
-        cn.Close()
-        cn.Dispose()
         Return ds
+        Finally
+            'Don't forget to close your stuff.
+            ada.Dispose()
+            cmd.Dispose()
+            cn.Close()
+            cn.Dispose()
+        End Try
     End Function
 
 #End Region
