@@ -70,6 +70,8 @@ Partial Public Class frmFeeAndReceptionReport
                 cboCashDrawers.Enabled = True
                 cboUsers.Enabled = True
             Else
+                clbClasses.Enabled = True
+                clbBookTypes.Enabled = True
                 chkMemo.Enabled = False
                 cboCashDrawers.Enabled = False
                 cboUsers.Enabled = False
@@ -163,6 +165,7 @@ Partial Public Class frmFeeAndReceptionReport
             chkShowAssessorCollateral.Checked = False
             chkShowCollateral.Checked = False
             chkShowClasses.Checked = False
+            chkShowAddresses.Checked = False
 
 
             chkShowAddresses.Enabled = False
