@@ -14,12 +14,16 @@ Namespace BrateNo
 Partial Public Class frmFeeAndReceptionReport_II
     Inherits System.Windows.Forms.Form
 
+    Private bStateRestored As Boolean = False
+
     ''' <summary>
     ''' Activated fires every time the form regains focus, not only when it is first shown, so the
-    ''' saved state is read again and reapplied on each activation. Any layout changes made since
-    ''' the last save are overwritten when the user switches back to this window.
+    ''' saved state is read and applied only on the first activation. Later activations leave the
+    ''' current layout as it is when the user switches back to this window.
     ''' </summary>
     Private Sub frmFeeAndReceptionReport_II_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If bStateRestored Then Return
+        bStateRestored = True
         ' The state is stored per user under the "fnr_state_doc" key, so two users of the same
         ' workstation each get their own layout back.
         Dim sState As String = GetOptionByUser("fnr_state_doc", CurrentUser.UserID)
