@@ -104,8 +104,9 @@ Partial Public Class frmFeeAndReceptionReport_II
             ControlEnabler()
         End If
         ' The saved state is searched as text for "name=True". Switching report type puts these
-        ' boxes back to their saved values and drops any changes made on screen.
-        If sCssState.Contains("chkDisclaimer=True") Then
+        ' boxes back to their saved values and drops any changes made on screen. The item summary
+        ' keeps its preset disclaimer unchecked.
+        If sCssState.Contains("chkDisclaimer=True") And Not radItemSummary.Checked Then
             chkDisclaimer.Checked = True
         Else
             chkDisclaimer.Checked = False
@@ -138,6 +139,7 @@ Partial Public Class frmFeeAndReceptionReport_II
         [handles].Add(New Handle(chkShowAddresses, ControlState.UncheckedDisabled))
         [handles].Add(New Handle(chkShowClasses, ControlState.UncheckedDisabled))
         [handles].Add(New Handle(radLegal, ControlState.UncheckedDisabled))
+        [handles].Add(New Handle(radLetter, ControlState.Checked))
 
         Return [handles]
     End Function
@@ -211,6 +213,7 @@ Partial Public Class frmFeeAndReceptionReport_II
         Dim con As New OleDbConnection
         Dim cmd As New OleDbCommand
         con.ConnectionString = DBConStr
+        Try
         con.Open()
         cmd.Connection = con
 
@@ -246,8 +249,11 @@ Partial Public Class frmFeeAndReceptionReport_II
         LoadClasses(con)
         LoadBookTypes(con)
         LoadInstrumentGroups(con)
-        con.Close()
-        con.Dispose()
+        Finally
+            con.Close()
+            con.Dispose()
+            cmd.Dispose()
+        End Try
     End Sub
 
     Public Sub LoadClasses(ByVal con As OleDbConnection)
