@@ -39,7 +39,7 @@ Partial Public Class frmFeeAndReceptionReport_II
                 Dim sStartTime As String
                 ' A blank start time means the start of the day. An entered time is normalised
                 ' through TimeValue to the long or short format chosen by the option.
-                If txtStartTime.Text <> "" Then
+                If txtStartTime.Text <> "" AndAlso IsDate(txtStartTime.Text) Then
                     If GetOption("use_long_time_format") = "yes" Then
                         sStartTime = CType(TimeValue(txtStartTime.Text), DateTime).ToLongTimeString
                         ' If the formatted time does not form a date on a sample day, it falls
@@ -70,12 +70,14 @@ Partial Public Class frmFeeAndReceptionReport_II
                     dtStart = CType("1/1/1700 12:00 AM", DateTime)
                 End If
 
+            Else
+                dtStart = CType("1/1/1700 12:00 AM", DateTime)
             End If
 
             If IsDate(txtDateEnd.Text) Then
                 Dim sEndTime As String
                 ' A blank end time means the last minute of the end day.
-                If txtEndTime.Text <> "" Then
+                If txtEndTime.Text <> "" AndAlso IsDate(txtEndTime.Text) Then
                     If GetOption("use_long_time_format") = "yes" Then
                         sEndTime = CType(TimeValue(txtEndTime.Text), DateTime).ToLongTimeString
                         If Not IsDate("1/1/2000 " & sEndTime) Then
@@ -98,6 +100,8 @@ Partial Public Class frmFeeAndReceptionReport_II
                         dtEnd = CType(CType(DateTime.Parse(txtDateEnd.Text), DateTime).ToShortDateString & " " & CType(DateTime.Parse(sEndTime), DateTime).ToShortTimeString, DateTime)
                     End If
                 End If
+            Else
+                dtEnd = CType(Now().ToShortDateString & " 11:59 PM", DateTime)
             End If
 
             ' The summary uses the same time format as the query bounds, so it shows the exact
@@ -240,24 +244,28 @@ Partial Public Class frmFeeAndReceptionReport_II
         Debug.WriteLine(SQLCompat(strCon))
 
         DBConn.ConnectionString = DBConStr
-        DBConn.Open()
-
-        DBCommand.Connection = DBConn
-        DBCommand.CommandText = SQLCompat(strCon)
-        DBReader = DBCommand.ExecuteReader()
 
         Dim dictDocs As Collection
         dictDocs = New Collection()
 
-        ' IDs are added without keys, in reader order.
-        While DBReader.Read
-            dictDocs.Add(DBReader.Item("DocID"))
-        End While
+        Try
+            DBConn.Open()
 
-        DBReader.Close()
-        DBCommand.Dispose()
-        DBConn.Close()
-        DBConn.Dispose()
+            DBCommand.Connection = DBConn
+            DBCommand.CommandText = SQLCompat(strCon)
+            DBReader = DBCommand.ExecuteReader()
+
+            ' IDs are added without keys, in reader order.
+            While DBReader.Read
+                dictDocs.Add(DBReader.Item("DocID"))
+            End While
+
+            DBReader.Close()
+        Finally
+            DBCommand.Dispose()
+            DBConn.Close()
+            DBConn.Dispose()
+        End Try
 
 
         Return dictDocs
@@ -367,23 +375,27 @@ Partial Public Class frmFeeAndReceptionReport_II
         Debug.WriteLine(SQLCompat(str2))
 
         DBConn.ConnectionString = DBConStr
-        DBConn.Open()
-
-        DBCommand.Connection = DBConn
-        DBCommand.CommandText = SQLCompat(str2)
-        DBReader = DBCommand.ExecuteReader()
 
         Dim dictReceipts As Collection
         dictReceipts = New Collection()
 
-        While DBReader.Read
-            dictReceipts.Add(DBReader.Item("ReceiptID"))
-        End While
+        Try
+            DBConn.Open()
 
-        DBReader.Close()
-        DBCommand.Dispose()
-        DBConn.Close()
-        DBConn.Dispose()
+            DBCommand.Connection = DBConn
+            DBCommand.CommandText = SQLCompat(str2)
+            DBReader = DBCommand.ExecuteReader()
+
+            While DBReader.Read
+                dictReceipts.Add(DBReader.Item("ReceiptID"))
+            End While
+
+            DBReader.Close()
+        Finally
+            DBCommand.Dispose()
+            DBConn.Close()
+            DBConn.Dispose()
+        End Try
 
         Return dictReceipts
     End Function
@@ -431,7 +443,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             dtEnd = DateAdd(DateInterval.Day, 1, dtEnd)
 
             strBase = "Receipts.ReceiptDateTime >= <DT>" & dtStart.ToString & "</DT> AND " & _
-                "Receipts.ReceiptDateTime <= <DT>" & dtEnd.ToString & "</DT> "
+                "Receipts.ReceiptDateTime < <DT>" & dtEnd.ToString & "</DT> "
 
         Else
             'do it by document number
