@@ -32,7 +32,8 @@ Partial Public Class frmFeeAndReceptionReport_II
     If IsDate(txtDateStart.Text) Or IsDate(txtDateEnd.Text) Then
       If IsDate(txtDateStart.Text) Then dateFrom = Date.Parse(txtDateStart.Text)
       If IsDate(txtDateEnd.Text) Then dateTo = Date.Parse(txtDateEnd.Text)
-      vReceipts = From r In vReceipts Where r.r.ReceiptDateTime >= dateFrom AndAlso r.r.ReceiptDateTime <= dateTo
+      Dim endOfDay As Boolean = (dateTo.TimeOfDay = TimeSpan.Zero)
+      vReceipts = From r In vReceipts Where r.r.ReceiptDateTime >= dateFrom AndAlso (r.r.ReceiptDateTime <= dateTo OrElse (endOfDay AndAlso r.r.ReceiptDateTime < dateTo.AddDays(1)))
 
       sCriteria = "By Date: " & dateFrom.ToShortDateString & " - " & dateTo.ToShortDateString
     ElseIf txtDocStart.Text <> "" Then
@@ -98,10 +99,11 @@ Partial Public Class frmFeeAndReceptionReport_II
 
     sSQLList = "SELECT DISTINCT Receipts.ReceiptID, ReceiptItems.DepartmentID " _
     & "FROM Receipts LEFT JOIN ReceiptItems ON Receipts.ReceiptID = ReceiptItems.ReceiptID " _
-    & "WHERE " & Items & " AND Receipts.Type <> 'Suspended'"
+    & "WHERE 1=1" & Items & " AND Receipts.Type <> 'Suspended'"
     Debug.WriteLine(SQLCompat(sSQLList))
 
     conSQL.ConnectionString = DBConStr
+    Try
     conSQL.Open()
     cmdDB.Connection = conSQL
     cmdDB.CommandText = SQLCompat(sSQLList)
@@ -114,12 +116,15 @@ Partial Public Class frmFeeAndReceptionReport_II
     Loop
 
 
-    rsTemp.Close()
-    cmdDB.Dispose()
-    conSQL.Close()
-    conSQL.Dispose()
+    Finally
+      If rsTemp IsNot Nothing Then rsTemp.Close()
+      cmdDB.Dispose()
+      conSQL.Close()
+      conSQL.Dispose()
+    End Try
 
-    Return cUser
+    Dim idSet As New HashSet(Of Object)(cUser.Cast(Of Object)())
+    Return (From rc In vReceipts.Select(Function(x) x.r).AsEnumerable() Where idSet.Contains(rc.ReceiptID)).Distinct().AsQueryable()
   End Function
 End Class
 
