@@ -12,7 +12,7 @@ Partial Public Class frmFeeAndReceptionReport_II
         Dim cs As New OleDb.OleDbConnection
         Dim cm As New OleDb.OleDbCommand
         Dim da As New OleDb.OleDbDataAdapter
-        Dim rd As OleDb.OleDbDataReader
+        Dim rd As OleDb.OleDbDataReader = Nothing
         Dim ds As New DataSet
         Dim dt As DataTable
         Dim c As Integer
@@ -89,6 +89,7 @@ Partial Public Class frmFeeAndReceptionReport_II
         & "WHERE " & WhereClause & " ORDER BY " & OrderBy
 
         cs.ConnectionString = DBConStr
+        Try
         cs.Open()
         cm.Connection = cs
         cm.CommandText = SQLCompat(SqlStr)
@@ -194,8 +195,6 @@ Partial Public Class frmFeeAndReceptionReport_II
                     Else
                         ClassList = ClassList & ", " & rd.Item("ClassName")
                     End If
-                Else
-                    ClassList = ""
                 End If
             End While
             rd.Close()
@@ -218,7 +217,7 @@ Partial Public Class frmFeeAndReceptionReport_II
 
             While rd.Read()
                 If (rd.Item("FieldValue") & "") <> "" Then
-                    Accum = Accum & "\b " & rd.Item("FieldName") & ":\b0 " & " " & rd.Item("FieldValue")
+                    Accum = Accum & "\b " & RtfText(rd.Item("FieldName") & "") & ":\b0 " & " " & RtfText(rd.Item("FieldValue") & "")
                     Draft = Draft & Accum
 
                     Tally = Draft.Replace("\b ", "")
@@ -286,10 +285,9 @@ Partial Public Class frmFeeAndReceptionReport_II
             dt.TableName = "PrimaryGrantor"
             ds.Tables.Add(dt)
             Try
-                ' Adding the relation also adds a unique constraint on Documents.DocID. It throws
-                ' if a DocID appears twice there or if a child DocID has no parent row. The catch
-                ' then leaves the table in the set without the relation.
-                ds.Relations.Add("DocPrimaryGrantor", ds.Tables("Documents").Columns("DocID"), ds.Tables("PrimaryGrantor").Columns("DocID"))
+                ' The relation is added without constraints, so it still stands when a DocID
+                ' appears twice in Documents or a child DocID has no parent row.
+                ds.Relations.Add("DocPrimaryGrantor", ds.Tables("Documents").Columns("DocID"), ds.Tables("PrimaryGrantor").Columns("DocID"), False)
             Catch ex As Exception
 
             End Try
@@ -315,7 +313,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             dt.TableName = "Grantors"
             ds.Tables.Add(dt)
             Try
-                ds.Relations.Add("DocGrantors", ds.Tables("Documents").Columns("DocID"), ds.Tables("Grantors").Columns("DocID"))
+                ds.Relations.Add("DocGrantors", ds.Tables("Documents").Columns("DocID"), ds.Tables("Grantors").Columns("DocID"), False)
             Catch ex As Exception
 
             End Try
@@ -345,7 +343,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             dt.TableName = "PrimaryGrantee"
             ds.Tables.Add(dt)
             Try
-                ds.Relations.Add("DocPrimaryGrantee", ds.Tables("Documents").Columns("DocID"), ds.Tables("PrimaryGrantee").Columns("DocID"))
+                ds.Relations.Add("DocPrimaryGrantee", ds.Tables("Documents").Columns("DocID"), ds.Tables("PrimaryGrantee").Columns("DocID"), False)
             Catch ex As Exception
 
             End Try
@@ -370,7 +368,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             dt.TableName = "Grantees"
             ds.Tables.Add(dt)
             Try
-                ds.Relations.Add("DocGrantees", ds.Tables("Documents").Columns("DocID"), ds.Tables("Grantees").Columns("DocID"))
+                ds.Relations.Add("DocGrantees", ds.Tables("Documents").Columns("DocID"), ds.Tables("Grantees").Columns("DocID"), False)
             Catch ex As Exception
 
             End Try
@@ -383,7 +381,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             dt.TableName = "Legals"
             ds.Tables.Add(dt)
             Try
-                ds.Relations.Add("DocLegals", ds.Tables("Documents").Columns("DocID"), ds.Tables("Legals").Columns("DocID"))
+                ds.Relations.Add("DocLegals", ds.Tables("Documents").Columns("DocID"), ds.Tables("Legals").Columns("DocID"), False)
             Catch ex As Exception
 
             End Try
@@ -408,7 +406,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             dt.TableName = "RelateTo"
             ds.Tables.Add(dt)
             Try
-                ds.Relations.Add("DocRelateTo", ds.Tables("Documents").Columns("DocID"), ds.Tables("RelateTo").Columns("DocID"))
+                ds.Relations.Add("DocRelateTo", ds.Tables("Documents").Columns("DocID"), ds.Tables("RelateTo").Columns("DocID"), False)
             Catch ex As Exception
 
             End Try
@@ -425,7 +423,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             dt.TableName = "RelateFrom"
             ds.Tables.Add(dt)
             Try
-                ds.Relations.Add("DocRelateFrom", ds.Tables("Documents").Columns("DocID"), ds.Tables("RelateFrom").Columns("DocID"))
+                ds.Relations.Add("DocRelateFrom", ds.Tables("Documents").Columns("DocID"), ds.Tables("RelateFrom").Columns("DocID"), False)
             Catch ex As Exception
 
             End Try
@@ -470,19 +468,26 @@ Partial Public Class frmFeeAndReceptionReport_II
             ds.Tables.Add(dt)
             Try
                 ds.Relations.Add("RevAcctBreakdown", ds.Tables("Documents").Columns("DocID"), _
-                ds.Tables("AccountBreakdown").Columns("DocID"))
+                ds.Tables("AccountBreakdown").Columns("DocID"), False)
             Catch ex As Exception
 
             End Try
 
         End If
 
+        Finally
+        If rd IsNot Nothing Then rd.Close()
         da.Dispose()
         cm.Dispose()
         cs.Close()
         cs.Dispose()
+        End Try
 
         Return ds
+    End Function
+
+    Private Function RtfText(ByVal s As String) As String
+        Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
     End Function
 
 End Class
