@@ -16,7 +16,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             For Each drTemp As DataRow In tblTemp.Rows
                 ' A row in tblTemp with a DBNull AccountNumber or Name never matches, so every
                 ' input row with a null key becomes its own output row instead of being merged.
-                If Not drTemp("AccountNumber") Is DBNull.Value And Not drTemp("Name") Is DBNull.Value Then
+                If Not drTemp("AccountNumber") Is DBNull.Value And Not drTemp("Name") Is DBNull.Value And Not dr("AccountNumber") Is DBNull.Value And Not dr("Name") Is DBNull.Value Then
                     ' Rows merge only when both AccountNumber and Name are equal. For example, two
                     ' rows for account 100 "Smith" with Total 10.00 and 5.50 become one row with
                     ' Total 15.50. POAApp and RecPaid are added the same way.
