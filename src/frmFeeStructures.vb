@@ -73,7 +73,10 @@ Public Class frmFeeStructures
 
             Dim dlg As New frmFeeStructureDetail
             dlg.FeeStructureID = CInt(sID)
-            dlg.ShowDialog()
+            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Call LoadFeeStructures()
+                Call UpdateSelectedStatus()
+            End If
 
         End If
 
