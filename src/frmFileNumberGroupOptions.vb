@@ -133,6 +133,7 @@ Public Class frmFileNumberGroupOptions
         End If
 
         If Not ValidateForm Then frmWarn.ShowDialog(Me)
+        frmWarn.Dispose()
     End Function
 
     Public Sub UpdateEnableState()
@@ -177,7 +178,7 @@ Public Class frmFileNumberGroupOptions
         Dim iFileNumberGroupID As String
 
         sName = SQLSafe(txtGroupName.Text, False)
-        sFieldLabel = SQLSafe(txtFieldLabel.Text, False)
+        sFieldLabel = txtFieldLabel.Text & ""
         sNextAvailNumber = txtNextAvailNumber.Text & ""
         sConditionalStatement = txtCondition.Text & ""
 
