@@ -7,7 +7,7 @@ Public Class frmFileNumberGroups
 
         Dim objConnection As New OleDb.OleDbConnection
         Dim objCommand As New OleDb.OleDbCommand
-        Dim objReader As OleDb.OleDbDataReader
+        Dim objReader As OleDb.OleDbDataReader = Nothing
         Dim strSQL As String
         Dim objItem As ListViewItem
 
@@ -19,6 +19,7 @@ Public Class frmFileNumberGroups
         'Connect to database
         objConnection.ConnectionString = DBConStr
         objConnection.Open()
+        Try
         objCommand.Connection = objConnection
         objCommand.CommandText = strSQL
 
@@ -36,12 +37,14 @@ Public Class frmFileNumberGroups
             lvwFileNumberGroups.Items.Add(objItem)
 
         Loop
-        objReader.Close()
 
+        Finally
         'Clean up
+        If objReader IsNot Nothing Then objReader.Close()
         objCommand.Dispose()
         objConnection.Close()
         objConnection.Dispose()
+        End Try
 
     End Sub
 
@@ -121,11 +124,15 @@ Public Class frmFileNumberGroups
         Dim objConnection As New OleDb.OleDbConnection
         Dim objCommand As New OleDb.OleDbCommand
         Dim strSQL As String
+        Dim objTransaction As OleDb.OleDbTransaction
 
         'Connect to database
         objConnection.ConnectionString = DBConStr
         objConnection.Open()
+        Try
+        objTransaction = objConnection.BeginTransaction()
         objCommand.Connection = objConnection
+        objCommand.Transaction = objTransaction
 
         'Delete file number group
         strSQL = "DELETE FROM FileNumberGroups WHERE [ID] = " & FileNumberGroupID
@@ -136,11 +143,14 @@ Public Class frmFileNumberGroups
         strSQL = "UPDATE Instruments SET FileNumberGroupID = Null Where FileNumberGroupID = " & FileNumberGroupID
         objCommand.CommandText = strSQL
         objCommand.ExecuteNonQuery()
+        objTransaction.Commit()
 
+        Finally
         'Clean up
         objCommand.Dispose()
         objConnection.Close()
         objConnection.Dispose()
+        End Try
 
     End Sub
 
