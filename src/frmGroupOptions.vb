@@ -84,7 +84,7 @@ Public Class frmGroupOptions
             ' If no row matches, both text boxes keep their current text.
             While reader.Read
                 txtGroupName.Text = reader("Name")
-                txtGroupDescription.Text = reader("Description")
+                txtGroupDescription.Text = reader("Description").ToString()
             End While
 
             reader.Close()
@@ -160,8 +160,9 @@ Public Class frmGroupOptions
         ' This check and the insert go through SqlClient on PrimaryConnectionString, while every
         ' other query uses conMain.
         Dim connection As New SqlConnection(My.Settings.PrimaryConnectionString)
-        Dim command As New SqlCommand("Select GroupID From Groups where Name = @GroupName", connection)
+        Dim command As New SqlCommand("Select GroupID From Groups where Name = @GroupName AND GroupID <> @GroupID", connection)
         command.Parameters.AddWithValue("@GroupName", txtGroupName.Text)
+        command.Parameters.AddWithValue("@GroupID", _groupId)
         Dim GroupIDGet As Boolean
         connection.Open()
         Using connection
@@ -171,9 +172,9 @@ Public Class frmGroupOptions
         End Using
         connection.Close()
 
-        ' The duplicate-name check only blocks new groups. An edit keeps its own name, which
-        ' always matches its own row.
-        If GroupIDGet And _isNew Then
+        ' The duplicate-name check skips the group's own row, so an edit may keep its own name
+        ' but not take another group's name.
+        If GroupIDGet Then
             MessageBox.Show("Group name already exists. Please choose a different group Name.", "Group Name Exists", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End If
