@@ -16,11 +16,12 @@ Public Class frmImportTRS
 		Dim oConS As New OleDbConnection
 		Dim cmdO As New OdbcCommand
 		Dim cmdS As New OleDbCommand
-		Dim drO As Odbc.OdbcDataReader
+		Dim drO As Odbc.OdbcDataReader = Nothing
 		Dim strSQL As String
 
 		oConO.ConnectionString = "Driver={Microsoft dBase Driver (*.dbf)};" & _
 					"DriverId=533;FIL=dBase 5.0;DefaultDir=" & Me.txtImportPath.Text
+		Try
 		oConO.Open()
 		cmdO.Connection = oConO
 		oConS.ConnectionString = DBConStr
@@ -66,13 +67,15 @@ Public Class frmImportTRS
 			cmdS.Parameters.AddWithValue("@Section", strSec)
 			cmdS.ExecuteNonQuery()
 		End While
-		drO.Close()
+		Finally
+		If drO IsNot Nothing Then drO.Close()
 		cmdO.Dispose()
 		oConO.Close()
 		oConO.Dispose()
 		cmdS.Dispose()
 		oConS.Close()
 		oConS.Dispose()
+		End Try
 	End Sub
 
 	Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
@@ -107,7 +110,9 @@ Public Class frmImportTRS
 			Dim strTempFile As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\gis.zip"
 			' FileMode.Create overwrites any existing gis.zip.
 			Dim diskFile As New FileStream(strTempFile, FileMode.Create)
-			Dim srvrStream As Stream = oSvrClient.OpenRead(strURL)
+			Dim srvrStream As Stream = Nothing
+			Try
+			srvrStream = oSvrClient.OpenRead(strURL)
 
 			pbDownload.Maximum = 100
 
@@ -126,16 +131,23 @@ Public Class frmImportTRS
 			Loop Until bytesRead = 0
 
 			lblDownloadStatus.Text = "Download complete."
-			srvrStream.Close()
+			Finally
+			If srvrStream IsNot Nothing Then srvrStream.Close()
 			diskFile.Flush()
 			diskFile.Close()
+			End Try
 		End If
 
 		oSvrClient.Dispose()
 	End Sub
 
 	Private Sub btnDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDownload.Click
-		DownloadFromWeb()
+		btnDownload.Enabled = False
+		Try
+			DownloadFromWeb()
+		Finally
+			btnDownload.Enabled = True
+		End Try
 	End Sub
 End Class
 End Namespace
