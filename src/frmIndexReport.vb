@@ -251,6 +251,8 @@ Public Class frmIndexReport
         Dim sTables As String = ""
         Dim sGroupFilter As String = ""
 
+        sBookFilter = ""
+
         ' A usable date in either box selects the date range, and the number range is then
         ' ignored. The number range applies only when neither date box parses.
         If IsDate(txtDateStart.Text) = True Or IsDate(txtDateEnd.Text) = True Then
@@ -403,6 +405,7 @@ Public Class frmIndexReport
         Else
             ' With no department chosen, documents are limited to the departments linked to the
             ' current user in LoadLookups.
+            If sDeptList = "" Then sDeptList = "NULL"
             sFilter = sFilter & " AND Documents.DepartmentID IN (" & sDeptList & ")"
         End If
         Debug.WriteLine("Department Filter: " & sFilter)
@@ -1423,8 +1426,8 @@ Public Class frmIndexReport
             Label7.ForeColor = Color.Silver
         End If
 
-        chkPageBrk.Enabled = bEnabled
-        chkDuplex.Enabled = bEnabled
+        chkPageBrk.Enabled = bEnabled And (radGranteeSort.Checked Or radGrantorSort.Checked)
+        chkDuplex.Enabled = bEnabled And chkPageBrk.Checked
         chkExcludeLegal.Enabled = bEnabled
         chkCollateral.Enabled = bEnabled
         radLetter.Enabled = bEnabled
