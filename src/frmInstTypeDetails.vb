@@ -744,7 +744,7 @@ Public Class frmInstTypeDetails
             newCommand.ExecuteNonQuery()
             ' The new ID is read back by name. This depends on the name being unique, which is
             ' what NameTaken checks for.
-            SQL = "SELECT InstrumentID FROM Instruments WHERE [Name] = '" & SQLSafe(txtInstName.Text, False) & "'"
+            SQL = "SELECT InstrumentID FROM Instruments WHERE [Name] = '" & SQLSafe(txtInstName.Text.Trim, False) & "'"
             newCommand.CommandText = SQL
             InstrumentTypeID = Val(newCommand.ExecuteScalar)
         Else
