@@ -45,6 +45,7 @@ Public Class frmLayoutDesigner
             Select Case response
                 Case MsgBoxResult.Yes
                     Call SaveLayout()
+                    If bDirty Then e.Cancel = True
                 Case MsgBoxResult.No
                     'Do Nothing
                 Case MsgBoxResult.Cancel
@@ -574,6 +575,7 @@ Public Class frmLayoutDesigner
 
         ' A fresh layout restarts field IDs at 1.
         iNextID = 1
+        sFilename = ""
 
         _Layout = CreatedLayout
         DrawLayout()
