@@ -13,7 +13,7 @@ Public Class frmLienSearch
     ''' </summary>
     Private colInstruments As New Collection
     ''' <summary>
-    ''' Holds the checked party names after SQLSafe, refilled by each GetDocList.
+    ''' Holds the checked party names as shown, refilled by each GetDocList.
     ''' </summary>
     Private colParties As New Collection
     Private sCriteria As String
@@ -249,9 +249,9 @@ Public Class frmLienSearch
 
         '-- Loop through the list of checked parties
         For Each item In lvwParties.CheckedItems
-            ' Names go through SQLSafe once here, and both the SQL list and the report text are
+            ' Names are kept as shown here, and SQLSafe is applied only when the SQL list is
             ' built from these values.
-            colParties.Add(SQLSafe(item.Text, False))
+            colParties.Add(item.Text)
         Next
 
         '-- Handle the date range criteria
@@ -275,11 +275,11 @@ Public Class frmLienSearch
 
             ' The end date is moved one day forward so documents recorded at any time on the
             ' chosen end day match. For example, an end of 3/15 becomes a bound of 3/16 0:00,
-            ' which the <= test also includes.
+            ' which the < test leaves out.
             dEndDate = DateAdd(DateInterval.Day, 1, dEndDate)
 
             sCriteria = "Documents.RecordDateTime >= <DT>" & dStartDate.ToString & "</DT> AND " & _
-                       "Documents.RecordDateTime <= <DT>" & dEndDate.ToString & "</DT> "
+                       "Documents.RecordDateTime < <DT>" & dEndDate.ToString & "</DT> "
 
         Else
 
@@ -303,10 +303,10 @@ Public Class frmLienSearch
             If sPartyNames = "" Then
                 ' Names are quoted for the SQL IN list but kept bare, joined by ", ", for the text
                 ' shown on the report.
-                sPartyNames = "'" & sTmp & "'"
+                sPartyNames = "'" & SQLSafe(sTmp, False) & "'"
                 sPartyNamesCriteria = sTmp
             Else
-                sPartyNames = sPartyNames & ",'" & sTmp & "'"
+                sPartyNames = sPartyNames & ",'" & SQLSafe(sTmp, False) & "'"
                 sPartyNamesCriteria = sPartyNamesCriteria & ", " & sTmp
             End If
         Next
@@ -331,6 +331,9 @@ Public Class frmLienSearch
         Debug.WriteLine("Party list:" & sPartyNames)
 
         '-- Build the criteria string
+        If sInstruments = "" Or sPartyNames = "" Then
+            Return DocIDs
+        End If
         sCriteria = sCriteria & "AND InstrumentID IN (" & sInstruments & ") AND PartyName IN (" & sPartyNames & ")"
 
         If radGrantor.Checked Then
@@ -425,6 +428,7 @@ Public Class frmLienSearch
             bNoData = True
         Else
             sCriteria = "Documents.DocID IN (" & sDocNumbers & ")"
+            bNoData = False
         End If
 
         '-- Determine what fields to order the sql by
@@ -522,22 +526,22 @@ Public Class frmLienSearch
             sCollateral = ""
             While dr.Read
                 If dr("Year") & "" <> "" Then
-                    sYear = SQLSafe(dr("Year"), False) & " "
+                    sYear = dr("Year") & " "
                 Else
                     sYear = ""
                 End If
                 If dr("Make") & "" <> "" Then
-                    sMake = SQLSafe(dr("Make"), False) & " "
+                    sMake = dr("Make") & " "
                 Else
                     sMake = ""
                 End If
                 If dr("VIN") & "" <> "" Then
-                    sVin = SQLSafe(dr("VIN"), False) & " "
+                    sVin = dr("VIN") & " "
                 Else
                     sVin = ""
                 End If
                 If dr("Notes") & "" <> "" Then
-                    sNotes = SQLSafe(dr("Notes"), False) & " "
+                    sNotes = dr("Notes") & " "
                 Else
                     sNotes = ""
                 End If
