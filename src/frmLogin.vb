@@ -64,6 +64,7 @@ Public Class frmLogin
 
         ' With a single database there is nothing to choose, so the picker stays locked.
         If cboDatabases.Items.Count = 1 Then
+            If cboDatabases.SelectedIndex < 0 Then cboDatabases.SelectedIndex = 0
             cboDatabases.Enabled = False
         End If
     End Sub
@@ -108,6 +109,7 @@ Public Class frmLogin
                         Select Case MessageBox.Show("A critical application update could not be performed.  Please contact ZENRATOR Support", "App update did not complete", MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                             Case Windows.Forms.DialogResult.Abort
                                 retry = False
+                                SetEnabledState(True)
                                 Exit Sub
                             Case Windows.Forms.DialogResult.Retry
                                 retry = True
