@@ -472,6 +472,7 @@ Partial Public Class frmMain
 
         Dim fOptions As New frmOptions
         fOptions.ShowDialog(Me)
+        fOptions.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -708,15 +709,21 @@ Partial Public Class frmMain
 
     Private Sub tbbReportFeeAndReception_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbbReportFeeAndReception.ItemClick
         Call Application.DoEvents()
-        Dim fMain As New frmFeeAndReceptionReport_II
+        Dim fNew As New frmFeeAndReceptionReport_II
+        Dim fMain As frmFeeAndReceptionReport_II = fNew
         ' Reuses an open report child if one exists, so only one instance is shown and the form
-        ' created above stays unshown. With several open, the last one found wins.
+        ' created above is disposed unshown. With several open, the last one found wins.
         For Each fForm As Form In modMain.MainForm.MdiChildren
             If TypeOf fForm Is frmFeeAndReceptionReport_II Then
                 fMain = fForm
             End If
         Next
-        fMain.Show(Me)
+        If fMain Is fNew Then
+            fMain.Show(Me)
+        Else
+            fNew.Dispose()
+            fMain.Show()
+        End If
         fMain.Activate()
     End Sub
 
