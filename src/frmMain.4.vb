@@ -740,6 +740,7 @@ Partial Public Class frmMain
                 End If
                 ' MousePosition is in screen coordinates. It is converted to client coordinates
                 ' because the menu is shown relative to this form.
+                cmMDITabs.Tag = pageFromTab
                 cmMDITabs.Show(Me, Me.PointToClient(MousePosition))
             End If
         End If
@@ -749,8 +750,11 @@ Partial Public Class frmMain
         ' Each tab gets a 20x20 image with the child's 16x16 icon drawn at (2,2), leaving a
         ' 2-pixel margin on every side (2 + 16 + 2 = 20).
         Dim tabImage As New Bitmap(20, 20, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
-        Dim g As Graphics = Graphics.FromImage(tabImage)
-        g.DrawImage(e.Page.MdiChild.Icon.ToBitmap(), 2, 2, 16, 16)
+        Using g As Graphics = Graphics.FromImage(tabImage)
+            Using iconBitmap As Bitmap = e.Page.MdiChild.Icon.ToBitmap()
+                g.DrawImage(iconBitmap, 2, 2, 16, 16)
+            End Using
+        End Using
         e.Page.Image = tabImage
     End Sub
 
@@ -779,9 +783,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tsbMDIClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbMDIClose.Click
-        ' This closes the selected page. The start page is kept out by the Close item being
-        ' disabled in MouseUp.
-        TabbedMdiManager.SelectedPage.MdiChild.Close()
+        ' This closes the right-clicked page, or the selected one when no tab was right-clicked.
+        ' The start page is kept out by the Close item being disabled in MouseUp.
+        DirectCast(If(cmMDITabs.Tag, TabbedMdiManager.SelectedPage), DevExpress.XtraTabbedMdi.XtraMdiTabPage).MdiChild.Close()
     End Sub
 
 End Class
