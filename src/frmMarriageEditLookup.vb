@@ -30,13 +30,14 @@ Public Class frmMarriageEditLookup
     ''' cancelled add or edit leaves the list as it was.
     ''' </summary>
     Private Sub OpenSingleValidationForm(validatorId As Integer, ByVal type As ValidationType)
-        Dim frm As New frmMarriageSingleLookup
+        Using frm As New frmMarriageSingleLookup
         frm.LoadValidation(validatorId, type)
         frm.ShowDialog(Me)
 
         If Not frm.DialogResult = Windows.Forms.DialogResult.OK Then
             Return
         End If
+        End Using
 
         LoadLookupValue(type)
     End Sub
