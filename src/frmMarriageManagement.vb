@@ -18,7 +18,7 @@ Partial Public Class frmMarriageManagement
         ' Becomes True once any warning or critical is added, so the list opens only when there is
         ' at least one message.
         Dim hasNoWarnings As Boolean
-        Dim warningList As New frmWarnList
+        Using warningList As New frmWarnList
         For Each w As String In e.Warnings
             warningList.AddWarning(w, False)
             hasNoWarnings = True
@@ -30,6 +30,7 @@ Partial Public Class frmMarriageManagement
         If hasNoWarnings Then
             warningList.ShowDialog(Me)
         End If
+        End Using
     End Sub
 
     Private Sub DisplayErrors(sender As Object, e As MarriageLicenseModule.Domain.LicenseReportEventArgs)
@@ -47,9 +48,10 @@ Partial Public Class frmMarriageManagement
 
     Private Sub LookupValueSelected(sender As Object, e As MarriageLicenseModule.Domain.SelectedLookupEventArgs)
         If Not Me.DesignMode Then
-            Dim form As New frmMarriageEditLookup
+            Using form As New frmMarriageEditLookup
             form.LoadLookupValue(e.LookupValue)
             form.ShowDialog(Owner)
+            End Using
         End If
     End Sub
 
