@@ -30,6 +30,7 @@ Public Class frmMergeInstruments
         'Setup connection
         Conn.ConnectionString = DBConStr
         Conn.Open()
+        Try
         Cmd.Connection = Conn
 
         'Create item list
@@ -47,10 +48,12 @@ Public Class frmMergeInstruments
             End If
         Next
 
+        Finally
         'Dispose
         Cmd.Dispose()
         Conn.Close()
         Conn.Dispose()
+        End Try
 
         'Set display properties
         cboMergeInto.DisplayMember = "Name"
@@ -114,7 +117,7 @@ Public Class frmMergeInstruments
     Public Sub MergeInst(ByVal FromID As Integer, ByVal ToID As Integer)
         Dim Conn As New OleDb.OleDbConnection
         Dim Cmd As New OleDb.OleDbCommand
-        Dim Reader As OleDb.OleDbDataReader
+        Dim Reader As OleDb.OleDbDataReader = Nothing
         Dim SQL As String
         Dim FromInstruments As String
         Dim ToInstrument As String
@@ -122,6 +125,7 @@ Public Class frmMergeInstruments
         'Setup connection
         Conn.ConnectionString = DBConStr
         Conn.Open()
+        Try
         Cmd.Connection = Conn
 
         'Store names for later logging
@@ -160,10 +164,13 @@ Public Class frmMergeInstruments
         Cmd.CommandText = SQL
         Cmd.ExecuteNonQuery()
 
+        Finally
+        If Reader IsNot Nothing Then Reader.Close()
         'Dispose
         Cmd.Dispose()
         Conn.Close()
         Conn.Dispose()
+        End Try
     End Sub
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
@@ -195,12 +202,13 @@ Public Class frmMergeInstruments
                         "Select merge destination", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
-        ' Never re-enabled, because the form closes after the loop. Each source is merged on its
+        ' Re-enabled only if a merge throws, because the form closes after the loop. Each source is merged on its
         ' own connection with no transaction, so an error midway leaves earlier sources already
         ' merged.
         Me.Enabled = False
 
         'Update each instrument
+        Try
         For Each From In Instruments
             FromID = CInt(Val(From))
             ' The destination is itself in Instruments, and merging it into itself would delete
@@ -209,6 +217,10 @@ Public Class frmMergeInstruments
                 MergeInst(FromID, ToID)
             End If
         Next
+        Catch
+            Me.Enabled = True
+            Throw
+        End Try
         DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
