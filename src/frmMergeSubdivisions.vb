@@ -143,6 +143,8 @@ Public Class frmMergeSubdivisions
         Name2 = cm.ExecuteScalar & ""
 
         'first we have to update all the associated docs
+        cm.Transaction = cn.BeginTransaction()
+        Try
         s = "INSERT INTO EventLog SELECT 'Document Modified', " & CurrentUser.UserID & ", '" & Now.ToString & _
             "', 'Subdivision changed from " & SQLSafe(Name1, False) & " to " & SQLSafe(Name2, False) & _
             " through merge utility.', 2, DocID, '" & GetMachineName() & "', NULL, NULL, NULL FROM Documents WHERE DocID IN " & _
@@ -164,6 +166,11 @@ Public Class frmMergeSubdivisions
         ' Runs last so that no Legals row still refers to this ID when it is removed.
         cm.CommandText = s
         cm.ExecuteNonQuery()
+        cm.Transaction.Commit()
+        Catch
+            cm.Transaction.Rollback()
+            Throw
+        End Try
 
         cm.Dispose()
         cn.Close()
