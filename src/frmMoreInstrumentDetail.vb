@@ -23,6 +23,7 @@ Public Class frmMoreInstrumentDetail
             Dim InstrumentTypeInfo As InstrumentInfo
             Dim frmInstruments As frmMoreInstruments
 
+            If .SelectedValue Is Nothing Then Exit Sub
             InstrumentTypeInfo.Instrument = .Text
             InstrumentTypeInfo.InstrumentID = CLng(.SelectedValue.ToString())
             InstrumentTypeInfo.Book = Me.txtBook.Text
@@ -75,7 +76,7 @@ Public Class frmMoreInstrumentDetail
     Sub UpdateAutoBook()
         Dim iInstrumentTypeID As Long
         If cboInstrumentType.SelectedIndex < 0 Then Exit Sub
-        iInstrumentTypeID = Val(cboInstrumentType.SelectedItem.DataValue.ToString())
+        iInstrumentTypeID = Val(cboInstrumentType.SelectedValue.ToString())
         If UseAutoBook(iInstrumentTypeID) = True Then
             Me.txtBook.Text = GetBookType(iInstrumentTypeID)
             Me.txtBook.Enabled = False
