@@ -42,6 +42,7 @@ Public Class frmMortgageRegistrationReport
         cboYear.DataSource = dtYear
         cboYear.DisplayMember = "RecYear"
         cmd.Dispose()
+        cn.Dispose()
     End Sub
 
     Public Sub LoadStartMonths()
@@ -263,12 +264,12 @@ Public Class frmMortgageRegistrationReport
             If IsDate(txtDateStart.Text) Then
                 If txtStartTime.Text <> "" Then
                     If GetOption("use_long_time_format") = "yes" Then
-                        strTime = TimeValue(txtStartTime.Text).ToLongTimeString
+                        If IsDate(txtStartTime.Text) Then strTime = TimeValue(txtStartTime.Text).ToLongTimeString Else strTime = txtStartTime.Text
                         If Not IsDate("1/1/2000 " & strTime) Then
                             strTime = "12:00:00 AM"
                         End If
                     Else
-                        strTime = TimeValue(txtStartTime.Text).ToShortTimeString
+                        If IsDate(txtStartTime.Text) Then strTime = TimeValue(txtStartTime.Text).ToShortTimeString Else strTime = txtStartTime.Text
                         If Not IsDate("1/1/2000 " & strTime) Then
                             strTime = "12:00 AM"
                         End If
@@ -291,15 +292,16 @@ Public Class frmMortgageRegistrationReport
                 End If
             End If 'datestart isdate
 
+            dtDateEnd = Now
             If IsDate(txtDateEnd.Text) Then
                 If txtEndTime.Text <> "" Then
                     If GetOption("use_long_time_format") = "yes" Then
-                        strTime = TimeValue(txtEndTime.Text).ToLongTimeString
+                        If IsDate(txtEndTime.Text) Then strTime = TimeValue(txtEndTime.Text).ToLongTimeString Else strTime = txtEndTime.Text
                         If Not IsDate("1/1/2000 " & strTime) Then
                             strTime = "11:59:59 PM"
                         End If
                     Else
-                        strTime = TimeValue(txtEndTime.Text).ToShortTimeString
+                        If IsDate(txtEndTime.Text) Then strTime = TimeValue(txtEndTime.Text).ToShortTimeString Else strTime = txtEndTime.Text
                         If Not IsDate("1/1/2000 " & strTime) Then
                             strTime = "11:59 PM"
                         End If
