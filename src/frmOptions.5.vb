@@ -420,6 +420,7 @@ Partial Public Class frmOptions
 				IsFormValid = True
 			End If
 		End If
+		oWarnList.Dispose()
 	End Function
 
 	Private Sub txtResourcePath_ButtonClick( _
