@@ -372,6 +372,7 @@ Partial Public Class frmOptions
 
         dr.Close()
         dbcmd.Dispose()
+        dbcn.Dispose()
     End Sub
 
     Public Sub LoadMortgageRegInstruments()
@@ -465,8 +466,8 @@ Partial Public Class frmOptions
         dbcmd.Connection = dbcn
 
         ' This text has no tokens and runs without SQLCompat. Unlike the instrument combos, the
-        ' fee-code combos get no blank item. A null code is added as "" through & "".
-        sSQL = "SELECT DISTINCT LabelCode FROM FeeItems WHERE (LabelCode IS NOT NULL OR LabelCode <> '') ORDER BY LabelCode"
+        ' fee-code combos get no blank item.
+        sSQL = "SELECT DISTINCT LabelCode FROM FeeItems WHERE (LabelCode IS NOT NULL AND LabelCode <> '') ORDER BY LabelCode"
         dbcmd.CommandText = sSQL
 
         dr = dbcmd.ExecuteReader
@@ -495,7 +496,7 @@ Partial Public Class frmOptions
         dbcmd.Connection = dbcn
 
         ' Same query as LoadMortgageFeeCode, filling the heritage trust combo instead.
-        sSQL = "SELECT DISTINCT LabelCode FROM FeeItems WHERE (LabelCode IS NOT NULL OR LabelCode <> '') ORDER BY LabelCode"
+        sSQL = "SELECT DISTINCT LabelCode FROM FeeItems WHERE (LabelCode IS NOT NULL AND LabelCode <> '') ORDER BY LabelCode"
         dbcmd.CommandText = sSQL
 
         dr = dbcmd.ExecuteReader
