@@ -245,8 +245,8 @@ Partial Public Class frmPOA
         Dim rData As OleDbDataReader
         Dim sSQL As String
 
-        ' With an empty payment list there is no SelectedItem to look up.
-        If cboPaymentType.Items.Count = 0 Then
+        ' With an empty payment list or no matching item there is no SelectedItem to look up.
+        If cboPaymentType.Items.Count = 0 OrElse cboPaymentType.SelectedItem Is Nothing Then
             Exit Sub
         End If
 
@@ -494,7 +494,7 @@ Partial Public Class frmPOA
         ' cnData.
         Dim cnDataWork As New OleDbConnection
         Dim cmDataWork As New OleDbCommand
-        Dim rData As OleDbDataReader
+        Dim rData As OleDbDataReader = Nothing
         Dim sSQL As String
         Dim dTotalCharges As Double
         Dim LVI As ListViewItem
@@ -507,6 +507,7 @@ Partial Public Class frmPOA
         lvwCharges.Items.Clear()
         dtCharges.Rows.Clear()
 
+        Try
         cnData.ConnectionString = DBConStr
         cnData.Open()
 
@@ -547,7 +548,7 @@ Partial Public Class frmPOA
                 "GROUP BY Transactions.ReceiptItemID"
 
             cmDataWork.CommandText = SQLCompat(sSQL)
-            dTotalCharges = CDbl(cmDataWork.ExecuteScalar & "")
+            dTotalCharges = Val(cmDataWork.ExecuteScalar & "")
 
             dbRow = dtCharges.NewRow
 
@@ -626,6 +627,9 @@ Partial Public Class frmPOA
             LVI.Tag = dbRow.Item("ItemID")
         Next
 
+        Finally
+        If rData IsNot Nothing AndAlso Not rData.IsClosed Then rData.Close()
+
         cmDataWork.Dispose()
         cmData.Dispose()
 
@@ -634,6 +638,7 @@ Partial Public Class frmPOA
 
         cnData.Close()
         cnData.Dispose()
+        End Try
 
     End Sub
 
