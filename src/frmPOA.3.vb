@@ -102,7 +102,7 @@ Partial Public Class frmPOA
         ElseIf CDec(Me.txtAmount.Text) <= 0 Then
             MessageBox.Show("You cannot post a negative amount to a customer account.", "Payment Amount", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Me.txtAmount.Focus()
-        ElseIf bRefundMode And Val(Me.txtAmount.Text) > decBalance Then
+        ElseIf bRefundMode And CDec(Me.txtAmount.Text) > decBalance Then
             MessageBox.Show("You cannot refund more than the account balance.", "Refund Amount", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Me.txtAmount.SelectAll()
             Me.txtAmount.Select()
@@ -244,6 +244,7 @@ Partial Public Class frmPOA
         cmdInsert = New OleDbCommand
         conData.Open()
         trans = conData.BeginTransaction()
+        Try
 
         sSQL = "INSERT INTO Receipts ([CashDrawerID], [UserID], " & _
             "[ReceiptNumber], [ReceiptDateTime], " & _
@@ -275,7 +276,7 @@ Partial Public Class frmPOA
         cmdInsert.Parameters.Clear()
 
         'multiuser concurrency issues.  retrieve ID for newly created parent record
-        sSQL = "SELECT TOP 1 ReceiptID FROM Receipts ORDER BY ReceiptID DESC"
+        sSQL = "SELECT @@IDENTITY"
         cmdInsert.CommandText = sSQL
 
         iReceiptID = CType(cmdInsert.ExecuteScalar, Integer)
@@ -317,6 +318,7 @@ Partial Public Class frmPOA
                 "-(Transactions.Amount) END) AS Balance, Transactions.POAReceiptID " & _
                 "FROM Transactions INNER JOIN Receipts ON Transactions.ReceiptID " & _
                 "= Receipts.ReceiptID WHERE Receipts.CustomerID = " & iCustID & " AND Receipts.Void = <FALSE /> AND Transactions.POAReceiptID <> 0 " & _
+                "AND Transactions.POAReceiptID <> " & iReceiptID & " " & _
                 "GROUP BY Transactions.POAReceiptID HAVING Sum(CASE WHEN Transactions.TransactionType = 'POA' " & _
                 "THEN Transactions.Amount " & _
                 "ELSE -(Transactions.Amount) END) > 0"
@@ -474,9 +476,14 @@ Partial Public Class frmPOA
         ' Commit comes before printing and endorsing, so a failure in either cannot undo the saved
         ' receipt.
         trans.Commit()
-        cmdInsert.Dispose()
-        conData.Close()
-        conData.Dispose()
+        Catch
+            trans.Rollback()
+            Throw
+        Finally
+            cmdInsert.Dispose()
+            conData.Close()
+            conData.Dispose()
+        End Try
 
         'see if print on new is activated for this workstation
         If GetOptionByWorkstation("print_poa_onnew") = "yes" And
