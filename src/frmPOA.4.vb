@@ -51,6 +51,7 @@ Partial Public Class frmPOA
         ' Open connection
         cn.ConnectionString = DBConStr
         cn.Open()
+        Try
         ' Start a transaction.
         trNew = cn.BeginTransaction()
 
@@ -72,7 +73,7 @@ Partial Public Class frmPOA
         cm.ExecuteNonQuery()
 
         ' Get new receipt id
-        sSQL = "SELECT TOP 1 ReceiptID FROM Receipts ORDER BY ReceiptID DESC"
+        sSQL = "SELECT @@IDENTITY"
         cm.CommandText = sSQL
         lNewReceiptID = CInt(cm.ExecuteScalar)
 
@@ -96,7 +97,7 @@ Partial Public Class frmPOA
                 ' must stay in the same order as PaymentType and PaymentReference here.
                 sSQL = "INSERT INTO Transactions ([ReceiptID], [Amount], [TransactionType], [PaymentType], " & _
                 "[PaymentReference], [POAReceiptID]) VALUES (" & _
-                lNewReceiptID & ", " & "" & dApplied & ", 'ROA', " & "?, " & _
+                lNewReceiptID & ", " & dApplied.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 'ROA', " & "?, " & _
                 "?, " & "" & drCharge("ReceiptID") & "" & ")"
                 cm.CommandText = sSQL
                 cm.Parameters.Clear()
@@ -109,7 +110,7 @@ Partial Public Class frmPOA
                 dApplied = dOpenPOABalance
                 sSQL = "INSERT INTO Transactions ([ReceiptID], [Amount], [TransactionType], [PaymentType], " & _
                 "[PaymentReference], [POAReceiptID]) VALUES (" & _
-                lNewReceiptID & ", " & "" & dApplied & ", 'ROA', " & "?, " & _
+                lNewReceiptID & ", " & dApplied.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 'ROA', " & "?, " & _
                 "?, " & "" & drCharge("ReceiptID") & "" & ")"
                 cm.CommandText = sSQL
                 cm.Parameters.Clear()
@@ -132,11 +133,17 @@ Partial Public Class frmPOA
         ' The transaction is committed only after the counter is advanced. A failure before this
         ' point leaves the receipt and transaction rows uncommitted.
         trNew.Commit()
+        Catch
+        If trNew IsNot Nothing Then trNew.Rollback()
+        Throw
+        Finally
+        If trNew IsNot Nothing Then trNew.Dispose()
 
         cm.Dispose()
 
         cn.Close()
         cn.Dispose()
+        End Try
 
         Dim RecMain As frmMain = CType(MainForm, frmMain)
         RecMain.fStart.InvalidateReceipts()
@@ -239,7 +246,11 @@ Partial Public Class frmPOA
         cn.ConnectionString = DBConStr
         cn.Open()
 
-        sNumber = GetOption("next_poa_number") & ""
+        If GetOption("use_poa_sequence") = "yes" Then
+            sNumber = GetOption("next_poa_number") & ""
+        Else
+            sNumber = GetOption("next_receipt_number") & ""
+        End If
 
         ' The number is compared as quoted text.
         sSQL = "SELECT ReceiptID FROM Receipts WHERE ReceiptNumber = '" & sNumber & "' "
@@ -410,6 +421,7 @@ Partial Public Class frmPOA
         ' Open connection
         cn.ConnectionString = DBConStr
         cn.Open()
+        Try
 
         sSQL = "SELECT * FROM Receipts WHERE ReceiptID = " & iReceiptID
         cm.Connection = cn
@@ -562,12 +574,15 @@ Partial Public Class frmPOA
         SetLockedState(True)
 
         drPOA.Close()
+        Finally
+        If drPOA IsNot Nothing Then drPOA.Close()
 
         cm.Dispose()
 
         cn.Close()
 
         cn.Dispose()
+        End Try
 
         Return True
     End Function
