@@ -58,6 +58,8 @@ Partial Public Class frmPOA
         If bEditMode Then lvwCharges.Enabled = False
     End Sub
 
+    Private bVoidFailed As Boolean
+
     Public Function DoVoid() As Boolean
         Dim bContinue As Boolean
         Dim bHasDependencies As Boolean
@@ -158,12 +160,13 @@ Partial Public Class frmPOA
                 ' VoidPOA writes sVoidMemo into the memo, so the memo must be built before these
                 ' calls. The POA is voided first, then each dependent. Each call uses its own
                 ' connection and logs its own errors, so the loop continues after one fails.
+                bVoidFailed = False
                 VoidPOA(iReceiptID)
                 Dim thing As Object
                 For Each thing In dependencies
                     VoidPOA(CInt(thing))
                 Next
-                Return True
+                Return Not bVoidFailed
             Else
                 ' Both branches return False. bCancelVoid only decides whether the user is told
                 ' the reason was missing.
@@ -224,6 +227,7 @@ Partial Public Class frmPOA
             Me.bCanEndorse = False
         Catch ex As Exception
             bSuccess = False
+            bVoidFailed = True
             LogEvent(ex.Message, ex.ToString)
         Finally
             com.Dispose()
@@ -399,12 +403,10 @@ Partial Public Class frmPOA
     End Sub
 
     Private Sub tbbVoidPOA_ItemClick(ByVal sender As System.Object, ByVal e As ItemClickEventArgs) Handles tbbVoidPOA.ItemClick
-        ' The toolbar path checks rec_void instead of the ownership rights, and it saves and
-        ' closes whatever DoVoid returns.
+        ' The toolbar path checks rec_void and then applies the same refund and ownership
+        ' checks as the button.
         If CurrentUser.HasRights("rec_void") Then
-            DoVoid()
-            saveState()
-            Close()
+            btnVoid_Click(sender, EventArgs.Empty)
         Else
             InsRightsMessage()
         End If
