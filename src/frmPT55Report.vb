@@ -104,6 +104,11 @@ Public Class frmPT55Report
             dt.Rows.Add(row)
         Loop
 
+        rd.Close()
+        cmd.Dispose()
+        cn.Close()
+        cn.Dispose()
+
         gcGrantors.DataSource = dt
     End Sub
 
@@ -170,6 +175,11 @@ Public Class frmPT55Report
             dt.Rows.Add(row)
         Loop
 
+        rd.Close()
+        cmd.Dispose()
+        cn.Close()
+        cn.Dispose()
+
         gcGrantees.DataSource = dt
     End Sub
 
@@ -222,6 +232,9 @@ Public Class frmPT55Report
         txtMemo.Text = strMemo
 
         rd.Close()
+        cmd.Dispose()
+        cn.Close()
+        cn.Dispose()
 
     End Sub
 
@@ -481,12 +494,12 @@ Public Class frmPT55Report
             'if strLegals exceeds 400 chars, trim the last [Legal] that was entered
             If strLegals.Length > 400 Then
                 'make sure there are at least 2 legals in the string
-                If strLegals.Contains(vbCrLf) Then
-                    ' LastIndexOf finds the last line break, which belongs to the separator in
+                If strLegals.Contains(vbCrLf & vbCrLf) Then
+                    ' LastIndexOf finds the last separator, the one in
                     ' front of the final legal, so the cut drops that whole legal. Example: three
                     ' legals of 150 chars each join to 150+4+150+4+150 = 458 chars, and the cut
                     ' keeps the first two.
-                    strLegals = Microsoft.VisualBasic.Left(strLegals, strLegals.LastIndexOf(vbCrLf))
+                    strLegals = Microsoft.VisualBasic.Left(strLegals, strLegals.LastIndexOf(vbCrLf & vbCrLf))
                     'subtract from the count of inserted legals so the attachment picks up correctly
                     intLegals -= 1
                 End If
@@ -981,6 +994,11 @@ Public Class frmPT55Report
             dt.Rows.Add(row)
         Loop
 
+        rd.Close()
+        cmd.Dispose()
+        cn.Close()
+        cn.Dispose()
+
         gcGrantors.DataSource = dt
 
     End Sub
@@ -1044,6 +1062,11 @@ Public Class frmPT55Report
             row("FirstName") = strFirst
             dt.Rows.Add(row)
         Loop
+
+        rd.Close()
+        cmd.Dispose()
+        cn.Close()
+        cn.Dispose()
 
         gcGrantees.DataSource = dt
 
