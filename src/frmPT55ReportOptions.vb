@@ -127,6 +127,8 @@ Public Class frmPT55ReportOptions
         cboYear.DisplayMember = "RecYear"
 
         cmd.Dispose()
+        Con.Close()
+        Con.Dispose()
 
     End Sub
 
@@ -367,7 +369,7 @@ Public Class frmPT55ReportOptions
                     "Address1, Address2, City, State, Zip, SortOrder " & _
                     "FROM Parties LEFT OUTER JOIN PartyAddresses ON Parties.PartyID = PartyAddresses.PartyID " & _
                     "WHERE PartyType = 1 AND SortOrder > 1 " & _
-                    "AND DocID = " & IGrantor
+                    "AND DocID = " & IGrantor & " ORDER BY SortOrder"
 
             cmd.CommandText = SSQL
             rdr = cmd.ExecuteReader
@@ -407,7 +409,7 @@ Public Class frmPT55ReportOptions
                     "Address1, Address2, City, State, Zip, SortOrder " & _
                     "FROM Parties LEFT OUTER JOIN PartyAddresses ON Parties.PartyID = PartyAddresses.PartyID " & _
                     "WHERE PartyType = 2 AND SortOrder > 1 " & _
-                    "AND DocID = " & IGrantor
+                    "AND DocID = " & IGrantor & " ORDER BY SortOrder"
 
             cmd.CommandText = SSQL
             rdr = cmd.ExecuteReader
@@ -807,12 +809,12 @@ Public Class frmPT55ReportOptions
 
         'set relations so the parties and legals can display in subreports in the
         'DataDynamics report.
-        ds.Relations.Add("Attachments", ds.Tables("PT55Docs").Columns("DocID"), ds.Tables("Attachment").Columns("DocID"))
-        ' Adding a relation also puts a unique constraint on PT55Docs.DocID, so duplicate DocIDs
-        ' there make Add throw. The child DocID columns are Int32 to match the parent column type.
-        ds.Relations.Add("AttachedGrantors", ds.Tables("PT55Docs").Columns("DocID"), ds.Tables("OtherGrantors").Columns("DocID"))
-        ds.Relations.Add("AttachedGrantees", ds.Tables("PT55Docs").Columns("DocID"), ds.Tables("OtherGrantees").Columns("DocID"))
-        ds.Relations.Add("AttachedLegals", ds.Tables("PT55Docs").Columns("DocID"), ds.Tables("Legals").Columns("DocID"))
+        ds.Relations.Add("Attachments", ds.Tables("PT55Docs").Columns("DocID"), ds.Tables("Attachment").Columns("DocID"), False)
+        ' The relations are added without constraints, so PT55Docs.DocID need not be unique.
+        ' The child DocID columns are Int32 to match the parent column type.
+        ds.Relations.Add("AttachedGrantors", ds.Tables("PT55Docs").Columns("DocID"), ds.Tables("OtherGrantors").Columns("DocID"), False)
+        ds.Relations.Add("AttachedGrantees", ds.Tables("PT55Docs").Columns("DocID"), ds.Tables("OtherGrantees").Columns("DocID"), False)
+        ds.Relations.Add("AttachedLegals", ds.Tables("PT55Docs").Columns("DocID"), ds.Tables("Legals").Columns("DocID"), False)
 
         da.Dispose()
         cmd.Dispose()
@@ -924,7 +926,9 @@ Public Class frmPT55ReportOptions
             Application.DoEvents()
             DoReport(True)
             Me.Cursor = Cursors.Default
-            Me.Close()
+            If bReprompt = False Then
+                Me.Close()
+            End If
         End If
 
     End Sub
@@ -1057,11 +1061,11 @@ Public Class frmPT55ReportOptions
             "Documents.RecordDateTime <= <DT>" & dateEnd.ToString & "</DT> "
 
         'with the provided date range, get the list of the DocIDs
-        sSQL = "SELECT Documents.DocID FROM Documents INNER JOIN PT55 ON " & _
+        sSQL = "SELECT DISTINCT Documents.DocID FROM Documents INNER JOIN PT55 ON " & _
                 "Documents.Docid = PT55.DocID " & _
                 "WHERE " & sWhere
 
-        ' A document with more than one PT55 row comes back once per row.
+        ' A document with more than one PT55 row comes back only once.
         Debug.WriteLine("Doc list: " & SQLCompat(sSQL))
 
         Con.ConnectionString = DBConStr
