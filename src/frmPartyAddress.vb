@@ -43,6 +43,7 @@ Public Class frmPartyAddress
         Dim sSQL As String
 
         dbConnection.ConnectionString = DBConStr
+        Try
         dbConnection.Open()
 
         sSQL = "SELECT Abbreviation FROM States ORDER BY Abbreviation"
@@ -52,9 +53,11 @@ Public Class frmPartyAddress
         daStates.Fill(dtStates)
         cboState.DataSource = dtStates
 
+        Finally
         dbCommand.Dispose()
         dbConnection.Close()
         dbConnection.Dispose()
+        End Try
 
     End Sub
 
