@@ -25,7 +25,7 @@ Public Class frmPartyLookup
     Public Sub LoadParties()
         Dim dbConnection As New OleDb.OleDbConnection
         Dim dbCommand As New OleDb.OleDbCommand
-        Dim dbDataReader As OleDb.OleDbDataReader
+        Dim dbDataReader As OleDb.OleDbDataReader = Nothing
         Dim liItem As ListViewItem
         Dim sSQL As String
 
@@ -43,22 +43,25 @@ Public Class frmPartyLookup
         sSQL &= "ORDER BY PartyName"
 
         dbConnection.ConnectionString = DBConStr
-        dbConnection.Open()
-        dbCommand.Connection = dbConnection
-        dbCommand.CommandText = sSQL
-        ' Wraps the text in % so it matches anywhere in the name. An empty SearchName matches
-        ' every name, and any % or _ typed in it act as wildcards.
-        dbCommand.Parameters.AddWithValue("@SearchName", "%" & SearchName & "%")
-        dbDataReader = dbCommand.ExecuteReader()
-        While dbDataReader.Read()
-            liItem = New ListViewItem
-            liItem.Text = dbDataReader.Item("PartyName") & ""
-            lvwParties.Items.Add(liItem)
-        End While
-        dbDataReader.Close()
-        dbCommand.Dispose()
-        dbConnection.Close()
-        dbConnection.Dispose()
+        Try
+            dbConnection.Open()
+            dbCommand.Connection = dbConnection
+            dbCommand.CommandText = sSQL
+            ' Wraps the text in % so it matches anywhere in the name. An empty SearchName matches
+            ' every name, and any % or _ typed in it act as wildcards.
+            dbCommand.Parameters.AddWithValue("@SearchName", "%" & SearchName & "%")
+            dbDataReader = dbCommand.ExecuteReader()
+            While dbDataReader.Read()
+                liItem = New ListViewItem
+                liItem.Text = dbDataReader.Item("PartyName") & ""
+                lvwParties.Items.Add(liItem)
+            End While
+        Finally
+            If dbDataReader IsNot Nothing Then dbDataReader.Close()
+            dbCommand.Dispose()
+            dbConnection.Close()
+            dbConnection.Dispose()
+        End Try
     End Sub
 
     Public Sub ReturnSelected()
