@@ -60,6 +60,7 @@ Public Class frmPartyLookupDetails
         Dim sSQL As String
 
         dbConnection.ConnectionString = DBConStr
+        Try
         dbConnection.Open()
         dbCommand.Connection = dbConnection
 
@@ -75,7 +76,7 @@ Public Class frmPartyLookupDetails
             dbCommand.CommandText = sSQL
             dbCommand.ExecuteNonQuery()
             'Get the last added party ID
-            sSQL = "SELECT PartyLookupID FROM PartyLookup WHERE PartyName = ?"
+            sSQL = "SELECT MAX(PartyLookupID) FROM PartyLookup WHERE PartyName = ?"
             dbCommand.CommandText = sSQL
             ' OleDb binds "?" placeholders by position, so the parameter name is not used for
             ' matching.
@@ -97,15 +98,17 @@ Public Class frmPartyLookupDetails
         Dim MainForm As frmMain = modMain.MainForm
         ' The grantee and grantor lists are refreshed only when the active MDI child is named
         ' frmDocument.
-        If MainForm.ActiveMdiChild.Name = "frmDocument" Then
+        If MainForm.ActiveMdiChild IsNot Nothing AndAlso MainForm.ActiveMdiChild.Name = "frmDocument" Then
             Dim DocumentForm As frmDocument = MainForm.ActiveMdiChild
             DocumentForm.pleGrantees.InitLookup()
             DocumentForm.pleGrantors.InitLookup()
         End If
 
-        dbCommand.Dispose()
-        dbConnection.Close()
-        dbConnection.Dispose()
+        Finally
+            dbCommand.Dispose()
+            dbConnection.Close()
+            dbConnection.Dispose()
+        End Try
 
     End Sub
 
