@@ -32,6 +32,7 @@ Public Class frmPayOrderReport
         'by receipt number
 
         oCnn.ConnectionString = DBConStr
+        Try
         oCnn.Open()
 
         If IsDate(txtDateStart.Text) Or IsDate(txtDateEnd.Text) Then
@@ -100,6 +101,8 @@ Public Class frmPayOrderReport
 
         If tblPayOrders.Rows.Count > 0 Then
             bPayOrders = True
+        Else
+            bPayOrders = False
         End If
 
         Application.DoEvents()
@@ -127,10 +130,12 @@ Public Class frmPayOrderReport
             oRow("PayAmount") = Math.Abs(dAmount)
         Next
 
+        Finally
         oCmd.Dispose()
 
         oCnn.Close()
         oCnn.Dispose()
+        End Try
 
         Return tblPayOrders
     End Function
@@ -192,7 +197,7 @@ Public Class frmPayOrderReport
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
 
         ' Only the start box is required. A blank end box falls back to today.
-        If txtDateStart.Text = "" Then
+        If txtDateStart.Text = "" Or Not (IsDate(txtDateStart.Text) Or IsDate(txtDateEnd.Text)) Then
             MessageBox.Show("Please enter a date range")
             txtDateStart.Focus()
             Exit Sub
