@@ -97,10 +97,10 @@ Public Class frmPaymentTypeDetails
             Comm.ExecuteNonQuery()
 
             'Retrieve the ID
-            sSQL = "SELECT PaymentTypeID FROM PaymentTypes WHERE [Name] = '" & SQLSafe(txtName.Text, False) & "'"
+            sSQL = "SELECT MAX(PaymentTypeID) FROM PaymentTypes WHERE [Name] = '" & SQLSafe(txtName.Text, False) & "'"
             Comm.CommandText = sSQL
-            ' The new ID is looked up by name, so if several rows share this name, the first row
-            ' returned gives the ID. Val turns an empty result into 0.
+            ' The new ID is looked up by name, so if several rows share this name, the highest
+            ' ID (the row just added) is taken. Val turns an empty result into 0.
             PaymentTypeID = Val(Comm.ExecuteScalar)
         Else
             'Update the record
@@ -176,6 +176,7 @@ Public Class frmPaymentTypeDetails
             End If
         End If
 
+        frmWarn.Dispose()
         Return bValid
     End Function
 
