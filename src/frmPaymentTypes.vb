@@ -85,19 +85,21 @@ Public Class frmPaymentTypes
         cn = New OleDbConnection
         cm = New OleDbCommand
 
-        id = Val(lvwPaymentTypes.SelectedItems(0).Tag)
+        id = PaymentTypeID
 
-        cn.ConnectionString = DBConStr
-        cn.Open()
-        cm.Connection = cn
+        Try
+            cn.ConnectionString = DBConStr
+            cn.Open()
+            cm.Connection = cn
 
-        cm.CommandText = "DELETE FROM PaymentTypes WHERE PaymentTypeID = ?"
-        cm.Parameters.AddWithValue("@PaymentTypeID", id)
-        cm.ExecuteNonQuery()
-
-        cm.Dispose()
-        cn.Close()
-        cn.Dispose()
+            cm.CommandText = "DELETE FROM PaymentTypes WHERE PaymentTypeID = ?"
+            cm.Parameters.AddWithValue("@PaymentTypeID", id)
+            cm.ExecuteNonQuery()
+        Finally
+            cm.Dispose()
+            cn.Close()
+            cn.Dispose()
+        End Try
     End Sub
 
     Public Sub DeleteSelected()
