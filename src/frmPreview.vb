@@ -198,7 +198,8 @@ Public Class frmPreview
             _indicator.Visible = False
 
         Catch ex As Exception
-
+            LogEvent("Report Error", "Unable to run report " & Me.Text)
+            ShowToast("Unable to run report.  Please try again.", 4000)
         End Try
 
     End Sub
@@ -346,6 +347,8 @@ Public Class frmPreview
         ' text cannot be split when pure text.
         email.SupportsSplitting = False
         email.ShowDialog()
+        email.Dispose()
+        message.Dispose()
 
         ' The attachment reads from this stream, so it stays open until the modal email dialog has
         ' returned.
@@ -373,7 +376,7 @@ Public Class frmPreview
             ' The extension is stripped so the page suffix goes before it. For example,
             ' C:\out\rep.tif becomes C:\out\rep-Page_1.tif, C:\out\rep-Page_2.tif, and so on.
             ' rptName becomes "rep".
-            If rptPath.EndsWith(".tif") Then
+            If rptPath.EndsWith(".tif", StringComparison.OrdinalIgnoreCase) Then
                 rptPath = rptPath.Substring(0, rptPath.Length - 4)
                 rptName = rptPath.Substring(rptPath.LastIndexOf("\") + 1, rptPath.Length - (rptPath.LastIndexOf("\") + 1))
             End If
