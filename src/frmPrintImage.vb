@@ -168,6 +168,7 @@ Public Class frmPrintImage
                 i = i + 1
             Next
         End If
+        ifvImageViewer.Dispose()
 
         'Copies
         ImagePrinter.PrinterSettings.Copies = Convert.ToInt16(numCopies.Value)
@@ -470,7 +471,9 @@ Public Class frmPrintImage
             ' (100, 200) copies those pixels onto a white 24-bit canvas of the same size.
             Dim newImage As New Atalasoft.Imaging.AtalaImage(rs.Bounds.Width, rs.Bounds.Height, Atalasoft.Imaging.PixelFormat.Pixel24bppBgr, Color.White)
             g = newImage.GetGraphics
-            g.DrawImage(SourceImage.ToBitmap, New RectangleF(0, 0, newImage.Width, newImage.Height), New RectangleF(rs.Bounds.Left, rs.Bounds.Top, rs.Bounds.Width, rs.Bounds.Height), GraphicsUnit.Pixel)
+            Dim sourceBitmap As Bitmap = SourceImage.ToBitmap
+            g.DrawImage(sourceBitmap, New RectangleF(0, 0, newImage.Width, newImage.Height), New RectangleF(rs.Bounds.Left, rs.Bounds.Top, rs.Bounds.Width, rs.Bounds.Height), GraphicsUnit.Pixel)
+            sourceBitmap.Dispose()
             g.Dispose()
             Return newImage
         Else
@@ -520,6 +523,8 @@ Public Class frmPrintImage
             If NumBlock.Contains(BETWEEN) Then
                 'grab the beginning of the range, and end
                 delimIndex = NumBlock.IndexOf(BETWEEN)
+                beginningPageNum = Nothing
+                endingPageNum = Nothing
                 If delimIndex > 0 Then
                     beginningPageNum = NumBlock.Substring(0, delimIndex)
                 End If
