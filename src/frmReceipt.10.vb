@@ -355,6 +355,7 @@ Partial Public Class frmReceipt
         src = Nothing
 
         conFileNums.ConnectionString = DBConStr
+        Try
         conFileNums.Open()
         cmd.Connection = conFileNums
 
@@ -445,10 +446,13 @@ Partial Public Class frmReceipt
 
         End If
 
-        cmd.Dispose()
-        conFileNums.Close()
-        conFileNums.Dispose()
-        mcCalc = Nothing
+        Finally
+            If Not src Is Nothing Then src.Close()
+            cmd.Dispose()
+            conFileNums.Close()
+            conFileNums.Dispose()
+            mcCalc = Nothing
+        End Try
 
         Return bAutoFileNumber
 
