@@ -82,8 +82,8 @@ Partial Public Class frmReceipt
             .Columns.Add("PaymentID")
             .Columns.Add("PaymentTypeID")
             .Columns.Add("PaymentType")
-            ' Amount is Single. ShowPayments converts each value to Decimal when it adds them up.
-            .Columns.Add("Amount", GetType(Single))
+            ' Amount is Decimal. ShowPayments adds the values up as Decimal.
+            .Columns.Add("Amount", GetType(Decimal))
             .Columns.Add("Reference")
         End With
 
@@ -150,12 +150,13 @@ Partial Public Class frmReceipt
 
         Dim cnInputs As New OleDb.OleDbConnection
         Dim cmInputs As New OleDb.OleDbCommand
-        Dim drInputs As OleDb.OleDbDataReader
+        Dim drInputs As OleDb.OleDbDataReader = Nothing
         Dim strSQL As String
         Dim strCol As String
 
         cnInputs.ConnectionString = DBConStr
         cnInputs.Open()
+        Try
         cmInputs.Connection = cnInputs
 
         strSQL = "SELECT * FROM FeeInputs ORDER BY SortOrder"
@@ -174,10 +175,12 @@ Partial Public Class frmReceipt
             End If
         End While
 
-        drInputs.Close()
-        cmInputs.Dispose()
-        cnInputs.Close()
-        cnInputs.Dispose()
+        Finally
+            If drInputs IsNot Nothing Then drInputs.Close()
+            cmInputs.Dispose()
+            cnInputs.Close()
+            cnInputs.Dispose()
+        End Try
 
     End Sub
 
