@@ -28,6 +28,7 @@ Partial Public Class frmReceipt
             bOverridePrintLabels = frm.OverrideLabels
             ShowPayments()
         End If
+        frm.Dispose()
     End Sub
     Public Function ReceiptNumberTaken() As Boolean
         Dim con As New System.Data.OleDb.OleDbConnection
@@ -134,7 +135,7 @@ Partial Public Class frmReceipt
                 frm.AddWarning("Charges exceed account balance.  Credit will be used.", False)
                 ValidateReceipt = True
             ElseIf dCharges - dAmount > dPOA + dCredit Then
-                frm.AddWarning("Charges exceed credit limit by " & Format$(dCharges - (dPOA + dCredit), "Currency"), True)
+                frm.AddWarning("Charges exceed credit limit by " & Format$(dCharges - dAmount - (dPOA + dCredit), "Currency"), True)
                 ValidateReceipt = True
             End If
         End If
@@ -164,7 +165,7 @@ Partial Public Class frmReceipt
             End If
         End If
 
-        If GetOption("warn_duprectime") = "yes" Then
+        If GetOption("warn_duprectime") = "yes" AndAlso IsDate(deReceiptDate.Text) AndAlso IsDate(txtReceiptTime.Text) Then
             ' Check to see if any receipt details have duplicates of rec time and date
             cDupDocs = CheckReceiptDetailTimes()
             If cDupDocs.Count > 0 Then
@@ -201,14 +202,12 @@ Partial Public Class frmReceipt
         End If
 
         If ValidateReceipt = True Then
-            If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                Return True
-            Else
-                Return False
-            End If
+            ValidateReceipt = (frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK)
         Else
-            Return True
+            ValidateReceipt = True
         End If
+        frm.Dispose()
+        Return ValidateReceipt
     End Function
     Public Function HasAutoNumbers() As Boolean
         Dim dr As DataRow
