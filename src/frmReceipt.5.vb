@@ -34,6 +34,7 @@ Partial Public Class frmReceipt
 
             ' The user's selection replaces the pending list.
             colDocsToDelete = f.DocsToDelete
+            f.Dispose()
         End If
     End Sub
     Public Sub LookForChanges(ByVal con As OleDbConnection, ByVal trans As OleDbTransaction)
@@ -41,7 +42,7 @@ Partial Public Class frmReceipt
         cmd.Connection = con
         cmd.Transaction = trans
         Dim sSQL As String = "SELECT * FROM Receipts WHERE ReceiptID = " & iReceiptID
-        Dim r As OleDbDataReader
+        Dim r As OleDbDataReader = Nothing
         Dim drg As DataRow
         Dim dry As DataRow
         Dim drp As DataRow
@@ -50,6 +51,7 @@ Partial Public Class frmReceipt
         Dim bFound As Boolean
         Dim dValue As Decimal
 
+        Try
         cmd.CommandText = sSQL
         r = cmd.ExecuteReader
         colChanges = New Collection
@@ -95,8 +97,10 @@ Partial Public Class frmReceipt
             Next
         Loop
         r.Close()
-
-        cmd.Dispose()
+        Finally
+            If r IsNot Nothing AndAlso Not r.IsClosed Then r.Close()
+            cmd.Dispose()
+        End Try
 
         ' Removed payments: rows in the saved payments with no matching PaymentID in the current
         ' table. A negative amount is logged as FieldID 7 and as its absolute value, so -25.00
