@@ -31,6 +31,7 @@ Partial Public Class frmReceipt
         objCommand.Connection = objConnection
 
         Dim trTrans As OleDbTransaction = objConnection.BeginTransaction
+        Try
 
         dtCharges = SortCharges(dtCharges)
 
@@ -135,7 +136,7 @@ Partial Public Class frmReceipt
 
         sSQL = "SELECT TOP 1 ReceiptID FROM Receipts WHERE ReceiptNumber = '" & intReceiptNumber & "' ORDER BY ReceiptID DESC"
         objCommand.CommandText = sSQL
-        iReceiptID = Val(objCommand.ExecuteScalar & "")
+        If Not bEditMode Then iReceiptID = Val(objCommand.ExecuteScalar & "")
 
         If bEditMode Then
             sSQL = "UPDATE Transactions SET Void = <TRUE /> WHERE ReceiptID = " & iReceiptID
@@ -234,7 +235,7 @@ Partial Public Class frmReceipt
                 sRecDate = "'" & sRecDate & "'"
 
                 sDocDate = GetInternalInputValue("docdate", intEntryID)
-                If Not IsDate(sDocDate) Then sDocDate = "NULL"
+                If Not IsDate(sDocDate) Then sDocDate = "NULL" Else sDocDate = "'" & sDocDate & "'"
 
                 If HasAutoFileNumber(intInstrumentID, intEntryID) Then
                     sFileNumber = sAutoFileNumber & ""
@@ -476,9 +477,19 @@ Partial Public Class frmReceipt
                             objCommand.ExecuteNonQuery()
                         End If
 
-                        sSQL = "UPDATE AssessorNumbers SET AssessorNumber = '" & BrateNo.SQLSafe(sAssessorNumber) & "' WHERE DocID = " & lngDocID & " AND FromReceipt = 1"
+                        sSQL = "SELECT COUNT(*) FROM AssessorNumbers WHERE DocID = ? AND FromReceipt = 1"
+                        objCommand.CommandText = sSQL
+                        objCommand.Parameters.AddWithValue("@DocID", lngDocID)
+                        If Val(objCommand.ExecuteScalar & "") > 0 Or sAssessorNumber = "" Then
+                            objCommand.Parameters.Clear()
+                            sSQL = "UPDATE AssessorNumbers SET AssessorNumber = '" & BrateNo.SQLSafe(sAssessorNumber) & "' WHERE DocID = " & lngDocID & " AND FromReceipt = 1"
+                        Else
+                            sSQL = "INSERT INTO AssessorNumbers ([DocID], [AssessorNumber], [FromReceipt]) VALUES (?, ?, 1)"
+                            objCommand.Parameters.AddWithValue("@AssessorNumber", sAssessorNumber)
+                        End If
                         objCommand.CommandText = sSQL
                         objCommand.ExecuteNonQuery()
+                        objCommand.Parameters.Clear()
                     End If
                 End If
 
@@ -509,7 +520,7 @@ Partial Public Class frmReceipt
             objCommand.ExecuteNonQuery()
 
             'get the newly saved receiptitemID
-            sSQL = "SELECT TOP 1 ReceiptItemID FROM ReceiptItems ORDER BY ReceiptItemID DESC"
+            sSQL = "SELECT TOP 1 ReceiptItemID FROM ReceiptItems WHERE ReceiptID = " & iReceiptID & " ORDER BY ReceiptItemID DESC"
             objCommand.CommandText = sSQL
             lngReceiptItemID = objCommand.ExecuteScalar
             dr.Item("ReceiptItemID") = lngReceiptItemID
@@ -740,6 +751,16 @@ Partial Public Class frmReceipt
             Next
         End If
         trTrans.Commit()
+        Catch
+            Try
+                trTrans.Rollback()
+            Finally
+                objConnection.Close()
+                objConnection.Dispose()
+                objCommand.Dispose()
+            End Try
+            Throw
+        End Try
 
         txtReceiptNumber.Text = intReceiptNumber
 
