@@ -22,6 +22,7 @@ Partial Public Class frmReceipt
         InitTables()
 
         dbCon.ConnectionString = DBConStr
+        Try
         dbCon.Open()
 
         Dim dtrReader As OleDbDataReader
@@ -243,6 +244,7 @@ Partial Public Class frmReceipt
         nTotalPayments = 0
         'Put the total payments into a variable so that this number can be used when eRecording is added.
 
+        If strItemIDs = "" Then strItemIDs = "NULL"
         If bVoided Then
             sSQL = "SELECT Transactions.PaymentType, Transactions.PaymentReference, Sum(Transactions.Amount) AS Amount " & _
                                "FROM Transactions " & _
@@ -285,7 +287,8 @@ Partial Public Class frmReceipt
                                "WHERE ReceiptID = " & iReceiptID & " AND Void = <FALSE /> "
         End If
         dbCom.CommandText = SQLCompat(sSQL)
-        nTotalPayments = dbCom.ExecuteScalar & ""
+        Dim oTotal As Object = dbCom.ExecuteScalar
+        If Not IsDBNull(oTotal) AndAlso oTotal IsNot Nothing Then nTotalPayments = oTotal
         'nTotalPayments is the total amount paid for the entire receipt, this is not just On Account.
         nTotalPayments = Math.Abs(nTotalPayments)
 
@@ -337,10 +340,12 @@ Partial Public Class frmReceipt
         ShowPayments()
         LoadInstruments()
 
+        Finally
         dbCom.Dispose()
 
         dbCon.Close()
         dbCon.Dispose()
+        End Try
 
     End Sub
     ''' <summary>
