@@ -548,6 +548,35 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' A legal with only its lot filled in is added, and a range of assessor numbers with a prefix keeps
+        ' the prefix and the number's leading zeros.
+        <Fact>
+        Public Sub LegalOfOnlyALotAndPrefixedAssessorRangeAreAdded()
+            Using db = TestDatabase.Create("Jobs_doc_lot_prefix")
+                Dim office As New Office(db, _root)
+                Dim docID = office.AddDocument(db, "D-4", New Date(2024, 3, 5, 10, 30, 0))
+                Try
+                    Dim f = office.Open(docID)
+                    f.tbbUnlock.PerformClick()
+                    f.tabSections.SelectedTabPage = f.tabLegal
+                    f.btnLegalNew.PerformClick()
+                    f.txtLot.Text = "5"
+                    Using answers As New Dialogs
+                        f.btnLegalAdd.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+                    Assert.Equal(1, f.lvwLegals.Items.Count)
+                    f.tabSections.SelectedTabPage = f.tabAssessors
+                    f.txtAssessorFrom.Text = "R-0098"
+                    f.txtAssessorTo.Text = "R-0101"
+                    f.btnAddAssessor.PerformClick()
+                    Assert.Equal({"R-0098", "R-0099", "R-0100", "R-0101"}, f.lvwAssessors.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(x) x).ToArray)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' J034: a multi-page TIFF of test pages, fed by the scanner stand-in, becomes the document's pages: they show
         ' as thumbnails and in the viewer, and saving files each page as a black-and-white TIFF with its Images row.
         <Fact>
