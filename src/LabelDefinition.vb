@@ -155,10 +155,13 @@ Namespace BrateNo
         ' element.
         namespacer.Add("", "")
 
-        labelSerializer.Serialize(defStream, Me, namespacer)
-        defStream.Flush()
-        defStream.Close()
-        defStream.Dispose()
+        Try
+            labelSerializer.Serialize(defStream, Me, namespacer)
+            defStream.Flush()
+        Finally
+            defStream.Close()
+            defStream.Dispose()
+        End Try
 
         Return True
     End Function
