@@ -191,6 +191,7 @@ Namespace BrateNo.CustomLayouts
             Dim ds As New DataSet
 
             con.ConnectionString = DBConStr
+            Try
             con.Open()
 
             cmd.Connection = con
@@ -384,11 +385,13 @@ Namespace BrateNo.CustomLayouts
             adapter.Fill(paymentsTable)
             ds.Tables.Add(paymentsTable)
 
-            adapter.Dispose()
-            cmd.Dispose()
+            Finally
+                adapter.Dispose()
+                cmd.Dispose()
 
-            con.Close()
-            con.Dispose()
+                con.Close()
+                con.Dispose()
+            End Try
 
             Return ds
 
