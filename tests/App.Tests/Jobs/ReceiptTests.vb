@@ -391,6 +391,29 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J056 with a designed layout (the receipt designer's Print): one layout prints a POA, then a receipt with its items.
+        <Fact>
+        Public Sub DesignedLayoutPrintsAReceiptAfterAPOAWithItsItems()
+            Using db = TestDatabase.Create("Jobs_receipt_print_layout")
+                Dim office As New Office(db)
+                Try
+                    Dim receiptID = SavedReceipt(office, "Acme Title", "Check", "1001")
+                    Dim poa = AcmePOA(db, office)
+                    modMain.SetOptionByWorkstation("receipt_printer", TestPrinter.Name & "||")
+                    Dim printer = TestPrinter.Start()
+                    Dim layout As New CustomLayouts.ReceiptLayout
+                    layout.SubSections.Single(Function(s) s.Name = "Details").Items.Add(New CustomLayouts.CustomLayoutItem With {
+                        .Text = "[desc]", .Location = New System.Drawing.Point(10, 0), .Size = New System.Drawing.Size(280, 20), .Font = New System.Drawing.Font("Arial", 10)})
+                    layout.Print(poa, False)
+                    layout.Print(receiptID, False)
+
+                    Assert.Contains("Warranty Deed", TestPrinter.Text(printer.Printed(2).Last))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' J057: the endorsement printer is the WLStarComm stand-in, which spools each job to a file.
         <Fact>
         Public Sub CheckIsEndorsedOnTheValidationPrinter()

@@ -445,7 +445,13 @@ Namespace Jobs
                     f.Show()
                     Dim panel = AllControls(f).OfType(Of LabelContractsControl).Single()
                     panel.btnAddLabelContract.PerformClick()
+                    panel.btnAddLabelContract.PerformClick()
+                    ClickLink(AllControls(panel).OfType(Of LabelContractControl).First().lnkRemove)
                     Dim entry = AllControls(panel).OfType(Of LabelContractControl).Single()
+                    ' An entry added after a removal gets an id of its own, so removing it leaves the other one.
+                    panel.btnAddLabelContract.PerformClick()
+                    ClickLink(AllControls(panel).OfType(Of LabelContractControl).Last().lnkRemove)
+                    Assert.Same(entry, AllControls(panel).OfType(Of LabelContractControl).Single())
                     entry.cmbContractFileName.SelectedItem = entry.cmbContractFileName.Items.OfType(Of LabelContract).Single()
                     entry.txtDisplayName.Text = "Deed copy"
                     entry.cmbPrinterSelection.Text = "Secondary"
@@ -477,6 +483,11 @@ Namespace Jobs
                 f.tsbAddField.PerformClick()
                 CType(f.propMain.SelectedObject, CustomLayouts.CustomLayoutItem).Text = "[description]"
                 Answering(Sub() f.tsbSave.PerformClick(), Sub(d) ChooseFile(d, file))
+                ' A new layout asks for a file of its own instead of overwriting the one saved before.
+                Dim other As String = Path.Combine(Path.GetDirectoryName(file), "Other.dpr")
+                f.tsbNew.PerformClick()
+                Answering(Sub() f.tsbSave.PerformClick(), Sub(d) ChooseFile(d, other))
+                Assert.True(System.IO.File.Exists(other))
 
                 Dim saved As New CustomLayouts.ReceiptLayout
                 saved.Open(file)
