@@ -270,13 +270,13 @@ Public Class frmIndexReport
             End If
             sCriteria = "By Date: " & dDateStart.ToShortDateString & " - " & dDateEnd.ToShortDateString
             ' Adding one day makes the end date cover that whole day, because RecordDateTime holds
-            ' a time as well as a date. For an end of 3/15 the test becomes RecordDateTime <= 3/16
+            ' a time as well as a date. For an end of 3/15 the test becomes RecordDateTime < 3/16
             ' 00:00, so a record made at 3/15 16:40 is included. sCriteria above still shows the
             ' end date as typed.
             dDateEnd = DateAdd(DateInterval.Day, 1, dDateEnd)
             ' The <DT> tags wrap the date text. The whole statement goes through SQLCompat before
             ' it runs.
-            sFilter = "Documents.RecordDateTime >= <DT>" & dDateStart.ToString & "</DT> AND Documents.RecordDateTime <= <DT>" & dDateEnd.ToString & "</DT> "
+            sFilter = "Documents.RecordDateTime >= <DT>" & dDateStart.ToString & "</DT> AND Documents.RecordDateTime < <DT>" & dDateEnd.ToString & "</DT> "
         Else
             If txtDocStart.Text <> "" Then
                 Dim sDocStart As String
