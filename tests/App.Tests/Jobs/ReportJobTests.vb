@@ -262,6 +262,7 @@ Namespace Jobs
                 AddDocument(db, "R601", #3/4/2024 9:00:00 AM#, deed, "Smith John")
                 AddDocument(db, "R602", #3/5/2024 9:00:00 AM#, deed, "Adams Ann")
                 AddDocument(db, "R603", #4/5/2024 9:00:00 AM#, deed, "Later Larry")
+                AddDocument(db, "R604", #4/1/2024#, deed, "Midnight Mike")
 
                 Dim form As New frmIndexReport
                 form.Show()
@@ -279,6 +280,7 @@ Namespace Jobs
                 ' The document date is shown without a time.
                 Assert.DoesNotContain("12:00:00 AM", text)
                 Assert.DoesNotContain("Later Larry", text)
+                Assert.DoesNotContain("Midnight Mike", text)
                 ' By grantor: Adams before Smith.
                 Assert.True(text.IndexOf("Adams Ann") < text.IndexOf("Smith John"), "The grantors are not in order.")
             End Using
@@ -292,9 +294,11 @@ Namespace Jobs
                 Dim deed = AddInstrument(db, "WD", "Warranty Deed", True)
                 ' Flagged for lien searches, as the instrument type's details set it.
                 db.Execute("UPDATE Instruments SET LienSearch = ? WHERE InstrumentID = ?", True, lien)
-                AddDocument(db, "2024-000701", #3/4/2024 9:00:00 AM#, lien, "Smith John")
+                Dim doc = AddDocument(db, "2024-000701", #3/4/2024 9:00:00 AM#, lien, "Smith John")
+                db.Execute("INSERT INTO Parties (DocID, PartyName, PartyType, SortOrder) VALUES (?, ?, ?, ?)", doc, "Second Sam", 1, 2)
                 AddDocument(db, "2024-000702", #3/4/2024 9:30:00 AM#, deed, "Smith John")
                 AddDocument(db, "2024-000703", #3/4/2024 9:40:00 AM#, lien, "Jones Mary")
+                AddDocument(db, "2024-000704", #4/1/2024#, lien, "Smith John")
 
                 Dim form As New frmLienSearch
                 form.Show()
@@ -302,6 +306,13 @@ Namespace Jobs
                 form.txtPartyName.Text = "Smith"
                 form.btnSearch.PerformClick()
                 Assert.Equal({"Smith John"}, form.lvwParties.CheckedItems.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray)
+                ' A search that finds nothing first; the hidden form is shown and unlocked again, as Activated does.
+                form.dtRecordStart.DateTime = #2/1/2024#
+                form.dtRecordEnd.DateTime = #2/29/2024#
+                form.btnPreview.PerformClick()
+                Assert.Contains("No documents were found", PreviewText("Lien Search Report Preview"))
+                form.Show()
+                form.SetFormLockState(False)
                 form.dtRecordStart.DateTime = #3/1/2024#
                 form.dtRecordEnd.DateTime = #3/31/2024#
                 form.btnPreview.PerformClick()
@@ -310,8 +321,11 @@ Namespace Jobs
 
                 Assert.Contains("2024-000701", text)
                 Assert.Contains("Smith John", text)
+                Assert.Contains("Second Sam", text)
+                Assert.DoesNotContain("No documents were found", text)
                 Assert.DoesNotContain("2024-000702", text)
                 Assert.DoesNotContain("2024-000703", text)
+                Assert.DoesNotContain("2024-000704", text)
             End Using
         End Sub
 
