@@ -107,7 +107,7 @@ Public Class rptTractIndex
                        "SELECT RelatedDocs.DocID, Documents.DocNumber, DocInstruments.Book, DocInstruments.Page, Instruments.Name AS InstrumentName, PrimaryID " & _
                        "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.RelatedDocID = Documents.DocID " & _
                        "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-                       "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+                       "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                        "WHERE RelatedDocs.DocID = " & DocID & " " & _
                        "ORDER BY PrimaryID"
                 cmd.CommandText = SQLCompat(qry)
@@ -126,7 +126,7 @@ Public Class rptTractIndex
                     "FROM RelatedDocs " & _
                     "INNER JOIN Documents ON RelatedDocs.DocID = Documents.DocID " & _
                     "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-                    "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+                    "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                     "WHERE RelatedDocs.RelatedDocID IN (" & DocID & ") " & _
                     "ORDER BY PrimaryID"
                 cmd.CommandText = SQLCompat(qry)
