@@ -934,10 +934,10 @@ Public Class rptIndexByGrantor
                 "FROM RelatedDocs " & _
                 "WHERE RelatedDocs.DocID = " & lDocumentID & " AND RelatedDocs.RelatedDocID <= 0 " & _
                 "UNION SELECT RelatedDocs.DocID, Documents.DocNumber, DocInstruments.Book, DocInstruments.Page, Instruments.Name AS InstrumentName, PrimaryID " & _
-                "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.RelatedDocID = Documents.DocID LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+                "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.RelatedDocID = Documents.DocID LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                 "WHERE RelatedDocs.DocID = " & lDocumentID & " " & _
                 "UNION SELECT RelatedDocs.RelatedDocID AS DocID, Documents.DocNumber, DocInstruments.Book, DocInstruments.Page, Instruments.Name as InstrumentName, PrimaryID " & _
-                "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.DocID = Documents.DocID LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+                "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.DocID = Documents.DocID LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                 "WHERE RelatedDocs.RelatedDocID = " & lDocumentID & " ORDER BY PrimaryID"
             cmdPrimary.CommandText = SQLCompat(sSQL)
 
