@@ -129,7 +129,7 @@ Public Class rptIndexByGrantorLglSize
                 "DocInstruments.Page, Instruments.Name AS InstrumentName, PrimaryID " & _
                 "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.RelatedDocID = " & _
                 "Documents.DocID LEFT JOIN DocInstruments ON Documents.DocID = " & _
-                "DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> INNER " & _
+                "DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> LEFT " & _
                 "JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                 "WHERE RelatedDocs.DocID = " & lDocID & " UNION SELECT " & _
                 "RelatedDocs.RelatedDocID AS DocID, Documents.DocNumber, " & _
@@ -137,7 +137,7 @@ Public Class rptIndexByGrantorLglSize
                 "InstrumentName, PrimaryID FROM RelatedDocs INNER JOIN Documents ON " & _
                 "RelatedDocs.DocID = Documents.DocID LEFT JOIN DocInstruments ON " & _
                 "Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-                "INNER JOIN Instruments ON DocInstruments.InstrumentID = " & _
+                "LEFT JOIN Instruments ON DocInstruments.InstrumentID = " & _
                 "Instruments.InstrumentID WHERE RelatedDocs.RelatedDocID IN (" & _
                 lDocID & ") ORDER BY PrimaryID"
 
