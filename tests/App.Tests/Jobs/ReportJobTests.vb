@@ -455,6 +455,17 @@ Namespace Jobs
                 Assert.Contains("$120,000.00", text)
                 Assert.Contains("$240.00", text)
                 Assert.Contains("3/4/2024 9:00 AM", text)
+
+                ' With no end date the range runs to now.
+                form = New frmMortgageRegistrationReport
+                form.Show()
+                form.radDetail.Checked = True
+                form.radDateRange.Checked = True
+                form.txtDateStart.Text = "3/1/2024"
+                form.txtDateEnd.Text = ""
+                form.btnPreview.PerformClick()
+                form.Close()
+                Assert.Contains("2024-001201", PreviewText("Mortgage Registration Detail Preview"))
             End Using
         End Sub
 

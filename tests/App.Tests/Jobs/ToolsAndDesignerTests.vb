@@ -538,6 +538,11 @@ Namespace Jobs
                                                                      details.txtName.Text = "Owner certificate"
                                                                      details.btnOK.PerformClick()
                                                                  End Sub)
+                Dim subReports = CInt(db.Scalar("SELECT COUNT(*) FROM ReportSubDefinitions"))
+                Assert.True(subReports > 0)
+                ' Saved again, the stored definition and its sub-reports are updated, not added anew.
+                Answering(Sub() designer.btnSave.PerformClick(), Sub(d) CType(d, frmReportDetails).btnOK.PerformClick())
+                Assert.Equal(subReports, CInt(db.Scalar("SELECT COUNT(*) FROM ReportSubDefinitions")))
                 designer.Dispose()
                 Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM ReportDefinitions WHERE Name = ? AND ReportType = ?", "Owner certificate", CInt(ReportDesigner.ReportTypeEnum.Torrens))))
 
