@@ -286,7 +286,7 @@ Public Class frmReceiptPayment
             drNew("PaymentID") = NextPaymentID(_payments)
             drNew("PaymentTypeID") = payType("PaymentTypeID")
             drNew("PaymentType") = payType("Name") & ""
-            drNew("Amount") = CSng(CDec(txtAmount.Text))
+            drNew("Amount") = CDec(txtAmount.Text)
             drNew("Reference") = txtReference.Text
             _payments.Rows.Add(drNew)
 
@@ -348,7 +348,7 @@ Public Class frmReceiptPayment
             ' as a saved receipt's payments are read back.
             If change > 0 Then
                 Dim changeType As DataRow = CType(cboChangeType.SelectedItem, DataRowView).Row
-                .dtPayments.Rows.Add(NextPaymentID(.dtPayments), changeType("PaymentTypeID"), changeType("Name") & "", CSng(-change), "")
+                .dtPayments.Rows.Add(NextPaymentID(.dtPayments), changeType("PaymentTypeID"), changeType("Name") & "", -change, "")
             End If
             .dChange = dChange
             .sChangeType = sChangeType
