@@ -83,9 +83,9 @@ Public Class frmCashDrawerDetails
       cmd.CommandText = modMain.SQLCompat(strSQL)
       cmd.ExecuteNonQuery()
 
-      ' The new row's ID is read back by name, so with duplicate names ExecuteScalar returns the
-      ' first matching row's ID.
-      strSQL = "SELECT CashDrawerID FROM CashDrawers WHERE Name = ?"
+      ' The new row's ID is read back by name, so with duplicate names the highest ID (the row
+      ' just added) is taken.
+      strSQL = "SELECT MAX(CashDrawerID) FROM CashDrawers WHERE Name = ?"
       cmd.CommandText = strSQL
       cmd.Parameters.AddWithValue("@Name", txtName.Text)
       CashDrawerID = CInt(Val(cmd.ExecuteScalar()))
