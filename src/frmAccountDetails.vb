@@ -103,8 +103,8 @@ Public Class frmAccountDetails
             MyCommand.ExecuteNonQuery()
 
             ' The new AccountID is looked up by account number; if several rows share that number,
-            ' the first one returned is kept.
-            strSQL = "SELECT AccountID FROM Accounts WHERE AccountNumber = ?"
+            ' the highest ID (the row just added) is kept.
+            strSQL = "SELECT MAX(AccountID) FROM Accounts WHERE AccountNumber = ?"
             MyCommand.CommandText = strSQL
             MyCommand.Parameters.AddWithValue("?", txtAccountNumber.Text)
             AccountID = Val(MyCommand.ExecuteScalar)
