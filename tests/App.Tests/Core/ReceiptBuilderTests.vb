@@ -118,6 +118,8 @@ Namespace Core
 
             Assert.Empty(failures)
             Dim items = CType(rpt.DataSource, List(Of RevenueAccountItem))
+            ' One row per fee, however many different amounts it was charged in.
+            Assert.Equal(2, items.Count)
             Dim sums = items.GroupBy(Function(x) x.Number & " " & x.Name & " / " & x.FeeName).
                 ToDictionary(Function(g) g.Key, Function(g) g.Sum(Function(x) x.SubTotal))
             Assert.Equal(2, sums.Count)

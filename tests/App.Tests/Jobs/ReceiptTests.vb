@@ -319,6 +319,19 @@ Namespace Jobs
                     Assert.Equal(-14D, CDec(db.Scalar("SELECT SUM(Amount) FROM Transactions WHERE ReceiptID = ?", receipt.iReceiptID)))
                     Assert.Equal("1000", modMain.GetOption("next_receipt_number"))
                     Assert.Empty(office.Receipts())
+
+                    ' Opened and suspended again, it keeps its own items and leaves a later suspended receipt alone.
+                    Dim later = office.NewReceipt()
+                    AddDeed(later, 3)
+                    later.SuspendReceipt()
+                    Application.DoEvents()
+                    modMain.OpenReceipt(receipt.iReceiptID)
+                    Dim reopened = office.Receipts().Single
+                    reopened.tbbUnlock.PerformClick()
+                    reopened.SuspendReceipt()
+                    Application.DoEvents()
+                    Assert.Equal(-14D, CDec(db.Scalar("SELECT SUM(Amount) FROM Transactions WHERE ReceiptID = ? AND Void = ?", receipt.iReceiptID, False)))
+                    Assert.Equal(-16D, CDec(db.Scalar("SELECT SUM(Amount) FROM Transactions WHERE ReceiptID = ? AND Void = ?", later.iReceiptID, False)))
                 Finally
                     office.Close()
                 End Try

@@ -29,6 +29,13 @@ Namespace Libraries
 
                 item.SetInput("[consideration]", 2500)
                 Assert.Equal(77D, item.Amount)
+
+                ' An inactive fee is not charged, and a consideration just over 1000 is not rounded to 1000.
+                db.Execute("INSERT INTO FeeItems (FeeStructureID, AccountID, Name, Formula, Active) VALUES (?, ?, ?, ?, ?)",
+                           structureID, 0, "Old surcharge", "5", False)
+                item = receipt.NewItem(instrumentID, 7)
+                item.SetInput("[consideration]", 1000.5)
+                Assert.Equal(77D, item.Amount)
             End Using
         End Sub
 
