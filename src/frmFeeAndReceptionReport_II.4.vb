@@ -231,7 +231,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             strBase &= " AND Documents.DepartmentID = " & nvpDepartment.Value
             sCriteria &= "; Dept: " & nvpDepartment.Name
         Else
-            strBase &= " AND Documents.DepartmentID IN (" & sDeptUser & ")"
+            strBase &= " AND Documents.DepartmentID IN (" & If(sDeptUser = "", "NULL", sDeptUser) & ")"
         End If
 
         If chkFilterRestrictedInstruments.Checked Then
@@ -364,7 +364,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             strBase &= " AND (ReceiptItems.DepartmentID = " & nvpDepartment.Value & " OR Receipts.type IN ('POA', 'ROA'))"
             sCriteria &= "; Dept: " & nvpDepartment.Name
         Else
-            strBase &= " AND (ReceiptItems.DepartmentID IN (" & sDeptUser & ") OR Receipts.Type IN ('POA','ROA'))"
+            strBase &= " AND (ReceiptItems.DepartmentID IN (" & If(sDeptUser = "", "NULL", sDeptUser) & ") OR Receipts.Type IN ('POA','ROA'))"
         End If
 
         ' The LEFT JOIN keeps receipts with no items. DISTINCT covers ReceiptID together with
@@ -483,7 +483,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             strBase &= " AND (ReceiptItems.DepartmentID = " & nvpDepartment.Value & " OR Receipts.type IN ('POA', 'ROA'))"
             sCriteria &= "; Dept: " & nvpDepartment.Name
         Else
-            strBase &= " AND (ReceiptItems.DepartmentID IN (" & sDeptUser & ") OR Receipts.Type IN ('POA','ROA'))"
+            strBase &= " AND (ReceiptItems.DepartmentID IN (" & If(sDeptUser = "", "NULL", sDeptUser) & ") OR Receipts.Type IN ('POA','ROA'))"
         End If
 
         str2 = "SELECT DISTINCT Receipts.ReceiptID FROM Receipts LEFT JOIN ReceiptItems ON Receipts.ReceiptID = ReceiptItems.ReceiptID WHERE " & strBase & " AND Receipts.Type <> 'Suspended'"
