@@ -94,7 +94,7 @@ Partial Public Class frmFeeAndReceptionReport_II
       Items = Items & " AND (ReceiptItems.DepartmentID = " & selectedDept.Value & " OR Receipts.type IN ('POA', 'ROA'))"
       sCriteria = sCriteria & "; Dept: " & selectedDept.Name
     Else
-      Items = Items & " AND (ReceiptItems.DepartmentID IN (" & sdeptuser & ") OR Receipts.Type IN ('POA','ROA'))"
+      Items = Items & " AND (ReceiptItems.DepartmentID IN (" & If(sdeptuser = "", "NULL", sdeptuser) & ") OR Receipts.Type IN ('POA','ROA'))"
     End If
 
     sSQLList = "SELECT DISTINCT Receipts.ReceiptID, ReceiptItems.DepartmentID " _
