@@ -389,16 +389,15 @@ Partial Public Class frmFeeAndReceptionReport_II
             dt = New DataTable
             ' The first branch returns references typed in by hand, with RelatedDocID of 0 or less
             ' and no instrument name. The second branch returns references linked to a stored
-            ' document and takes that document's number, book and page. The INNER JOIN on
-            ' Instruments drops linked documents that have no primary instrument. UNION also
-            ' removes duplicate rows.
+            ' document and takes that document's number, book and page. UNION also removes
+            ' duplicate rows.
             SqlStr = "SELECT RelatedDocs.DocID, RelatedDocs.RelatedDocNumber AS DocNumber, RelatedDocs.RelatedBook AS Book, RelatedDocs.RelatedPage AS Page, '' AS InstrumentName, PrimaryID " & _
             "FROM RelatedDocs WHERE RelatedDocs.DocID IN (" & DocIDs & ") AND RelatedDocID <=0 " & _
             "UNION " & _
             "SELECT RelatedDocs.DocID, Documents.DocNumber, DocInstruments.Book, DocInstruments.Page, Instruments.Name as InstrumentName, PrimaryID " & _
             "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.RelatedDocID = Documents.DocID " & _
             "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-            "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+            "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
             "WHERE RelatedDocs.DocID IN (" & DocIDs & ") ORDER BY PrimaryID"
             cm.CommandText = SQLCompat(SqlStr)
             da.Fill(dt)
@@ -415,7 +414,7 @@ Partial Public Class frmFeeAndReceptionReport_II
             ' This is the reverse direction: documents that point at the chosen ones. RelatedDocID
             ' is aliased as DocID so the relation keys on the chosen document.
             SqlStr = "SELECT RelatedDocs.RelatedDocID AS DocID, Documents.DocNumber, DocInstruments.Book, DocInstruments.Page, Instruments.Name as InstrumentName, PrimaryID " & _
-            "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.DocID = Documents.DocID LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+            "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.DocID = Documents.DocID LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
             "WHERE RelatedDocs.RelatedDocID IN (" & DocIDs & ") ORDER BY PrimaryID"
             cm.CommandText = SQLCompat(SqlStr)
             da.Fill(dt)
