@@ -205,7 +205,7 @@ Partial Public Class frmFeeAndReceptionReport
             ' valField resets to " " so the next field starts after a space.
             Do While dr.Read()
                 If dr.Item("FieldValue") & "" <> "" Then
-                    valField = valField & "\b " & dr.Item("FieldName") & ":\b0 " & " " & dr.Item("FieldValue")
+                    valField = valField & "\b " & RtfText(dr.Item("FieldName") & "") & ":\b0 " & " " & RtfText(dr.Item("FieldValue") & "")
                     strRtf = strRtf & valField
                     ' The RTF control words are stripped so that only visible characters are
                     ' measured against the line limit.
@@ -442,6 +442,10 @@ Partial Public Class frmFeeAndReceptionReport
         conn.Dispose()
 
         GetDocReportData = ds
+    End Function
+
+    Private Function RtfText(ByVal s As String) As String
+        Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
     End Function
 
 #End Region
