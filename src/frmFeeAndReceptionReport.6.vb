@@ -24,10 +24,12 @@ Partial Public Class frmFeeAndReceptionReport
             ' Each input row is compared against every kept row, so the work grows with the square
             ' of the row count.
             For Each R2 As DataRow In retTable.Rows
-                ' A row kept with a null AccountNumber or Name is never matched again, so later
-                ' rows with those values are added as separate rows.
+                ' A row kept or read with a null AccountNumber or Name is never matched, so rows
+                ' with those values are added as separate rows.
                 If R2("AccountNumber") IsNot DBNull.Value And _
-                   R2("Name") IsNot DBNull.Value Then
+                   R2("Name") IsNot DBNull.Value And _
+                   row("AccountNumber") IsNot DBNull.Value And _
+                   row("Name") IsNot DBNull.Value Then
                     If R2("AccountNumber") = row("AccountNumber") And _
                        R2("Name") = row("Name") Then
 
