@@ -71,6 +71,7 @@ Partial Public Class frmFeeAndReceptionReport_II
          PrimaryFilters & " " & "ORDER BY RIGHT('00000000' + ReceiptNumber,8)"
 
         cn.ConnectionString = modMain.DBConStr
+        Try
         cn.Open()
         cm.Connection = cn
         cm.CommandText = modMain.SQLCompat(cmdText)
@@ -392,7 +393,7 @@ Partial Public Class frmFeeAndReceptionReport_II
         ' just without the relation to Receipts.
         Try
             'these relationships causes problem s because they are no longer unique by just receiptid
-            dst.Relations.Add("PaymentDetails", dst.Tables("Receipts").Columns("ReceiptID"), dst.Tables("PaymentInfo").Columns("ReceiptID"))
+            dst.Relations.Add("PaymentDetails", dst.Tables("Receipts").Columns("ReceiptID"), dst.Tables("PaymentInfo").Columns("ReceiptID"), False)
         Catch ex As Exception
 
         End Try
@@ -407,8 +408,9 @@ Partial Public Class frmFeeAndReceptionReport_II
         da.Fill(dtRecordings)
         dtRecordings.TableName = "POAPayments"
         dst.Tables.Add(dtRecordings)
-        ' POAPayments rows must all belong to receipts in POAs, or Relations.Add throws.
-        dst.Relations.Add("POAPayments", dst.Tables("POAs").Columns("ReceiptID"), dst.Tables("POAPayments").Columns("ReceiptID"))
+        ' The relation is added without constraints, so POAPayments rows of receipts missing from
+        ' POAs are simply left without a parent.
+        dst.Relations.Add("POAPayments", dst.Tables("POAs").Columns("ReceiptID"), dst.Tables("POAPayments").Columns("ReceiptID"), False)
 
 
         'TOTALS TABLE
@@ -575,11 +577,13 @@ Partial Public Class frmFeeAndReceptionReport_II
         dtRecordings.TableName = "Instruments"
         dst.Tables.Add(dtRecordings)
 
+        Return dst
+        Finally
         da.Dispose()
         cm.Dispose()
         cn.Close()
         cn.Dispose()
-        Return dst
+        End Try
     End Function
 
 #End Region
