@@ -64,6 +64,7 @@ Partial Public Class frmFeeAndReceptionReport
         conn.ConnectionString = DBConStr
         ' One open connection serves the command and every adapter fill below. Fill leaves an
         ' already open connection open, so it stays open until the end.
+        Try
         conn.Open()
         ' Set the command to use the connection
         cmd.Connection = conn
@@ -436,10 +437,12 @@ Partial Public Class frmFeeAndReceptionReport
         dt.TableName = "Instruments"
         ds.Tables.Add(dt)
 
+        Finally
         da.Dispose()
         cmd.Dispose()
         conn.Close()
         conn.Dispose()
+        End Try
 
         GetDocReportData = ds
     End Function
