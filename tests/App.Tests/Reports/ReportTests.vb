@@ -125,6 +125,28 @@ Namespace Reports
         End Sub
 
         <Fact>
+        Public Sub FeeAndReceptionReportKeepsTheChosenOptionsWhenItsWindowIsActivatedAgain()
+            Using db = TestDatabase.Create("Reports_fee_activated")
+                Assert.True(db.LogIn())
+                modMain.SetOptionByUser("fnr_state_doc", modMain.CurrentUser.UserID, "radSummary=True|radShade=True|radLine=False")
+                Dim onActivated = GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+
+                Dim form As New frmFeeAndReceptionReport_II
+                form.Show()
+                ' Xvfb has no window manager to activate the window, so Activated is raised here: on showing,
+                ' and again when the user comes back to the window after choosing line separators.
+                onActivated.Invoke(form, New Object() {EventArgs.Empty})
+                Assert.True(form.radShade.Checked)
+                form.radLine.Checked = True
+                onActivated.Invoke(form, New Object() {EventArgs.Empty})
+                Dim lines = form.radLine.Checked
+                form.Close()
+
+                Assert.True(lines)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub CustomerStatementsShowWhatIsOwedAndThePaymentsOnAccount()
             Using db = TestDatabase.Create("Reports_customer_statement")
                 Assert.True(db.LogIn())
