@@ -722,7 +722,7 @@ Public Class frmLienSearch
                 "SELECT RelatedDocs.DocID, Documents.DocNumber, DocInstruments.Book, DocInstruments.Page, Instruments.Name as InstrumentName, PrimaryID " & _
                 "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.RelatedDocID = Documents.DocID " & _
                 "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-                "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+                "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                 "WHERE RelatedDocs.DocID IN (" & sDocNumbers & ") " & _
                 "ORDER BY PrimaryID"
 
@@ -745,7 +745,7 @@ Public Class frmLienSearch
                 "PrimaryID " & _
                 "FROM RelatedDocs INNER JOIN Documents ON RelatedDocs.DocID = Documents.DocID " & _
                 "LEFT JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND DocInstruments.IsPrimary = <TRUE /> " & _
-                "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
+                "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                 "WHERE RelatedDocs.RelatedDocID IN (" & sDocNumbers & ") " & _
                 "ORDER BY PrimaryID"
             cmd.CommandText = SQLCompat(tmp)
