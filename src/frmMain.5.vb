@@ -53,8 +53,9 @@ Partial Public Class frmMain
         ' Forms are gathered first and closed afterwards, because closing one removes its page
         ' from Pages while that collection is being enumerated.
         Dim lstControlsToRemove As New List(Of Form)
-        ' A tab must be selected here. With none, SelectedPage is Nothing and this line throws.
-        Dim currentControlMsg As Form = TabbedMdiManager.SelectedPage.MdiChild
+        ' The right-clicked tab is kept, or the selected one when no tab was right-clicked. With
+        ' neither, SelectedPage is Nothing and this line throws.
+        Dim currentControlMsg As Form = DirectCast(If(cmMDITabs.Tag, TabbedMdiManager.SelectedPage), DevExpress.XtraTabbedMdi.XtraMdiTabPage).MdiChild
         Dim page As DevExpress.XtraTabbedMdi.XtraMdiTabPage
         For Each page In TabbedMdiManager.Pages
             ' The start page and the current tab always stay open. Every other tab is closed.
