@@ -492,6 +492,40 @@ Namespace Jobs
             End Using
         End Sub
 
+        <Fact>
+        Public Sub SubdivisionDeletedBeforeAMergeIsKeptOnOK()
+            Using db = TestDatabase.Create("Jobs_subdivision_merge_delete")
+                db.LogIn()
+                db.Execute("INSERT INTO Cities (CityName) VALUES (?)", "Springfield")
+                Dim cityID = db.Scalar("SELECT CityID FROM Cities")
+                For Each name In {"Oak Hills", "Oak Hill", "Elm Park"}
+                    db.Execute("INSERT INTO Subdivisions (CityID, SubdivisionName) VALUES (?, ?)", cityID, name)
+                Next
+
+                Using fCSM As New frmCitySub
+                    fCSM.Show()
+                    fCSM.tvCitySubs.SelectedNode = fCSM.tvCitySubs.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Elm Park")
+                    fCSM.btnDelete.PerformClick()
+                    fCSM.tvCitySubs.SelectedNode = fCSM.tvCitySubs.Nodes(0)
+                    Drive(Sub() fCSM.btnMerge.PerformClick(),
+                          Sub(f)
+                              Dim merge = CType(f, frmMergeSubdivisions)
+                              For Each item As ListViewItem In merge.lvwSubdivisions.Items
+                                  item.Selected = item.Text.StartsWith("Oak")
+                              Next
+                              merge.btnNext.PerformClick()
+                              merge.cboMergeInto.SelectedIndex = merge.cboMergeInto.FindStringExact("Oak Hills")
+                              merge.btnNext.PerformClick()
+                              merge.btnNext.PerformClick()
+                          End Sub)
+                    Assert.Contains("Elm Park", fCSM.tvCitySubs.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                    fCSM.btnOK.PerformClick()
+                End Using
+
+                Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Subdivisions WHERE SubdivisionName = ?", "Elm Park")))
+            End Using
+        End Sub
+
         ' Types a new label into the node being edited in place and ends the edit, as Enter does.
         Private Shared Sub Rename(tree As TreeView, label As String)
             Dim node = tree.SelectedNode
@@ -621,6 +655,24 @@ Namespace Jobs
                 Dim groupID = db.Scalar("SELECT ID FROM FileNumberGroups WHERE Name = ? AND FieldLabel = ? AND AutoFileEnabled = 1 AND NextAvailFileNumber = 1001", "Probate", "Case #")
                 Assert.NotNull(groupID)
                 Assert.Equal(CInt(groupID), CInt(db.Scalar("SELECT FileNumberGroupID FROM Instruments WHERE InstrumentID = ?", deed)))
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub FileNumberGroupLabelIsSavedAsTyped()
+            Using db = TestDatabase.Create("Jobs_file_number_label")
+                db.LogIn()
+                AddInstrument(db, "D", "Deed")
+                Using group As New frmFileNumberGroupOptions
+                    group.Show()
+                    group.txtGroupName.Text = "Probate"
+                    group.txtFieldLabel.Text = "Owner's case #"
+                    group.txtNextAvailNumber.Text = "1"
+                    group.lvwInstTypes.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Deed").Checked = True
+                    Assert.True(group.SaveData())
+                End Using
+
+                Assert.Equal("Owner's case #", CStr(db.Scalar("SELECT FieldLabel FROM FileNumberGroups WHERE Name = ?", "Probate")))
             End Using
         End Sub
 #End Region

@@ -204,6 +204,36 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J012: with the start page selected, the tab menu's Close closes the right-clicked tab, not the start page.
+        <Fact>
+        Public Sub TabMenuClosesTheRightClickedTab()
+            Using db = TestDatabase.Create("Jobs_windows_right_click")
+                Assert.True(db.LogIn())
+
+                Dim f = OpenMainWindow()
+                Try
+                    Dim first As New Form With {.Text = "First", .MdiParent = f}
+                    first.Show()
+                    f.fStart.Activate()
+                    Application.DoEvents()
+                    Assert.Same(f.fStart, f.TabbedMdiManager.SelectedPage.MdiChild)
+
+                    Dim strip = f.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of TabControl)()).Single()
+                    Dim tab = strip.GetTabRect(strip.TabPages.Cast(Of TabPage).ToList.FindIndex(Function(t) t.Text = "First"))
+                    GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).
+                        Invoke(strip, New Object() {New MouseEventArgs(MouseButtons.Right, 1, tab.X + 2, tab.Y + 2, 0)})
+                    f.tsbMDIClose.PerformClick()
+                    f.cmMDITabs.Close()
+                    Application.DoEvents()
+
+                    Assert.True(first.IsDisposed)
+                    Assert.False(f.fStart.IsDisposed)
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
         ' J014 and J025: the welcome pane's "Find documents" link opens the search pane, whose scroller shows,
         ' for each department that asks for it, the day through which every document is validated. (The news
         ' of the welcome pane needs a browser engine, which Mono's WebBrowser lacks here.)
