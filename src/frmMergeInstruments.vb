@@ -146,6 +146,8 @@ Public Class frmMergeInstruments
                     & " via merge utility.", EventLogItemType.Document, CInt(Reader.Item("DocID")))
         Loop
         Reader.Close()
+        ' The moves and deletes commit together; an error midway rolls them back when Conn closes.
+        Cmd.Transaction = Conn.BeginTransaction()
 
         'Update Instrument IDs
         SQL = "UPDATE DocInstruments SET InstrumentID = " & ToID _
@@ -163,6 +165,7 @@ Public Class frmMergeInstruments
         SQL = "DELETE FROM DeptInstruments WHERE InstrumentID = " & FromID
         Cmd.CommandText = SQL
         Cmd.ExecuteNonQuery()
+        Cmd.Transaction.Commit()
 
         Finally
         If Reader IsNot Nothing Then Reader.Close()
@@ -203,7 +206,7 @@ Public Class frmMergeInstruments
             Exit Sub
         End If
         ' Re-enabled only if a merge throws, because the form closes after the loop. Each source is merged on its
-        ' own connection with no transaction, so an error midway leaves earlier sources already
+        ' own connection and transaction, so an error midway leaves earlier sources already
         ' merged.
         Me.Enabled = False
 
