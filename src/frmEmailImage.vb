@@ -236,10 +236,7 @@ Public Class frmEmailImage
         If str = "yes" Then
             _SMTP.EnableSsl = True
         End If
-        Dim _ToAddresses As New List(Of String)
-        For Each s As String In MessageDetails.To.Split(";"c)
-            If s.Length > 0 AndAlso IsValidEmail(s.Trim) Then _ToAddresses.Add(s.Trim)
-        Next
+        Dim _ToAddresses As List(Of String) = GetValidToAddresses(MessageDetails.To)
         Dim MyName As String = GetOptionByUser("email_name", CurrentUser.UserID)
         Dim MyAddress As String = GetOptionByUser("email_address", CurrentUser.UserID)
         If _images.Count > 0 Then
@@ -401,8 +398,8 @@ Public Class frmEmailImage
         Return validator.IsMatch(Address)
 	End Function
 
-    Public Function GetValidToAddresses() As List(Of String)
-        Dim ToAddresses As String() = txtTo.Text.Split(";")
+    Public Function GetValidToAddresses(ByVal addresses As String) As List(Of String)
+        Dim ToAddresses As String() = addresses.Split(";")
         Dim result As New List(Of String)
 
         For Each s As String In ToAddresses
