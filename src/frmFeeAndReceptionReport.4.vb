@@ -447,10 +447,6 @@ Partial Public Class frmFeeAndReceptionReport
         GetDocReportData = ds
     End Function
 
-    Private Function RtfText(ByVal s As String) As String
-        Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
-    End Function
-
 #End Region
 
 End Class

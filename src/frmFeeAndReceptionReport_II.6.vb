@@ -485,9 +485,5 @@ Partial Public Class frmFeeAndReceptionReport_II
         Return ds
     End Function
 
-    Private Function RtfText(ByVal s As String) As String
-        Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
-    End Function
-
 End Class
 End Namespace

@@ -685,6 +685,11 @@ Partial Module modMain
         Return t
     End Function
 
+    ''' <summary>Escapes the characters that RTF reserves, so text shows as typed inside an RTF string.</summary>
+    Public Function RtfText(ByVal s As String) As String
+        Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
+    End Function
+
     Public Function SQLCompat(sql As String) As String
         Dim t As String
         t = sql
