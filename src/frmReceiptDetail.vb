@@ -152,8 +152,8 @@ Public Class frmReceiptDetail
             sFormula = dr.Item("code") & ""
 
             ' An input is kept when its code appears anywhere in the joined formula text, even as
-            ' part of a longer code. An empty code always matches, because IndexOf("") returns 0.
-            If sFormulaList.IndexOf(sFormula) >= 0 Then
+            ' part of a longer code. An empty code is skipped.
+            If sFormula <> "" AndAlso sFormulaList.IndexOf(sFormula) >= 0 Then
                 drInputs = dtInputs.NewRow
                 drInputs.Item("FeeInputID") = dr.Item("FeeInputID")
                 drInputs.Item("Name") = dr.Item("Name")
@@ -228,7 +228,7 @@ Public Class frmReceiptDetail
             If AutoDocEnabled(DeptID) Then
                 txtDocNumber.Mask = ""
                 If ChargeType = "Document" Then
-                    chkAutoDocNumber.Checked = True
+                    chkAutoDocNumber.Checked = (DocNumber = "")
                     chkAutoDocNumber.Enabled = True
                 Else
                     chkAutoDocNumber.Checked = False
@@ -237,7 +237,7 @@ Public Class frmReceiptDetail
             Else
                 ' This department has no auto-numbering, so the number must be typed to fit the
                 ' mask. btnOK_Click checks MaskCompleted.
-                txtDocNumber.Mask = sDocNumMask
+                txtDocNumber.Mask = If(ChargeType = "Document", sDocNumMask, "")
                 chkAutoDocNumber.Checked = False
                 chkAutoDocNumber.Enabled = False
 
@@ -293,7 +293,7 @@ Public Class frmReceiptDetail
             For Each drFees In dtFees.Rows
                 sFormula = drFees.Item("Formula") & ""
 
-                For Each drInputs In dtInputs.Rows
+                For Each drInputs In dtInputs.Rows.Cast(Of DataRow)().OrderByDescending(Function(r) (r.Item("Code") & "").Length)
                     sCode = drInputs.Item("Code") & ""
 
                     ' An empty or DBNull value counts as 0, as does text that won't parse.
@@ -313,8 +313,8 @@ Public Class frmReceiptDetail
                         End If
                     End If
 
-                    ' Codes are replaced as plain text, one input row at a time in grid order. A
-                    ' code that also appears inside a longer code rewrites that part too. Example:
+                    ' Codes are replaced as plain text, one input row at a time, longest code
+                    ' first, so a shorter code does not rewrite part of a longer one. Example:
                     ' with QTY = 4, the formula "QTY*2.5" becomes "4*2.5" before it is evaluated.
                     sFormula = sFormula.Replace(sCode, dValue)
 
