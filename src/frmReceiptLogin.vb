@@ -10,7 +10,7 @@ Public Class frmReceiptLogin
     Public Sub LoadCashDrawers()
         Dim OleConnection As New OleDb.OleDbConnection
         Dim OleCmd As New OleDb.OleDbCommand
-        Dim OleData As OleDb.OleDbDataReader
+        Dim OleData As OleDb.OleDbDataReader = Nothing
         Dim SQL As String
         Dim WSName As String
         Dim DefaultDrawer As Integer
@@ -23,6 +23,7 @@ Public Class frmReceiptLogin
 
         SQL = "SELECT CashDrawerID FROM Users WHERE UserID = ?"
         OleConnection.ConnectionString = DBConStr
+        Try
         OleConnection.Open()
         OleCmd.Connection = OleConnection
         OleCmd.CommandText = SQL
@@ -51,17 +52,19 @@ Public Class frmReceiptLogin
                 cboCashDrawer.Text = itm.DisplayText
             End If
         Loop
-        OleData.Close()
+        Finally
+        If OleData IsNot Nothing Then OleData.Close()
         OleCmd.Dispose()
         OleConnection.Close()
         OleConnection.Dispose()
+        End Try
 
     End Sub
 
     Public Function CheckLogin() As Boolean
         Dim OleConnection As New OleDb.OleDbConnection
         Dim OleCmd As New OleDb.OleDbCommand
-        Dim OleData As OleDb.OleDbDataReader
+        Dim OleData As OleDb.OleDbDataReader = Nothing
         Dim SQL As String
         Dim pw As String
         Dim pwdb As String
@@ -74,6 +77,7 @@ Public Class frmReceiptLogin
         ' Get stored password from database
 
         OleConnection.ConnectionString = DBConStr
+        Try
         OleConnection.Open()
         SQL = "SELECT * FROM Users WHERE UserID = ?"
         OleCmd.Connection = OleConnection
@@ -86,10 +90,12 @@ Public Class frmReceiptLogin
         Else
             CheckLogin = False
         End If
-        OleData.Close()
+        Finally
+        If OleData IsNot Nothing Then OleData.Close()
         OleCmd.Dispose()
         OleConnection.Close()
         OleConnection.Dispose()
+        End Try
     End Function
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
