@@ -651,7 +651,7 @@ Public Class frmReceiptReports
             dept = String.Empty
             Dim deptValue
             ' Joins the user's department IDs with commas. For example, IDs 3, 7 and 12 give "3,
-            ' 7, 12". If the user has no departments, the list is empty.
+            ' 7, 12". If the user has no departments, only the POA and ROA test is returned.
             For Each deptValue In _deptUsers
                 If dept = "" Then
                     dept = deptValue
@@ -659,6 +659,9 @@ Public Class frmReceiptReports
                     dept = dept & ", " & deptValue
                 End If
             Next
+            If dept = "" Then
+                Return "(Receipts.Type IN ('POA','ROA'))"
+            End If
             Return "(ReceiptItems.DepartmentID IN (" & dept & ") OR Receipts.Type IN ('POA','ROA'))"
 
         End If
