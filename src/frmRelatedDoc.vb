@@ -145,7 +145,7 @@ Public Class frmRelatedDoc
                 Me.diInfo = diInfo
 
                 ' Book and page stay locked while they come from the document number.
-                ' UnlockBookPage clears and re-enables them once the number is emptied.
+                ' UnlockBookPage clears and re-enables them once the number is changed.
                 Me.txtBook.Enabled = False
                 Me.txtPage.Enabled = False
             End If
@@ -188,13 +188,12 @@ Public Class frmRelatedDoc
         UnlockBookPage()
     End Sub
     Public Sub UnlockBookPage()
-        If Me.txtDocNumber.Text = "" Then
-            If Me.txtBook.Enabled = False Then
-                Me.txtBook.Text = ""
-                Me.txtPage.Text = ""
-                Me.txtBook.Enabled = True
-                Me.txtPage.Enabled = True
-            End If
+        If Me.txtBook.Enabled = False Then
+            Me.txtBook.Text = ""
+            Me.txtPage.Text = ""
+            Me.txtBook.Enabled = True
+            Me.txtPage.Enabled = True
+            Me.diInfo = New DocInfo
         End If
     End Sub
     Public Sub UnlockDocNumber()
@@ -237,6 +236,7 @@ Public Class frmRelatedDoc
                 IsValid = True
             End If
         End If
+        frmW.Dispose()
     End Function
 End Class
 End Namespace
