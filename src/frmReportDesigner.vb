@@ -32,7 +32,12 @@ Public Class frmReportDesigner
     Private Sub frmReportDesigner_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' This removes every strip joined in LoadToolbars, including MainMenu and MainTools.
+        Dim strips(ToolStripContainer.TopToolStripPanel.Controls.Count - 1) As Control
+        ToolStripContainer.TopToolStripPanel.Controls.CopyTo(strips, 0)
         ToolStripContainer.TopToolStripPanel.Controls.Clear()
+        For Each strip As Control In strips
+            strip.Dispose()
+        Next
 
     End Sub
 
@@ -222,8 +227,11 @@ Public Class frmReportDesigner
         ' SectionAt is given the screen position, while PointToSection below gets the point
         ' already converted to designer client coordinates.
         Dim Section As DataDynamics.ActiveReports.Section = MyDesigner.SectionAt(Control.MousePosition)
+        If Section Is Nothing Then
+            Return
+        End If
         Dim sectionPoint As Point = MyDesigner.PointToSection(Section, pt)
-        Dim gfx As Graphics = MyDesigner.CreateGraphics
+        Using gfx As Graphics = MyDesigner.CreateGraphics
 
         ' The image keys match the names given to the ToolImagesSmall images and tell fields from
         ' sections.
@@ -245,7 +253,7 @@ Public Class frmReportDesigner
             Section.Controls.Add(ctl)
         End If
 
-        gfx.Dispose()
+        End Using
 
     End Sub
 
@@ -332,9 +340,6 @@ Public Class frmReportDesigner
                     End If
                 Next
 
-                ' Load the fields
-                LoadFields(SenderSection)
-
                 ' If the section is not there, go ahead and add it
                 If Not SectionFound Then
 
@@ -345,6 +350,9 @@ Public Class frmReportDesigner
                     ' Load Report
                     MyDesigner.Report = SubReportDefinition.Report
                 End If
+
+                ' Load the fields
+                LoadFields(SenderSection)
 
         End Select
 
@@ -412,8 +420,8 @@ Public Class frmReportDesigner
 
     Private Sub miSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miSelectAll.Click
 
-        ' This selects controls of the main report only, whichever tab is active.
-        For Each s As Section In _Definition.Report.Sections
+        ' This selects controls of the report shown in the designer.
+        For Each s As Section In MyDesigner.Report.Sections
             For Each c As Object In s.Controls
                 MyDesigner.Selection.Select(c, True)
             Next
@@ -471,7 +479,7 @@ Public Class frmReportDesigner
     Public Sub OpenDefinition()
 
         ' Get a list of available reports
-        Dim frm As New frmReportList
+        Using frm As New frmReportList
         frm.LoadList(_Definition.ReportType)
 
         ' Show dialog
@@ -487,6 +495,7 @@ Public Class frmReportDesigner
             MyDesigner.Report = _Definition.Report
 
         End If
+        End Using
 
     End Sub
 
@@ -498,7 +507,7 @@ Public Class frmReportDesigner
             ' reports it. Cancelling the details dialog leaves without saving.
             If _Definition.Name.Trim = "" Or _Definition.IsNew Then
                 ' Display Details
-                Dim frm As New frmReportDetails
+                Using frm As New frmReportDetails
                 frm.txtName.Text = _Definition.Name
                 frm.txtDescription.Text = _Definition.Description
                 If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -507,6 +516,7 @@ Public Class frmReportDesigner
                 Else
                     Exit Sub
                 End If
+                End Using
             End If
 
             _Definition.Save()
@@ -520,13 +530,14 @@ Public Class frmReportDesigner
     Public Sub ReportProperties()
 
         ' Display Details
-        Dim frm As New frmReportDetails
+        Using frm As New frmReportDetails
         frm.txtName.Text = _Definition.Name
         frm.txtDescription.Text = _Definition.Description
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             _Definition.Name = frm.txtName.Text
             _Definition.Description = frm.txtDescription.Text
         End If
+        End Using
 
     End Sub
 
