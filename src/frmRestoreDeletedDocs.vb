@@ -37,6 +37,7 @@ Public Class frmRestoreDeletedDocs
                 ' The folder's own name: under Mono the listed path has a "/" after the folder asked for.
                 folderPath = Path.GetFileName(folderTemp)
                 folderArray = folderPath.Split(New Char() {" "c})
+                instDate = Nothing
                 ' Folder names are space-separated; the second token holds six time digits, e.g.
                 ' "143005".
                 If folderArray.Count >= 4 AndAlso folderArray(1).Length = 6 Then
@@ -56,7 +57,7 @@ Public Class frmRestoreDeletedDocs
                 lvItem.Tag = folderTemp
 
                 Dim theDept = From d In ctx.Departments Where d.DeptName = dept
-                If theDept.Any Then deptID = theDept.First.DeptID
+                If theDept.Any Then deptID = theDept.First.DeptID Else deptID = 0
 
                 ' Grey marks a document number that already exists in that department; ItemChecked
                 ' refuses to check grey rows.
