@@ -62,6 +62,7 @@ Public Class frmReturnDocuments
         End If
         If Not CurrentUser.HasRights("util_validate") Then
             chkMarkAsValidated.Enabled = False
+            chkMarkAsValidated.Checked = False
             chkOverwriteValidated.Enabled = False
             dtValidatedDate.Enabled = False
         End If
@@ -86,6 +87,9 @@ Public Class frmReturnDocuments
 			cboDepartments.Items.Add(New NameValuePair(oRs("DeptName") & "", oRs("DeptID") & ""))
 		Loop
 		oRs.Close()
+		oCmd.Dispose()
+		oConn.Close()
+		oConn.Dispose()
 		cboDepartments.DisplayMember = "Name"
 		cboDepartments.ValueMember = "Value"
 	End Sub
@@ -140,7 +144,10 @@ Public Class frmReturnDocuments
             lblStatus.Text = "Preparing..."
             lblStatus.Enabled = True
             lblStatus.Visible = True
-            Dim bContinue As Boolean = DoReturn()
+            Dim bContinue As Boolean = False
+            Try
+            bContinue = DoReturn()
+            Finally
             If bContinue Then
                 ' On success the dialog closes; on No or no matches the form is re-enabled so the
                 ' criteria can be changed.
@@ -150,6 +157,7 @@ Public Class frmReturnDocuments
                 lblStatus.Visible = False
                 ToggleFormState()
             End If
+            End Try
         End If
     End Sub
     ''' <summary>
@@ -194,6 +202,7 @@ Public Class frmReturnDocuments
 		If IsDate(dtReturnDate.Value) Then sReturnDate = CDate(dtReturnDate.Value).Date
 		If IsDate(dtValidatedDate.Value) Then sValidateDate = CDate(dtValidatedDate.Value).Date
 
+        Try
         oConn.ConnectionString = DBConStr
         oConn.Open()
         oCmd.Connection = oConn
@@ -375,7 +384,7 @@ Public Class frmReturnDocuments
                         ' In workflow mode each document's open task is completed one at a time
                         ' instead of one bulk EventLog insert. The ValidatedDate UPDATE below
                         ' still runs in both modes.
-                        AdvanceWorkflow(oConn, sWhere & sValidateWhere, 4, iDocsValidated)
+                        AdvanceWorkflow(oConn, sWhere & sValidateWhere & IIf(chkOverwriteValidated.Checked, "", " AND ValidatedDate IS NULL"), 4, iDocsValidated)
                     Else
                         UpdateStatus(0, 2, "Updating validated dates (Step 1 of 2)...")
                         sSQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [DueDateTime], [WorkflowTaskID]) " _
@@ -395,7 +404,7 @@ Public Class frmReturnDocuments
                 ' Mark the reporting documents as returned
                 If chkMarkAsReturned.Checked And iDocsReturned > 0 Then
                     If bWorkflowMode Then
-                        AdvanceWorkflow(oConn, sWhere & sWorkflowWhere, 5, iDocsReturned)
+                        AdvanceWorkflow(oConn, sWhere & sWorkflowWhere & IIf(chkOverwriteReturned.Checked, "", " AND DateReturned IS NULL"), 5, iDocsReturned)
                     Else
                         UpdateStatus(0, 2, "Updating return dates (Step 1 of 2)...")
                         sSQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [DueDateTime], [WorkflowTaskID]) " _
@@ -466,11 +475,14 @@ Public Class frmReturnDocuments
             bContinue = False
         End If
 
+        Finally
         oCmd.Dispose()
         ' Closing the connection also discards the #returnDocs, #validateDocs and #printDocs
         ' tables.
         oConn.Close()
         oConn.Dispose()
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        End Try
 
         DoReturn = bContinue
 	End Function
@@ -534,8 +546,8 @@ Public Class frmReturnDocuments
         Dim bReady As Boolean = True
 
         frmWarn = New frmWarnList
-        ' Only checks that text is present; a start date that does not parse is not rejected here.
-        If txtDocStart.Text.Trim = "" And dtDateStart.Text.Trim = "" Then
+        ' Without a document number, the start date must parse as a date.
+        If txtDocStart.Text.Trim = "" And Not IsDate(dtDateStart.Text) Then
             bReady = False
             frmWarn.AddWarning("Please enter a document number or date range.", True)
         End If
