@@ -126,9 +126,11 @@ Public Class frmSalesReport
         DBAdapt.SelectCommand = DBCmd
         DBAdapt.Fill(recs)
 
-        ' This flag is only ever set to True here and is never reset to False in this class.
+        ' This flag is set from the row count on every run, so a reused form starts fresh.
         If recs.Rows.Count > 0 Then
             bSales = True
+        Else
+            bSales = False
         End If
 
         Application.DoEvents()
@@ -684,8 +686,9 @@ Public Class frmSalesReport
         ' stop the preview.
         SetOption("sales_report_options", viewState)
 
-        ' Only the start box is checked for text. A blank end falls back to today.
-        If txtDateStart.Text = "" Then
+        ' The start box must hold text and at least one box must hold a date. A blank end falls
+        ' back to today.
+        If txtDateStart.Text = "" Or (Not IsDate(txtDateStart.Text) And Not IsDate(txtDateEnd.Text)) Then
             MessageBox.Show("Please enter a date range")
             txtDateStart.Focus()
             Exit Sub
