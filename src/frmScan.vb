@@ -16,6 +16,7 @@ Public Class frmScan
     Private dCustomScanWidth As Decimal
     Private dCustomScanHeight As Decimal
     Private iScanCount As Integer = 0
+    Private bADFWasEnabled As Boolean = False
 
     Friend Enum ScanLocationEnum
         InsertBefore
@@ -214,7 +215,11 @@ Public Class frmScan
         End Select
 
         'save image and update data table and image necessary
-        sSaveFilename = SaveImage(AtalaPg.ToBitmap)
+        Dim imgPage As System.Drawing.Image = AtalaPg.ToBitmap
+        sSaveFilename = SaveImage(imgPage)
+        imgPage.Dispose()
+        AtalaPg.Dispose()
+        e.Image.Dispose()
 
         'shift all subsequent scanned pages down
         For Each drImage In ImageTable.Rows
@@ -259,7 +264,7 @@ Public Class frmScan
         Dim SelectedDevice As Atalasoft.Twain.Device
         SelectedDevice = asTwain.Devices.Default
 
-        If SelectedDevice.CanOpen Then
+        If SelectedDevice IsNot Nothing AndAlso SelectedDevice.CanOpen Then
             SetStatus(False)
             ' The device is opened here so the settings below can be applied before Acquire.
             SelectedDevice.Open()
@@ -393,15 +398,17 @@ Public Class frmScan
         sSaveFilename = sResourcePath & "\Temp\" & GetTempFilename()
         strm1 = New IO.FileStream(sSaveFilename, IO.FileMode.Create)
 
-        atImage = Atalasoft.Imaging.AtalaImage.FromBitmap(img)
+        Try
+            atImage = Atalasoft.Imaging.AtalaImage.FromBitmap(img)
 
-        FixPalette(atImage)
+            FixPalette(atImage)
 
-        Encoder.Compression = Atalasoft.Imaging.Codec.TiffCompression.Group4Fax
-        Encoder.Save(strm1, atImage, Nothing)
-
-        strm1.Close()
-        strm1.Dispose()
+            Encoder.Compression = Atalasoft.Imaging.Codec.TiffCompression.Group4Fax
+            Encoder.Save(strm1, atImage, Nothing)
+        Finally
+            strm1.Close()
+            strm1.Dispose()
+        End Try
         Encoder = Nothing
         atImage.Dispose()
 
@@ -419,7 +426,8 @@ Public Class frmScan
         ' inserted.
         btnCancel.Enabled = Enabled
         btnFromFile.Enabled = Enabled
-        chkEnableADF.Enabled = Enabled
+        If Not Enabled Then bADFWasEnabled = chkEnableADF.Enabled
+        chkEnableADF.Enabled = Enabled And bADFWasEnabled
 
         picProgress.Visible = Not Enabled
 
@@ -520,9 +528,13 @@ Public Class frmScan
                 iOffset = 2
         End Select
 
-        'unlike the ACquiredImage event, we're not checking for non-RGB images because you can't save other types of images
+        'like the ACquiredImage event, images are reduced to 1 bit per pixel because Group 4 fax only holds black-and-white images
         'clean up the image and save it to a temporary file
         AtalaPg = New Atalasoft.Imaging.AtalaImage(Filename)
+        If AtalaPg.PixelFormat <> Atalasoft.Imaging.PixelFormat.Pixel1bppIndexed Then
+            Dim dtc As New Atalasoft.Imaging.ImageProcessing.Document.DynamicThresholdCommand()
+            AtalaPg = dtc.Apply(AtalaPg).Image
+        End If
         AtalaPg = RemoveImageBorder(AtalaPg)
         sSaveFilename = SaveImage(AtalaPg.ToBitmap)
 
