@@ -209,6 +209,7 @@ Public Class frmSearchResultsReport
         'Open the connection to the database
         cnConnection.ConnectionString = DBConStr
         cnConnection.Open()
+        Try
 
         'Set the command type for the DataAdapter
         cmdCommand.Connection = cnConnection
@@ -563,10 +564,12 @@ Public Class frmSearchResultsReport
         dsData.Tables.Add(dtDocs)
         If radLocate.Checked Then dsData.Relations.Add("DocRelateFrom", dsData.Tables("Documents").Columns("DocID"), dsData.Tables("RelateFrom").Columns("DocID"))
 
+        Finally
         adapter.Dispose()
         cmdCommand.Dispose()
         cnConnection.Close()
         cnConnection.Dispose()
+        End Try
 
         Return dsData
     End Function
@@ -999,7 +1002,7 @@ Public Class frmSearchResultsReport
         ReportOptionsStatus()
 
         ' The fixed title is set last so a restored title cannot replace it.
-        txtTitle.Text = "Tract Index Report"
+        If radTract.Checked Then txtTitle.Text = "Tract Index Report" Else txtTitle.Text = "Search Results Report"
     End Sub
 End Class
 End Namespace
