@@ -85,7 +85,9 @@ Public Class frmSecurity
             Dim frmEditRole As New frmRole
             ' Tag carries the RoleID that LoadRoles stored.
             frmEditRole.LoadRole(lvwRoles.SelectedItems(0).Tag)
-            frmEditRole.ShowDialog()
+            If frmEditRole.ShowDialog = Windows.Forms.DialogResult.OK Then
+                LoadRoles()
+            End If
         End If
     End Sub
 #End Region
@@ -171,6 +173,7 @@ Public Class frmSecurity
         cmdDel.Transaction = trxDel
 
         Dim strDel As String
+        Try
         ' UserID is an Integer, so only digits are concatenated into the statement.
         strDel = "DELETE FROM Users WHERE UserID = " & UserID
         cmdDel.CommandText = strDel
@@ -189,10 +192,15 @@ Public Class frmSecurity
         cmdDel.ExecuteNonQuery()
 
         trxDel.Commit()
+        Catch
+            trxDel.Rollback()
+            Throw
+        Finally
         trxDel.Dispose()
         cmdDel.Dispose()
         conDel.Close()
         conDel.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -279,6 +287,7 @@ Public Class frmSecurity
         cmdDel.Transaction = trxDel
 
         Dim strDel As String
+        Try
         ' Removing the role's UserRoles and RoleKeys rows in the same transaction is what
         ' unassigns its users.
         strDel = "DELETE FROM Roles WHERE RoleID = " & RoleID
@@ -294,10 +303,15 @@ Public Class frmSecurity
         cmdDel.ExecuteNonQuery()
 
         trxDel.Commit()
+        Catch
+            trxDel.Rollback()
+            Throw
+        Finally
         trxDel.Dispose()
         cmdDel.Dispose()
         conDel.Close()
         conDel.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
