@@ -286,6 +286,7 @@ Partial Public Class frmStartPage
 
         'try opening a connection to the server
         cnNews.ConnectionString = DBConStr
+        Try
         cnNews.Open()
 
         cmNews.Connection = cnNews
@@ -325,7 +326,7 @@ Partial Public Class frmStartPage
                 oEl.InnerText = rsNews("Title") & " [more]"
                 oEl.SetAttribute("href", "dp:" & sURL)
             Else
-                oEl.InnerText = rsNews("Title")
+                oEl.InnerText = rsNews("Title") & ""
             End If
             oEl.Style = "text-decoration: none;"
 
@@ -349,7 +350,7 @@ Partial Public Class frmStartPage
             oElTD = oDoc.CreateElement("td")
             oElTD.SetAttribute("colspan", "2")
             ' InnerText puts the content in as plain text, so markup in an article is not parsed.
-            oElTD.InnerText = rsNews("Content")
+            oElTD.InnerText = rsNews("Content") & ""
             oElTD.Style = "color: gray;"
             oElTR.AppendChild(oElTD)
 
@@ -358,11 +359,13 @@ Partial Public Class frmStartPage
         'set inner html of the browser
         webWelcome.Document.Body.InnerHtml = oDoc.Body.InnerHtml
 
+        Finally
         ' The reader closes before its command and connection.
-        rsNews.Close()
+        If rsNews IsNot Nothing Then rsNews.Close()
         cmNews.Dispose()
         cnNews.Close()
         cnNews.Dispose()
+        End Try
 
     End Sub
 
@@ -530,6 +533,7 @@ Partial Public Class frmStartPage
 
         ' Updates are held back so the tree redraws once, not after every node.
         tvwWorkflowTasks.BeginUpdate()
+        Try
 
         tvwWorkflowTasks.Nodes.Clear()
 
@@ -585,7 +589,12 @@ Partial Public Class frmStartPage
             tvwWorkflowTasks.SelectedNode = oTreeNode
         End If
 
+        Finally
+        If rsWork IsNot Nothing Then rsWork.Close()
+        cmWork.Dispose()
+        cnWork.Dispose()
         tvwWorkflowTasks.EndUpdate()
+        End Try
 
 
     End Sub
