@@ -30,6 +30,7 @@ Partial Public Class frmStartPage
 
         gvWorkflow.BeginUpdate()
 
+        Try
         cnWork.ConnectionString = DBConStr
         cnWork.Open()
         cmdWork.Connection = cnWork
@@ -48,7 +49,7 @@ Partial Public Class frmStartPage
             "LEFT JOIN Parties AS Grantors ON Documents.DocID = Grantors.DocID AND Grantors.PartyType = 1 AND Grantors.SortOrder = 1 " & _
             "LEFT JOIN Parties AS Grantees ON Documents.DocID = Grantees.DocID AND Grantees.PartyType = 2 AND Grantees.SortOrder = 1 " & _
             "LEFT JOIN DocumentCheckout ON Documents.DocID = DocumentCheckout.DocID AND (DocumentCheckout.CheckedIn = 0 OR DocumentCheckout.CheckedIn IS NULL) " & _
-            "AND DocumentCheckout.Expires > '" & Now.ToString() & "' " & _
+            "AND DocumentCheckout.Expires > ? " & _
             "LEFT JOIN Users ON DocumentCheckout.UserID = Users.UserID " & _
             "LEFT JOIN (SELECT Users.UserName AS IndexedBy, Eventlog.WorkflowTaskID, Eventlog.ItemID " & _
             "FROM Eventlog INNER JOIN Users ON Eventlog.UserID = Users.UserID " & _
@@ -63,13 +64,20 @@ Partial Public Class frmStartPage
         Else
             sSQL = sSQL.Replace("'Need to be ' + EventLog.Title AS Task, ", "")
         End If
+        cmdWork.Parameters.AddWithValue("?", Now)
         cmdWork.CommandText = sSQL
         daWork.SelectCommand = cmdWork
         daWork.Fill(dtWork)
+        Catch
+            gvWorkflow.EndUpdate()
+            Me.Cursor = Cursors.Default
+            Throw
+        Finally
         daWork.Dispose()
         cmdWork.Dispose()
         cnWork.Close()
         cnWork.Dispose()
+        End Try
 
         gridWorkflow.DataSource = dtWork
 
