@@ -125,6 +125,7 @@ Partial Public Class frmStartPage
                   & " ORDER BY ReceiptDateTime"
 
         oCn.ConnectionString = DBConStr
+        Try
         oCn.Open()
         oCm.Connection = oCn
         oCm.CommandText = SQLCompat(sSQL)
@@ -298,11 +299,14 @@ Partial Public Class frmStartPage
         End If
 
 
+        Finally
         Me.Cursor = Cursors.Default
+        If oDr IsNot Nothing AndAlso Not oDr.IsClosed Then oDr.Close()
         oDa.Dispose()
         oCm.Dispose()
         oCn.Close()
         oCn.Dispose()
+        End Try
 
     End Sub
 
