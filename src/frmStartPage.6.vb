@@ -87,7 +87,7 @@ Namespace BrateNo
                                     & "</DT> AND RecordDateTime < <DT>" & dtReEnd.ToShortDateString() & "</DT>"
             End If
             If dtRecordStart.Text <> "" Then
-                If IsDate(dtReStart) And IsDate(dtReEnd) Then
+                If IsDate(dtRecordStart.Text) Or IsDate(dtRecordEnd.Text) Then
                     ' Subtracting the added day shows the inclusive end date the user meant.
                     sDisplayCriteria &= "Record Date Range: " & dtReStart.ToShortDateString() & " - " & dtReEnd.AddDays(-1).ToShortDateString() & "; "
                 End If
@@ -257,7 +257,7 @@ Namespace BrateNo
                 If txtLotStart.Text <> "" Then
 
                     sLotStart = txtLotStart.Text
-                    sLotEnd = txtLotEnd.Text
+                    If txtLotEnd.Text <> "" Then sLotEnd = txtLotEnd.Text Else sLotEnd = sLotStart
 
                     ' Padding lots to ten characters makes numeric lots compare by value as text.
                     ' For example, "9" becomes "0000000009", which sorts before "0000000012".
