@@ -139,7 +139,7 @@ Partial Public Class frmStartPage
                 ' 5–5, and "5" and "3" also give 5–5. Val keeps only the leading number, so "12A"
                 ' becomes 12.
                 If LotNum2 <= LotNum Then LotNum2 = LotNum
-                sql.AddCriteria("Lot" & " BETWEEN '" & CStr(LotNum) & "' AND '" & CStr(LotNum2) & "'")
+                sql.AddCriteria("RIGHT('0000000000' + Lot, 10) BETWEEN '" & CStr(LotNum).PadLeft(10, "0"c) & "' AND '" & CStr(LotNum2).PadLeft(10, "0"c) & "'")
             End If
             WhereStr = WhereStr & " AND EXISTS (SELECT * FROM Legals " & sql.GetAndCriteriaString & ")"
         End If
@@ -454,6 +454,15 @@ Partial Public Class frmStartPage
         ' Format the grid
 
         If gvMain.RowCount > 0 Then
+            ' Conditions, detail views and level nodes from the previous search are removed first.
+            gvMain.FormatConditions.Clear()
+            For Each OldNode As GridLevelNode In gridDocs.LevelTree.Nodes
+                If OldNode.LevelTemplate IsNot Nothing Then
+                    gridDocs.ViewCollection.Remove(OldNode.LevelTemplate)
+                    OldNode.LevelTemplate.Dispose()
+                End If
+            Next
+            gridDocs.LevelTree.Nodes.Clear()
             Dim MainFormatCondition As New StyleFormatCondition()
             gvMain.FormatConditions.Add(MainFormatCondition)
             'Set the Type property to evaluate the column's value
