@@ -78,10 +78,10 @@ Partial Public Class frmStartPage
         Next
 
 
-        Dim sSQL As String = "SELECT CityName, SubdivisionName, Block, Lot, Custom1, " & _
+        Dim sSQL As String = "SELECT Legals.DocID, CityName, SubdivisionName, Block, Lot, Custom1, " & _
             "Custom2, Custom3 FROM (Legals LEFT JOIN Cities on Cities.CityID = Legals.CityID) " & _
-            "LEFT JOIN Subdivisions ON Subdivisions.SubdivisionID = Legals.SubdivisonID " & _
-            "WHERE DocID IN (" & sDocIDList & ") AND Sort = 1"
+            "LEFT JOIN Subdivisions ON Subdivisions.SubdivisionID = Legals.SubdivisionID " & _
+            "WHERE Legals.DocID IN (" & sDocIDList & ") AND Sort = 1"
 
         cmd.Connection = conMain
         cmd.CommandText = sSQL
@@ -91,11 +91,11 @@ Partial Public Class frmStartPage
         While dr.Read
             For Each r In dt.Rows
                 If r("DocID") = dr("DocID") Then
-                    If dr("PartyType") = 1 Then
-                        r("Grantor") = dr("PartyName")
-                    Else
-                        r("Grantee") = dr("PartyName")
-                    End If
+                    For iCol As Integer = 0 To dr.FieldCount - 1
+                        If dr.GetName(iCol) <> "DocID" AndAlso dt.Columns.Contains(dr.GetName(iCol)) Then
+                            r(dr.GetName(iCol)) = dr(iCol)
+                        End If
+                    Next
                 End If
             Next
         End While
