@@ -31,6 +31,7 @@ Partial Public Class frmStartPage
         sMachineName = GetMachineName()
         sSQL = "SELECT CashDrawerID FROM Users WHERE UserID = " & CurrentUser.UserID
         cnCD.ConnectionString = DBConStr
+        Try
         cnCD.Open()
         cmdCD.Connection = cnCD
         cmdCD.CommandText = sSQL
@@ -55,13 +56,15 @@ Partial Public Class frmStartPage
                 cboCashDrawer.Value = liItem.DataValue
             End If
         End While
+        Finally
         cboCashDrawer.EndUpdate()
 
-        rdrCD.Close()
+        If rdrCD IsNot Nothing Then rdrCD.Close()
         cmdCD.Dispose()
 
         cnCD.Close()
         cnCD.Dispose()
+        End Try
     End Sub
 
     Public Function CheckReceiptLogin() As Boolean
@@ -76,6 +79,7 @@ Partial Public Class frmStartPage
 
         '  PERFORM PASSWORD CHECK
         cnLogin.ConnectionString = DBConStr
+        Try
         cnLogin.Open()
         sSQL = "SELECT * FROM Users WHERE UserID = " & CurrentUser.UserID & ""
         cmdLogin.Connection = cnLogin
@@ -89,10 +93,12 @@ Partial Public Class frmStartPage
         Else
             CheckReceiptLogin = False
         End If
-        rdrLogin.Close()
+        Finally
+        If rdrLogin IsNot Nothing Then rdrLogin.Close()
         cmdLogin.Dispose()
         cnLogin.Close()
         cnLogin.Dispose()
+        End Try
     End Function
 
     Private Sub btnReceiptLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReceiptLogin.Click
@@ -426,6 +432,10 @@ Partial Public Class frmStartPage
 
     Private Sub bwSearch_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwSearch.RunWorkerCompleted
         SearchComplete()
+        If e.Error IsNot Nothing Then
+            MessageBox.Show("The search could not be completed." & vbCrLf & e.Error.Message, "Search", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         ShowDocList(colSearchDocs, True)
     End Sub
 
