@@ -235,7 +235,8 @@ Public Class frmTorrensCertificate
             Dim warnList As New frmWarnList
             warnList.AddWarning("Failed to Open the requested Document because: " + ex.Message, False)
             warnList.ShowDialog(Me)
-            LockRecordingButton(False)
+            Dim certificate As ITorrensCertificate = Me.TorrensCertificateControl.TorrensCertificate
+            LockRecordingButton(Not (certificate.IsNumberAssigned() AndAlso Not certificate.HasRecordedDocument))
         End Try
     End Sub
 
@@ -404,8 +405,11 @@ Public Class frmTorrensCertificate
         If Not _runningExclusiveProcess Then
 
             _runningExclusiveProcess = True
-            toolcode("Record")
-            _runningExclusiveProcess = False
+            Try
+                toolcode("Record")
+            Finally
+                _runningExclusiveProcess = False
+            End Try
         End If
     End Sub
 
@@ -675,8 +679,8 @@ Public Class frmTorrensCertificate
                 LockRecordingButton(False)
                 needSave = True
             End If
-            If e.Value.DocID = torrens.RecordedDocumentId Then
-                torrens.RecordedDocumentId = 0
+            If e.Value.DocID = torrens.DeedDocumentId Then
+                torrens.DeedDocumentId = 0
                 needSave = True
             End If
             If needSave Then
