@@ -40,6 +40,7 @@ Public Class frmTorrensLookupEditor
         If form.DialogResult = Windows.Forms.DialogResult.OK Then
             LoadLookupValue(type)
         End If
+        form.Dispose()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
