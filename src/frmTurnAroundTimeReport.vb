@@ -14,6 +14,7 @@ Public Class frmTurnAroundTimeReport
     ''' </summary>
     Dim iTotalDocs As Integer
     Dim iTotalDays As Integer
+    Dim bPreviewShown As Boolean
 
     Private Sub txtDateStart_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateStart.Leave
         txtDateStart.Text = AutoFormatDate(txtDateStart.Text)
@@ -27,12 +28,13 @@ Public Class frmTurnAroundTimeReport
         Dim conBrateno As New OleDbConnection
         Dim cmdBrateno As New OleDbCommand
         Dim sSQL As String
-        Dim rdrBrateno As OleDbDataReader
+        Dim rdrBrateno As OleDbDataReader = Nothing
         Dim sName As String
         Dim iDeptId As Integer
 
         conBrateno.ConnectionString = DBConStr
         conBrateno.Open()
+        Try
 
         clbDepartments.Items.Clear()
         colDepartments.Clear()
@@ -50,18 +52,20 @@ Public Class frmTurnAroundTimeReport
             colDepartments.Add(iDeptId, sName)
             clbDepartments.Items.Add(sName, CheckState.Unchecked)
         Loop
-        rdrBrateno.Close()
+        Finally
+        If rdrBrateno IsNot Nothing Then rdrBrateno.Close()
 
         cmdBrateno.Dispose()
 
         conBrateno.Close()
         conBrateno.Dispose()
+        End Try
     End Sub
 
     Function GetDocList() As Collection
         Dim conBrateno As New OleDbConnection
         Dim cmdBrateno As New OleDbCommand
-        Dim rdrBrateno As OleDbDataReader
+        Dim rdrBrateno As OleDbDataReader = Nothing
         Dim dtStartDate, dtEndDate As Date
         Dim sSQL As String = ""
         Dim sDepts As String = ""
@@ -120,6 +124,7 @@ Public Class frmTurnAroundTimeReport
 
         conBrateno.ConnectionString = DBConStr
         conBrateno.Open()
+        Try
 
         cmdBrateno.Connection = conBrateno
         cmdBrateno.CommandText = SQLCompat(sLocSQL)
@@ -129,11 +134,13 @@ Public Class frmTurnAroundTimeReport
             colDocs.Add(rdrBrateno.Item("DocID"))
         Loop
 
-        rdrBrateno.Close()
+        Finally
+        If rdrBrateno IsNot Nothing Then rdrBrateno.Close()
         cmdBrateno.Dispose()
 
         conBrateno.Close()
         conBrateno.Dispose()
+        End Try
 
         Return colDocs
     End Function
@@ -141,7 +148,7 @@ Public Class frmTurnAroundTimeReport
     Function GetNonReturnedDocsList() As Collection
         Dim conBrateno As New OleDbConnection
         Dim cmdBrateno As New OleDbCommand
-        Dim rdrBrateno As OleDbDataReader
+        Dim rdrBrateno As OleDbDataReader = Nothing
         Dim dtStartDate, dtEndDate As Date
         Dim sSQL As String = ""
         Dim sDepts As String = ""
@@ -192,6 +199,7 @@ Public Class frmTurnAroundTimeReport
 
         conBrateno.ConnectionString = DBConStr
         conBrateno.Open()
+        Try
 
         cmdBrateno.Connection = conBrateno
         cmdBrateno.CommandText = SQLCompat(sLocSQL)
@@ -203,11 +211,13 @@ Public Class frmTurnAroundTimeReport
 
         Loop
 
-        rdrBrateno.Close()
+        Finally
+        If rdrBrateno IsNot Nothing Then rdrBrateno.Close()
         cmdBrateno.Dispose()
 
         conBrateno.Close()
         conBrateno.Dispose()
+        End Try
 
         Return colDocs
     End Function
@@ -251,6 +261,7 @@ Public Class frmTurnAroundTimeReport
                 " WHERE " & sConstraint & " ORDER BY DocNumber"
         conTemp.ConnectionString = DBConStr
         conTemp.Open()
+        Try
         cmdTemp.Connection = conTemp
         cmdTemp.CommandText = SQLCompat(sSQL)
 
@@ -271,10 +282,12 @@ Public Class frmTurnAroundTimeReport
         tbl.TableName = "Documents"
         ds.Tables.Add(tbl)
 
+        Finally
         da.Dispose()
         cmdTemp.Dispose()
         conTemp.Close()
         conTemp.Dispose()
+        End Try
 
         Return ds
     End Function
@@ -313,6 +326,7 @@ Public Class frmTurnAroundTimeReport
                 " WHERE " & sConstraint & " ORDER BY DocNumber"
         conTemp.ConnectionString = DBConStr
         conTemp.Open()
+        Try
         cmdTemp.Connection = conTemp
         cmdTemp.CommandText = SQLCompat(sSQL)
 
@@ -327,10 +341,12 @@ Public Class frmTurnAroundTimeReport
         tbl.TableName = "Documents"
         ds.Tables.Add(tbl)
 
+        Finally
         da.Dispose()
         cmdTemp.Dispose()
         conTemp.Close()
         conTemp.Dispose()
+        End Try
 
         Return ds
     End Function
@@ -369,6 +385,7 @@ Public Class frmTurnAroundTimeReport
                 " WHERE " & sConstraint & " ORDER BY RecordDateTime, DateReturned"
         conTemp.ConnectionString = DBConStr
         conTemp.Open()
+        Try
         cmdTemp.Connection = conTemp
         cmdTemp.CommandText = SQLCompat(sSQL)
 
@@ -380,6 +397,7 @@ Public Class frmTurnAroundTimeReport
         tbl.Columns.Add("SummaryMonth")
         tbl.Columns.Add("TotalDays")
 
+        iTotalDays = 0
         For Each row In tbl.Rows
             dtDateStart = DateValue(row("RecordDateTime"))
             dtDateEnd = DateValue(row("DateReturned"))
@@ -399,10 +417,12 @@ Public Class frmTurnAroundTimeReport
         tbl.TableName = "Documents"
         ds.Tables.Add(tbl)
 
+        Finally
         da.Dispose()
         cmdTemp.Dispose()
         conTemp.Close()
         conTemp.Dispose()
+        End Try
 
         Return ds
     End Function
@@ -437,6 +457,7 @@ Public Class frmTurnAroundTimeReport
                 " WHERE " & sConstraint & " ORDER BY RecordDateTime"
         conTemp.ConnectionString = DBConStr
         conTemp.Open()
+        Try
         cmdTemp.Connection = conTemp
         cmdTemp.CommandText = SQLCompat(sSQL)
 
@@ -460,10 +481,12 @@ Public Class frmTurnAroundTimeReport
         tbl.TableName = "Documents"
         ds.Tables.Add(tbl)
 
+        Finally
         da.Dispose()
         cmdTemp.Dispose()
         conTemp.Close()
         conTemp.Dispose()
+        End Try
 
         Return ds
     End Function
@@ -518,6 +541,7 @@ Public Class frmTurnAroundTimeReport
             ' preview opens as a separate window.
             prv.MdiParent = Me.Owner
             prv.Show()
+            bPreviewShown = True
 
         Else
             MessageBox.Show("No records found")
@@ -575,6 +599,7 @@ Public Class frmTurnAroundTimeReport
             prv.Text = "Turn Around Time Summary Preview"
             prv.MdiParent = Me.Owner
             prv.Show()
+            bPreviewShown = True
 
         Else
             MessageBox.Show("No records found")
@@ -586,7 +611,7 @@ Public Class frmTurnAroundTimeReport
     End Sub
 
     ''' <summary>
-    ''' This undoes the lock set in btnPreview_Click, which never unlocks the form itself.
+    ''' This undoes the lock set in btnPreview_Click, which leaves the form locked when it hides it.
     ''' </summary>
     Private Sub frmTurnAroundTimeReport_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         SetFormLockState(False)
@@ -617,6 +642,7 @@ Public Class frmTurnAroundTimeReport
         Application.DoEvents()
 
 
+        bPreviewShown = False
         SetFormLockState(True)
         If radSubtotal.Checked = True Then
             DoSummaryReport(True)
@@ -628,7 +654,11 @@ Public Class frmTurnAroundTimeReport
         Application.DoEvents()
         ' The form is hidden rather than closed so the selections stay. Activated re-enables the
         ' controls when the form is shown again.
-        Me.Hide()
+        If bPreviewShown Then
+            Me.Hide()
+        Else
+            SetFormLockState(False)
+        End If
     End Sub
 
     Sub SetFormLockState(ByVal Locked As Boolean)
