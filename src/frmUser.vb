@@ -7,6 +7,7 @@ Public Class frmUser
     Private lUserID As Long
 
     Private mPassHash As String
+    Private mOrigUserName As String = ""
 
     Public Sub New()
 
@@ -33,7 +34,7 @@ Public Class frmUser
 
         result = True
 
-        If UserExists(txtUsername.Text) = True And bEditMode = False Then
+        If UserExists(txtUsername.Text) = True And (bEditMode = False OrElse String.Compare(txtUsername.Text, mOrigUserName, True) <> 0) Then
             warnList.AddWarning("User name already exists.", True)
             result = False
         End If
@@ -87,6 +88,7 @@ Public Class frmUser
 
         If reader.Read Then
             txtUsername.Text = reader.Item("UserName") & ""
+            mOrigUserName = txtUsername.Text
             txtFullname.Text = reader.Item("FullName") & ""
             txtTitle.Text = reader.Item("Title") & ""
             txtPassword.Text = ""
