@@ -47,7 +47,7 @@ Public Class frmVoidPOA
     Sub LoadPOA(ByVal ReceiptID As Integer)
         Dim cn As New OleDbConnection
         Dim cmd As New OleDbCommand
-        Dim nr As OleDbDataReader
+        Dim nr As OleDbDataReader = Nothing
         Dim ndPrimary As System.Windows.Forms.TreeNode
         Dim ndSecondary As System.Windows.Forms.TreeNode
         Dim strCMD As String
@@ -57,6 +57,7 @@ Public Class frmVoidPOA
         strCMD = "SELECT * FROM Receipts WHERE ReceiptID = " & ReceiptID
         cn.ConnectionString = modMain.DBConStr
 
+        Try
         cn.Open()
         cmd.Connection = cn
         cmd.CommandText = strCMD
@@ -117,10 +118,12 @@ Public Class frmVoidPOA
             End If
 
         End While
-        nr.Close()
+        Finally
+        If nr IsNot Nothing Then nr.Close()
         cmd.Dispose()
         cn.Close()
         cn.Dispose()
+        End Try
 
     End Sub
 
