@@ -8,7 +8,7 @@ Public Class frmVoidReason
 
     Private Sub frmVoidReason_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'when user presses the close button, we flag a cancel for it.
-        If e.CloseReason = CloseReason.UserClosing Then
+        If e.CloseReason = CloseReason.UserClosing AndAlso Me.DialogResult <> Windows.Forms.DialogResult.OK Then
             bCancelVoid = True
             Me.Hide()
         End If
