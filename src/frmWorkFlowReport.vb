@@ -221,9 +221,10 @@ Public Class frmWorkFlowReport
         Dim conSearch As New OleDb.OleDbConnection
         Dim cmd As New OleDb.OleDbCommand
         Dim sSQL As String
-        Dim rs As OleDb.OleDbDataReader
+        Dim rs As OleDb.OleDbDataReader = Nothing
 
         conSearch.ConnectionString = DBConStr
+        Try
         conSearch.Open()
 
         cmd.Connection = conSearch
@@ -274,6 +275,10 @@ Public Class frmWorkFlowReport
 
         cboTask.DisplayMember = "Name"
         cboTask.ValueMember = "Value"
+        Finally
+            If rs IsNot Nothing Then rs.Close()
+            conSearch.Dispose()
+        End Try
     End Sub
 
     Private Sub cboUsers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboUsers.Click
