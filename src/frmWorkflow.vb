@@ -167,6 +167,7 @@ Public Class frmWorkflow
             tvwMain.SelectedNode = n
 
         End If
+        d.Dispose()
     End Sub
 
     Sub NewSchema()
@@ -184,6 +185,7 @@ Public Class frmWorkflow
             tvwMain.SelectedNode = n
 
         End If
+        d.Dispose()
     End Sub
 
     Sub LoadOptions()
@@ -235,6 +237,7 @@ Public Class frmWorkflow
             ' Renames the selected node, not a node looked up by TaskID.
             tvwMain.SelectedNode.Text = d.txtTaskName.Text
         End If
+        d.Dispose()
     End Sub
 
     Sub OpenSchema(SchemaID As Integer)
@@ -246,6 +249,7 @@ Public Class frmWorkflow
         If d.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
             tvwMain.SelectedNode.Text = d.txtSchemaName.Text
         End If
+        d.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -259,6 +263,7 @@ Public Class frmWorkflow
         If d.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        d.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -269,7 +274,7 @@ Public Class frmWorkflow
         ' Val reads only the leading number, so "48h" gives 48 and "abc" gives 0. Assigning the
         ' Double to an Integer rounds it: 7.6 becomes 8, and 2.5 becomes 2 because VB rounds
         ' halves to even.
-        hours = Val(txtCheckoutDuration.Text)
+        hours = Math.Max(Math.Min(Val(txtCheckoutDuration.Text), 120), -1)
 
         ' Caps the value at 120 hours, so 500 is shown as 120.
         hours = Math.Min(hours, 120)
@@ -302,6 +307,7 @@ Public Class frmWorkflow
             OpenUser(SelectedUserID)
 
         End If
+        d.Dispose()
     End Sub
 End Class
 End Namespace
