@@ -138,7 +138,7 @@ Public Class frmWorkflowSchema
         End If
         dr.Close()
 
-        SQL = "SELECT * FROM WorkflowSchemaTasks WHERE SchemaID = " & SchemaID
+        SQL = "SELECT * FROM WorkflowSchemaTasks WHERE SchemaID = " & SchemaID & " ORDER BY TaskOrder"
         cmd.CommandText = SQL
         dr = cmd.ExecuteReader()
         Do While dr.Read
@@ -225,10 +225,15 @@ Public Class frmWorkflowSchema
         Dim SQL As String
         Dim ID As Integer
         Dim NewOrder As Integer = 0
+        Dim trans As OleDbTransaction = Nothing
+        Dim OrigSchemaID As Integer = SchemaID
 
         con.ConnectionString = DBConStr
         con.Open()
+        Try
+        trans = con.BeginTransaction()
         cmd.Connection = con
+        cmd.Transaction = trans
 
         If SchemaID = 0 Then
             SQL = "INSERT INTO WorkflowSchemas (SchemaName) VALUES (?)"
@@ -294,9 +299,16 @@ Public Class frmWorkflowSchema
             cmd.ExecuteNonQuery()
         Next
 
-        cmd.Dispose()
-        con.Close()
-        con.Dispose()
+        trans.Commit()
+        Catch
+            If trans IsNot Nothing Then trans.Rollback()
+            SchemaID = OrigSchemaID
+            Throw
+        Finally
+            cmd.Dispose()
+            con.Close()
+            con.Dispose()
+        End Try
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
