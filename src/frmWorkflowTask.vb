@@ -134,8 +134,8 @@ Public Class frmWorkflowTask
             ' Clearing stops the parameter from being carried into the next command.
             com.Parameters.Clear()
 
-            ' The new task's ID is read as the highest TaskID in the table.
-            sSQL = "SELECT TOP 1 TaskID FROM WorkflowTasks ORDER BY TaskID DESC"
+            ' The new task's ID is read as the identity value last generated on this connection.
+            sSQL = "SELECT @@IDENTITY"
 
             com.CommandText = sSQL
             ' With no row the result is "", so Val gives 0.
