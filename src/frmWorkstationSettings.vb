@@ -157,7 +157,7 @@ Public Class frmWorkstationSettings
 
         sSetting = cboReceiptSize.Text
         If sSetting <> "" Then
-            If sSetting <> "Continuous" And sSetting <> "Letter" Then
+            If sSetting <> "Continuous" And sSetting <> "Letter" And mReceipts.Contains(sSetting) Then
                 nvp = mReceipts.Item(sSetting)
                 sSetting = nvp.Value
             End If
@@ -303,6 +303,7 @@ Public Class frmWorkstationSettings
         Else
             'Cancel
         End If
+        frmPrinter.Dispose()
     End Sub
 
     Private Sub txtSecondaryDocLabelPrinter_ButtonClick(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles txtSecondaryDocPrinter.ButtonClick
@@ -317,6 +318,7 @@ Public Class frmWorkstationSettings
         Else
             'Cancel
         End If
+        frmPrinter.Dispose()
     End Sub
 
     Private Sub txtReceiptPrinter_ButtonClick(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles txtReceiptPrinter.ButtonClick
@@ -331,6 +333,7 @@ Public Class frmWorkstationSettings
         Else
             'Cancel
         End If
+        frmPrinter.Dispose()
     End Sub
 
     Private Sub txtReturnLabelPrinter_ButtonClick(ByVal sender As Object, ByVal e As ButtonPressedEventArgs) Handles txtReturnLabelPrinter.ButtonClick
@@ -345,6 +348,7 @@ Public Class frmWorkstationSettings
         Else
             'Cancel
         End If
+        frmPrinter.Dispose()
 
     End Sub
 
@@ -432,6 +436,7 @@ Public Class frmWorkstationSettings
         Else
             'Cancel
         End If
+        frmPrinter.Dispose()
     End Sub
 End Class
 End Namespace
