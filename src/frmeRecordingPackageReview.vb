@@ -51,6 +51,11 @@ Public Class frmeRecordingPackageReview
     ''' Runs after DoWork finishes, so the binding is built before any control uses it.
     ''' </summary>
     Private Sub _loader_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _loader.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(Me, e.Error.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.Close()
+            Return
+        End If
         ERecPackageReview1.DataContext = _packageBinding
         ERecPackageReview1.PackageInfo.DataContext = _package
 
