@@ -311,7 +311,7 @@ Partial Module modMain
 
             ' IndexOf gives -1 for each marker not found, so the sum is positive only when a
             ' marker sits past index 3, e.g. "8:00 am" gives 5 - 3 = 2.
-            If sIn.IndexOf(":") > 0 And sIn.IndexOf("am") + sIn.IndexOf("AM") + sIn.IndexOf("pm") + sIn.IndexOf("PM") > 0 And sIn.Length >= 7 Then 'Entered as 8:00am or 1:15 PM or 13:15 pm or 12:12:45 am
+            If sIn.IndexOf(":") > 0 And sIn.IndexOf("am") + sIn.IndexOf("AM") + sIn.IndexOf("pm") + sIn.IndexOf("PM") > 0 And sIn.Length >= 6 Then 'Entered as 8:00am or 1:15 PM or 13:15 pm or 12:12:45 am
                 sHour = Left(sIn, sIn.IndexOf(":"))
                 sMin = Mid(sIn, sIn.IndexOf(":") + 2, 2) 'selects the numbers after ":" ie 12:34pm, selects 34
                 sAMPM = Right(sIn, 2).ToUpper
@@ -363,9 +363,9 @@ Partial Module modMain
 
             If sIn.LastIndexOf(":") > 0 And sIn.IndexOf("am") + sIn.IndexOf("AM") + sIn.IndexOf("pm") + sIn.IndexOf("PM") > 0 And sIn.Length >= 10 Then 'Entered as 8:00:00am or 1:15:00 PM or 12:12:45 am
                 sAMPM = Right(sIn, 2).ToUpper
-                ' Drops the AM/PM and the one character before it, so "1:15:00 PM" becomes
+                ' Drops the AM/PM and any spaces before it, so "1:15:00 PM" becomes
                 ' "1:15:00".
-                sIn = sIn.Substring(0, sIn.Length - 3)
+                sIn = sIn.Substring(0, sIn.Length - 2).TrimEnd()
                 sSeconds = Right(sIn, sIn.Length - (sIn.LastIndexOf(":") + 1))
                 sInter = sIn.Substring(0, sIn.Length - (sSeconds.Length + 1))
                 sHour = Left(sInter, sInter.IndexOf(":"))
