@@ -370,7 +370,7 @@ Partial Module modMain
       End If
 
       ' separate out the N/S suffix
-      sDir = sTwp.Substring(sTwp.Length - 1).ToUpper
+      sDir = Right(sTwp, 1).ToUpper
       If sDir = "N" Or sDir = "S" Then
         sTwp = sTwp.Substring(0, sTwp.Length - 1)
       Else
