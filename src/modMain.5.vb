@@ -30,13 +30,19 @@ Partial Module modMain
         Dim objTransaction As OleDb.OleDbTransaction
         objTransaction = objconMain.BeginTransaction
 
-        DeleteDocument(DocID, objconMain, objTransaction)
+        Try
+            DeleteDocument(DocID, objconMain, objTransaction)
 
-        ' Commit is reached only if every statement in the overload succeeded.
-        objTransaction.Commit()
-        objTransaction.Dispose()
-        objconMain.Close()
-        objconMain.Dispose()
+            ' Commit is reached only if every statement in the overload succeeded.
+            objTransaction.Commit()
+        Catch
+            objTransaction.Rollback()
+            Throw
+        Finally
+            objTransaction.Dispose()
+            objconMain.Close()
+            objconMain.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -148,11 +154,20 @@ Partial Module modMain
         objGraphics = Graphics.FromImage(objImage)
         objGraphics.Clear(Color.White)
 
-        objGraphics.DrawString("X", New Font("Tahoma", 128, FontStyle.Bold, GraphicsUnit.Point), New SolidBrush(Color.FromArgb(255, 240, 180, 180)), 260, 30)
+        Using objFont As New Font("Tahoma", 128, FontStyle.Bold, GraphicsUnit.Point), objBrush As New SolidBrush(Color.FromArgb(255, 240, 180, 180))
+            objGraphics.DrawString("X", objFont, objBrush, 260, 30)
+        End Using
         objGraphics.DrawRectangle(objPen, New Rectangle(4, 4, 392, 192))
 
-        objGraphics.DrawString("File Not Found:", New Font("Tahoma", 14, FontStyle.Bold, GraphicsUnit.Point), New SolidBrush(Color.Silver), 10, 10)
-        objGraphics.DrawString(Filename, New Font("Tahoma", 8, FontStyle.Regular, GraphicsUnit.Point), New SolidBrush(Color.Silver), 10, 30)
+        Using objFont As New Font("Tahoma", 14, FontStyle.Bold, GraphicsUnit.Point), objBrush As New SolidBrush(Color.Silver)
+            objGraphics.DrawString("File Not Found:", objFont, objBrush, 10, 10)
+        End Using
+        Using objFont As New Font("Tahoma", 8, FontStyle.Regular, GraphicsUnit.Point), objBrush As New SolidBrush(Color.Silver)
+            objGraphics.DrawString(Filename, objFont, objBrush, 10, 30)
+        End Using
+
+        objPen.Dispose()
+        objGraphics.Dispose()
 
         Return objImage
 
