@@ -17,6 +17,7 @@ Partial Module modMain
         Dim SQL As String
 
         DBCon.ConnectionString = DBConStr
+        Try
         DBCon.Open()
         cmd.Connection = DBCon
 
@@ -123,9 +124,11 @@ Partial Module modMain
         cmd.CommandText = SQL
         cmd.ExecuteNonQuery()
 
+        Finally
         cmd.Dispose()
         DBCon.Close()
         DBCon.Dispose()
+        End Try
 
     End Sub
 
@@ -165,19 +168,20 @@ Partial Module modMain
         ' Overwrites any earlier export for the same month. ASCII encoding writes every non-ASCII
         ' character as '?'.
         SW = New System.IO.StreamWriter(ResourcePath & "\PT55\" & FileName, False, US)
+        Try
 
         DBCon.ConnectionString = DBConStr
         DBCon.Open()
         cmd.Connection = DBCon
 
-        ' BETWEEN includes both ends. A document recorded exactly at midnight on the first of the
-        ' next month matches both this month's export and the next one's.
+        ' The upper bound is exclusive, so a document recorded exactly at midnight on the first of
+        ' the next month belongs only to the next month's export.
         SQL = "SELECT Documents.DocumentDate, Documents.RecordDateTime, Documents.DocID, Documents.Consideration, PT55.*, " & _
               "Instruments.Name, Instruments.Code, DocInstruments.Book, DocInstruments.Page " & _
               "FROM Documents INNER JOIN PT55 ON Documents.DocID = PT55.DocID " & _
               "INNER JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND IsPrimary = 1 " & _
               "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
-              "WHERE Documents.RecordDateTime BETWEEN '" & CurrentDate.ToString & "' AND '" & EndDate.ToString & "' " & _
+              "WHERE Documents.RecordDateTime >= '" & CurrentDate.ToString & "' AND Documents.RecordDateTime < '" & EndDate.ToString & "' " & _
               "ORDER BY RecordDateTime"
         cmd.CommandText = SQL
         rsDocs = cmd.ExecuteReader
@@ -214,15 +218,15 @@ Partial Module modMain
             PT55Data = PT55Data & GetPT55Legals(DBCon, rsDocs.Item("DocID"))
 
             'PT55: Column P: Effective Date of Sale/Transfer
-            PT55Data = PT55Data & RecordDate.ToShortDateString & ","
-            'PT55: Column Q: Date Deed was Recorded
             PT55Data = PT55Data & DocDate & ","
+            'PT55: Column Q: Date Deed was Recorded
+            PT55Data = PT55Data & RecordDate.ToShortDateString & ","
             'PT55: Column R: Code
             PT55Data = PT55Data & """" & rsDocs.Item("Code") & ""","
             'PT55: Column S: Document Type
             PT55Data = PT55Data & """" & rsDocs.Item("Name") & ""","
             'PT55: Column T: Amount of Transfer Fee
-            PT55Data = PT55Data & GetPT55TransFee(DBCon, rsDocs.Item("DocID")) & ","
+            PT55Data = PT55Data & """" & GetPT55TransFee(DBCon, rsDocs.Item("DocID")) & ""","
             'PT55: Column U: Classification of Exemption
             PT55Data = PT55Data & """" & rsDocs.Item("ExemptionNo") & ""","
             'PT55: Column V: Amount of Sale/Transfer
@@ -231,11 +235,13 @@ Partial Module modMain
             SW.WriteLine(PT55Data)
         End While
         SW.Flush()
+        Finally
         SW.Close()
-        rsDocs.Close()
+        If rsDocs IsNot Nothing Then rsDocs.Close()
         cmd.Dispose()
         DBCon.Close()
         DBCon.Dispose()
+        End Try
     End Sub
 
     Private Function GetPT55PartyEntries(ByVal con As OleDbConnection, ByVal DocID As Integer, ByVal PartyType As Integer) As String
@@ -380,7 +386,7 @@ Partial Module modMain
         End While
         rs.Close()
         cmd.Dispose()
-        rv = """" & rv & ""","
+        rv = """" & rv.Replace("""", """""") & ""","
         Return rv
 
     End Function
