@@ -117,7 +117,7 @@ Partial Module modMain
 
 
       'Determine NextTaskID from the current TaskID
-      SQL = "SELECT TOP 1 TaskID FROM WorkflowSchemaTasks WHERE TaskOrder > (SELECT TaskOrder FROM WorkflowSchemaTasks WHERE TaskID = " & TaskID & " AND SchemaID = " & WorkflowSchemaID & ") AND SchemaID = " & WorkflowSchemaID & IIf(eRecorded, " AND TaskID <> 5", "")
+      SQL = "SELECT TOP 1 TaskID FROM WorkflowSchemaTasks WHERE TaskOrder > (SELECT TaskOrder FROM WorkflowSchemaTasks WHERE TaskID = " & TaskID & " AND SchemaID = " & WorkflowSchemaID & ") AND SchemaID = " & WorkflowSchemaID & IIf(eRecorded, " AND TaskID <> 5", "") & " ORDER BY TaskOrder"
       cmd.CommandText = SQL
       ' For eRecorded documents the Return task (5) is skipped. If no later task exists, the
       ' scalar is Nothing, NextTaskID becomes 0 and the workflow ends.
