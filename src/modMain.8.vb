@@ -113,9 +113,9 @@ Partial Module modMain
                     Where st.TaskID = intTaskID AndAlso st.SchemaID = intNextTaskID
                     Select st.TaskOrder).Take(1)
             Dim q2 = (From st In db.WorkflowSchemaTasks
-                    Where st.SchemaID = intNextTaskID AndAlso st.TaskOrder > q1.First).OrderBy(Function(st) st.TaskOrder).Take(1)
-            ' The filter runs after Take(1), so when the single next task has TaskID 5, q2 becomes
-            ' empty and no following task is chosen.
+                    Where st.SchemaID = intNextTaskID AndAlso st.TaskOrder > q1.First AndAlso (Not eRecordFlag OrElse st.TaskID <> 5)).OrderBy(Function(st) st.TaskOrder).Take(1)
+            ' Task 5 is already skipped for e-recorded documents before Take(1), so the next
+            ' following task is chosen instead.
             If eRecordFlag Then q2 = From t In q2
                                         Where t.TaskID <> 5
             If q2.Any Then
@@ -193,7 +193,9 @@ Partial Module modMain
         Dim img_region As Atalasoft.Imaging.AtalaImage = DirectCast(img.Clone(), Atalasoft.Imaging.AtalaImage)
 
         ' Apply the border crop
-        Return crop.Apply(img_region).Image
+        Dim img_result As Atalasoft.Imaging.AtalaImage = crop.Apply(img_region).Image
+        If img_result IsNot img_region Then img_region.Dispose()
+        Return img_result
 
     End Function
 
