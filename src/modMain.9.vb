@@ -123,6 +123,7 @@ Partial Module modMain
         con.Open()
         cmd.Connection = con
 
+        Try
         cmd.CommandText = "SELECT DeptName FROM Departments WHERE DeptID = @deptid" &
             " AND ShowValidatedTodayOnSearch = 1"
         cmd.Parameters.AddWithValue("@deptid", deptID)
@@ -150,6 +151,12 @@ Partial Module modMain
         Else
             Return False
         End If
+
+        Finally
+            cmd.Dispose()
+            con.Close()
+            con.Dispose()
+        End Try
 
     End Function
 
@@ -371,6 +378,9 @@ Partial Module modMain
 
         If yes Then
 
+            Dim c As OleDb.OleDbConnection = Nothing
+            Dim trans As OleDb.OleDbTransaction = Nothing
+
             Try
 
                 ' The document is closed before its data is exported and deleted.
@@ -383,7 +393,6 @@ Partial Module modMain
 
                 Directory.CreateDirectory(fullString)
 
-                Dim c As OleDb.OleDbConnection
                 If Not con Is Nothing Then
                     c = con
                 Else
@@ -400,7 +409,6 @@ Partial Module modMain
                     .IncludeRelating = True
                 End With
 
-                Dim trans As OleDb.OleDbTransaction
                 If Not transaction Is Nothing Then
                     trans = transaction
                 Else
@@ -440,6 +448,11 @@ Partial Module modMain
 
             Catch ex As Exception
                 wasDeleted = False
+                If transaction Is Nothing AndAlso trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
+                If con Is Nothing AndAlso c IsNot Nothing Then
+                    c.Close()
+                    c.Dispose()
+                End If
                 Throw ex
             End Try
 
@@ -491,8 +504,7 @@ Partial Module modMain
         If Name <> "" Then
 
             ' Lowercases the name, then capitalises the first letter of each space-separated word.
-            ' "WARRANTY DEED" becomes "Warranty Deed " with a trailing space, because the loop
-            ' appends " " after the last word.
+            ' "WARRANTY DEED" becomes "Warranty Deed".
             Name = LCase(Name)
             Name = UCase(Name.Substring(0, 1)) & Name.Substring(1, Name.Length - 1)
 
@@ -509,7 +521,7 @@ Partial Module modMain
                 End While
 
                 input = UCase(input.Substring(0, 1)) & input.Substring(1, input.Length - 1)
-                Name = input & " " & Name
+                Name = (input & " " & Name).TrimEnd()
             End If
 
         End If
