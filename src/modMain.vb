@@ -214,20 +214,23 @@ Partial Module modMain
         con.ConnectionString = DBConStr
         con.Open()
         Dim trans = con.BeginTransaction
-        LogEvent(Title, Details, ItemType, ItemID, con, trans)
-        trans.Commit()
-        trans.Dispose()
-        con.Close()
-        con.Dispose()
+        Try
+            LogEvent(Title, Details, ItemType, ItemID, con, trans)
+            trans.Commit()
+        Finally
+            trans.Dispose()
+            con.Close()
+            con.Dispose()
+        End Try
     End Sub
 
     Public Sub LogEvent(ByVal Title As String, ByVal Details As String, ItemType As EventLogItemType, ItemID As Integer, con As System.Data.Common.DbConnection, trans As OleDbTransaction)
 
         Dim cmd As New OleDbCommand
         Dim s As String
-        ' Now.ToString uses the current culture's date format, and SQLCompat adds the date
+        ' The time is written in a fixed culture-independent format, and SQLCompat adds the date
         ' delimiters.
-        Dim EventTime As String = Now.ToString  ' This retains the time on MSSQL but not Access
+        Dim EventTime As String = If(DBMode = DataServer.Jet, Now.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture), Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))  ' This retains the time on MSSQL but not Access
         s = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation])" & _
             " VALUES (" & _
             "'" & SQLSafe(Title) & "', " & _
@@ -360,7 +363,8 @@ Partial Module modMain
         Dim sSQL As String
         Dim cmd As New OleDbCommand
 
-        sSQL = "SELECT OptionID FROM Options WHERE OptionKey = '" & SQLSafe(OptionKey) & "'"
+        Dim sGlobal As String = " AND (UserID IS NULL OR UserID = 0) AND (DeptID IS NULL OR DeptID = 0) AND (Workstation IS NULL OR Workstation = '')"
+        sSQL = "SELECT OptionID FROM Options WHERE OptionKey = '" & SQLSafe(OptionKey) & "'" & sGlobal
 
         cmd.Connection = conMain
         cmd.CommandText = sSQL
@@ -369,7 +373,7 @@ Partial Module modMain
         ' inserted.
         If Val(cmd.ExecuteScalar & "") Then
             sSQL = "UPDATE Options SET OptionValue = '" & SQLSafe(sValue) & _
-                   "' WHERE OptionKey = '" & SQLSafe(OptionKey) & "'"
+                   "' WHERE OptionKey = '" & SQLSafe(OptionKey) & "'" & sGlobal
         Else
             sSQL = "INSERT INTO Options (OptionKey, OptionValue) VALUES ('" & SQLSafe(OptionKey) & "', '" & _
                    SQLSafe(sValue) & "')"
@@ -645,6 +649,9 @@ Partial Module modMain
         sSQL = "SELECT DocNumberFormat FROM Departments WHERE DeptID = " & iDept
         cmd.CommandText = sSQL
         sFmt = cmd.ExecuteScalar & ""
+        cmd.Dispose()
+        con.Close()
+        con.Dispose()
 
         ' Case-sensitive match on "book", so both "[book]" and "[book:N]" formats count.
         If sFmt.Contains("book") Then
@@ -922,6 +929,7 @@ Partial Module modMain
         ' Restriction and existence are checked only when a new window is needed. An already open
         ' window is just activated.
         If bisOpened = False Then
+            fDoc = Nothing
             If IsDocRestricted(iDocID) = True And CurrentUser.HasRights("view_res") = False Then
                 ShowToast("That document is restricted.", 4000)
             Else
