@@ -7,11 +7,12 @@ Partial Public Class frmPartyLookupEdit
         Dim db As New OleDbConnection
         Dim cmd As New OleDbCommand
         Dim sSQL As String
-        Dim dr As OleDbDataReader
+        Dim dr As OleDbDataReader = Nothing
         Dim i As ListViewItem
 
         ' Repainting stays suspended until EndUpdate, after the reader loop.
         lvwParties.BeginUpdate()
+        Try
         lvwParties.Items.Clear()
 
         db.ConnectionString = DBConStr
@@ -34,12 +35,14 @@ Partial Public Class frmPartyLookupEdit
 
         ' The items are re-sorted by their text, which is the party name.
         lvwParties.Sorting = Windows.Forms.SortOrder.Ascending
+        Finally
         lvwParties.EndUpdate()
 
-        dr.Close()
+        If dr IsNot Nothing Then dr.Close()
         cmd.Dispose()
         db.Close()
         db.Dispose()
+        End Try
     End Sub
 
     Public Sub SaveParties()
@@ -160,14 +163,16 @@ Partial Public Class frmPartyLookupEdit
         db.Open()
         cmd.Connection = db
 
-
+        Try
         sSQL = "DELETE FROM PartyLookup WHERE PartyLookupID = " & nID
         cmd.CommandText = sSQL
         cmd.ExecuteNonQuery()
 
+        Finally
         cmd.Dispose()
         db.Close()
         db.Dispose()
+        End Try
 
     End Sub
 
