@@ -735,6 +735,9 @@ Public Class rptCustomerBalances
 
         End If
 
+        cmFee.Dispose()
+        cnCus.Close()
+        cnCus.Dispose()
         Return LastTransaction
     End Function
 
@@ -760,7 +763,12 @@ Public Class rptCustomerBalances
 
         cmReceipts.CommandText = SQLCompat(sSQL)
         drReturn = cmReceipts.ExecuteReader
-        If (drReturn.Read) Then
+        Dim bFound As Boolean = drReturn.Read
+        drReturn.Close()
+        cmReceipts.Dispose()
+        cnCustomer.Close()
+        cnCustomer.Dispose()
+        If (bFound) Then
             Return True
         Else
             Return False
