@@ -971,7 +971,7 @@ Public Class rptIndexByGrantee
             mRow = mRow + 1
         End If
 
-        If ShowCollateralInfo And tmpRow("Collateral") & "" <> "" Then
+        If ShowCollateralInfo AndAlso Not tmpRow Is Nothing AndAlso tmpRow("Collateral") & "" <> "" Then
             txtCollateral.Visible = True
             lblCollateral.Visible = True
         Else
