@@ -38,6 +38,7 @@ Public Class rptIndexByGranteeLglSize
 
         ' The page count restarts so the duplex even/odd tests hold on a rerun.
         iCurrentPageNumber = 0
+        mRow = 0
 
         If GetOption("use_long_time_format") = "yes" Then
             ' With the long format, the recorded time includes seconds.
@@ -96,6 +97,7 @@ Public Class rptIndexByGranteeLglSize
 
             connection.ConnectionString = DBConStr
 
+            Try
             connection.Open()
 
             command.Connection = connection
@@ -145,10 +147,13 @@ Public Class rptIndexByGranteeLglSize
             adapter.SelectCommand = command
             adapter.Fill(SDs)
 
+            Finally
             command.Dispose()
+            adapter.Dispose()
 
             connection.Close()
-            connection.Close()
+            connection.Dispose()
+            End Try
 
             ' A new subreport per row gives each row its own party list; subRelateTo keeps the
             ' single instance made in ReportStart.
