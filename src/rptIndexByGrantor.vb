@@ -965,7 +965,7 @@ Public Class rptIndexByGrantor
 
         ' Appending "" turns a DBNull collateral value into an empty string, so null and blank
         ' both hide the collateral line.
-        If ShowCollateralInfo And (drRecord("Collateral") & "" <> "") Then
+        If ShowCollateralInfo AndAlso Not drRecord Is Nothing AndAlso (drRecord("Collateral") & "" <> "") Then
             Me.txtCollateral.Visible = True
             Me.lblCollateral.Visible = True
         Else
