@@ -696,7 +696,7 @@ Public Class rptIndexByReception
       End If
 
       ' Adds one viewer bookmark for each document number.
-      Me.Detail.AddBookmark("Doc #" & g_row.Item("DocNumber"))
+      If g_row IsNot Nothing Then Me.Detail.AddBookmark("Doc #" & g_row.Item("DocNumber"))
 
    End Sub
 
