@@ -109,6 +109,7 @@ Partial Public Class rptMortgageRegistration
 
         ' Opens the connection.
         conSelect.ConnectionString = DBConStr
+        Try
         conSelect.Open()
 
         ' Links the command object to the connection object.
@@ -224,7 +225,8 @@ Partial Public Class rptMortgageRegistration
         ' The data source is assigned only after all twelve rows exist.
         Me.DataSource = dtSelect
 
-        rdrSelect.Close()
+        Finally
+        If rdrSelect IsNot Nothing Then rdrSelect.Close()
 
         daSelect.Dispose()
         cmdSelect.Dispose()
@@ -232,6 +234,7 @@ Partial Public Class rptMortgageRegistration
         cmd3.Dispose()
         conSelect.Close()
         conSelect.Dispose()
+        End Try
 
     End Sub
 
@@ -274,7 +277,7 @@ Partial Public Class rptMortgageRegistration
         & "SELECT SUM(Transactions.Amount * -1) as Fees " _
         & "FROM Transactions INNER JOIN Documents ON Transactions.DocumentID = Documents.DocID " _
         & "WHERE Transactions.PaymentType = 'charge' AND Documents.RecordDateTime >= '" _
-        & StartDate & "' AND Documents.RecordDateTime <= '" & EndDate & "' AND MONTH(Documents.RecordDateTime) = " & iMonth & " AND " _
+        & StartDate & "' AND Documents.RecordDateTime < '" & EndDate & "' AND MONTH(Documents.RecordDateTime) = " & iMonth & " AND " _
         & "Transactions.Void = <FALSE /> AND Transactions.FeeItemID = " & FeeItem
 
         cmdSumm.CommandText = SQLCompat(sQuery)
