@@ -38,6 +38,7 @@ Public Class rptMortgageRegistrationDetail
         dTable.Columns.Add("RegistrationFee")
         dTable.Columns.Add("HeritageTax")
 
+        Try
         dbConn.ConnectionString = modMain.DBConStr
         dbConn.Open()
         dbCmd.Connection = dbConn
@@ -109,6 +110,7 @@ Public Class rptMortgageRegistrationDetail
         ' The totals are complete before binding, so the group footer reads final sums.
         Me.DataSource = dTable
 
+        Finally
         dbAdapter.Dispose()
         dbCmd.Dispose()
         dbCmd2.Dispose()
@@ -116,6 +118,7 @@ Public Class rptMortgageRegistrationDetail
 
         dbConn.Close()
         dbConn.Dispose()
+        End Try
     End Sub
 
     Private Sub rptMortgageRegistrationDetail_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
