@@ -40,6 +40,7 @@ Public Class rptPT55Attachment
             Else
                 subLegals.Visible = False
             End If
+            mRow += 1
 
         End If
 
