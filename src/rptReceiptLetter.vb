@@ -31,12 +31,13 @@ Public Class rptReceiptLetter
         Dim PaymentRefunds As Double
         Dim ChargeRefunds As Double
 
-        Dim Conn As New OleDb.OleDbConnection
+        Using Conn As New OleDb.OleDbConnection
         With Conn
             .ConnectionString = DBConStr
             .Open()
 
-            With New OleDb.OleDbCommand
+            Using Cmd As New OleDb.OleDbCommand
+            With Cmd
                 .Connection = Conn
 
                 Dim CustomerInfo As CustomerInfo
@@ -50,6 +51,7 @@ Public Class rptReceiptLetter
                          " WHERE ReceiptID = " & ReceiptID
                 .CommandText = strSQL
                 Dim MyDataReader As OleDb.OleDbDataReader = .ExecuteReader
+                Try
                 Dim Row As DataRow
                 ' If no receipt matches, the header labels keep their designer defaults. The item,
                 ' payment and update queries still run.
@@ -203,11 +205,16 @@ Public Class rptReceiptLetter
                     dt2.Rows.Add(Row)
                 End While
 
+                Finally
+                    MyDataReader.Close()
+                End Try
                 .Dispose()
             End With
+            End Using
             .Close()
             .Dispose()
         End With
+        End Using
 
         subFees.Report = New rptSubReceiptItems
         subFees.Report.DataSource = dt
