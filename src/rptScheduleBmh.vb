@@ -27,7 +27,7 @@ Partial Public Class rptScheduleBmh
         Dim sSQL As String
         Dim cnn As New OleDbConnection
         Dim cmd As New OleDbCommand
-        Dim rs As OleDbDataReader
+        Dim rs As OleDbDataReader = Nothing
         Dim sLegal1 As String
         Dim sLegal2 As String
         Dim sLegal3 As String
@@ -62,6 +62,7 @@ Partial Public Class rptScheduleBmh
         lDocID = Val(txtDocID.Text)
         iDeedClass = CInt(GetOption("deed_class_bx"))
 
+        Try
         cnn.ConnectionString = DBConStr
         cnn.Open()
         cmd.Connection = cnn
@@ -297,9 +298,12 @@ Partial Public Class rptScheduleBmh
             txtMoreAssessor.Text = ""
         End If
 
-        cmd.Dispose()
-        cnn.Close()
-        cnn.Dispose()
+        Finally
+            If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
+            cmd.Dispose()
+            cnn.Close()
+            cnn.Dispose()
+        End Try
     End Sub
 
     Private Sub rptScheduleBmh_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
