@@ -48,6 +48,7 @@ Partial Public Class rptScheduleBx
         iDeedClass = GetOption("deed_class_bx")
 
         cn.ConnectionString = DBConStr
+        Try
         cn.Open()
         cm.Connection = cn
 
@@ -264,9 +265,12 @@ Partial Public Class rptScheduleBx
             Me.txtMoreAssessor.Text = ""
         End If
 
+        Finally
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         cm.Dispose()
         cn.Close()
         cn.Dispose()
+        End Try
 
     End Sub
 
