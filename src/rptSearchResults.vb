@@ -201,7 +201,7 @@ Public Class rptSearchResults
                 Me.TextBox4.Visible = False
             Else
                 Me.TextBox3.Visible = True
-                Me.TextBox3.Visible = True
+                Me.TextBox4.Visible = True
                 Me.subGranteeInfo.Visible = False
                 Me.subGrantorInfo.Visible = False
             End If
