@@ -62,6 +62,8 @@ Public Class rptSearchResultsLglSize
                         ' up into the space of the hidden legals.
                         dLegalsOffset = 0.125#
                     End If
+                Else
+                    dLegalsOffset = 0.125#
                 End If
 
                 If ShowRelated Then
