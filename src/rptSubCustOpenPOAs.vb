@@ -564,7 +564,7 @@ Public Class rptSubCustOpenPOAs
                     ' The payments subreport is fed the current row's children through the
                     ' "POAPayments" relation.
                     subPayments.Report.DataSource = POARow.GetChildRows("POAPayments")
-                    If (ShowMemo = True) And (POARow("Memo") <> "") Then
+                    If (ShowMemo = True) AndAlso Not IsDBNull(POARow("Memo")) AndAlso (POARow("Memo").ToString() <> "") Then
                         lblMemo.Visible = True
                         txtMemo.Visible = True
                     Else
@@ -577,7 +577,7 @@ Public Class rptSubCustOpenPOAs
             If CType(DataSource, DataSet).Tables("Unapplied").Rows.Count > mRow Then
                 Dim POARow As DataRow
                 POARow = CType(DataSource, DataSet).Tables("Unapplied").Rows(mRow)
-                If (ShowMemo = True) And (POARow("Memo") <> "") Then
+                If (ShowMemo = True) AndAlso Not IsDBNull(POARow("Memo")) AndAlso (POARow("Memo").ToString() <> "") Then
                     lblMemo.Visible = True
                     txtMemo.Visible = True
                 Else
