@@ -501,7 +501,7 @@ Public Class rptTableCustomers
     Public Sub PrepareReport()
         Dim dbConn As New OleDb.OleDbConnection
         Dim cmd As New OleDb.OleDbCommand
-        Dim Rdr As OleDb.OleDbDataReader
+        Dim Rdr As OleDb.OleDbDataReader = Nothing
 
         Dim tblCustomers As New DataTable
         Dim row As DataRow
@@ -550,6 +550,7 @@ Public Class rptTableCustomers
         strSQL &= " ORDER BY Name"
 
         dbConn.ConnectionString = DBConStr
+        Try
         dbConn.Open()
         cmd.Connection = dbConn
         cmd.CommandText = modMain.SQLCompat(strSQL)
@@ -582,7 +583,7 @@ Public Class rptTableCustomers
             End If
 
             ' Limit is stored as currency-formatted text, not a number.
-            row("Limit") = Format(CDbl(Rdr("Limit") & ""), "Currency")
+            row("Limit") = If(IsDBNull(Rdr("Limit")), "", Format(CDbl(Rdr("Limit")), "Currency"))
 
             If Rdr("Active") = modMain.SQL_TRUE Then
                 row("Active") = "Active"
@@ -593,10 +594,12 @@ Public Class rptTableCustomers
             tblCustomers.Rows.Add(row)
         Loop
 
-        Rdr.Close()
+        Finally
+        If Rdr IsNot Nothing Then Rdr.Close()
         cmd.Dispose()
         dbConn.Close()
         dbConn.Dispose()
+        End Try
 
         'Now that we created the DataSource, we can set it.  This step is required for ActiveReports to find the fields in the database.  Without this step, all the fields would show as "Tag 1", "Tag 2", etc.
         Me.DataSource = tblCustomers
