@@ -82,6 +82,7 @@ Namespace BrateNo
             ' Only the first matching row is read; when no row matches, every field keeps its
             ' current value.
             If reader.Read Then
+                mDocID = DocID
                 ' & "" gives an empty number instead of an error when DocNumber is null.
                 mDocNumber = reader("DocNumber") & ""
                 ' & "" turns a null date into an empty string, which IsDate rejects, so a missing
@@ -90,6 +91,8 @@ Namespace BrateNo
                 If IsDate(reader("DocumentDate") & "") Then mDocumentDate = DateTime.Parse(reader("DocumentDate") & "")
                 If IsDate(reader("RecordDateTime") & "") Then mRecordDate = DateTime.Parse(reader("RecordDateTime") & "")
             End If
+            reader.Close()
+            conn.Close()
 
         End Sub
 
