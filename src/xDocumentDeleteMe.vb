@@ -60,7 +60,7 @@ Public Class xDocumentDeleteMe
     ''' every field keeps its prior value.
     ''' </summary>
     Public Sub OpenDocument(ByVal DocID As Integer)
-        Dim DBCon As New OleDb.OleDbConnection
+        Using DBCon As New OleDb.OleDbConnection
         Dim DBCmnd As New OleDb.OleDbCommand
         DBCon.ConnectionString = DBConStr
         DBCon.Open()
@@ -69,8 +69,7 @@ Public Class xDocumentDeleteMe
         Dim sqlSourceCommand As String = "SELECT * FROM Documents WHERE DocID = ?"
         DBCmnd.CommandText = sqlSourceCommand
         DBCmnd.Parameters.AddWithValue("@DocID", DocID)
-        Dim DBRead As OleDb.OleDbDataReader
-        DBRead = DBCmnd.ExecuteReader
+        Using DBRead As OleDb.OleDbDataReader = DBCmnd.ExecuteReader
         If DBRead.Read Then
             ' Appending "" turns a DBNull column into an empty string instead of raising an error.
             mDocNumber = DBRead.Item("DocNumber") & ""
@@ -79,6 +78,8 @@ Public Class xDocumentDeleteMe
             If IsDate(DBRead.Item("DocumentDate") & "") Then mDocumentDate = Date.Parse(DBRead.Item("DocumentDate") & "")
             If IsDate(DBRead.Item("RecordDateTime") & "") Then mRecordDate = Date.Parse(DBRead.Item("RecordDateTime") & "")
         End If
+        End Using
+        End Using
 
     End Sub
 
