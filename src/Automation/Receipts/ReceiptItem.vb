@@ -121,7 +121,7 @@ Namespace BrateNo.Automation.Receipts
             Next
 
             For Each input As FeeInput In GetAllInputs()
-                If formula.Contains(input.Code) Then
+                If input.Code <> "" AndAlso formula.Contains(input.Code) Then
                     inputs.Add(input)
                 End If
             Next
@@ -148,7 +148,7 @@ Namespace BrateNo.Automation.Receipts
 
                 formula = item.Formula
 
-                For Each input As FeeInput In FeeInputs
+                For Each input As FeeInput In FeeInputs.OrderByDescending(Function(i) Len(i.Code))
                     ' Nothing, "" and "False" count as 0, "True" as 1, and other text goes through
                     ' Val.
                     value = 0
@@ -164,7 +164,8 @@ Namespace BrateNo.Automation.Receipts
                         End If
                     End If
                     ' Each input code is replaced in the formula text with its number before
-                    ' evaluation.
+                    ' evaluation, longest code first, so a shorter code does not rewrite part of a
+                    ' longer one.
                     formula = formula.Replace(input.Code, value.ToString(Globalization.CultureInfo.InvariantCulture))
                 Next
 
