@@ -36,7 +36,7 @@ Public Class rptReceiptAuditLog
 
             row = CType(DataSource, DataSet).Tables("EventLogs").Rows(mRow)
 
-            If row("Memo") = "" Then
+            If row("Memo") & "" = "" Then
                 lblMemo.Visible = False
                 txtMemo.Visible = False
                 ' With no memo, the subreport moves up into the memo's space.
