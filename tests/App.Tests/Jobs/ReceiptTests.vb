@@ -175,6 +175,82 @@ Namespace Jobs
             End Using
         End Sub
 
+        ''' <summary>The charge dialog of the instrument, opened by Add, given to answer.</summary>
+        Private Shared Sub AddCharge(receipt As frmReceipt, instrument As String, answer As Action(Of frmReceiptDetail))
+            Using answers As New Dialogs
+                answers.Answer(Of frmReceiptDetail)(answer)
+                receipt.cboInstrumentType.SelectedIndex = receipt.cboInstrumentType.FindStringExact(instrument)
+                receipt.btnAddInstrument.PerformClick()
+                answers.AllAnswered()
+            End Using
+        End Sub
+
+        ''' <summary>Types the value of the named input in the charge dialog's grid, then what its cell handlers do.</summary>
+        Private Shared Sub TypeValue(d As frmReceiptDetail, input As String, value As Decimal)
+            Enumerable.Range(0, d.ugInputs.Rows.Count).Select(Function(i) d.ugInputs.Rows(i)).First(Function(r) r.Cells("Name").Text = input).Cells("Value").Value = value
+            d.DoCalculate()
+        End Sub
+
+        ' J051: each input is read by its whole code, also where that code is part of a longer one; an input with no
+        ' code yet is left out.
+        <Fact>
+        Public Sub ChargeFeesReadEachInputByItsWholeCode()
+            Using db = TestDatabase.Create("Jobs_receipt_fee_codes")
+                Dim office As New Office(db)
+                Try
+                    For Each row In {({"Notes", "", "t", "1"}), ({"Copies", "COPIES", "n", "2"}), ({"Certified Copies", "CERTCOPIES", "n", "3"})}
+                        db.Execute("INSERT INTO FeeInputs ([Name], [Code], [Type], [InternalType], [SortOrder]) VALUES (?, ?, ?, ?, ?)", row(0), row(1), row(2), "", CInt(row(3)))
+                    Next
+                    AddInstrument(db, "CC", "Copy Order", formula:="COPIES * 0.25 + CERTCOPIES * 2")
+                    Dim receipt = office.NewReceipt()
+                    AddCharge(receipt, "Copy Order", Sub(d)
+                                                         TypeValue(d, "Copies", 8)
+                                                         TypeValue(d, "Certified Copies", 1)
+                                                         d.btnOK.PerformClick()
+                                                     End Sub)
+
+                    Assert.Equal(4D, CDec(receipt.dtCharges.Rows(0)("Total")))
+                    Assert.Empty(receipt.dtInputs.Select("Name = 'Notes'"))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
+        ' J051: a deed numbered by hand where numbers are automatic keeps its number when opened again; where the
+        ' department numbers its documents by hand to a mask, a charge that is no document goes in without one.
+        <Fact>
+        Public Sub ChargeKeepsTheDocumentNumberItNeeds()
+            Using db = TestDatabase.Create("Jobs_receipt_charge_number")
+                Dim office As New Office(db)
+                Try
+                    db.Execute("UPDATE Instruments SET IsDocumentType = ? WHERE InstrumentID = ?", False, AddInstrument(db, "CP", "Copies", formula:="[quantity] * 0.5"))
+                    Dim receipt = office.NewReceipt()
+                    AddCharge(receipt, "Warranty Deed", Sub(d)
+                                                            d.chkAutoDocNumber.Checked = False
+                                                            d.txtDocNumber.Text = "777"
+                                                            TypeValue(d, "Pages", 3)
+                                                            d.btnOK.PerformClick()
+                                                        End Sub)
+                    Using answers As New Dialogs
+                        answers.Answer(Of frmReceiptDetail)(Sub(d) d.btnOK.PerformClick())
+                        receipt.btnEditCharge.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+                    Assert.Equal("777", CStr(receipt.dtCharges.Select("EntryType = 'Document'")(0)("DocNumber")))
+
+                    db.Execute("UPDATE Departments SET UseAutoNumber = ?, DocNumberMask = ? WHERE DeptID = ?", False, "0000-000000", 1)
+                    AddCharge(receipt, "Copies", Sub(d)
+                                                     TypeValue(d, "Quantity", 4)
+                                                     d.btnOK.PerformClick()
+                                                 End Sub)
+                    Assert.Equal(2D, CDec(receipt.dtCharges.Select("EntryType = 'Copies'")(0)("Total")))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' J053
         <Fact>
         Public Sub SavedReceiptWritesItsItemsTransactionsAndNewDocument()
