@@ -184,6 +184,8 @@ Namespace Jobs
                 Assert.True(db.LogIn())
                 db.Execute("INSERT INTO Customers (Name, City, Credit, Debit, Limit, Active) VALUES (?, ?, ?, ?, ?, ?)", "Acme Title", "Bismarck", True, False, 500, True)
                 db.Execute("INSERT INTO Customers (Name, City, Credit, Debit, Limit, Active) VALUES (?, ?, ?, ?, ?, ?)", "Gone Abstract", "Minot", False, False, 0, False)
+                ' A cash customer has no credit limit.
+                db.Execute("INSERT INTO Customers (Name, City, Credit, Debit, Active) VALUES (?, ?, ?, ?, ?)", "Cash Carl", "Mandan", False, False, True)
 
                 Dim form As New frmCustomerStatus
                 form.Show()
@@ -193,6 +195,7 @@ Namespace Jobs
 
                 Assert.Contains("Acme Title", text)
                 Assert.DoesNotContain("Gone Abstract", text)
+                Assert.Contains("Cash Carl", text)
             End Using
         End Sub
 
