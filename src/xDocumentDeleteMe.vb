@@ -56,7 +56,7 @@ Public Class xDocumentDeleteMe
     End Property
 
     ''' <summary>
-    ''' Fills only the number and dates; ID and Instruments keep their values. If no row matches,
+    ''' Fills the ID, the number and the dates; Instruments keeps its value. If no row matches,
     ''' every field keeps its prior value.
     ''' </summary>
     Public Sub OpenDocument(ByVal DocID As Integer)
@@ -71,6 +71,7 @@ Public Class xDocumentDeleteMe
         DBCmnd.Parameters.AddWithValue("@DocID", DocID)
         Using DBRead As OleDb.OleDbDataReader = DBCmnd.ExecuteReader
         If DBRead.Read Then
+            mDocID = DocID
             ' Appending "" turns a DBNull column into an empty string instead of raising an error.
             mDocNumber = DBRead.Item("DocNumber") & ""
             ' Dates that are null or cannot be parsed in the current culture leave the previous
