@@ -495,6 +495,46 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J032: a related document's number typed, left (its book and page fill in and lock), then changed to
+        ' another number: the book, page and document saved are those of the second number.
+        <Fact>
+        Public Sub RelatedDocumentNumberChangedAfterItsBookAndPageFilledIsSavedAsTheNewOne()
+            Using db = TestDatabase.Create("Jobs_doc_related_changed")
+                Dim office As New Office(db, _root)
+                Dim docID = office.AddDocument(db, "D-5", New Date(2024, 3, 5, 10, 30, 0))
+                Dim first = office.AddDocument(db, "M-1", New Date(2020, 1, 2, 9, 0, 0))
+                db.Execute("UPDATE DocInstruments SET Book = ?, Page = ? WHERE DocID = ?", "12", "34", first)
+                Dim second = office.AddDocument(db, "M-2", New Date(2020, 1, 2, 9, 0, 0))
+                db.Execute("UPDATE DocInstruments SET Book = ?, Page = ? WHERE DocID = ?", "56", "78", second)
+                Try
+                    Dim f = office.Open(docID)
+                    f.tbbUnlock.PerformClick()
+                    f.tabSections.SelectedTabPage = f.tabRelating
+                    Using answers As New Dialogs
+                        answers.Answer(Of frmRelatedDoc)(Sub(r)
+                                                             r.txtDocNumber.Select()
+                                                             r.txtDocNumber.Text = "M-1"
+                                                             r.txtBook.Select()
+                                                             Assert.Equal("12", r.txtBook.Text)
+                                                             r.txtDocNumber.Select()
+                                                             r.txtDocNumber.Text = "M-2"
+                                                             r.btnOK.PerformClick()
+                                                         End Sub)
+                        f.btnRelatedNew.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+                    Dim item = f.lvwRelateTo.Items.Cast(Of ListViewItem).Single()
+                    Assert.Equal({"M-2", "56", "78"}, {item.Text, item.SubItems(1).Text, item.SubItems(2).Text})
+                    f.tbbSave.PerformClick()
+                    Application.DoEvents()
+
+                    Assert.Equal(second, CInt(db.Scalar("SELECT RelatedDocID FROM RelatedDocs WHERE DocID = ?", docID)))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' J033: a class picked in the classes dialog, a return-to address, an assessor number range and a
         ' collateral item.
         <Fact>

@@ -180,6 +180,39 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J087: the choices of a run are kept for the user; once the validate right is taken away, the kept
+        ' "mark as validated" no longer validates.
+        <Fact>
+        Public Sub KeptValidateChoiceDoesNotValidateAfterTheRightIsTakenAway()
+            Using db = TestDatabase.Create("Jobs_return_docs_right")
+                db.LogIn()
+                db.Execute("INSERT INTO RoleKeys (KeyID, RoleID) VALUES (?, ?)", "util_validate", 1)
+                Dim first = AddDocument(db, "2024-000010")
+                Dim second = AddDocument(db, "2024-000011")
+                Dim main = MdiMain()
+                Dim f As New frmReturnDocuments With {.Owner = main}
+                f.Show()
+                f.txtDocStart.Text = "2024-000010"
+                f.chkMarkAsReturned.Checked = True
+                f.chkMarkAsValidated.Checked = True
+                f.chkPrintLabels.Checked = False
+                f.chkReport.Checked = False
+                Answering(Sub() f.btnOK.PerformClick())
+                Assert.Equal(Today, CDate(db.Scalar("SELECT ValidatedDate FROM Documents WHERE DocID = ?", first)))
+
+                db.Execute("DELETE FROM RoleKeys WHERE KeyID = ?", "util_validate")
+                f = New frmReturnDocuments With {.Owner = main}
+                f.Show()
+                Assert.False(f.chkMarkAsValidated.Enabled)
+                f.txtDocStart.Text = "2024-000011"
+                Answering(Sub() f.btnOK.PerformClick())
+
+                Assert.Equal(Today, CDate(db.Scalar("SELECT DateReturned FROM Documents WHERE DocID = ?", second)))
+                Assert.IsType(Of DBNull)(db.Scalar("SELECT ValidatedDate FROM Documents WHERE DocID = ?", second))
+                main.Dispose()
+            End Using
+        End Sub
+
         ' J089. The server is the SQL Server stand-in (MariaDB), read through the SMO stand-in.
         <Fact>
         Public Sub DatabaseServerWindowShowsTheDatabaseAndTakesItOffline()
