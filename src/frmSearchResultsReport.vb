@@ -531,7 +531,7 @@ Public Class frmSearchResultsReport
             "FROM RelatedDocs INNER JOIN Documents ON " & _
             "RelatedDocs.RelatedDocID = Documents.DocID LEFT JOIN " & _
             "DocInstruments ON Documents.DocID = DocInstruments.DocID " & _
-            "AND DocInstruments.IsPrimary = <TRUE /> INNER JOIN " & _
+            "AND DocInstruments.IsPrimary = <TRUE /> LEFT JOIN " & _
             "Instruments ON DocInstruments.InstrumentID = " & _
             "Instruments.InstrumentID WHERE RelatedDocs.DocID IN (" & sChild & ") ORDER BY PrimaryID"
         cmdCommand.CommandText = SQLCompat(sCustomers)
@@ -551,7 +551,7 @@ Public Class frmSearchResultsReport
             "FROM RelatedDocs INNER JOIN Documents ON " & _
             "RelatedDocs.DocID = Documents.DocID LEFT JOIN " & _
             "DocInstruments ON Documents.DocID = DocInstruments.DocID " & _
-            "AND DocInstruments.IsPrimary = <TRUE /> INNER JOIN " & _
+            "AND DocInstruments.IsPrimary = <TRUE /> LEFT JOIN " & _
             "Instruments ON DocInstruments.InstrumentID = " & _
             "Instruments.InstrumentID WHERE RelatedDocs.RelatedDocID IN " & _
             "(" & sChild & ") ORDER BY PrimaryID"
