@@ -191,7 +191,7 @@ Public Class rptSearchResultsLglSize
                 TextBox4.Visible = False
             Else
                 TextBox3.Visible = True
-                TextBox3.Visible = True
+                TextBox4.Visible = True
                 subGranteeInfo.Visible = False
                 subGrantorInfo.Visible = False
             End If
