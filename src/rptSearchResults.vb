@@ -56,10 +56,12 @@ Public Class rptSearchResults
                     oColWidth = 0
                 Else
                     Me.subLegals.Visible = False
-                    ' These offsets move the lower controls up over empty space. This shift
-                    ' applies only when ShowLegals is on and the document has no legals.
+                    ' These offsets move the lower controls up over the empty space of the
+                    ' hidden legals.
                     oColWidth = 0.125
                 End If
+            Else
+                oColWidth = 0.125
             End If
 
             If ShowRelated Then
