@@ -170,7 +170,7 @@ Public Class rptIndexByGranteeLglSize
 
         ' The & "" turns a null Collateral into an empty string, so the label shows only when the
         ' option is on and the text is non-empty.
-        If ShowCollateralInfo = True And drRow("Collateral") & "" <> "" Then
+        If ShowCollateralInfo = True AndAlso drRow IsNot Nothing AndAlso drRow("Collateral") & "" <> "" Then
             txtCollateral.Visible = True
             lblCollateral.Visible = True
         Else
