@@ -38,6 +38,7 @@ Public Class rptIndexByGrantorLglSize
 
         ' The page count restarts so the duplex even/odd tests hold on a rerun.
         iCurrentPageNumber = 0
+        mRow = 0
 
         If GetOption("use_long_time_format") = "yes" Then
             ' With the long format, the recorded time includes seconds.
@@ -96,6 +97,7 @@ Public Class rptIndexByGrantorLglSize
 
             connection.ConnectionString = DBConStr
 
+            Try
             connection.Open()
 
             command.Connection = connection
@@ -145,10 +147,13 @@ Public Class rptIndexByGrantorLglSize
             adapter.SelectCommand = command
             adapter.Fill(SDs)
 
+            Finally
             command.Dispose()
+            adapter.Dispose()
 
             connection.Close()
-            connection.Close()
+            connection.Dispose()
+            End Try
 
             ' A new subreport per row gives each row its own party list; subRelateTo keeps the
             ' single instance made in ReportStart.
@@ -165,7 +170,7 @@ Public Class rptIndexByGrantorLglSize
 
         ' The & "" turns a null Collateral into an empty string, so the label shows only when the
         ' option is on and the text is non-empty.
-        If ShowCollateralInfo = True And drRow("Collateral") & "" <> "" Then
+        If ShowCollateralInfo = True AndAlso drRow IsNot Nothing AndAlso drRow("Collateral") & "" <> "" Then
             txtCollateral.Visible = True
             lblCollateral.Visible = True
         Else
