@@ -862,6 +862,7 @@ Public Class rptIndexByGrantee
         subRelateTo.Report = subRelate
 
         iCurrentPageNumber = 0
+        mRow = 0
 
         ' Only the exact value "yes" adds seconds to the recorded time.
         If GetOption("use_long_time_format") = "yes" Then
@@ -932,6 +933,7 @@ Public Class rptIndexByGrantee
 
             ' A connection is opened and closed for every formatted row, using DBConStr.
             con.ConnectionString = DBConStr
+            Try
             con.Open()
             cmd.Connection = con
 
@@ -952,10 +954,13 @@ Public Class rptIndexByGrantee
             cmd.CommandText = SQLCompat(sSQL)
             da.SelectCommand = cmd
             da.Fill(rsRelated)
+            Finally
             cmd.Dispose()
+            da.Dispose()
             con.Close()
 
-            con.Close()
+            con.Dispose()
+            End Try
 
             ' A new rptSubParty is created for every row so each row gets its own data source.
             ' subRelateTo reuses the single rptSubFNRRelated built in ReportStart and only its
