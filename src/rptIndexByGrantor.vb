@@ -851,6 +851,7 @@ Public Class rptIndexByGrantor
 
         ' Reset here so that page parity counts from 1 on every run of the report.
         iCurrentPageNumber = 0
+        mRow = 0
 
         ' Only the exact value "yes" adds seconds. Any other value, including a missing one, gives
         ' "M/d/yyyy h:mm tt".
@@ -909,6 +910,7 @@ Public Class rptIndexByGrantor
 
             conPrimary.ConnectionString = DBConStr
 
+            Try
             conPrimary.Open()
             cmdPrimary.Connection = conPrimary
 
@@ -944,11 +946,14 @@ Public Class rptIndexByGrantor
             adpPrimary.SelectCommand = cmdPrimary
             adpPrimary.Fill(dtRelateTo)
 
+            Finally
             cmdPrimary.Dispose()
+            adpPrimary.Dispose()
 
             conPrimary.Close()
 
-            conPrimary.Close()
+            conPrimary.Dispose()
+            End Try
 
             'Assign datasource and datamember
             Me.SubGrantees.Report = New rptSubParty
