@@ -133,7 +133,7 @@ Public Class rptIndexByReceptionLglSize
             ' Without shading, the line at the top of each detail separates the documents.
             Me.Line1.Visible = True
         End If
-        Me.Detail1.AddBookmark("Doc #" & rowIndexByReception("DocNumber"))
+        If rowIndexByReception IsNot Nothing Then Me.Detail1.AddBookmark("Doc #" & rowIndexByReception("DocNumber"))
     End Sub
 
     Private Sub PageFooter1_BeforePrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageFooter1.BeforePrint
