@@ -227,6 +227,36 @@ Namespace Reports
                 ' The document not yet returned follows on pages of its own.
                 Assert.Contains("Documents Not Yet Returned", text)
                 Assert.Contains("2024-000403", text)
+
+                ' The summary, previewed twice from the form, which hides after each preview and is shown again:
+                ' both times 8 working days over 2 documents.
+                form = New frmTurnAroundTimeReport
+                form.Show()
+                form.txtDateStart.Text = "3/1/2024"
+                form.txtDateEnd.Text = "3/31/2024"
+                form.radSubtotal.Checked = True
+                For Each run In {1, 2}
+                    form.btnPreview.PerformClick()
+                    Assert.False(form.Visible)
+                    text = PreviewText("Turn Around Time Summary Preview")
+                    Assert.Contains("4.00", text)
+                    Assert.DoesNotContain("8.00", text)
+                    ' Xvfb has no window manager to activate the shown window, so Activated is raised here.
+                    form.Show()
+                    GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, New Object() {EventArgs.Empty})
+                Next
+
+                ' With no document in the dates, the form stays open to change them.
+                form.txtDateStart.Text = "1/1/2020"
+                form.txtDateEnd.Text = "1/31/2020"
+                Using answers As New Dialogs
+                    answers.Press("", "OK")
+                    form.btnPreview.PerformClick()
+                    answers.AllAnswered()
+                End Using
+                Assert.True(form.Visible)
+                Assert.True(form.btnPreview.Enabled)
+                form.Close()
             End Using
         End Sub
 
