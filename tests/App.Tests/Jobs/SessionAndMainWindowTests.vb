@@ -366,7 +366,11 @@ Namespace Jobs
                 db.AddUser("searcher", "", "run_srch_rep")
                 Assert.True(db.LogIn("searcher", ""))
                 Dim instrumentID = AddInstrument(db, "WD", "Warranty Deed")
-                AddDocument(db, "R-1", New Date(2023, 5, 2, 10, 0, 0), instrumentID, "SMITH JOHN", validated:=True)
+                Dim found = AddDocument(db, "R-1", New Date(2023, 5, 2, 10, 0, 0), instrumentID, "SMITH JOHN", validated:=True)
+                ' The document it relates to has no instrument.
+                Dim related = AddDocument(db, "R-9", New Date(2023, 5, 3, 10, 0, 0), instrumentID, "JONES MARY", validated:=True)
+                db.Execute("DELETE FROM DocInstruments WHERE DocID = ?", related)
+                db.Execute("INSERT INTO RelatedDocs (DocID, RelatedDocID) VALUES (?, ?)", found, related)
 
                 Dim f = OpenMainWindow()
                 Try
@@ -380,12 +384,14 @@ Namespace Jobs
                     f.fStart.btnReport.PerformClick()
                     Application.DoEvents()
                     Dim report = Application.OpenForms.OfType(Of frmSearchResultsReport)().Single()
+                    report.radDetail.Checked = True
                     report.btnPreview.PerformClick()
                     Application.DoEvents()
 
                     Dim text = PreviewText("Search Results Report Preview")
                     Assert.Contains("R-1", text)
                     Assert.Contains("SMITH JOHN", text)
+                    Assert.Contains("R-9", text)
                 Finally
                     CloseMainWindow(f)
                 End Try
