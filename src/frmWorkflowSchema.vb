@@ -242,9 +242,9 @@ Public Class frmWorkflowSchema
             cmd.ExecuteNonQuery()
             cmd.Parameters.Clear()
 
-            ' The new schema's ID is read back as the highest SchemaID. It is kept in SchemaID so
-            ' the task, field and instrument rows below link to it.
-            SQL = "SELECT TOP 1 SchemaID FROM WorkflowSchemas ORDER BY SchemaID DESC"
+            ' The new schema's ID is the identity value last generated on this connection. It is
+            ' kept in SchemaID so the task, field and instrument rows below link to it.
+            SQL = "SELECT @@IDENTITY"
             cmd.CommandText = SQL
             ID = Val(cmd.ExecuteScalar & "")
             SchemaID = ID
