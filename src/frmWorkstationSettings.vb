@@ -169,9 +169,11 @@ Public Class frmWorkstationSettings
         sSetting = cboPOAType.Text
         If sSetting <> "" Then
             ' Item with a string looks up by key, so this needs mReceipts to be keyed by receipt
-            ' name. A name that is not a key throws, and nothing after this point gets saved.
-            nvp = mReceipts.Item(sSetting)
-            sSetting = nvp.Value
+            ' name. A name that is not a key is stored as it is shown.
+            If mReceipts.Contains(sSetting) Then
+                nvp = mReceipts.Item(sSetting)
+                sSetting = nvp.Value
+            End If
             SetOptionByWorkstation("poa_type", sSetting)
         End If
 
