@@ -3,6 +3,7 @@ Public Class frmRole
 
     Dim bEditMode As Boolean = False
     Dim lRoleID As Long
+    Dim sOrigRoleName As String = ""
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -29,6 +30,7 @@ Public Class frmRole
 
         If drRole.Read() Then
             txtRoleName.Text = drRole("RoleName") & ""
+            sOrigRoleName = txtRoleName.Text
             txtDescription.Text = drRole("Description") & ""
 
         End If
@@ -255,8 +257,8 @@ Public Class frmRole
             Return False
         End If
 
-        ' This check is skipped in edit mode, where an unchanged name matches the role's own row.
-        If RoleExists(txtRoleName.Text) And Not bEditMode Then
+        ' In edit mode an unchanged name matches the role's own row, so only a changed name is checked.
+        If RoleExists(txtRoleName.Text) And (Not bEditMode OrElse String.Compare(txtRoleName.Text, sOrigRoleName, True) <> 0) Then
             txtRoleName.Focus()
             MsgBox("Role name already exists.  Please choose another role name.", MsgBoxStyle.Exclamation)
             Return False
