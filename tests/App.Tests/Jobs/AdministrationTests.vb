@@ -80,6 +80,34 @@ Namespace Jobs
                               user.btnOK.PerformClick()
                           End Sub)
                     Assert.Contains("clerk", fSec.lvwUsers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+
+                    ' Edited, the user can't take another user's name, and keeps its own.
+                    fSec.lvwUsers.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "clerk").Selected = True
+                    Drive(Sub() fSec.btnEditUser.PerformClick(),
+                          Sub(f)
+                              Dim user = CType(f, frmUser)
+                              user.txtUsername.Text = "admin"
+                              user.btnOK.PerformClick()
+                              Assert.True(user.Visible)
+                              user.txtUsername.Text = "clerk"
+                              user.btnOK.PerformClick()
+                          End Sub,
+                          Sub(f)
+                              Assert.Contains("User name already exists.", CType(f, frmWarnList).lvwIssues.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                              f.DialogResult = DialogResult.Cancel
+                          End Sub)
+                    Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM Users WHERE UserName = ?", "admin")))
+
+                    ' Renamed, the role is listed by its new name.
+                    fSec.tcMain.SelectedTab = fSec.tabRoles
+                    fSec.lvwRoles.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Clerks").Selected = True
+                    Drive(Sub() fSec.btnEditRole.PerformClick(),
+                          Sub(f)
+                              Dim role = CType(f, frmRole)
+                              role.txtRoleName.Text = "Counter Clerks"
+                              role.btnOK.PerformClick()
+                          End Sub)
+                    Assert.Contains("Counter Clerks", fSec.lvwRoles.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                 End Using
 
                 Assert.True(db.LogIn("clerk", "pw1"))
