@@ -411,6 +411,43 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' J128: a certificate opened from the list lets go of its deed when the deed's document is deleted.
+        <Fact>
+        Public Sub OpenCertificateLetsGoOfADeletedDeed()
+            Using db = TestDatabase.Create("Jobs_torrens_deed")
+                db.AddUser("clerk", "", "at_edit_torrens")
+                SignInTorrens(db, "clerk")
+                db.Execute("INSERT INTO Documents (DocNumber, DepartmentID, Pages, ReceiptID) VALUES (?, ?, ?, ?)", "D-1", 1, 1, 0)
+                Dim deed = CInt(db.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ?", "D-1"))
+                Dim f = OpenMainWindow()
+                Try
+                    Dim window As New frmTorrensCertificate
+                    window.MdiParent = f
+                    window.LoadTorrensCertificate(Nothing)
+                    window.Show()
+                    Application.DoEvents()
+                    Find(Of TextBox)(window, "txtOwnerName").Text = "Ann Owner"
+                    Find(Of TextBox)(window, "txtDeedNumber").Text = "D-1"
+                    Find(Of Button)(window, "btnFindDeed").PerformClick()
+                    window.btnProcess.PerformClick()
+                    window.Close()
+                    Assert.Equal(deed, CInt(db.Scalar("SELECT DeedDocID FROM TorrensCertificates")))
+
+                    LoadTorrensModule(f)
+                    Dim grid = Find(Of DevExpress.XtraGrid.GridControl)(f.fStart.TorrensGridControl, "gridMain")
+                    CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                    GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, New Object() {EventArgs.Empty})
+                    Application.DoEvents()
+                    Assert.Equal("Torrens Certificate 1", f.MdiChildren.OfType(Of frmTorrensCertificate).Single.Text)
+
+                    Assert.True(modMain.RecycleDocument(deed, False))
+                    Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM TorrensCertificates WHERE DeedDocID = ?", deed)))
+                Finally
+                    CloseMainWindow(f)
+                End Try
+            End Using
+        End Sub
+
         ' J129: the Torrens task pane shows "Add New Certificate" to a user holding at_add_torrens, and it opens a new
         ' certificate; a user without the right does not see it.
         <Fact>
