@@ -484,7 +484,7 @@ Partial Module modMain
       End If
 
       ' separate out the E/W suffix
-      sDir = sRge.Substring(sRge.Length - 1).ToUpper
+      sDir = Right(sRge, 1).ToUpper
       If sDir = "E" Or sDir = "W" Then
         sRge = sRge.Substring(0, sRge.Length - 1)
       Else
