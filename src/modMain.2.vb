@@ -361,7 +361,7 @@ Partial Module modMain
             Dim sSeconds As String = ""
             Dim sInter As String = ""
 
-            If sIn.LastIndexOf(":") > 0 And sIn.IndexOf("am") + sIn.IndexOf("AM") + sIn.IndexOf("pm") + sIn.IndexOf("PM") > 0 And sIn.Length >= 10 Then 'Entered as 8:00:00am or 1:15:00 PM or 12:12:45 am
+            If sIn.LastIndexOf(":") > 0 And sIn.IndexOf("am") + sIn.IndexOf("AM") + sIn.IndexOf("pm") + sIn.IndexOf("PM") > 0 And sIn.Length >= 9 Then 'Entered as 8:00:00am or 1:15:00 PM or 12:12:45 am
                 sAMPM = Right(sIn, 2).ToUpper
                 ' Drops the AM/PM and any spaces before it, so "1:15:00 PM" becomes
                 ' "1:15:00".
