@@ -1010,10 +1010,17 @@ Namespace Jobs
                 modMain.SetOption("next_pt55_number", "41")
                 Dim docID = office.AddDocument(db, "D-19", New Date(2024, 3, 5, 10, 30, 0))
                 db.Execute("UPDATE Parties SET PartyName = ? WHERE DocID = ? AND PartyType = ?", "DOE, JANE", docID, 1)
+                ' The transfer fee the receipt charged for the deed.
+                db.Execute("INSERT INTO FeeItems (FeeStructureID, AccountID, Name, Formula, Active, LabelCode) VALUES (?, ?, ?, ?, ?, ?)", 1, 1, "Transfer Fee", "1500", True, "transfer")
+                db.Execute("INSERT INTO Transactions (DocumentID, FeeItemID, Amount, PaymentType, Void) VALUES (?, ?, ?, ?, ?)", docID, NewID(db, "FeeItems", "FeeItemID"), -1500D, "Charge", False)
+                ' A transfer recorded at midnight as April begins belongs to the April export.
+                Dim april = office.AddDocument(db, "D-20", New Date(2024, 4, 1))
+                db.Execute("INSERT INTO PT55 (DocID, SeqNumber, ParcelNo, RN, ExemptionNo, Memo) VALUES (?, ?, ?, ?, ?, ?)", april, "40", "09-9999-000", "", "", "")
                 Try
                     Dim f = office.Open(docID)
                     f.tbbUnlock.PerformClick()
                     f.txtConsideration.Text = "150000"
+                    f.dtDocDate.Text = "2/28/2024"
                     Using answers As New Dialogs
                         answers.Press("Create PT-55", "Yes")
                         answers.Answer(Of frmPT55Report)(Sub(p)
@@ -1037,6 +1044,9 @@ Namespace Jobs
                     Dim export = File.ReadAllText(Path.Combine(_root, "PT55", " PT55 Export March 2024.csv"))
                     Assert.StartsWith("41,2024,""March"",,01-2345-000,", export)
                     Assert.Contains("JANE", export)
+                    ' The deed's date is the date of the sale and comes before the date it was recorded; the fee is one field.
+                    Assert.Contains(",2/28/2024,3/5/2024,""WD"",""Warranty Deed"",""$1,500.00"",", export)
+                    Assert.DoesNotContain("09-9999-000", export)
                 Finally
                     office.Close()
                 End Try
