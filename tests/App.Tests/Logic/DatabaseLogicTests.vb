@@ -60,6 +60,23 @@ Namespace LogicTests
             End Using
         End Sub
 
+        ''' <summary>An event logged on a workstation that writes its dates day first keeps the time it happened.</summary>
+        <Fact>
+        Public Sub EventKeepsItsTimeOnAWorkstationOfAnotherDateCulture()
+            Using db = TestDatabase.Create("Logic_event_culture")
+                Assert.True(db.LogIn())
+                Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                Try
+                    modMain.LogEvent("Modified", "Document 7 was modified by user.", EventLogItemType.Document, 7)
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = culture
+                End Try
+                Dim logged = CDate(db.Scalar("SELECT EventDateTime FROM EventLog WHERE ItemID = ? AND Title = ?", 7, "Modified"))
+                Assert.InRange(logged, Now.AddMinutes(-10), Now)
+            End Using
+        End Sub
+
         <Fact>
         Public Sub ReceiptSavesItsChargeDocumentAndNumbers()
             Using db = TestDatabase.Create("Logic_automation_receipt")
