@@ -93,6 +93,7 @@ Partial Public Class frmStartPage
 
         Dim sfcUnviewed As New DevExpress.XtraGrid.StyleFormatCondition
 
+        gvWorkflow.FormatConditions.Clear()
         gvWorkflow.FormatConditions.Add(sfcUnviewed)
         sfcUnviewed.Column = gvWorkflow.Columns.Item("CheckoutUserID")
         sfcUnviewed.Condition = DevExpress.XtraGrid.FormatConditionEnum.GreaterOrEqual
