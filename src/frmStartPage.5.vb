@@ -241,6 +241,7 @@ Partial Public Class frmStartPage
                 gvTransactions.Columns("Description").Visible = False
                 gvTransactions.Columns("DocID").Visible = False
 
+                Me.gcReceipts.LevelTree.Nodes.Clear()
                 Me.gcReceipts.LevelTree.Nodes.Add("RecItems", gvTransactions)
             End If
 
@@ -257,6 +258,7 @@ Partial Public Class frmStartPage
 
             'VOIDED formatting
             Dim cnVoided As New DevExpress.XtraGrid.StyleFormatCondition
+            Me.GridView1.FormatConditions.Clear()
             Me.GridView1.FormatConditions.Add(cnVoided)
             With cnVoided
                 ' Set the condition's appearance.
