@@ -202,6 +202,7 @@ Partial Public Class frmStartPage
                   & " ORDER BY [Receipt Number]"
 
         oCn.ConnectionString = DBConStr
+        Try
         oCn.Open()
         oCm.Connection = oCn
         oCm.CommandText = sSQL
@@ -310,11 +311,13 @@ Partial Public Class frmStartPage
         bReceiptGridValid = True
         pnlReceiptInfoBar.Visible = False
 
+        Finally
         Me.Cursor = Cursors.Default
         oDa.Dispose()
         oCm.Dispose()
         oCn.Close()
         oCn.Dispose()
+        End Try
     End Sub
 
     Public Sub SetCashDrawer(ByVal DrawerID As Integer)
