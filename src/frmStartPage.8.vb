@@ -218,15 +218,18 @@ Partial Public Class frmStartPage
         cboDocType.BeginUpdate()
 
         ConnLoc.ConnectionString = My.Settings.PrimaryConnectionString
+        Try
         ConnLoc.Open()
         CmdLoc.Connection = ConnLoc
         CmdLoc.CommandText = "SELECT * FROM InstrumentGroups ORDER BY Name"
         daLoc.SelectCommand = CmdLoc
         daLoc.Fill(dtLoc)
+        Finally
         daLoc.Dispose()
         CmdLoc.Dispose()
         ConnLoc.Close()
         ConnLoc.Dispose()
+        End Try
 
         cboDocType.DataSource = dtLoc
         cboDocType.DisplayMember = "Name"
@@ -367,6 +370,7 @@ Partial Public Class frmStartPage
         cboDocFilterDept.Items.Add(New NameValuePair("All Depts", CStr(0)))
 
         cn.ConnectionString = DBConStr
+        Try
         cn.Open()
 
         cmd.Connection = cn
@@ -400,10 +404,12 @@ Partial Public Class frmStartPage
 
         cboDocFilterDept.Text = ScreenCaption
 
-        dr.Close()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         cmd.Dispose()
         cn.Close()
         cn.Dispose()
+        End Try
 
     End Sub
 
