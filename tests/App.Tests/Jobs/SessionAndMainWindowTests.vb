@@ -298,6 +298,17 @@ Namespace Jobs
                     Assert.Equal({"T-1"}, GridColumn(f.fStart.gvMain, "DocNumber"))
                     Assert.Equal({"SMITH JOHN"}, GridColumn(f.fStart.gvMain, "Grantor"))
 
+                    ' A client whose dates read day first lists the same documents.
+                    Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                    Try
+                        f.tbbRefresh.PerformClick()
+                        Application.DoEvents()
+                        Assert.Equal({"T-1"}, GridColumn(f.fStart.gvMain, "DocNumber"))
+                    Finally
+                        Threading.Thread.CurrentThread.CurrentCulture = culture
+                    End Try
+
                     f.fStart.gvMain.SelectRow(0)
                     f.fStart.OpenSelectedDoc()
                     Application.DoEvents()
@@ -331,6 +342,19 @@ Namespace Jobs
                     Application.DoEvents()
 
                     Assert.Equal({"S-1", "S-2"}, GridColumn(f.fStart.gvMain, "DocNumber").OrderBy(Function(n) n).ToArray)
+
+                    ' A record date range typed on a client whose dates read day first.
+                    Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                    Try
+                        f.fStart.dtRecordStart.Text = "02/01/2024"
+                        f.fStart.dtRecordEnd.Text = "31/01/2024"
+                        f.fStart.btnSearch.PerformClick()
+                        Application.DoEvents()
+                        Assert.Equal({"S-2"}, GridColumn(f.fStart.gvMain, "DocNumber"))
+                    Finally
+                        Threading.Thread.CurrentThread.CurrentCulture = culture
+                    End Try
                 Finally
                     CloseMainWindow(f)
                 End Try
