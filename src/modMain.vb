@@ -697,9 +697,19 @@ Partial Module modMain
         Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
     End Function
 
+    ''' <summary>A tagged date that the server, reading US form, would misread, in US form; any other as it stands.</summary>
+    Private Function UsDateTag(ByVal m As Text.RegularExpressions.Match) As String
+        Dim d, usDate As Date
+        If Not Date.TryParse(m.Groups(1).Value, d) OrElse (Date.TryParse(m.Groups(1).Value, Globalization.CultureInfo.GetCultureInfo("en-US"), Globalization.DateTimeStyles.None, usDate) AndAlso usDate = d) Then Return m.Value
+        Return "<DT>" & d.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "</DT>"
+    End Function
+
     Public Function SQLCompat(sql As String) As String
         Dim t As String
         t = sql
+
+        ' A date between the tags is in the workstation's format, and the server reads US form.
+        t = Text.RegularExpressions.Regex.Replace(t, "<DT>(.*?)</DT>", AddressOf UsDateTag)
 
         ' Replace datetime delimiters
         If DBMode = DataServer.MSSQL Then
