@@ -114,10 +114,8 @@ Partial Module modMain
                     Select st.TaskOrder).Take(1)
             Dim q2 = (From st In db.WorkflowSchemaTasks
                     Where st.SchemaID = intNextTaskID AndAlso st.TaskOrder > q1.First AndAlso (Not eRecordFlag OrElse st.TaskID <> 5)).OrderBy(Function(st) st.TaskOrder).Take(1)
-            ' Task 5 is already skipped for e-recorded documents before Take(1), so the next
-            ' following task is chosen instead.
-            If eRecordFlag Then q2 = From t In q2
-                                        Where t.TaskID <> 5
+            ' Task 5 is skipped for e-recorded documents before Take(1), so the task after it is
+            ' chosen instead.
             If q2.Any Then
                 ' Move to the next task
                 intTaskID = q2.First.TaskID
