@@ -274,10 +274,8 @@ Public Class frmWorkflow
         ' Val reads only the leading number, so "48h" gives 48 and "abc" gives 0. Assigning the
         ' Double to an Integer rounds it: 7.6 becomes 8, and 2.5 becomes 2 because VB rounds
         ' halves to even.
-        hours = Math.Max(Math.Min(Val(txtCheckoutDuration.Text), 120), -1)
-
         ' Caps the value at 120 hours, so 500 is shown as 120.
-        hours = Math.Min(hours, 120)
+        hours = Math.Max(Math.Min(Val(txtCheckoutDuration.Text), 120), -1)
 
         ' Zero, negative and non-numeric input clear the box instead of keeping a value.
         If hours > 0 Then
