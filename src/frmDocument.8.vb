@@ -400,7 +400,7 @@ Partial Public Class frmDocument
         Dim mCommand As New OleDb.OleDbCommand
         Dim sCMD As String
 
-        sCMD = "UPDATE Documents SET CreatorID = " & CurrentUser.UserID & ", CreateDateTime = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE DocID = " & lDocID
+        sCMD = "UPDATE Documents SET CreatorID = " & CurrentUser.UserID & ", CreateDateTime = '" & ServerTime(Now) & "' WHERE DocID = " & lDocID
 
         mCommand.Connection = con
         mCommand.Transaction = tTrans
@@ -416,7 +416,7 @@ Partial Public Class frmDocument
         Dim mCommand As New OleDb.OleDbCommand
         Dim sCMD As String
 
-        sCMD = "UPDATE Documents SET LastModID = " & CurrentUser.UserID & ", LastModDateTime = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE DocID = " & lDocID
+        sCMD = "UPDATE Documents SET LastModID = " & CurrentUser.UserID & ", LastModDateTime = '" & ServerTime(Now) & "' WHERE DocID = " & lDocID
 
         mCommand.Connection = con
         mCommand.Transaction = tTrans

@@ -145,7 +145,7 @@ Public Class frmMergeSubdivisions
         'first we have to update all the associated docs
         cm.Transaction = cn.BeginTransaction()
         Try
-        s = "INSERT INTO EventLog SELECT 'Document Modified', " & CurrentUser.UserID & ", '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & _
+        s = "INSERT INTO EventLog SELECT 'Document Modified', " & CurrentUser.UserID & ", '" & ServerTime(Now) & _
             "', 'Subdivision changed from " & SQLSafe(Name1, False) & " to " & SQLSafe(Name2, False) & _
             " through merge utility.', 2, DocID, '" & GetMachineName() & "', NULL, NULL, NULL FROM Documents WHERE DocID IN " & _
                 "(SELECT DISTINCT DocID FROM Legals WHERE SubdivisionID = " & FromID & ")"

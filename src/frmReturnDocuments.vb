@@ -389,7 +389,7 @@ Public Class frmReturnDocuments
                         UpdateStatus(0, 2, "Updating validated dates (Step 1 of 2)...")
                         sSQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [DueDateTime], [WorkflowTaskID]) " _
                             & "SELECT 'Document Modified', " & CurrentUser.UserID _
-                            & ", '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', 'Validated date set to " & sValidateDate & ".', " _
+                            & ", '" & ServerTime(Now) & "', 'Validated date set to " & sValidateDate & ".', " _
                             & "2, DocID, '" & GetMachineName() & "', NULL, NULL FROM #validateDocs"
                         oCmd.CommandText = SQLCompat(sSQL)
                         oCmd.ExecuteNonQuery()
@@ -409,7 +409,7 @@ Public Class frmReturnDocuments
                         UpdateStatus(0, 2, "Updating return dates (Step 1 of 2)...")
                         sSQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [DueDateTime], [WorkflowTaskID]) " _
                             & "SELECT 'Document Modified', " & CurrentUser.UserID _
-                            & ", '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', 'Return date set to " & sReturnDate & ".', " _
+                            & ", '" & ServerTime(Now) & "', 'Return date set to " & sReturnDate & ".', " _
                             & "2, DocID, '" & GetMachineName() & "', NULL, NULL FROM #returnDocs "
                         oCmd.CommandText = SQLCompat(sSQL)
                         oCmd.ExecuteNonQuery()

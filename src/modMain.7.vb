@@ -54,7 +54,7 @@ Partial Module modMain
         UserID = CurrentUser.UserID
         ' The quotes are part of the value so the INSERT can take either a quoted time or the bare
         ' NULL of a pending row.
-        EventDateTime = "'" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
+        EventDateTime = "'" & ServerTime(Now) & "'"
         Workstation = GetMachineName()
         If FromReceipt Then
           Details2 = "Document " & DocNumber & " was created via Receipting."
@@ -66,7 +66,7 @@ Partial Module modMain
           Details2 = Details
         End If
 
-        SQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [WorkflowTaskID], [EntryDateTime]) VALUES ('" & SQLSafe(Title) & "', " & UserID & ", " & EventDateTime & ", '" & SQLSafe(Details2) & "', " & EventLogItemType.Document & ", " & DocID & ", '" & Workstation & "', " & TaskID & ", '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "')"
+        SQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [WorkflowTaskID], [EntryDateTime]) VALUES ('" & SQLSafe(Title) & "', " & UserID & ", " & EventDateTime & ", '" & SQLSafe(Details2) & "', " & EventLogItemType.Document & ", " & DocID & ", '" & Workstation & "', " & TaskID & ", '" & ServerTime(Now) & "')"
 
         cmd.CommandText = SQL
         cmd.ExecuteNonQuery()
@@ -74,7 +74,7 @@ Partial Module modMain
       Else
 
         UserID = CurrentUser.UserID
-        EventDateTime = "'" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
+        EventDateTime = "'" & ServerTime(Now) & "'"
         Workstation = GetMachineName()
 
         Select Case TaskID
@@ -174,7 +174,7 @@ Partial Module modMain
               Workstation = ""
           End Select
 
-          SQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [WorkflowTaskID], [EntryDateTime]) VALUES ('" & SQLSafe(Title) & "', " & UserID & ", " & EventDateTime & ", '" & SQLSafe(Details2) & "', " & EventLogItemType.Document & ", " & DocID & ", '" & Workstation & "', " & NextTaskID & ", '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "')"
+          SQL = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation], [WorkflowTaskID], [EntryDateTime]) VALUES ('" & SQLSafe(Title) & "', " & UserID & ", " & EventDateTime & ", '" & SQLSafe(Details2) & "', " & EventLogItemType.Document & ", " & DocID & ", '" & Workstation & "', " & NextTaskID & ", '" & ServerTime(Now) & "')"
 
           cmd.CommandText = SQL
           cmd.ExecuteNonQuery()

@@ -230,7 +230,7 @@ Partial Module modMain
         Dim s As String
         ' The time is written in a fixed culture-independent format, and SQLCompat adds the date
         ' delimiters.
-        Dim EventTime As String = If(DBMode = DataServer.Jet, Now.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture), Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))  ' This retains the time on MSSQL but not Access
+        Dim EventTime As String = If(DBMode = DataServer.Jet, Now.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture), ServerTime(Now))  ' This retains the time on MSSQL but not Access
         s = "INSERT INTO EventLog ([Title], [UserID], [EventDateTime], [Details], [ItemType], [ItemID], [Workstation])" & _
             " VALUES (" & _
             "'" & SQLSafe(Title) & "', " & _
@@ -695,6 +695,11 @@ Partial Module modMain
     ''' <summary>Escapes the characters that RTF reserves, so text shows as typed inside an RTF string.</summary>
     Public Function RtfText(ByVal s As String) As String
         Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
+    End Function
+
+    ''' <summary>A time as text that the server reads the same whatever its own date setting or the workstation's.</summary>
+    Public Function ServerTime(ByVal d As Date) As String
+        Return d.ToString("yyyy-MM-dd'T'HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
     End Function
 
     ''' <summary>A tagged date that the server, reading US form, would misread, in US form; any other as it stands.</summary>
