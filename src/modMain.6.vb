@@ -181,7 +181,7 @@ Partial Module modMain
               "FROM Documents INNER JOIN PT55 ON Documents.DocID = PT55.DocID " & _
               "INNER JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID AND IsPrimary = 1 " & _
               "INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
-              "WHERE Documents.RecordDateTime >= '" & CurrentDate.ToString & "' AND Documents.RecordDateTime < '" & EndDate.ToString & "' " & _
+              "WHERE Documents.RecordDateTime >= '" & ServerTime(CurrentDate) & "' AND Documents.RecordDateTime < '" & ServerTime(EndDate) & "' " & _
               "ORDER BY RecordDateTime"
         cmd.CommandText = SQL
         rsDocs = cmd.ExecuteReader
