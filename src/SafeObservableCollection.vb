@@ -123,12 +123,13 @@ Public Class SafeObservableCollection(Of T)
     Public Sub CopyTo(array As T(), arrayIndex As Integer) Implements IList(Of T).CopyTo
         ' Should be thread safe, first acquire write lock
         sync.AcquireWriterLock(-1)
-
-        ' Read the value from the list, this is thread safe since we have a writer lock
-        _collection.CopyTo(array, arrayIndex)
-
-        ' Release the lock
-        sync.ReleaseWriterLock()
+        Try
+            ' Read the value from the list, this is thread safe since we have a writer lock
+            _collection.CopyTo(array, arrayIndex)
+        Finally
+            ' Release the lock
+            sync.ReleaseWriterLock()
+        End Try
     End Sub
 
     Public ReadOnly Property Count() As Integer Implements IList(Of T).Count
@@ -208,33 +209,34 @@ Public Class SafeObservableCollection(Of T)
         Get
             ' Should be thread safe, first acquire reader lock
             sync.AcquireReaderLock(-1)
+            Try
+                ' Read the value from the list
+                Dim value As T = _collection(index)
 
-            ' Read the value from the list
-            Dim value As T = _collection(index)
-
-            ' Release the lock
-            sync.ReleaseReaderLock()
-
-            ' Return the value
-            Return value
+                ' Return the value
+                Return value
+            Finally
+                ' Release the lock
+                sync.ReleaseReaderLock()
+            End Try
         End Get
         Set(value As T)
             ' Should be thread safe, first acquire writer lock
             sync.AcquireWriterLock(-1)
+            Try
+                ' Dont allow access if the list doesnt contain anythign or if the index is
+                ' out of bounds
+                If _collection.Count = 0 OrElse _collection.Count <= index Then
+                    ' An index equal to or past Count is ignored without an exception. With 3 items,
+                    ' setting index 3 does nothing.
+                    Return
+                End If
 
-            ' Dont allow access if the list doesnt contain anythign or if the index is
-            ' out of bounds
-            If _collection.Count = 0 OrElse _collection.Count <= index Then
-                ' An index equal to or past Count is ignored without an exception. With 3 items,
-                ' setting index 3 does nothing.
+                ' Set the value in the list
+                _collection(index) = value
+            Finally
                 sync.ReleaseWriterLock()
-                Return
-            End If
-
-            ' Set the value in the list
-            _collection(index) = value
-
-            sync.ReleaseWriterLock()
+            End Try
         End Set
     End Property
 
@@ -325,15 +327,16 @@ Public Class SafeObservableCollection(Of T)
     Private Sub doInsert(index As Integer, item As T)
         ' Should be thread safe, first acquire writer lock
         sync.AcquireWriterLock(-1)
+        Try
+            ' Insert the object into the list
+            _collection.Insert(index, item)
 
-        ' Insert the object into the list
-        _collection.Insert(index, item)
-
-        ' Notify any listeners that this event has occured
-        RaiseEvent CollectionChanged(Me, New NotifyCollectionChangedEventArgs(NotifyCollectionChangedAction.Add, item, index))
-
-        ' Release the lock
-        sync.ReleaseWriterLock()
+            ' Notify any listeners that this event has occured
+            RaiseEvent CollectionChanged(Me, New NotifyCollectionChangedEventArgs(NotifyCollectionChangedAction.Add, item, index))
+        Finally
+            ' Release the lock
+            sync.ReleaseWriterLock()
+        End Try
     End Sub
 
     ''' <summary>
@@ -343,22 +346,22 @@ Public Class SafeObservableCollection(Of T)
     Private Sub doRemoveAt(index As Integer)
         ' Should be thread safe, first acquire writer lock
         sync.AcquireWriterLock(-1)
+        Try
+            ' Dont allow access if the list doesnt contain anything or if the index is
+            ' out of bounds
+            If _collection.Count = 0 OrElse _collection.Count <= index Then
+                Return
+            End If
 
-        ' Dont allow access if the list doesnt contain anything or if the index is
-        ' out of bounds
-        If _collection.Count = 0 OrElse _collection.Count <= index Then
+            ' Remove the object from the list
+            _collection.RemoveAt(index)
+
+            ' Notify any listeners that this event has occured
+            RaiseEvent CollectionChanged(Me, New NotifyCollectionChangedEventArgs(NotifyCollectionChangedAction.Reset))
+        Finally
+            ' Release the lock
             sync.ReleaseWriterLock()
-            Return
-        End If
-
-        ' Remove the object from the list
-        _collection.RemoveAt(index)
-
-        ' Notify any listeners that this event has occured
-        RaiseEvent CollectionChanged(Me, New NotifyCollectionChangedEventArgs(NotifyCollectionChangedAction.Reset))
-
-        ' Release the lock
-        sync.ReleaseWriterLock()
+        End Try
     End Sub
 
 End Class

@@ -43,6 +43,34 @@ Namespace Libraries
             Assert.DoesNotContain(UiThread.LogMessages(), Function(m) m.Contains("net.tcp://127.0.0.1:" & port))
         End Sub
 
+        ''' <summary>
+        ''' The collection behind the notification log and the eRecording queue: an index out of range
+        ''' throws, and the collection stays usable from other threads afterwards.
+        ''' </summary>
+        <Fact>
+        Public Sub BadIndexThrowsAndLeavesTheCollectionUsable()
+            ' Made on this thread, so its writes here run at once, as on the program's UI thread.
+            Dim entries As New SafeObservableCollection(Of String)
+            entries.Add("Registered")
+            Dim stillUsable = Sub(what As String)
+                                  ' The Item setter takes the writer lock on the calling thread.
+                                  Assert.True(Threading.Tasks.Task.Run(Sub() entries.Item(0) = "Registered").Wait(5000), what & " left the collection locked")
+                              End Sub
+
+            Assert.Throws(Of ArgumentOutOfRangeException)(Function() entries.Item(1))
+            stillUsable("Reading index 1")
+            Assert.Throws(Of ArgumentOutOfRangeException)(Sub() entries.Insert(2, "Errored"))
+            stillUsable("Inserting at 2")
+            Assert.Throws(Of ArgumentOutOfRangeException)(Sub() entries.Item(-1) = "Errored")
+            stillUsable("Setting index -1")
+            Assert.Throws(Of ArgumentOutOfRangeException)(Sub() entries.RemoveAt(-1))
+            stillUsable("Removing index -1")
+            Assert.Throws(Of ArgumentException)(Sub() entries.CopyTo(New String(-1) {}, 0))
+            stillUsable("Copying into an empty array")
+
+            Assert.Equal(New String() {"Registered"}, entries.ToArray())
+        End Sub
+
     End Class
 
     ''' <summary>
