@@ -93,18 +93,22 @@ Public Class NotificationConnectionManager
         Try
             ipAddressCollection = Dns.GetHostAddresses(serverNameOrAddress)
             For Each ipAddress In ipAddressCollection
-                ' Only IPv4 sockets are created. An exception from Connect leaves the loop through
-                ' the Catch, so later addresses are not tried.
-                Dim sock As New Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
-                sock.Connect(ipAddress, portNumber)
-                If sock.Connected Then
-                    ' The socket only probes the server, so it is closed again at once.
-                    sock.Close()
-                    ' The address keeps the name as given, not the resolved IP. It stays empty if
-                    ' DNS fails or no address accepts a connection.
-                    _serverAddress = "net.tcp://" + serverNameOrAddress + ":" + portNumber.ToString()
-                    Exit For
-                End If
+                ' Only IPv4 sockets are created. An exception from Connect is logged and the loop
+                ' goes on to the next address.
+                Try
+                    Dim sock As New Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+                    sock.Connect(ipAddress, portNumber)
+                    If sock.Connected Then
+                        ' The socket only probes the server, so it is closed again at once.
+                        sock.Close()
+                        ' The address keeps the name as given, not the resolved IP. It stays empty if
+                        ' DNS fails or no address accepts a connection.
+                        _serverAddress = "net.tcp://" + serverNameOrAddress + ":" + portNumber.ToString()
+                        Exit For
+                    End If
+                Catch ex As Exception
+                    NotificationLogController.LogEvent("Errors occurred while connecting or with the server's location. Message:{0}", ex.Message)
+                End Try
 
             Next
         Catch ex As Exception
