@@ -6,6 +6,7 @@ Namespace BrateNo
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
       Try
+        If disposing Then _timer.Dispose()
         If disposing AndAlso components IsNot Nothing Then
           components.Dispose()
         End If

@@ -261,6 +261,30 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' A scroller whose text is wider than itself scrolls on a timer; once its window is closed and
+        ' disposed, nothing holds it any more.
+        <Fact>
+        Public Sub DisposedScrollingScrollerIsLetGo()
+            Dim scroller = ScrollerShownAndDisposed()
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            GC.Collect()
+            Assert.False(scroller.IsAlive)
+        End Sub
+
+        <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+        Private Shared Function ScrollerShownAndDisposed() As WeakReference
+            Dim f As New Form
+            Dim s As New ScrollingHeadline With {.Width = 100, .Text = "Documents validated through: Recorder: " & CStr(New Date(2024, 3, 4))}
+            f.Controls.Add(s)
+            f.Show()
+            s.Refresh()
+            Application.DoEvents()
+            f.Dispose()
+            Application.DoEvents()
+            Return New WeakReference(s)
+        End Function
+
         ' The welcome pane's news, the cached articles read as LoadNews reads them (it draws them in the
         ' browser, which stays empty here).
         <Fact>
