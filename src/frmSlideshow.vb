@@ -395,7 +395,7 @@ Public Class frmSlideshow
             TogglePlay()
         End If
 
-        Deskew()
+        Rescan()
         LoadImage(iCurrentPage)
     End Sub
 
