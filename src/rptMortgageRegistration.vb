@@ -152,10 +152,10 @@ Partial Public Class rptMortgageRegistration
                 ElseIf rows = 12 Then
                     sMonth = "December"
                 End If
-                ' When this option is not "yes", the two fragments add a join to Instruments and
-                ' keep only instruments flagged for mortgage registration. When it is "yes", both
-                ' stay empty and every document carrying the fee input is counted.
-                If GetOption("exclude_optional_mortgages") <> "yes" Then
+                ' When this option is "yes", the two fragments add a join to Instruments and
+                ' keep only instruments flagged for mortgage registration. Otherwise both stay
+                ' empty and every document carrying the fee input is counted.
+                If GetOption("exclude_optional_mortgages") = "yes" Then
                     mortQry0 = "Instruments.MortgageRegistration = <TRUE /> AND "
                     mortQry1 = "INNER JOIN DocInstruments ON Documents.DocID = DocInstruments.DocID INNER JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID "
                 End If

@@ -45,9 +45,9 @@ Public Class rptMortgageRegistrationDetail
         dbCmd2.Connection = dbConn
         dbCmd3.Connection = dbConn
 
-        ' Any option value but exactly "yes", including empty, limits rows to instruments flagged
-        ' for mortgage registration.
-        If modMain.GetOption("exclude_optional_mortgages") <> "yes" Then
+        ' Only the option value "yes" limits rows to instruments flagged for mortgage
+        ' registration. Any other value, including empty, keeps every instrument.
+        If modMain.GetOption("exclude_optional_mortgages") = "yes" Then
             sMortgageReg = "Instruments.MortgageRegistration = <TRUE /> AND "
         End If
 

@@ -441,6 +441,9 @@ Namespace Jobs
                 db.Execute("INSERT INTO ReceiptInputs (ReceiptItemID, FeeInputID, Value) VALUES (?, ?, ?)", item, input, "120000")
                 db.Execute("INSERT INTO Transactions (ReceiptID, ReceiptItemID, DocumentID, FeeItemID, Amount, PaymentType, TransactionType, Void) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
                            receipt, item, doc, regFee, -240D, "Charge", "Document", False)
+                ' An instrument not flagged for the report, with the fee input: an optional mortgage.
+                Dim olive = AddDocument(db, "2024-001202", #3/5/2024 9:00:00 AM#, AddInstrument(db, "AMTG", "Mortgage Amendment", True), "Optional Olive")
+                db.Execute("INSERT INTO ReceiptInputs (ReceiptItemID, FeeInputID, Value) VALUES (?, ?, ?)", AddItem(db, receipt, olive, "Document", 25D), input, "50000")
 
                 Dim form As New frmMortgageRegistrationReport
                 form.Show()
@@ -458,6 +461,8 @@ Namespace Jobs
                 Assert.Contains("$120,000.00", text)
                 Assert.Contains("$240.00", text)
                 Assert.Contains("3/4/2024 9:00 AM", text)
+                ' Optional mortgages are reported unless the option leaves them out.
+                Assert.Contains("Optional Olive", text)
 
                 ' With no end date the range runs to now.
                 form = New frmMortgageRegistrationReport
@@ -469,6 +474,31 @@ Namespace Jobs
                 form.btnPreview.PerformClick()
                 form.Close()
                 Assert.Contains("2024-001201", PreviewText("Mortgage Registration Detail Preview"))
+
+                ' Options: "Report only instruments requiring a fee", in the detail and the annual report.
+                modMain.SetOption("exclude_optional_mortgages", "yes")
+                form = New frmMortgageRegistrationReport
+                form.Show()
+                form.radDetail.Checked = True
+                form.radDateRange.Checked = True
+                form.txtDateStart.Text = "3/1/2024"
+                form.txtDateEnd.Text = "3/31/2024"
+                form.btnPreview.PerformClick()
+                form.Close()
+                text = PreviewText("Mortgage Registration Detail Preview")
+                Assert.Contains("Borrower Betty", text)
+                Assert.DoesNotContain("Optional Olive", text)
+                form = New frmMortgageRegistrationReport
+                form.Show()
+                form.radAnnualRpt.Checked = True
+                form.txtDateStart.Text = "1/1/2024"
+                form.txtDateEnd.Text = "12/31/2024"
+                form.txtCertDate.Text = "4/1/2024"
+                form.btnPreview.PerformClick()
+                form.Close()
+                text = PreviewText("Mortgage Registration Preview")
+                Assert.Contains("$120,000.00", text)
+                Assert.DoesNotContain("$170,000.00", text)
             End Using
         End Sub
 
