@@ -441,13 +441,15 @@ Partial Public Class frmFeeAndReceptionReport
         Dim sb As New CheckSummaryBuilder
 
         'Set up the string-building operators
-        sb.AddOperator(New CreateDelegateOperator(AddressOf CheckStartDate))
-        sb.AddOperator(New CreateDelegateOperator(AddressOf CheckEndDate))
-        sb.AddOperator(New CreateDelegateOperator(AddressOf CheckStartReceiptNumber))
-        sb.AddOperator(New CreateDelegateOperator(AddressOf CheckEndReceiptNumber))
-        sb.AddOperator(New CreateDelegateOperator(AddressOf CheckDrawer))
-        sb.AddOperator(New CreateDelegateOperator(AddressOf CheckUser))
+        sb.AddOperator(CheckStartDate())
+        sb.AddOperator(CheckEndDate())
+        sb.AddOperator(CheckStartReceiptNumber())
+        sb.AddOperator(CheckEndReceiptNumber())
+        sb.AddOperator(CheckDrawer())
+        sb.AddOperator(CheckUser())
 
+        sb.Report = rpt
+        sb.GetCheckSummaries()
         rpt.DataMember = "CheckSummary"
 
         rpt.CriteriaSelected = sCriteria

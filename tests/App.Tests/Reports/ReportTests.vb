@@ -125,6 +125,31 @@ Namespace Reports
         End Sub
 
         <Fact>
+        Public Sub FeeAndReceptionCheckSummaryListsTheChecksOfTheRange()
+            Using db = TestDatabase.Create("Reports_fee_check_summary")
+                Assert.True(db.LogIn())
+                db.Execute("INSERT INTO CashDrawers (Name, Active) VALUES (?, ?)", "Front Counter", True)
+                Dim drawer = NewID(db, "CashDrawers", "CashDrawerID")
+                AddTransaction(db, AddReceipt(db, "1001", "Receipt", #3/4/2024 10:00:00 AM#, 0, drawer), DBNull.Value, DBNull.Value, DBNull.Value, 12D, "Check", "Payment", "555")
+                AddTransaction(db, AddReceipt(db, "1002", "Receipt", #3/9/2024 10:00:00 AM#, 0, drawer), DBNull.Value, DBNull.Value, DBNull.Value, 40D, "Check", "Payment", "888")
+
+                Dim form As New frmFeeAndReceptionReport
+                form.Show()
+                form.radReceipt.Checked = True
+                form.radCheckSummary.Checked = True
+                form.txtDateStart.Text = "3/1/2024"
+                form.txtDateEnd.Text = "3/5/2024"
+                form.btnPreview.PerformClick()
+                Dim text = PreviewText("Check Summary")
+
+                Assert.Contains("By Date: 3/1/2024 - 3/5/2024", text)
+                Assert.Contains("555", text)
+                Assert.Contains("$12.00", text)
+                Assert.DoesNotContain("888", text)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub FeeAndReceptionReportKeepsTheChosenOptionsWhenItsWindowIsActivatedAgain()
             Using db = TestDatabase.Create("Reports_fee_activated")
                 Assert.True(db.LogIn())
