@@ -313,6 +313,7 @@ Public Class frmSalesReport
                 "Legals.Sec, " & _
                 "Legals.Legal, " & _
                 "Legals.Notes, " & _
+                "Subdivisions.SubdivisionName, " & _
                 "DocInstruments.Book, " & _
                 "DocInstruments.Page, " & _
                 "RIGHT('000000000000000000000000000000' + DocInstruments.Book, 30) AS BookOrder, " & _
@@ -322,6 +323,7 @@ Public Class frmSalesReport
                 "LEFT JOIN Parties AS Grantors ON Documents.DocID = Grantors.DocID AND Grantors.PartyType = 1 AND Grantors.SortOrder = 1 " & _
                 "LEFT JOIN Parties AS Grantees ON Documents.DocID = Grantees.DocID AND Grantees.PartyType = 2 AND Grantees.SortOrder = 1 " & _
                 "LEFT JOIN Legals ON Documents.DocID = Legals.DocID AND Legals.Sort = 1 " & _
+                "LEFT JOIN Subdivisions ON Legals.SubdivisionID = Subdivisions.SubdivisionID " & _
                 "LEFT JOIN Instruments ON DocInstruments.InstrumentID = Instruments.InstrumentID " & _
                 "WHERE " & Criteria & " ORDER BY BookOrder, PageOrder"
 
@@ -352,6 +354,7 @@ Public Class frmSalesReport
             Grantor = drec("Grantor") & ""
             Grantee = drec("Grantee") & ""
             PartyID = CInt(Val(drec("GranteeID") & ""))
+            Subdiv = drec("SubdivisionName") & ""
             Lot = drec("Lot") & ""
             Blk = drec("Block") & ""
             Twp = drec("Twp") & ""

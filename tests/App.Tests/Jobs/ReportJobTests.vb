@@ -533,6 +533,18 @@ Namespace Jobs
                 Assert.Contains("Buyer Bob", text)
                 Assert.Contains("$210,000.00", text)
                 Assert.DoesNotContain("Not A Sale", text)
+
+                ' By book and page: the rows carry the subdivision of their first legal.
+                form = New frmSalesReport
+                form.Show()
+                form.radBookPage.Checked = True
+                form.txtDateStart.Text = "3/1/2024"
+                form.txtDateEnd.Text = "3/31/2024"
+                form.btnPreview.PerformClick()
+                Assert.Contains("Prairie View Addition", PreviewText("Land Transfers Report Preview"))
+                Dim rows = form.GetAssessorReportData(form.GetDocList()).Tables("Documents").Rows
+                form.Close()
+                Assert.Equal("Prairie View Addition", rows(0)("SubdivX").ToString())
             End Using
         End Sub
 
