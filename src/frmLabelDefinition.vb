@@ -132,8 +132,7 @@ Public Class frmLabelDefinition
         If SaveAs Then
             dlgSave.Filter = FILE_FILTER
             'What kind of window do you want this to be?
-            dlgSave.ShowDialog(Me)
-            sFile = dlgSave.FileName
+            If dlgSave.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then sFile = dlgSave.FileName
         Else
             sFile = mFileName
         End If

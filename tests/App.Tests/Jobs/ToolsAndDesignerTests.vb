@@ -56,6 +56,11 @@ Namespace Jobs
             all.OfType(Of Button).First(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()
         End Sub
 
+        ' Presses the Cancel button of an open or save dialog.
+        Private Shared Sub CancelFile(dialog As Form)
+            AllControls(dialog).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Cancel").PerformClick()
+        End Sub
+
         ' Picks the folder in a folder browser (Mono's, whose tree shows only the desktop's folders) and presses OK.
         Private Shared Sub ChooseFolder(dialog As Form, folder As String)
             Dim all = AllControls(dialog)
@@ -457,6 +462,13 @@ Namespace Jobs
                 Assert.Equal(4, CInt(saved.Width))
                 Assert.Equal(LabelTypeEnum.ReturnLabel, saved.LabelType)
                 Assert.Equal({LabelItem.LabelItemType.Text, LabelItem.LabelItemType.Barcode}, saved.PrimaryItems.Cast(Of LabelItem).Select(Function(i) i.ItemType).ToArray)
+
+                ' A cancelled Save As writes nothing, not even to the file chosen in it before.
+                f.txtLabelName.Text = "Changed"
+                Answering(Sub() f.mnuFileSaveAs.PerformClick(), AddressOf CancelFile)
+                Dim kept As New LabelDefinition
+                kept.Open(file)
+                Assert.Equal("Return Label", kept.DisplayName)
                 f.Dispose()
             End Using
         End Sub
