@@ -279,11 +279,12 @@ Public Class frmFeeStructureDetail
                 Dim vFee As modMain.FeeItem = lvwItem.Tag
 
                 'Insert fee item
-                sCmd = "INSERT INTO FeeItems ([FeeStructureID], [AccountID], [Name], [Formula], [Active]) VALUES (" & _
+                sCmd = "INSERT INTO FeeItems ([FeeStructureID], [AccountID], [Name], [Formula], [LabelCode], [Active]) VALUES (" & _
                     iFeeStructureID & ", " & _
                     "" & vFee.AccountID & ", " & _
                     "'" & SQLSafe(vFee.FeeName, False) & "', " & _
                     "'" & SQLSafe(vFee.Formula, False) & "', " & _
+                    "'" & SQLSafe(vFee.LabelCode, False) & "', " & _
                     "" & IIf(vFee.Active, "<TRUE />", "<FALSE />") & "" & _
                     ")"
                 dbcmd.CommandText = SQLCompat(sCmd)

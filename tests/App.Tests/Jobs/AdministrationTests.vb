@@ -283,6 +283,7 @@ Namespace Jobs
                               Dim fee = CType(f, frmFeeItem)
                               fee.txtFeeName.Text = "Recording"
                               fee.txtFormula.Text = "[pages]*10"
+                              fee.txtLabelCode.Text = "REC"
                               ' "<new...>" opens the account dialog.
                               fee.cboAccount.SelectedIndex = 0
                               fee.btnOK.PerformClick()
@@ -299,6 +300,7 @@ Namespace Jobs
 
                 Dim structureID = db.Scalar("SELECT FeeStructureID FROM FeeStructures WHERE Name = ?", "Deed fees")
                 Assert.Equal("[pages]*10", CStr(db.Scalar("SELECT f.Formula FROM FeeItems f INNER JOIN Accounts a ON a.AccountID = f.AccountID WHERE f.FeeStructureID = ? AND a.AccountNumber = ?", structureID, "100-1")))
+                Assert.Equal("REC", db.Scalar("SELECT LabelCode FROM FeeItems WHERE FeeStructureID = ?", structureID) & "")
                 Assert.Equal(CInt(structureID), CInt(db.Scalar("SELECT FeeStructureID FROM Instruments WHERE InstrumentID = ?", deed)))
             End Using
         End Sub
