@@ -18,8 +18,7 @@ Public Class frmLabelDefinition
         dlgOpen.Filter = FILE_FILTER
 
         'What kind of window do you want this to be?
-        dlgOpen.ShowDialog(Me)
-        sFile = dlgOpen.FileName
+        If dlgOpen.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then sFile = dlgOpen.FileName
         If sFile <> "" Then
             If File.Exists(sFile) Then
                 mFileName = sFile

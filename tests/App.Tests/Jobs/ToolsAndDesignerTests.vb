@@ -469,6 +469,17 @@ Namespace Jobs
                 Dim kept As New LabelDefinition
                 kept.Open(file)
                 Assert.Equal("Return Label", kept.DisplayName)
+
+                ' A cancelled Open keeps the form as it is, and reloads no file opened in it before.
+                Answering(Sub() f.mnuFileOpen.PerformClick(), Sub(d) ChooseFile(d, file))
+                f.txtLabelName.Text = "Edited"
+                Using answers As New Dialogs
+                    answers.Press("Save changes?", "No")
+                    answers.Answer(Of Form)(AddressOf CancelFile, "OpenFileDialog")
+                    f.mnuFileOpen.PerformClick()
+                    answers.AllAnswered()
+                End Using
+                Assert.Equal("Edited", f.txtLabelName.Text)
                 f.Dispose()
             End Using
         End Sub
