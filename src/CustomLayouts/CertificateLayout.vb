@@ -42,7 +42,7 @@ Public Class CertificateLayout
 
         PrinterDef.SetValue(GetOptionByWorkstation("receipt_printer"))
 
-        MyBase.Print("Document Pro Receipt", preview, PrinterDef.PrinterName)
+        MyBase.Print("Document Pro Certificate", preview, PrinterDef.PrinterName)
     End Sub
 
     Private Sub CertificateLayout_DataBinding(ByVal sectionName As String, ByRef data As LayoutDataTable) Handles Me.DataBinding
