@@ -253,7 +253,7 @@ Public Class frmFeeStructureDetail
                         SQLSafe(vFee.FeeName, False) & "', '" & _
                         SQLSafe(vFee.Formula, False) & "', '" & _
                         SQLSafe(vFee.LabelCode, False) & "', " & _
-                        "<TRUE />)"
+                        IIf(vFee.Active, "<TRUE />", "<FALSE />") & ")"
                 End If
 
 

@@ -326,9 +326,22 @@ Namespace Jobs
                               Assert.Equal("Other fees", detail.lvwAssocInstTypes.Items(0).SubItems(1).Text)
                               detail.lvwFees.Items(0).Selected = True
                               detail.btnEnable.PerformClick()
+                              ' A fee added and disabled before the save is saved disabled too.
+                              detail.btnAdd.PerformClick()
+                              detail.lvwFees.Items(0).Selected = False
+                              detail.lvwFees.Items(1).Selected = True
+                              detail.btnEnable.PerformClick()
                               detail.btnOK.PerformClick()
+                          End Sub,
+                          Sub(f)
+                              Dim fee = CType(f, frmFeeItem)
+                              fee.txtFeeName.Text = "Copies"
+                              fee.txtFormula.Text = "[pages]*1"
+                              fee.cboAccount.SelectedIndex = 1
+                              fee.btnOK.PerformClick()
                           End Sub)
                 End Using
+                Assert.Equal(2, CInt(db.Scalar("SELECT COUNT(*) FROM FeeItems WHERE FeeStructureID = ?", structureID)))
                 Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM FeeItems WHERE FeeStructureID = ? AND Active = 1", structureID)))
             End Using
         End Sub
