@@ -67,7 +67,7 @@ Public Class CertificateLayout
 
             Dim parties = d.Parties.Where(Function(p) CBool(p.PartyType = 2 AndAlso p.SortOrder = 1)).Take(1)
 
-            If Not parties.FirstOrDefault Is Nothing Then
+            If Not parties.FirstOrDefault Is Nothing AndAlso parties.First.PartyAddress IsNot Nothing Then
                 row.Add("[grantee1_address_street]", parties.First.PartyAddress.Address1)
                 row.Add("[grantee1_address_city]", parties.First.PartyAddress.City)
                 row.Add("[grantee1_address_state]", parties.First.PartyAddress.State)

@@ -572,6 +572,22 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' Nothing prints a certificate yet: its layout's Print is called as a caller would, for a document whose
+        ' grantee was saved without an address.
+        <Fact>
+        Public Sub CertificatePrintsForAGranteeWithoutAnAddress()
+            Using db = TestDatabase.Create("Jobs_certificate_print")
+                db.LogIn()
+                db.Execute("INSERT INTO Documents (DocNumber, DepartmentID, RecordDateTime, Pages, ReceiptID) VALUES (?, ?, ?, ?, ?)", "2024-000080", 1, New Date(2024, 3, 7), 1, 0)
+                Dim docID = CInt(db.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ?", "2024-000080"))
+                db.Execute("INSERT INTO Parties (DocID, PartyName, PartyType, SortOrder) VALUES (?, ?, ?, ?)", docID, "JONES MARY", 2, 1)
+                modMain.SetOptionByWorkstation("receipt_printer", TestPrinter.Name & "||")
+                Dim printer = TestPrinter.Start()
+                Call New CustomLayouts.CertificateLayout().Print(docID, False)
+                Assert.Single(printer.Printed())
+            End Using
+        End Sub
+
         ' The report designer is the ActiveReports stand-in's; a field is placed on the detail
         ' section as a drop from the field list places it.
         <Fact>
