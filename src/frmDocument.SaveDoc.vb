@@ -298,7 +298,7 @@ Partial Public Class frmDocument
                 bTransError = True
             End Try
 
-            If bDocModified Then
+            If bDocModified And Not bTransError Then
                 CheckinDoc(lDocID)
             End If
 
@@ -335,33 +335,37 @@ Partial Public Class frmDocument
                 tvThumbs.EnsureVisible(iCurrentImage - 1)
             End If
 
-            If bIsNewDoc Then
-                SetAutoDocMode(False)
-                txtDocID.Text = sDocNumber
-                bIsNewDoc = False
-            End If
+            ' A rolled-back save leaves the form as it was: a new document stays new, unsaved and open
+            ' for editing, so the next save inserts it again.
+            If Not bTransError Then
+                If bIsNewDoc Then
+                    SetAutoDocMode(False)
+                    txtDocID.Text = sDocNumber
+                    bIsNewDoc = False
+                End If
 
-            bDirty = False
-            bEditMode = False
+                bDirty = False
+                bEditMode = False
 
-            SetControlLockState(True)
-            SetFormCaption()
+                SetControlLockState(True)
+                SetFormCaption()
 
-            UpdateTools()
+                UpdateTools()
 
-            UpdateLegalEditStatus()
-            UpdateRelatedEditStatus()
+                UpdateLegalEditStatus()
+                UpdateRelatedEditStatus()
 
-            LoadDocInstruments()
+                LoadDocInstruments()
 
-            If bPT55Instrument Then
-                sCMD = "SELECT DocID FROM PT55 WHERE DocID = " & lDocID
-                selectCommand.CommandText = sCMD
-                j = Val(selectCommand.ExecuteScalar() & "")
-                If j = 0 Then
-                    'Create a new PT55 record?
-                    If MessageBox.Show("Would you like to create a PT-55 record?", "Create PT-55", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                        OpenPT55()
+                If bPT55Instrument Then
+                    sCMD = "SELECT DocID FROM PT55 WHERE DocID = " & lDocID
+                    selectCommand.CommandText = sCMD
+                    j = Val(selectCommand.ExecuteScalar() & "")
+                    If j = 0 Then
+                        'Create a new PT55 record?
+                        If MessageBox.Show("Would you like to create a PT-55 record?", "Create PT-55", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                            OpenPT55()
+                        End If
                     End If
                 End If
             End If

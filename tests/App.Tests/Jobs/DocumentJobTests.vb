@@ -251,6 +251,41 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' The department's image folder cannot be made (a file stands in its place), so the first save is rolled back:
+        ' the document stays new and unsaved, and once the folder can be made the next save stores it.
+        <Fact>
+        Public Sub NewDocumentWhoseImagesCannotBeFiledStaysNewAndIsSavedNextTime()
+            Using db = TestDatabase.Create("Jobs_doc_new_rollback")
+                Dim office As New Office(db, _root, "doc_add")
+                Dim blocker = Path.Combine(_root, "Images", "Recorder")
+                File.WriteAllText(blocker, "")
+                Try
+                    modMain.NewDoc()
+                    Dim f = office.Documents.Single
+                    f.txtDocID.Text = "R-1"
+                    f.cboInstrument.SelectedValue = office.Deed
+                    f.dtRecordDate.Text = Today.ToShortDateString
+                    f.txtRecordTime.Text = "10:30 AM"
+                    Using answers As New Dialogs
+                        answers.Press("Error saving images", "OK")
+                        f.tbbSave.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+                    Assert.Equal(0, CInt(db.Scalar("SELECT COUNT(*) FROM Documents WHERE DocNumber = ?", "R-1")))
+                    Assert.True(f.bIsNewDoc)
+                    Assert.True(f.bDirty)
+
+                    File.Delete(blocker)
+                    f.tbbSave.PerformClick()
+                    Application.DoEvents()
+                    Assert.Equal(CInt(f.lDocID), CInt(db.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ?", "R-1")))
+                    Assert.False(f.bIsNewDoc)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' Opening is Forms.DocumentFormTests'; here the toolbar steps through the department's documents in
         ' the order they were recorded.
         <Fact>
