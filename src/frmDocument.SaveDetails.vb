@@ -131,6 +131,17 @@ Partial Public Class frmDocument
 
             oType = oAnyType
             oAutoBook = modMain.GetAutoBook(oType.InstrumentID, lPages, con, tTrans)
+            ' A changed instrument of an auto book type takes the book's current book and next page,
+            ' and the book type moves on to its following page.
+            If oType.HasChanged And oAutoBook.AutoEnabled Then
+                oType.Book = oAutoBook.Book
+                oType.Page = oAutoBook.Page
+                cmd.CommandText = "UPDATE BookTypes SET NextAvailPage = ? WHERE BookTypeID = ?"
+                cmd.Parameters.AddWithValue("?", oAutoBook.NextAvailPage)
+                cmd.Parameters.AddWithValue("?", oAutoBook.BookTypeID)
+                cmd.ExecuteNonQuery()
+                cmd.Parameters.Clear()
+            End If
             sSQL = "INSERT INTO DocInstruments ([DocID], [InstrumentID], [IsPrimary], [Book], [Page]) VALUES (" & _
             lDocID & ", " & _
             oType.InstrumentID & ", " & _

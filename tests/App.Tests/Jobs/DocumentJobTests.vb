@@ -286,6 +286,43 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' A mortgage instrument, of the auto book type "Mortgages" (book M12, next page 40), added to a deed of three pages.
+        <Fact>
+        Public Sub AddedInstrumentOfAnAutoBookTypeTakesTheBooksNextPage()
+            Using db = TestDatabase.Create("Jobs_doc_autobook")
+                Dim office As New Office(db, _root)
+                db.Execute("INSERT INTO BookTypes (TypeName, CurrentBookName, NextAvailPage, IncrementBy, MaxPagesPerBook, AutoBookEnabled) VALUES (?, ?, ?, ?, ?, ?)", "Mortgages", "M12", 40, 0, 0, True)
+                Dim mortgage = AddInstrument(db, "MTG", "Mortgage")
+                db.Execute("UPDATE Instruments SET BookTypeID = ? WHERE InstrumentID = ?", NewID(db, "BookTypes", "BookTypeID"), mortgage)
+                Dim docID = office.AddDocument(db, "D-1", New Date(2024, 3, 5, 10, 30, 0))
+                Try
+                    Dim f = office.Open(docID)
+                    f.tbbUnlock.PerformClick()
+                    f.txtPages.Text = "3"
+                    Using answers As New Dialogs
+                        answers.Answer(Of frmMoreInstruments)(Sub(m)
+                                                                  m.btnAdd.PerformClick()
+                                                                  m.btnOK.PerformClick()
+                                                              End Sub)
+                        answers.Answer(Of frmMoreInstrumentDetail)(Sub(d)
+                                                                       d.cboInstrumentType.SelectedValue = mortgage
+                                                                       d.btnOK.PerformClick()
+                                                                   End Sub)
+                        f.btnMoreInstruments.PerformClick()
+                        answers.AllAnswered()
+                    End Using
+                    f.tbbSave.PerformClick()
+                    Application.DoEvents()
+
+                    Assert.Equal("M12", db.Scalar("SELECT Book FROM DocInstruments WHERE DocID = ? AND InstrumentID = ?", docID, mortgage))
+                    Assert.Equal("40", db.Scalar("SELECT Page FROM DocInstruments WHERE DocID = ? AND InstrumentID = ?", docID, mortgage))
+                    Assert.Equal(43, CInt(db.Scalar("SELECT NextAvailPage FROM BookTypes WHERE TypeName = ?", "Mortgages")))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' Opening is Forms.DocumentFormTests'; here the toolbar steps through the department's documents in
         ' the order they were recorded.
         <Fact>
