@@ -76,7 +76,9 @@ Public Class frmRestoreDeletedDocs
         Try
             With importer
                 .ConnectionString = DBConStr
-                .DepartmentName = CurrentUser.CurrentDept
+                ' Left empty, each document goes back to the department named in its file, the one
+                ' the list shows.
+                .DepartmentName = ""
                 .ImportImages = True
                 .SourceDataPath = folder
                 .SourceImagePath = folder
@@ -99,7 +101,7 @@ Public Class frmRestoreDeletedDocs
     Sub ReassignEventLogEntries(ByVal folder As String)
         Dim docNumber As String
         Dim docID As Integer
-        Dim dept As String = CurrentUser.CurrentDept
+        Dim dept As String = ""
         Dim year As Integer
 
         Dim ctx As New ServerDataDC
@@ -113,13 +115,14 @@ Public Class frmRestoreDeletedDocs
         ' exactly four tokens it stays 0.
         If folderArray.Count = 4 Then year = folderArray(3)
 
-        ' Only the first XML file's name is used as the document number.
+        ' Only the first XML file's name is used as the document number, and its department.
         For Each fi In f.GetFiles("*.xml")
             docNumber = fi.Name.Replace(".xml", "")
+            dept = XElement.Load(fi.FullName).Attribute("Department")
             Exit For
         Next
 
-        ' Uses the same department the importer was given, so it finds the newly imported row.
+        ' Uses the department named in the file, as the importer does, so it finds the newly imported row.
         Dim theDoc = From d In ctx.Documents Where d.DocNumber = docNumber And d.Department.DeptName = dept
         If theDoc.Any Then
             docID = theDoc.First.DocID

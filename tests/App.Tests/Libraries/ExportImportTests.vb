@@ -148,5 +148,32 @@ Namespace Libraries
             End Using
         End Sub
 
+        ' The user works in "Recorder"; the deleted document is of "Treasurer", as the list shows, and goes back there.
+        <Fact>
+        Public Sub DeletedDocumentOfAnotherDepartmentIsRestoredToIt()
+            Using db = TestDatabase.Create("Libraries_restore_other_dept")
+                db.LogIn()
+                Dim docID = AddDocument(db, Path.Combine(_root, "resources"))
+                db.Execute("INSERT INTO Departments (DeptName) VALUES (?)", "Treasurer")
+                Dim treasurer = CInt(db.Scalar("SELECT DeptID FROM Departments WHERE DeptName = ?", "Treasurer"))
+                db.Execute("UPDATE Documents SET DepartmentID = ? WHERE DocID = ?", treasurer, docID)
+                modMain.MainForm = New Form With {.IsMdiContainer = True}
+                Assert.True(modMain.RecycleDocument(docID, False))
+
+                Using restore As New frmRestoreDeletedDocs, answers As New Dialogs
+                    restore.Show()
+                    Assert.Equal("Treasurer", restore.lvwDeletedDocs.Items(0).SubItems(2).Text)
+                    restore.lvwDeletedDocs.Items(0).Checked = True
+                    answers.Press("Restore Documents", "OK")
+                    restore.btnRestore.PerformClick()
+                    answers.AllAnswered()
+                End Using
+
+                Dim newID = CInt(db.Scalar("SELECT DocID FROM Documents WHERE DocNumber = ?", "2024-000123"))
+                Assert.Equal(treasurer, CInt(db.Scalar("SELECT DepartmentID FROM Documents WHERE DocID = ?", newID)))
+                Assert.Equal(newID, CInt(db.Scalar("SELECT ItemID FROM EventLog WHERE Title = ?", "Document Deleted")))
+            End Using
+        End Sub
+
     End Class
 End Namespace
