@@ -498,11 +498,13 @@ Partial Public Class frmDocument
                     If SaveDoc() = False Then e.Cancel = True
 
                 Case MsgBoxResult.No
+                    ' The edits are dropped and the form closes, so a workflow document is checked
+                    ' back in, as CancelDoc does.
+                    If FromWorkflow Then CheckinDoc(lDocID)
 
                 Case MsgBoxResult.Cancel
-                    ' Cancel keeps the form open and calls CheckinDoc for lDocID.
+                    ' Cancel keeps the form open, and the document stays checked out for editing.
                     e.Cancel = True
-                    CheckinDoc(lDocID)
             End Select
             ' The cleanup below runs only when the close really goes ahead. A failed save or
             ' Cancel skips it, and a form that is not dirty always runs it.

@@ -323,6 +323,40 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' A document opened from workflow is checked out for eight hours and unlocked. Closing it, Cancel at the save
+        ' prompt keeps it open and checked out; No closes it and checks it back in.
+        <Fact>
+        Public Sub WorkflowDocumentStaysCheckedOutWhenItsCloseIsCancelled()
+            Using db = TestDatabase.Create("Jobs_doc_close_cancel")
+                Dim office As New Office(db, _root)
+                modMain.SetOption("wf_checkouttime", "8")
+                Dim docID = office.AddDocument(db, "D-1", New Date(2024, 3, 5, 10, 30, 0))
+                Try
+                    Dim f = modMain.OpenDocument(docID, modMain.DocOpenSource.OtherWorkflow)
+                    Application.DoEvents()
+                    Assert.True(modMain.DocCheckedOutToMe(docID))
+                    f.txtNotes.Text = "Half done"
+                    Using answers As New Dialogs
+                        answers.Press("Save changes?", "Cancel")
+                        f.Close()
+                        answers.AllAnswered()
+                    End Using
+                    Assert.False(f.IsDisposed)
+                    Assert.True(modMain.DocCheckedOutToMe(docID))
+
+                    Using answers As New Dialogs
+                        answers.Press("Save changes?", "No")
+                        f.Close()
+                        answers.AllAnswered()
+                    End Using
+                    Assert.True(f.IsDisposed)
+                    Assert.False(modMain.IsDocCheckedOut(docID))
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' Opening is Forms.DocumentFormTests'; here the toolbar steps through the department's documents in
         ' the order they were recorded.
         <Fact>
