@@ -140,6 +140,7 @@ Namespace Reports
                 form.txtDateStart.Text = "3/1/2024"
                 form.txtDateEnd.Text = "3/5/2024"
                 form.btnPreview.PerformClick()
+                form.Close()
                 Dim text = PreviewText("Check Summary")
 
                 Assert.Contains("By Date: 3/1/2024 - 3/5/2024", text)
