@@ -359,9 +359,11 @@ Namespace BrateNo.CustomLayouts
         End Sub
 
         Private Sub Render(ByVal e As PrintPageEventArgs)
-            ' Alignment is changed for every item, so this format object is shared only within
-            ' this call.
+            ' Alignment is changed for every item. Under Mono this format object is one for the whole
+            ' program, and a painted date picker changes its flags (dropping NoClip blanks every item),
+            ' so they are set back to the typographic ones.
             Dim sPs As StringFormat = StringFormat.GenericTypographic
+            sPs.FormatFlags = StringFormatFlags.FitBlackBox Or StringFormatFlags.LineLimit Or StringFormatFlags.NoClip
             Dim ty, th, tx, tw As Integer
             Dim item As CustomLayoutItem
             Dim subs As New List(Of CustomLayoutSubSection)
@@ -481,6 +483,7 @@ Namespace BrateNo.CustomLayouts
         ''' </summary>
         Private Function RenderSubSection(ByVal section As CustomLayoutSubSection, ByVal g As Graphics, ByVal sectionOffset As Integer) As Integer
             Dim sPs As StringFormat = StringFormat.GenericTypographic
+            sPs.FormatFlags = StringFormatFlags.FitBlackBox Or StringFormatFlags.LineLimit Or StringFormatFlags.NoClip
             Dim ty, th, tx, tw As Integer
             Dim item As CustomLayoutItem
 

@@ -485,6 +485,11 @@ Namespace Jobs
                     Dim poa = AcmePOA(db, office)
                     modMain.SetOptionByWorkstation("receipt_printer", TestPrinter.Name & "||")
                     Dim printer = TestPrinter.Start()
+                    ' A date picker too narrow for its date was painted before, as on a screen of the program; under
+                    ' Mono that changes the one typographic format that the layout draws its items with.
+                    Using picker As New DateTimePicker With {.Width = 40}, shown As New System.Drawing.Bitmap(40, 20)
+                        picker.DrawToBitmap(shown, New System.Drawing.Rectangle(0, 0, 40, 20))
+                    End Using
                     Dim layout As New CustomLayouts.ReceiptLayout
                     layout.SubSections.Single(Function(s) s.Name = "Details").Items.Add(New CustomLayouts.CustomLayoutItem With {
                         .Text = "[desc]", .Location = New System.Drawing.Point(10, 0), .Size = New System.Drawing.Size(280, 20), .Font = New System.Drawing.Font("Arial", 10)})
