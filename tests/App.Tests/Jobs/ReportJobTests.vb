@@ -445,15 +445,19 @@ Namespace Jobs
                 Dim olive = AddDocument(db, "2024-001202", #3/5/2024 9:00:00 AM#, AddInstrument(db, "AMTG", "Mortgage Amendment", True), "Optional Olive")
                 db.Execute("INSERT INTO ReceiptInputs (ReceiptItemID, FeeInputID, Value) VALUES (?, ?, ?)", AddItem(db, receipt, olive, "Document", 25D), input, "50000")
 
-                Dim form As New frmMortgageRegistrationReport
-                form.Show()
-                form.radDetail.Checked = True
-                form.radDateRange.Checked = True
-                form.txtDateStart.Text = "3/1/2024"
-                form.txtDateEnd.Text = "3/31/2024"
-                form.btnPreview.PerformClick()
-                form.Close()
-                Dim text = PreviewText("Mortgage Registration Detail Preview")
+                ' The detail report from 3/1/2024 to the end date, run from the form as a clerk runs it.
+                Dim detailPreview = Function(endDate As String) As String
+                                        Dim detail As New frmMortgageRegistrationReport
+                                        detail.Show()
+                                        detail.radDetail.Checked = True
+                                        detail.radDateRange.Checked = True
+                                        detail.txtDateStart.Text = "3/1/2024"
+                                        detail.txtDateEnd.Text = endDate
+                                        detail.btnPreview.PerformClick()
+                                        detail.Close()
+                                        Return PreviewText("Mortgage Registration Detail Preview")
+                                    End Function
+                Dim text = detailPreview("3/31/2024")
 
                 Assert.Contains("2024-001201", text)
                 Assert.Contains("Borrower Betty", text)
@@ -465,30 +469,14 @@ Namespace Jobs
                 Assert.Contains("Optional Olive", text)
 
                 ' With no end date the range runs to now.
-                form = New frmMortgageRegistrationReport
-                form.Show()
-                form.radDetail.Checked = True
-                form.radDateRange.Checked = True
-                form.txtDateStart.Text = "3/1/2024"
-                form.txtDateEnd.Text = ""
-                form.btnPreview.PerformClick()
-                form.Close()
-                Assert.Contains("2024-001201", PreviewText("Mortgage Registration Detail Preview"))
+                Assert.Contains("2024-001201", detailPreview(""))
 
                 ' Options: "Report only instruments requiring a fee", in the detail and the annual report.
                 modMain.SetOption("exclude_optional_mortgages", "yes")
-                form = New frmMortgageRegistrationReport
-                form.Show()
-                form.radDetail.Checked = True
-                form.radDateRange.Checked = True
-                form.txtDateStart.Text = "3/1/2024"
-                form.txtDateEnd.Text = "3/31/2024"
-                form.btnPreview.PerformClick()
-                form.Close()
-                text = PreviewText("Mortgage Registration Detail Preview")
+                text = detailPreview("3/31/2024")
                 Assert.Contains("Borrower Betty", text)
                 Assert.DoesNotContain("Optional Olive", text)
-                form = New frmMortgageRegistrationReport
+                Dim form As New frmMortgageRegistrationReport
                 form.Show()
                 form.radAnnualRpt.Checked = True
                 form.txtDateStart.Text = "1/1/2024"
