@@ -408,7 +408,7 @@ Namespace BrateNo
                 Select Case ftype.ToLower
                     Case "text"
                     Case "bool"
-                        e.DisplayText = "True"
+                        e.DisplayText = e.Value & ""
                     Case "curr"
                         e.DisplayText = Format(e.Value & "", "Currency")
                     Case "date"

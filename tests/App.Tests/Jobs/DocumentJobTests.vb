@@ -224,6 +224,10 @@ Namespace Jobs
             Using db = TestDatabase.Create("Jobs_doc_new")
                 Dim office As New Office(db, _root, "doc_add")
                 db.Execute("UPDATE Departments SET UseAutoNumber = ?, UseAutoNumberDirectIndex = ?, NextAvailNumber = ?, DocNumberFormat = ? WHERE DeptID = ?", True, True, 500, "[inc]", 1)
+                ' The deed's extended tab has a yes/no field.
+                db.Execute("INSERT INTO CustomFieldGroups (GroupName, TabName) VALUES (?, ?)", "Deed details", "Deed")
+                db.Execute("UPDATE Instruments SET FieldGroupID = ? WHERE InstrumentID = ?", db.Scalar("SELECT FieldGroupID FROM CustomFieldGroups"), office.Deed)
+                db.Execute("INSERT INTO CustomFields (FieldGroupID, FieldName, FieldType, MaxLength, SortOrder) VALUES (?, ?, ?, ?, ?)", db.Scalar("SELECT FieldGroupID FROM CustomFieldGroups"), "Homestead", "bool", 0, 1)
                 Try
                     modMain.NewDoc()
                     Application.DoEvents()
@@ -237,6 +241,10 @@ Namespace Jobs
                     f.cboInstrument.SelectedValue = office.Deed
                     f.dtRecordDate.Text = Today.ToShortDateString
                     f.txtRecordTime.Text = "10:30 AM"
+                    ' The clerk leaves the field unticked, and the grid says so.
+                    f.tabSections.SelectedTabPage = f.tabExtended
+                    f.gvFields.SetRowCellValue(0, "FieldValue", "False")
+                    Assert.Equal("False", f.gvFields.GetRowCellDisplayText(0, "FieldValue"))
                     f.tbbSave.PerformClick()
                     Application.DoEvents()
 
@@ -245,6 +253,7 @@ Namespace Jobs
                     Assert.Equal(CInt(f.lDocID), docID)
                     Assert.Equal(office.Deed, CInt(db.Scalar("SELECT InstrumentID FROM DocInstruments WHERE DocID = ? AND IsPrimary = ?", docID, True)))
                     Assert.Equal(501, CInt(db.Scalar("SELECT NextAvailNumber FROM Departments WHERE DeptID = ?", 1)))
+                    Assert.Equal("False", db.Scalar("SELECT FieldValue FROM CustomFieldValues WHERE DocID = ?", docID).ToString)
                 Finally
                     office.Close()
                 End Try
