@@ -846,11 +846,11 @@ Public Class frmPT55Report
             cmd.CommandText = SQLCompat(strSQL)
             cmd.ExecuteNonQuery()
 
-            ' Val reads the leading number of the sequence as typed, so the counter follows what
-            ' was saved rather than what was proposed. Example: "1045" sets the next number to
-            ' 1046, "12A" gives 13, and text starting with a letter gives 1. The counter only
-            ' moves on the first save of a document.
-            strSeq = Val(txtSequenceNumber.Text) + 1
+            ' Val reads the number of the sequence as typed, from where the format puts [inc], so
+            ' the counter follows what was saved rather than what was proposed. Example: "1045"
+            ' sets the next number to 1046, "12A" gives 13, and with the format "PT-[inc]",
+            ' "PT-1045" gives 1046. The counter only moves on the first save of a document.
+            strSeq = Val(Mid(txtSequenceNumber.Text, InStr(GetOption("PT55SeqNumberFormat") & "[inc", "[inc"))) + 1
             SetOption("next_pt55_number", strSeq)
 
         End If

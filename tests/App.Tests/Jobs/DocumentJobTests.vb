@@ -1120,6 +1120,8 @@ Namespace Jobs
                 Dim office As New Office(db, _root)
                 db.Execute("UPDATE Instruments SET PT55 = ? WHERE InstrumentID = ?", True, office.Deed)
                 modMain.SetOption("next_pt55_number", "41")
+                ' The office numbers its PT-55 records with a prefix before the counter.
+                modMain.SetOption("PT55SeqNumberFormat", "PT-[inc]")
                 Dim docID = office.AddDocument(db, "D-19", New Date(2024, 3, 5, 10, 30, 0))
                 db.Execute("UPDATE Parties SET PartyName = ? WHERE DocID = ? AND PartyType = ?", "DOE, JANE", docID, 1)
                 ' The transfer fee the receipt charged for the deed.
@@ -1136,7 +1138,7 @@ Namespace Jobs
                     Using answers As New Dialogs
                         answers.Press("Create PT-55", "Yes")
                         answers.Answer(Of frmPT55Report)(Sub(p)
-                                                             Assert.Equal("41", p.txtSequenceNumber.Text)
+                                                             Assert.Equal("PT-41", p.txtSequenceNumber.Text)
                                                              Dim grantor = CType(p.gcGrantors.DataSource, DataTable).Rows(0)
                                                              Assert.Equal({"DOE", "JANE"}, {CStr(grantor("LastName")), CStr(grantor("FirstName"))})
                                                              p.txtParcelNumber.Text = "01-2345-000"
@@ -1147,14 +1149,14 @@ Namespace Jobs
                     End Using
 
                     Assert.Equal("01-2345-000", db.Scalar("SELECT ParcelNo FROM PT55 WHERE DocID = ?", docID).ToString)
-                    Assert.Equal("41", db.Scalar("SELECT SeqNumber FROM PT55 WHERE DocID = ?", docID).ToString)
+                    Assert.Equal("PT-41", db.Scalar("SELECT SeqNumber FROM PT55 WHERE DocID = ?", docID).ToString)
                     Assert.Equal("42", modMain.GetOption("next_pt55_number"))
                     Dim grantorID = db.Scalar("SELECT PartyID FROM Parties WHERE DocID = ? AND PartyType = ?", docID, 1)
                     Assert.Equal("JANE", db.Scalar("SELECT FirstName FROM PT55PartyNames WHERE PartyID = ?", grantorID).ToString)
                     Assert.Equal("DOE", db.Scalar("SELECT LastName FROM PT55PartyNames WHERE PartyID = ?", grantorID).ToString)
                     ' Export (checked by default) writes the month's PT-55 lines for the state.
                     Dim export = File.ReadAllText(Path.Combine(_root, "PT55", " PT55 Export March 2024.csv"))
-                    Assert.StartsWith("41,2024,""March"",,01-2345-000,", export)
+                    Assert.StartsWith("PT-41,2024,""March"",,01-2345-000,", export)
                     Assert.Contains("JANE", export)
                     ' The deed's date is the date of the sale and comes before the date it was recorded; the fee is one field.
                     Assert.Contains(",2/28/2024,3/5/2024,""WD"",""Warranty Deed"",""$1,500.00"",", export)
