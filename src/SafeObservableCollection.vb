@@ -232,8 +232,10 @@ Public Class SafeObservableCollection(Of T)
                     Return
                 End If
 
-                ' Set the value in the list
+                ' Set the value in the list, and tell bound views which item it replaced
+                Dim oldItem As T = _collection(index)
                 _collection(index) = value
+                RaiseEvent CollectionChanged(Me, New NotifyCollectionChangedEventArgs(NotifyCollectionChangedAction.Replace, value, oldItem, index))
             Finally
                 sync.ReleaseWriterLock()
             End Try

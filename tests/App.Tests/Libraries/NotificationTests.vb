@@ -71,6 +71,23 @@ Namespace Libraries
             Assert.Equal(New String() {"Registered"}, entries.ToArray())
         End Sub
 
+        ''' <summary>
+        ''' A view bound to the collection hears of an item put in the place of another.
+        ''' </summary>
+        <Fact>
+        Public Sub ReplacedItemIsToldToBoundViews()
+            Dim entries As New SafeObservableCollection(Of String)
+            entries.Add("Registered")
+            Dim told As Specialized.NotifyCollectionChangedEventArgs = Nothing
+            AddHandler entries.CollectionChanged, Sub(sender, e) told = e
+
+            entries.Item(0) = "Errored"
+
+            Assert.Equal(Specialized.NotifyCollectionChangedAction.Replace, told.Action)
+            Assert.Equal({"Registered"}, told.OldItems.Cast(Of String))
+            Assert.Equal({"Errored"}, told.NewItems.Cast(Of String))
+        End Sub
+
     End Class
 
     ''' <summary>
