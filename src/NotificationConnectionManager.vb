@@ -67,8 +67,10 @@ Public Class NotificationConnectionManager
             stopReconnectionProcess()
 
         Catch ex As Exception
-            ' Failures are swallowed until more than three attempts have been counted in
-            ' BrateNoServerFaulted. Until then the timer keeps retrying.
+            ' Each failure is logged and counted as an attempt here, as a failed call raises no
+            ' channel fault. Past three attempts the retries stop; until then the timer keeps retrying.
+            NotificationLogController.LogEvent("Registering with BrateNo server failed. Error: {0}", ex.Message)
+            _reconnectAttempts += 1
             If _reconnectAttempts > 3 Then
                 NotificationLogController.LogEvent("Attempts to reconnect to BrateNo server have been stopped, use the manual connection process. Error: {0}", ex.Message)
                 stopReconnectionProcess()

@@ -43,6 +43,30 @@ Namespace Libraries
             Assert.DoesNotContain(UiThread.LogMessages(), Function(m) m.Contains("net.tcp://127.0.0.1:" & port))
         End Sub
 
+        <Fact>
+        Public Sub FailedRegistrationsAreLoggedAndCountedToTheLimit()
+            Dim port As Integer = FreePort()
+            Dim manager As NotificationConnectionManager
+
+            ' The server is reachable when the manager is made, and stopped before registering.
+            Using server As New NotificationServer.NotifierHost()
+                server.Start("127.0.0.1", port)
+                manager = New NotificationConnectionManager("127.0.0.1", port)
+            End Using
+            Dim before As Integer = UiThread.LogMessages().Count
+            Dim logged = Function() UiThread.LogMessages().Skip(before)
+
+            For attempt As Integer = 1 To 3
+                manager.RegisterClient()
+            Next
+            Assert.Equal(3, logged().Count(Function(m) m.StartsWith("Registering with BrateNo server failed")))
+            Assert.DoesNotContain(logged(), Function(m) m.StartsWith("Attempts to reconnect to BrateNo server have been stopped"))
+
+            ' The fourth failure passes the limit, though no channel fault was raised.
+            manager.RegisterClient()
+            Assert.Contains(logged(), Function(m) m.StartsWith("Attempts to reconnect to BrateNo server have been stopped"))
+        End Sub
+
         ''' <summary>
         ''' The collection behind the notification log and the eRecording queue: an index out of range
         ''' throws, and the collection stays usable from other threads afterwards.
