@@ -46,6 +46,7 @@ Partial Public Class frmDocument
             conDocs.ConnectionString = DBConStr
             conDocs.Open()
             tTrans = conDocs.BeginTransaction
+            Try
 
             If bIsNewDoc Then
                 DeptID = CurrentUser.CurrentDeptID
@@ -302,6 +303,11 @@ Partial Public Class frmDocument
                 CheckinDoc(lDocID)
             End If
 
+            Catch
+                tTrans.Rollback()
+                conDocs.Close()
+                Throw
+            End Try
             If Not bTransError Then
                 tTrans.Commit()
             Else

@@ -416,6 +416,32 @@ Namespace Jobs
             End Using
         End Sub
 
+        ' A page count too large for a whole number (a phone number keyed into Pages) fails the save after its first
+        ' writes; the failed save lets go of the document, so once the count is put right the next save stores it.
+        <Fact>
+        Public Sub DocumentSavesOnceAPageCountThatFailedTheSaveIsPutRight()
+            Using db = TestDatabase.Create("Jobs_doc_failed_save")
+                Dim office As New Office(db, _root)
+                Dim docID = office.AddDocument(db, "D-22", New Date(2024, 3, 5, 10, 30, 0))
+                Try
+                    Dim f = office.Open(docID)
+                    f.tbbUnlock.PerformClick()
+                    f.txtNotes.Text = "Corrected deed"
+                    f.txtPages.Text = "5551234567"
+                    Assert.Throws(Of OverflowException)(Sub() f.tbbSave.PerformClick())
+
+                    f.txtPages.Text = "3"
+                    f.tbbSave.PerformClick()
+                    Application.DoEvents()
+                    Assert.False(f.bDirty)
+                    Assert.Equal(3, CInt(db.Scalar("SELECT Pages FROM Documents WHERE DocID = ?", docID)))
+                    Assert.Equal("Corrected deed", db.Scalar("SELECT Notes FROM Documents WHERE DocID = ?", docID).ToString)
+                Finally
+                    office.Close()
+                End Try
+            End Using
+        End Sub
+
         ' A number already given to another document of the department is refused, and nothing is saved.
         <Fact>
         Public Sub SaveIsRefusedForANumberTakenInTheDepartment()
