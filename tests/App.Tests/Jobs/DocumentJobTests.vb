@@ -226,8 +226,9 @@ Namespace Jobs
                 db.Execute("UPDATE Departments SET UseAutoNumber = ?, UseAutoNumberDirectIndex = ?, NextAvailNumber = ?, DocNumberFormat = ? WHERE DeptID = ?", True, True, 500, "[inc]", 1)
                 ' The deed's extended tab has a yes/no field.
                 db.Execute("INSERT INTO CustomFieldGroups (GroupName, TabName) VALUES (?, ?)", "Deed details", "Deed")
-                db.Execute("UPDATE Instruments SET FieldGroupID = ? WHERE InstrumentID = ?", db.Scalar("SELECT FieldGroupID FROM CustomFieldGroups"), office.Deed)
-                db.Execute("INSERT INTO CustomFields (FieldGroupID, FieldName, FieldType, MaxLength, SortOrder) VALUES (?, ?, ?, ?, ?)", db.Scalar("SELECT FieldGroupID FROM CustomFieldGroups"), "Homestead", "bool", 0, 1)
+                Dim groupID = db.Scalar("SELECT FieldGroupID FROM CustomFieldGroups")
+                db.Execute("UPDATE Instruments SET FieldGroupID = ? WHERE InstrumentID = ?", groupID, office.Deed)
+                db.Execute("INSERT INTO CustomFields (FieldGroupID, FieldName, FieldType, MaxLength, SortOrder) VALUES (?, ?, ?, ?, ?)", groupID, "Homestead", "bool", 0, 1)
                 Try
                     modMain.NewDoc()
                     Application.DoEvents()
